@@ -1,0 +1,169 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmColumnUnstack
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmColumnUnstack))
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.OK_Button = New System.Windows.Forms.Button()
+        Me.Cancel_Button = New System.Windows.Forms.Button()
+        Me.TabControl1 = New System.Windows.Forms.TabControl()
+        Me.TabPage3 = New System.Windows.Forms.TabPage()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.cboSheet = New Infragistics.Win.UltraWinEditors.UltraComboEditor()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.cboColumn = New Infragistics.Win.UltraWinEditors.UltraComboEditor()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.lvwColumns = New Infragistics.Win.UltraWinListView.UltraListView()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.TabControl1.SuspendLayout()
+        Me.TabPage3.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        CType(Me.cboSheet, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.cboColumn, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lvwColumns, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'TableLayoutPanel1
+        '
+        resources.ApplyResources(Me.TableLayoutPanel1, "TableLayoutPanel1")
+        Me.TableLayoutPanel1.Controls.Add(Me.OK_Button, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Cancel_Button, 1, 0)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        '
+        'OK_Button
+        '
+        resources.ApplyResources(Me.OK_Button, "OK_Button")
+        Me.OK_Button.Name = "OK_Button"
+        '
+        'Cancel_Button
+        '
+        resources.ApplyResources(Me.Cancel_Button, "Cancel_Button")
+        Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Cancel_Button.Name = "Cancel_Button"
+        '
+        'TabControl1
+        '
+        Me.TabControl1.Controls.Add(Me.TabPage3)
+        resources.ApplyResources(Me.TabControl1, "TabControl1")
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.SelectedIndex = 0
+        Me.TabControl1.TabStop = False
+        '
+        'TabPage3
+        '
+        Me.TabPage3.Controls.Add(Me.GroupBox2)
+        Me.TabPage3.Controls.Add(Me.GroupBox1)
+        resources.ApplyResources(Me.TabPage3, "TabPage3")
+        Me.TabPage3.Name = "TabPage3"
+        Me.TabPage3.UseVisualStyleBackColor = True
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.cboSheet)
+        Me.GroupBox2.Controls.Add(Me.Label4)
+        resources.ApplyResources(Me.GroupBox2, "GroupBox2")
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.TabStop = False
+        '
+        'cboSheet
+        '
+        resources.ApplyResources(Me.cboSheet, "cboSheet")
+        Me.cboSheet.Name = "cboSheet"
+        Me.cboSheet.ShowOverflowIndicator = True
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.Name = "Label4"
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.cboColumn)
+        Me.GroupBox1.Controls.Add(Me.Label2)
+        resources.ApplyResources(Me.GroupBox1, "GroupBox1")
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.TabStop = False
+        '
+        'cboColumn
+        '
+        Me.cboColumn.DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList
+        resources.ApplyResources(Me.cboColumn, "cboColumn")
+        Me.cboColumn.Name = "cboColumn"
+        Me.cboColumn.ShowOverflowIndicator = True
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.Name = "Label2"
+        '
+        'lvwColumns
+        '
+        Me.lvwColumns.ItemSettings.HideSelection = False
+        resources.ApplyResources(Me.lvwColumns, "lvwColumns")
+        Me.lvwColumns.MainColumn.Text = resources.GetString("lvwColumns.MainColumn.Text")
+        Me.lvwColumns.Name = "lvwColumns"
+        Me.lvwColumns.View = Infragistics.Win.UltraWinListView.UltraListViewStyle.Details
+        Me.lvwColumns.ViewSettingsDetails.AutoFitColumns = Infragistics.Win.UltraWinListView.AutoFitColumns.ResizeAllColumns
+        Me.lvwColumns.ViewSettingsDetails.FullRowSelect = True
+        '
+        'frmColumnUnstack
+        '
+        Me.AcceptButton = Me.OK_Button
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.Cancel_Button
+        Me.Controls.Add(Me.lvwColumns)
+        Me.Controls.Add(Me.TabControl1)
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.HelpButton = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmColumnUnstack"
+        Me.ShowInTaskbar = False
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.TabControl1.ResumeLayout(False)
+        Me.TabPage3.ResumeLayout(False)
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        CType(Me.cboSheet, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.cboColumn, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lvwColumns, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents OK_Button As System.Windows.Forms.Button
+    Friend WithEvents Cancel_Button As System.Windows.Forms.Button
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lvwColumns As Infragistics.Win.UltraWinListView.UltraListView
+    Friend WithEvents cboColumn As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents cboSheet As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+
+End Class
