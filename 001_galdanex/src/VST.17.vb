@@ -193,37 +193,10 @@ Partial Public Module VST
   ''' Définit un objet permettant de faire des calculs courants liés à une distribution de probabilité : moyenne, variance, quantile...
   ''' </summary>
   Partial Public Class CommonDist
-    ''' <summary>
-    ''' Liste des distributions de probabilités
-    ''' </summary>
-    Public Enum ProbaDistribution
-      ''' <summary>
-      ''' This numbering differs from CommonRandom.Distribution (Beta is 0 here and 9 there).
-      ''' </summary>
-      Beta = 0
-      Binomial = 1
-      ChiSquare = 2
-      F = 3
-      Gamma = 4
-      Logistic = 5
-      NegativeBinomial = 6
-      Normal = 7
-      Poisson = 8
-      T = 9
-      Geometric = 10
-      Weibull = 11
-      Exponential = 12
-      LogNormal = 13
-      Triangular = 14
-      Uniform = 15
-    End Enum
 
     Private m_Key As ProbaDistribution
-    Private m_Labels As List(Of String) = New List(Of String)
-    Private m_Params As List(Of Object) = New List(Of Object)
     Private m_Text As String
     Private m_Dist As CenterSpace.NMath.Stats.ProbabilityDistribution
-    Private m_Intervals As New List(Of ValueInterval)
     Private m_DataTypes As New List(Of Type)
     Private m_DefaultParams As New List(Of Object)
     ''' <summary>

@@ -536,9 +536,5 @@ Partial Public Module VST
         Next
         Return _bi
     End Function
-#Region "Structure Axis plot"
-    Public Structure AxisPlot : Dim X As Integer : Dim Y As Integer
-    End Structure
-#End Region
 
 End Module

@@ -10,36 +10,13 @@ Partial Public Class frmMain
 
 #Region " Windows Form Designer generated code "
 
-    Friend WithEvents tlbManager As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
-    Friend WithEvents tabMDIManager As Infragistics.Win.UltraWinTabbedMdi.UltraTabbedMdiManager
-    Friend WithEvents stbMain As Infragistics.Win.UltraWinStatusBar.UltraStatusBar
 
 #End Region
 #Region " Member Variables "
 
-    ''' <summary>
-    ''' Running counter appended to the titles of new books; it also feeds the StartNewBook check in
-    ''' Open.
-    ''' </summary>
-    Private LastDocumentNumber As Integer
-    Private m_Loading As Boolean
-    ''' <summary>
-    ''' Cleared in Open's Finally after any open attempt.
-    ''' </summary>
-    Private m_StartNewBook As Boolean
-    ''' <summary>
-    ''' Turned on or off by the ribbon tab handlers below when a whole-row or whole-column selection
-    ''' is in a book.
-    ''' </summary>
-    Public AutoShowContextualTab As Boolean
-    ''' <summary>
-    ''' When True, the ribbon handlers leave AutoShowContextualTab unchanged while a book is active.
-    ''' </summary>
-    Public AvoidAutoContext As Boolean
 
 #End Region
 #Region " Data File Operations Methods "
-    Public WithEvents dlgOpenFile As System.Windows.Forms.OpenFileDialog
     ''' <summary>
     ''' An empty FileName shows the full filter. The keyword values show a dialog limited to one
     ''' document type, and "ODBC" runs the driver connect dialog. Returns the opened or existing

@@ -13,7 +13,7 @@ Public Class RPackagesTests
     Public Sub WithRRegisteredItRunsRpackagesScriptThroughRscript()
         Dim work As String = NewFolder(), output As String = ""
         Dim registry As String = Path.Combine(work, "registry")
-        Assert.Equal(0, Mono(Repo("stubs", "R", "bin", "RSetup.exe"), work, registry, output))
+        Assert.True(Mono(Repo("stubs", "R", "bin", "RSetup.exe"), work, registry, output) = 0, output)
         File.WriteAllText(Path.Combine(work, "rpackages.r"), "writeLines(as.character(6 * 7), 'trace.txt')")
 
         Assert.Equal(0, Mono(RPackagesExe, work, registry, output))
