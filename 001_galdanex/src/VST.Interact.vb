@@ -417,7 +417,7 @@ Partial Public Module VST
             ' succeeds, so a failed Init is retried on the next call.
             If m_RActivated = False Then
                 Dim clsid As New Guid("18C8B662-81A2-11D3-9254-00E09812F727")
-                VSTRConnector = Activator.CreateInstance(Marshal.GetTypeFromCLSID(clsid))
+                VSTRConnector = CreateObject("STATCONNECTORSRVLib.StatConnector")
                 VSTRConnector.Init("R")
                 m_RActivated = True
             End If

@@ -23,7 +23,7 @@ Partial Public Module VST
     Public Function RActivated(Optional _out As Object = Nothing) As Boolean
         Try
             If (Not m_RActivated) Then
-                Dim rType As Type = System.Runtime.InteropServices.Marshal.GetTypeFromCLSID(New Guid("18C8B662-81A2-11D3-9254-00E09812F727"))
+                Dim rType As Type = CreateObject("STATCONNECTORSRVLib.StatConnector").GetType()
                 VSTRConnector = CType(Activator.CreateInstance(rType), StatConnector)
                 VSTRConnector.Init("R")
                 RSource(XVST.mainres.GetString("r.function.code.COLPERCENT"))
