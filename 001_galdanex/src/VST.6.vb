@@ -33,23 +33,6 @@ Partial Public Module VST
     End Enum
 
     ''' <summary>
-    ''' Members after Empty continue from 0 in order, so Text is 1 and DateTimeArray is 7.
-    ''' </summary>
-    Public Enum CellType
-        ''' <summary>
-        ''' This is the same setting as None, but for future use it is difficult to assign a value of zero to an enum member.
-        ''' </summary>
-        Empty = 0
-        Text
-        Number
-        General
-        Currency
-        DateTime
-        CheckBoxBoolean
-        DateTimeArray
-    End Enum
-
-    ''' <summary>
     ''' Used to identify whether values belong to data, formatting options, or variable names.
     ''' </summary>
     ''' <remarks>Data Set Points are on the cell level.

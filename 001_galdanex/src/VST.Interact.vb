@@ -411,28 +411,6 @@ Partial Public Module VST
         End Try
     End Function
 
-    Public Function RActivated(_out As StatConnTools.StringLogDevice) As Boolean
-        Try
-            ' The connector is created once per process. m_RActivated is set only after Init
-            ' succeeds, so a failed Init is retried on the next call.
-            If m_RActivated = False Then
-                Dim clsid As New Guid("18C8B662-81A2-11D3-9254-00E09812F727")
-                VSTRConnector = CreateObject("STATCONNECTORSRVLib.StatConnector")
-                VSTRConnector.Init("R")
-                m_RActivated = True
-            End If
-            ' The output device is attached on every call, even when R is already running.
-            If _out IsNot Nothing Then VSTRConnector.SetCharacterOutputDevice(_out.CharDev)
-            Return True
-        Catch Ex As COMException
-            WriteLogMessages(Ex, TraceEventType.Error, VSTRConnector.GetErrorText, True, CommonSound.newerror, False)
-            Return False
-        Catch ex As Exception
-            WriteLogMessages(ex, TraceEventType.Error, "", True, CommonSound.newerror, True)
-            Return False
-        End Try
-    End Function
-
 #End Region
 
 End Module

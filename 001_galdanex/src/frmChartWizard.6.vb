@@ -24,7 +24,7 @@ Partial Public Class frmChartWizard
         Select Case m_ChartGroupKey
             ' Only the first five characters of the chart type key are used, so every Polar
             ' variant sharing that prefix maps to one topic.
-            Case "Polar" : topic = Left(m_ChartType.Key, 5) & "Charts"
+            Case "Polar" : topic = Microsoft.VisualBasic.Left(m_ChartType.Key, 5) & "Charts"
             Case "Stock" : topic = m_ChartType.Key & "Charts"
             Case "Scatter" : If m_ChartType.Key.Contains("Bubble") Then topic = "BubbleCharts"
         End Select

@@ -198,7 +198,7 @@ Public Class frmCountPearson
         Next
 
         ' The confidence level is limited to 0–100 because it is divided by 100 for alpha.
-        VST.InitializeNumericEdit(txtCI, 0, 100, , , lblCL.Text)
+        VST.InitializeNumericEdit(txtCI, 0, 100, False, False, lblCL.Text)
 
         ' The dialog closes if the output combos cannot be filled, since OK needs a selected item
         ' in both.

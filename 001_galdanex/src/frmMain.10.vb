@@ -333,7 +333,7 @@ Partial Public Class frmMain
             Dim StringLogDevice As Object = CreateObject("StatConnTools.StringLogDevice")
             If RActivated(StringLogDevice) = False Then Exit Sub
 
-            If Left(e.Command.Trim, 5) = "help(" OrElse Left(e.Command.Trim, 1) = "?" Then
+            If Microsoft.VisualBasic.Left(e.Command.Trim, 5) = "help(" OrElse Microsoft.VisualBasic.Left(e.Command.Trim, 1) = "?" Then
                 ' Only a help request that RHelp handles ends here. If RHelp returns False, the
                 ' text is evaluated as an ordinary command.
                 If RHelp(e.Command) Then

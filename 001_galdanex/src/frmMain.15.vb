@@ -69,7 +69,7 @@ Partial Public Class frmMain
                         End If
                         ' Val converts the checked text, so "10.5" gives a 10.5 point font with
                         ' the old name and style.
-                        CType(lFRM.Report, RichTextBox).SelectionFont = New Font(CType(lFRM.Report, RichTextBox).SelectionFont.Name, Val(tlbtnSize.Text), CType(lFRM.Report, RichTextBox).SelectionFont.Style)
+                        CType(lFRM.Report, RichTextBox).SelectionFont = New Font(CType(lFRM.Report, RichTextBox).SelectionFont.Name, CSng(Val(tlbtnSize.Text)), CType(lFRM.Report, RichTextBox).SelectionFont.Style)
                         Exit Sub
 
                     Case Else
@@ -113,7 +113,7 @@ Partial Public Class frmMain
                             Beep()
                             Exit Sub
                         End If
-                        lFRM.Grid.Selection.StyleNew.Font = New Font(lFRM.Grid.Selection.StyleNew.Font.Name, Val(tlbtnSize.Text), lFRM.Grid.Selection.StyleNew.Font.Style)
+                        lFRM.Grid.Selection.StyleNew.Font = New Font(lFRM.Grid.Selection.StyleNew.Font.Name, CSng(Val(tlbtnSize.Text)), lFRM.Grid.Selection.StyleNew.Font.Style)
                         Exit Sub
                     Case Else
                         mtextchange = True
@@ -197,9 +197,9 @@ Partial Public Class frmMain
                                 If mSheet.DefaultStyle.Font Is Nothing Then
                                     ' With no font set yet, a new size uses Microsoft Sans Serif
                                     ' regular.
-                                    mSheet.DefaultStyle.Font = New Font("Microsoft Sans Serif", Val(tlbtnSize.Text), FontStyle.Regular)
+                                    mSheet.DefaultStyle.Font = New Font("Microsoft Sans Serif", CSng(Val(tlbtnSize.Text)), FontStyle.Regular)
                                 Else
-                                    mSheet.DefaultStyle.Font = New Font(mSheet.DefaultStyle.Font.Name, Val(tlbtnSize.Text), mSheet.DefaultStyle.Font.Style)
+                                    mSheet.DefaultStyle.Font = New Font(mSheet.DefaultStyle.Font.Name, CSng(Val(tlbtnSize.Text)), mSheet.DefaultStyle.Font.Style)
                                 End If
                             ElseIf e.Tool.Key = "tsbFormatResetFont" Then
                                 ' Clearing the font lets the cells fall back to their inherited
@@ -244,9 +244,9 @@ Partial Public Class frmMain
                                     Exit Sub
                                 End If
                                 If rows.Font Is Nothing Then
-                                    rows.Font = New Font("Microsoft Sans Serif", Val(tlbtnSize.Text), FontStyle.Regular)
+                                    rows.Font = New Font("Microsoft Sans Serif", CSng(Val(tlbtnSize.Text)), FontStyle.Regular)
                                 Else
-                                    rows.Font = New Font(rows.Font.Name, Val(tlbtnSize.Text), rows.Font.Style)
+                                    rows.Font = New Font(rows.Font.Name, CSng(Val(tlbtnSize.Text)), rows.Font.Style)
                                 End If
                             ElseIf e.Tool.Key = "tsbFormatResetFont" Then
                                 rows.Font = Nothing
@@ -283,9 +283,9 @@ Partial Public Class frmMain
                                     Exit Sub
                                 End If
                                 If mCols.Font Is Nothing Then
-                                    mCols.Font = New Font("Microsoft Sans Serif", Val(tlbtnSize.Text), FontStyle.Regular)
+                                    mCols.Font = New Font("Microsoft Sans Serif", CSng(Val(tlbtnSize.Text)), FontStyle.Regular)
                                 Else
-                                    mCols.Font = New Font(mCols.Font.Name, Val(tlbtnSize.Text), mCols.Font.Style)
+                                    mCols.Font = New Font(mCols.Font.Name, CSng(Val(tlbtnSize.Text)), mCols.Font.Style)
                                 End If
                             ElseIf e.Tool.Key = "tsbFormatResetFont" Then
                                 mCols.Font = Nothing
@@ -325,9 +325,9 @@ Partial Public Class frmMain
                                     Exit Sub
                                 End If
                                 If mCell.Font Is Nothing Then
-                                    mCell.Font = New Font("Microsoft Sans Serif", Val(tlbtnSize.Text), FontStyle.Regular)
+                                    mCell.Font = New Font("Microsoft Sans Serif", CSng(Val(tlbtnSize.Text)), FontStyle.Regular)
                                 Else
-                                    mCell.Font = New Font(mCell.Font.Name, Val(tlbtnSize.Text), mCell.Font.Style)
+                                    mCell.Font = New Font(mCell.Font.Name, CSng(Val(tlbtnSize.Text)), mCell.Font.Style)
                                 End If
                             ElseIf e.Tool.Key = "tsbFormatResetFont" Then
                                 mCell.Font = Nothing
@@ -370,9 +370,9 @@ Partial Public Class frmMain
                                 Exit Sub
                             End If
                             If mVarCol.Font Is Nothing Then
-                                mVarCol.Font = New Font("Microsoft Sans Serif", Val(tlbtnSize.Text), FontStyle.Regular)
+                                mVarCol.Font = New Font("Microsoft Sans Serif", CSng(Val(tlbtnSize.Text)), FontStyle.Regular)
                             Else
-                                mVarCol.Font = New Font(mVarCol.Font.Name, Val(tlbtnSize.Text), mVarCol.Font.Style)
+                                mVarCol.Font = New Font(mVarCol.Font.Name, CSng(Val(tlbtnSize.Text)), mVarCol.Font.Style)
                             End If
                         ElseIf e.Tool.Key = "tsbVariableHeaderResetFont" Then
                             ' Resetting clears the font of this one header cell only. The header
@@ -410,9 +410,9 @@ Partial Public Class frmMain
                                 Exit Sub
                             End If
                             If mVarCol.Font Is Nothing Then
-                                mVarCol.Font = New Font("Microsoft Sans Serif", Val(tlbtnSize.Text), FontStyle.Regular)
+                                mVarCol.Font = New Font("Microsoft Sans Serif", CSng(Val(tlbtnSize.Text)), FontStyle.Regular)
                             Else
-                                mVarCol.Font = New Font(mVarCol.Font.Name, Val(tlbtnSize.Text), mVarCol.Font.Style)
+                                mVarCol.Font = New Font(mVarCol.Font.Name, CSng(Val(tlbtnSize.Text)), mVarCol.Font.Style)
                             End If
                         ElseIf e.Tool.Key = "tsbVariableFooterResetFont" Then
                             mVarCol.Font = Nothing
@@ -449,9 +449,9 @@ Partial Public Class frmMain
                                 Exit Sub
                             End If
                             If mCaseCol.Font Is Nothing Then
-                                mCaseCol.Font = New Font("Microsoft Sans Serif", Val(tlbtnSize.Text), FontStyle.Regular)
+                                mCaseCol.Font = New Font("Microsoft Sans Serif", CSng(Val(tlbtnSize.Text)), FontStyle.Regular)
                             Else
-                                mCaseCol.Font = New Font(mCaseCol.Font.Name, Val(tlbtnSize.Text), mCaseCol.Font.Style)
+                                mCaseCol.Font = New Font(mCaseCol.Font.Name, CSng(Val(tlbtnSize.Text)), mCaseCol.Font.Style)
                             End If
                         ElseIf e.Tool.Key = "tsbCaseHeaderResetFont" Then
                             mCaseCol.Font = Nothing

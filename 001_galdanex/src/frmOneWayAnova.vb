@@ -188,7 +188,7 @@ Public Class frmOneWayAnova
                     ' The factor label is passed to the charts here but not in the column mode
                     ' below.
                     ChartTools.ChartDraw(chartGroups, ChartList, _
-                                         chkBoxPlot.Checked, , chkHistogram.Checked, chkHistogramCurve.Checked, chkOrientation.Checked, chkExcludeMissingValue.Checked, , 2, 95, Nothing, factor.Label)
+                                         chkBoxPlot.Checked, False, chkHistogram.Checked, chkHistogramCurve.Checked, chkOrientation.Checked, chkExcludeMissingValue.Checked, , 2, 95, Nothing, factor.Label)
                 End If
 
             Else
@@ -248,7 +248,7 @@ Public Class frmOneWayAnova
 
                 If VerifyChart = True Then
                     ChartTools.ChartDraw(chartGroup, ChartList, _
-                                         chkBoxPlot.Checked, , chkHistogram.Checked, chkHistogramCurve.Checked, chkOrientation.Checked, chkExcludeMissingValue.Checked, , 2, 95, Nothing)
+                                         chkBoxPlot.Checked, False, chkHistogram.Checked, chkHistogramCurve.Checked, chkOrientation.Checked, chkExcludeMissingValue.Checked, , 2, 95, Nothing)
                 End If
 
 

@@ -1,0 +1,528 @@
+Imports FarPoint.Win.Spread
+Imports Infragistics.Win.UltraWinToolbars
+
+Partial Public Class frmMain
+
+    ''' <summary>
+    ''' Runs the command of a clicked tool of the main window (ribbon, application menu, context
+    ''' menus), and of tlbProject and tlbCommandHistory, which hand their clicks on here. Dialogs
+    ''' of the statistics, R and chart groups work on the active data book; while the licence
+    ''' check has failed they refuse with the "reg.lock" message, as the chart gallery does.
+    ''' </summary>
+    Public Sub tlbManager_ToolClick(ByVal sender As Object, ByVal e As ToolClickEventArgs) Handles tlbManager.ToolClick
+        If m_Loading Or m_Exit Then Exit Sub
+        Dim key As String = e.Tool.Key
+        Try
+            Cursor.Current = Cursors.WaitCursor
+            If RunDocumentCommand(key, e) Then Exit Sub
+            If ActiveData Is Nothing Then Exit Sub
+            If VSTLicenseFailed AndAlso IsAnalysisCommand(key) Then
+                Throw New System.Exception(mainres.GetString("reg.lock"))
+            End If
+            RunDataCommand(key, e)
+        Catch ex As Exception
+            WriteLogMessages(ex, TraceEventType.Error, "", True, CommonSound.newerror, True)
+        Finally
+            Cursor.Current = Cursors.Default
+        End Try
+    End Sub
+
+    Private Function IsAnalysisCommand(ByVal key As String) As Boolean
+        Return key.StartsWith("tsbStat") OrElse key.StartsWith("tsbR.") OrElse key.StartsWith("tsbChart") _
+            OrElse key.StartsWith("tsbProbability.") OrElse key.StartsWith("tsbRandom.")
+    End Function
+
+    ''' <summary>
+    ''' Commands that need no data book: documents, windows, panes, options and help. Returns
+    ''' False for a key it does not know.
+    ''' </summary>
+    Private Function RunDocumentCommand(ByVal key As String, ByVal e As ToolClickEventArgs) As Boolean
+        Dim child As Form = Me.ActiveMdiChild
+        Select Case key
+            Case "tsbFileNew"
+                Create(New frmBook, DocumentClass.Book, True, "")
+            Case "tsbFileNewItem"
+                Using dlg As New frmNewItem
+                    If dlg.ShowDialog() = DialogResult.OK Then NewItem(dlg.NewItem.Key)
+                End Using
+            Case "tsbFileNewChart"
+                Using dlg As New frmNewChart
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbFileNewScript"
+                Create(New frmScript, DocumentClass.Script, True, "")
+            Case "tsbFileOpen"
+                OpenDocument("", False, My.Application.Info.DirectoryPath & "\Sample Data")
+            Case "tsbFileOpenODBC"
+                OpenDocument("ODBC")
+            Case "tsbFileSave"
+                VST.SaveAs(child, False)
+            Case "tsbFileSaveAs", "tsbFileSaveAsBook", "tsbFileSaveAsChart", "tsbFileSaveAsReport", "tsbFileSaveAsGrid", "tsbFileSaveAsScript"
+                VST.SaveAs(child, True)
+            Case "tsbFileSaveAsExcel", "tsbFileSaveAsHTML", "tsbFileSaveAsPDF", "tsbFileSaveAsText", "tsbFileSaveAsRTF", "tsbFileSaveAsData", "tsbFileSaveAsPNG", "tsbFileSaveAsJPG"
+                SaveAsFormat(child, key)
+            Case "tsbFileSaveAll"
+                For Each node As Infragistics.Win.UltraWinTree.UltraTreeNode In tvwProject.Nodes
+                    VST.SaveAll(node)
+                Next
+            Case "tsbFileClose"
+                If child IsNot Nothing Then child.Close()
+            Case "tsbFileCloseAll"
+                For Each node As Infragistics.Win.UltraWinTree.UltraTreeNode In tvwProject.Nodes
+                    VST.CloseAll(node)
+                Next
+            Case "tsbFileProperty"
+                If TypeOf child Is frmBook Then
+                    Using dlg As New frmFileProperty(CType(child, frmBook).XData)
+                        If dlg.ShowDialog() = DialogResult.OK Then CType(child, frmBook).SetChange(True)
+                    End Using
+                End If
+            Case "tsbPrint", "tsbFilePrint"
+                VST.Print(PrintItem(child))
+            Case "tsbFilePrintPreview"
+                VST.PrintPreview(PrintItem(child))
+            Case "tsbFilePageSetup"
+                VST.PageSetup(PrintItem(child))
+            Case "tsbFileImportText"
+                Using dlg As New frmImport(ActiveData, New ieType(ieMode.SheetText, ""))
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbFileImportExcel"
+                Using dlg As New frmImport(ActiveData, New ieType(ieMode.SheetExcel, ""))
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbR.dataset.import"
+                Using dlg As New frmImportDataset(ActiveData, New ieType(ieMode.SheetText, ""))
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbFileExport"
+                If child IsNot Nothing Then
+                    Using dlg As New frmExport(child)
+                        dlg.ShowDialog()
+                    End Using
+                End If
+            Case "tsbFileOptions"
+                Using dlg As New frmOptions()
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbFileExit"
+                Me.Close()
+            Case "tsbViewZoom"
+                If child IsNot Nothing Then
+                    Using dlg As New frmZoom(child)
+                        dlg.ShowDialog()
+                    End Using
+                End If
+            Case "tsbViewCommandWindow", "tsbViewCommandHistory", "tsbViewBrowserWindow"
+                Dim pane As Control = If(key = "tsbViewCommandWindow", CType(pnlCmdWindow, Control), If(key = "tsbViewCommandHistory", CType(pnlCommandHistory, Control), CType(pnlWeb, Control)))
+                ShowPanes(pane, CType(e.Tool, StateButtonTool).Checked)
+            Case "tsbViewProject"
+                ShowPanes(pnlProject, True)
+            Case "tsbViewProperty"
+                ShowPanes(pnlProperty, True)
+            Case "tsbViewErrorList"
+                ShowPanes(pnlErrorList, True)
+            Case "tbsProjectViewRightPane"
+                sptProject.Visible = CType(e.Tool, StateButtonTool).Checked
+                sptProject.Collapsed = Not sptProject.Visible
+                OptionData.ViewRightPane = sptProject.Visible
+            Case "tsbProjectViewIconDetails", "tsbProjectViewIconLarge", "tsbProjectViewIconList", "tsbProjectViewIconThumbnails", "tsbProjectViewIconTiles"
+                m_IconView = CType([Enum].Parse(GetType(Infragistics.Win.UltraWinListView.UltraListViewStyle), key.Replace("tsbProjectViewIcon", "").Replace("Large", "Icons")), Infragistics.Win.UltraWinListView.UltraListViewStyle)
+                lvwProject.View = m_IconView
+            Case "tsbProjectViewSortByName", "tsbProjectViewSortBySize", "tsbProjectViewSortByType", "tsbProjectViewSortByDate", "tsbProjectViewSortByTitle", "tsbProjectViewSortByOriginalOrder"
+                Dim names() As String = {"ByName", "ByTitle", "BySize", "ByType", "ByDate"}
+                Dim col As Integer = Array.IndexOf(names, key.Replace("tsbProjectViewSort", ""))
+                If col < 0 Then
+                    lvwProject.Sorting = SortOrder.None
+                Else
+                    lvwProject.ListViewItemSorter = New ListViewItemComparer(Math.Min(col, lvwProject.SubItemColumns.Count), If(col = 4, TypeCompare.DateSort, If(col = 2, TypeCompare.IntegerSort, TypeCompare.StringSort)))
+                End If
+            Case "tsbProjectFormat"
+                Using dlg As New frmProjectFormat
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbR.history.execute"
+                For Each item As ListViewItem In lvwCommandHistory.SelectedItems
+                    txtCommand.WriteText(item.Text & vbCrLf)
+                    RAddCommand(item.Text)
+                Next
+            Case "tsbR.script.run"
+                If TypeOf child Is frmScript AndAlso RStatconnInstalled() Then
+                    ' The whole script is sourced at once, echoed into the window's output pane.
+                    Dim log As Object = CreateObject("StatConnTools.StringLogDevice")
+                    If RActivated(log) AndAlso RSource(CType(child, frmScript).Script.Text, True) Then
+                        RAddCommand(CType(child, frmScript).Script.Lines)
+                    End If
+                    If log.Text IsNot Nothing Then CType(child, frmScript).Output.AppendText(log.Text.Replace(vbLf, vbCrLf))
+                End If
+            Case "tsbR.help"
+                RHelp()
+            Case "tsbWindowCascade"
+                Me.LayoutMdi(MdiLayout.Cascade)
+            Case "tsbWindowTileHorizontal"
+                Me.LayoutMdi(MdiLayout.TileHorizontal)
+            Case "tsbWindowTileVertical"
+                Me.LayoutMdi(MdiLayout.TileVertical)
+            Case "tsbWindowArrangeIcons"
+                Me.LayoutMdi(MdiLayout.ArrangeIcons)
+            Case "tsbWindowTabbedMdi"
+                tabMDIManager.Enabled = CType(e.Tool, StateButtonTool).Checked
+                OptionData.TabbedMdi = tabMDIManager.Enabled
+            Case "tsbHelpContents"
+                ShowHelp(Me, HelpNavigator.TableOfContents)
+            Case "tsbHelpIndex"
+                ShowHelp(Me, HelpNavigator.Index)
+            Case "tsbHelpTipOfDay"
+                Using dlg As New frmTipOfDay
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbHelpAbout"
+                Using dlg As New AboutBox
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbEditUndo", "tsbEditRedo", "tsbEditCut", "tsbEditCopy", "tsbEditPaste", "tsbEditPasteAll", "tsbEditClear"
+                If TypeOf child Is frmBook Then Return False
+                EditText(child, key)
+            Case "tsbEditFind", "tsbEditReplace", "tsbEditGoto"
+                If TypeOf child Is frmBook Then Return False
+                If TypeOf child Is frmReport Then FindInReport(CType(child, frmReport), key)
+            Case Else
+                Return False
+        End Select
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Commands on the active data book: editing, variables, cases, sheets, vectors, matrices,
+    ''' statistics, R and charts.
+    ''' </summary>
+    Private Sub RunDataCommand(ByVal key As String, ByVal e As ToolClickEventArgs)
+        Dim book As FpSpread = ActiveData.Book
+        Dim sheet As SheetView = book.ActiveSheet
+        Dim column As Column = sheet.Columns(Math.Max(sheet.ActiveColumnIndex, 0))
+        Dim dlg As Form = Nothing
+        Select Case key
+            ' --- editing ---
+            Case "tsbEditUndo"
+                If book.UndoManager.CanUndo Then book.UndoManager.Undo()
+            Case "tsbEditRedo"
+                If book.UndoManager.CanRedo Then book.UndoManager.Redo()
+            Case "tsbEditCut"
+                VST.SheetViewCut(sheet)
+            Case "tsbEditCopy"
+                sheet.ClipboardCopy()
+            Case "tsbEditPaste", "tsbEditPasteAll"
+                sheet.ClipboardPaste(Model.ClipboardPasteOptions.All)
+            Case "tsbEditPaste2"
+                sheet.ClipboardPaste(Model.ClipboardPasteOptions.Values)
+            Case "tsbEditClear"
+                Dim sel As Model.CellRange = If(sheet.GetSelection(0), New Model.CellRange(sheet.ActiveRowIndex, sheet.ActiveColumnIndex, 1, 1))
+                sheet.ClearRange(sel.Row, sel.Column, sel.RowCount, sel.ColumnCount, True)
+            Case "tsbEditFill"
+                Dim sel As Model.CellRange = sheet.GetSelection(0)
+                If sel IsNot Nothing AndAlso sel.Row >= 0 AndAlso sel.Column >= 0 Then
+                    For iCol As Integer = sel.Column To sel.Column + sel.ColumnCount - 1
+                        ' The first selected row is copied down through the rest of the selection.
+                        sheet.Cells(sel.Row, iCol, sel.Row + sel.RowCount - 1, iCol).Formula = sheet.Cells(sel.Row, iCol).Formula
+                        If sheet.Cells(sel.Row, iCol).Formula = "" Then sheet.Cells(sel.Row, iCol, sel.Row + sel.RowCount - 1, iCol).Value = sheet.Cells(sel.Row, iCol).Value
+                    Next
+                End If
+            Case "tsbEditFind"
+                If ActiveData.mSearchDialog Is Nothing Then ActiveData.mSearchDialog = New SearchDialog(book)
+                ActiveData.mSearchDialog.Show(Me)
+            Case "tsbEditFindNext"
+                If ActiveData.mSearchDialog IsNot Nothing Then ActiveData.mSearchDialog.SearchNext()
+            Case "tsbEditGoto"
+                dlg = New frmGoto(sheet, False)
+            Case "tsbEditGotoVariable"
+                dlg = New frmGoto(sheet, True)
+            Case "tsbEditComment"
+                dlg = New frmComment
+            Case "tsbFormula"
+                dlg = New frmFormula(ActiveData.ActiveDataFrame(Nothing), sheet.Columns)
+            ' --- variables ---
+            Case "tsbVariableAdd"
+                dlg = New frmColumnAdd(book)
+            Case "tsbVariableCopy"
+                dlg = New frmColumnCopy(book)
+            Case "tsbVariableCopyProperty"
+                dlg = New frmColumnCopyProperty(book)
+            Case "tsbVariableMove"
+                dlg = New frmColumnMove(book)
+            Case "tsbVariableList"
+                dlg = New frmColumnList(column)
+            Case "tsbVariableWidth"
+                dlg = New frmColumnWidth(column)
+            Case "tsbVariableRange"
+                dlg = New frmColumnRange(column)
+            Case "tsbVariableAutoComplete"
+                dlg = New frmColumnAutoComplete(column)
+            Case "tsbVariableValidate"
+                dlg = New frmColumnValidate(book)
+            Case "tsbVariableFormat"
+                dlg = New frmColumnFormat(sheet)
+            Case "tsbVariableSpecifications"
+                dlg = New frmColumnSpecifications(sheet)
+            Case "tsbVariableDataType"
+                dlg = New frmDataType(sheet.ActiveColumnIndex, ActiveData.ActiveDataFrame(Nothing), sheet.Columns)
+            Case "tsbVariableStack"
+                dlg = New frmColumnStack(book, ActiveData.ActiveDataFrame(Nothing))
+            Case "tsbVariableUnstack"
+                dlg = New frmColumnUnstack(book, ActiveData.ActiveDataFrame(Nothing))
+            Case "tsbVariableTranspose"
+                dlg = New frmColumnTranspose(book, ActiveData.ActiveDataFrame(Nothing))
+            Case "tsbVariableRecode"
+                dlg = New frmRecode(ActiveData.ActiveDataFrame(Nothing))
+            ' --- cases ---
+            Case "tsbCaseAdd"
+                dlg = New frmRowAdd(sheet)
+            Case "tsbCaseCopy"
+                dlg = New frmRowCopy(sheet, True)
+            Case "tsbCaseMove"
+                dlg = New frmRowCopy(sheet, False)
+            Case "tsbCaseHeight"
+                dlg = New frmRowHeight(sheet.ActiveRowIndex)
+            Case "tsbCaseName"
+                dlg = New frmRowName(sheet.Rows(Math.Max(sheet.ActiveRowIndex, 0)))
+            ' --- sheets ---
+            Case "tsbSheetInsert"
+                ActiveData.NewSheet()
+            Case "tsbSheetCopy"
+                dlg = New frmSheetCopy
+            Case "tsbSheetFormat"
+                dlg = New frmSheetFormat(book, sheet)
+            Case "tsbSheetGroup"
+                dlg = New frmSheetGroup
+            Case "tsbSheetUngroup"
+                dlg = New frmSheetUngroup
+            Case "tsbSheetMerge"
+                dlg = New frmSheetMerge
+            Case "tsbSheetMove"
+                dlg = New frmSheetMove(sheet)
+            Case "tsbSheetName"
+                dlg = New frmSheetName(book)
+            Case "tsbSheetSort"
+                dlg = New frmSheetSort
+            Case "tsbSheetSplit"
+                dlg = New frmSheetSplit
+            Case "tsbSheetSubset"
+                dlg = New frmSheetSubset(book)
+            Case "tsbSheetTranspose"
+                dlg = New frmSheetTranspose
+            Case "tsbSheetShow"
+                dlg = New frmShowSheet
+            Case "tsbBookFormat"
+                dlg = New frmBookFormat
+            Case "tsbSheetExport"
+                dlg = New frmExport2Sheet
+            Case "tsbR.dataset.export"
+                dlg = New frmExportDataset
+            ' --- vectors and matrices ---
+            Case "tsbVectorCreate"
+                dlg = New frmVectorCreate(ActiveData.XData.Vectors, ActiveData)
+            Case "tsbVectorDelete"
+                dlg = New frmVectorDelete(ActiveData.XData.Vectors)
+            Case "tsbVectorCompute"
+                dlg = New frmVectorCompute(ActiveData.XData.Vectors)
+            Case "tsbVectorArithmetic"
+                dlg = New frmVectorArithmetic(ActiveData.XData.Vectors)
+            Case "tsbVectorCopyToColumn"
+                dlg = New frmVectorCopyToColumn(ActiveData)
+            Case "tsbVariableCopyToVector"
+                dlg = New frmColumnCopyToVector(ActiveData)
+            Case "tsbMatrixCreate"
+                dlg = New frmMatrixCreate(ActiveData.XData.Matrices, ActiveData)
+            Case "tsbMatrixDelete"
+                dlg = New frmMatrixDelete(ActiveData.XData.Matrices)
+            Case "tsbMatrixCompute"
+                dlg = New frmMatrixCompute(ActiveData.XData.Matrices)
+            Case "tsbMatrixArithmetic"
+                dlg = New frmMatrixArithmetic(ActiveData.XData.Matrices)
+            Case "tsbMatrixCopyToColumn"
+                dlg = New frmMatrixCopyToColumn(ActiveData)
+            Case "tsbVariableCopyToMatrix"
+                dlg = New frmColumnCopyToMatrix(ActiveData)
+            Case Else
+                dlg = StatisticsDialog(key, ActiveData.ActiveDataFrame(Nothing), sheet.Columns, book)
+        End Select
+        If dlg IsNot Nothing Then
+            Using dlg
+                dlg.ShowDialog(Me)
+            End Using
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The dialogs of the statistics, probability, R and chart groups, created on the active
+    ''' sheet's data frame and columns. Nothing for a key that names none.
+    ''' </summary>
+    Private Function StatisticsDialog(ByVal key As String, ByVal df As CenterSpace.NMath.Stats.DataFrame, ByVal columns As Columns, ByVal book As FpSpread) As Form
+        If key.StartsWith("tsbProbability.") Then
+            Return New frmProbability(df, CType([Enum].Parse(GetType(VST.CommonDist.ProbaDistribution), key.Substring(15)), VST.CommonDist.ProbaDistribution), book)
+        ElseIf key.StartsWith("tsbRandom.") Then
+            Return New frmRandom(df, CType([Enum].Parse(GetType(VST.CommonRandom.Distribution), key.Substring(10)), VST.CommonRandom.Distribution))
+        ElseIf key.StartsWith("tsbR.test.") Then
+            Return New frmR_test(New RFunction(CType([Enum].Parse(GetType(RTest), key.Substring(10)), RTest)))
+        End If
+        Select Case key
+            Case "tsbStatSummaryDesc" : Return New frmSummaryDesc(df, columns)
+            Case "tsbStatSummaryFreq" : Return New frmSummaryFreq(df, columns)
+            Case "tsbStatSummaryTable" : Return New frmSummaryTable(df)
+            Case "tsbStatOneTTest" : Return New frmParametricOneTTest(df, columns)
+            Case "tsbStatOneZTest" : Return New frmParametricOneZTest(df, columns)
+            Case "tsbStatPairedTTest" : Return New frmParametricPairedTTest(df, columns)
+            Case "tsbStatUnpairedTTest" : Return New frmParametricUnpairedTTest(df, columns)
+            Case "tsbStatFTest" : Return New frmParametricFTest(df, columns)
+            Case "tsbStatTwoKSTest" : Return New frmParametricTwoKSTest(df, columns)
+            Case "tsbStatOneKSTest" : Return New xfrmParametricOneKSTest(df, columns)
+            Case "tsbStatKW" : Return New frmNonParametricKW(df, columns)
+            Case "tsbStatMW" : Return New frmNonParametricMW(df, columns)
+            Case "tsbStatRhoK" : Return New frmNonParametricRhoK(df, columns)
+            Case "tsbStatRhoS" : Return New frmNonParametricRhoS(df, columns)
+            Case "tsbStatSign" : Return New frmNonParametricSign(df, columns)
+            Case "tsbStatWOne" : Return New frmNonParametricWOne(df, columns)
+            Case "tsbStatWPair" : Return New frmNonParametricWPair(df, columns)
+            Case "tsbStatBowker" : Return New frmCountBowker(df, columns)
+            Case "tsbStatLikelihoodRatio" : Return New frmCountLikelihoodRatio(df, columns)
+            Case "tsbStatMcNemar" : Return New frmCountMcNemar(df, columns)
+            Case "tsbStatPearson" : Return New frmCountPearson(df, columns)
+            Case "tsbStatOneWayAnova" : Return New frmOneWayAnova(df, columns)
+            Case "tsbStatOneWayRanova" : Return New frmOneWayRanova(df, columns)
+            Case "tsbStatTwoWayAnova" : Return New frmTwoWayAnova(df)
+            Case "tsbStatTwoWayRanova" : Return New frmTwoWayRanova(df)
+            Case "tsbStatTwoWayRanovaTwo" : Return New frmTwoWayRanovaTwo(df)
+            Case "tsbStatCorrelation" : Return New frmRegresionCorr(df, True)
+            Case "tsbStatRegression" : Return New frmRegresionCorr(df, False)
+            Case "tsbStatGLM" : Return New frmRegresionGLM(df)
+            Case "tsbStatCA" : Return New frmMultivariateCA(df, columns)
+            Case "tsbStatHCA" : Return New frmMultivariateHCA(df, columns)
+            Case "tsbStatPCA" : Return New frmMultivariatePCA(df, columns)
+            Case "tsbR.t.test.one" : Return New frmR_t_test_one
+            Case "tsbR.t.test.two" : Return New frmR_t_test_two(False)
+            Case "tsbR.t.test.paired" : Return New frmR_t_test_two(True)
+            Case "tsbR.wilcox.test.one" : Return New frmR_wilcox_test_one
+            Case "tsbR.wilcox.test.two" : Return New frmR_wilcox_test_two
+            Case "tsbR.var.test" : Return New frmR_var_test
+            Case "tsbR.ansari.test" : Return New frmR_ansari_test
+            Case "tsbR.mood.test" : Return New frmR_mood_test
+            Case "tsbR.bartlett.test" : Return New frmR_bartlett_test
+            Case "tsbR.fligner.test" : Return New frmR_fligner_test
+            Case "tsbR.leveneTest" : Return New frmR_leveneTest
+            Case "tsbR.kruskal.test" : Return New frmR_kruskal_test
+            Case "tsbR.friedman.test" : Return New frmR_friedman_test
+            Case "tsbR.oneway.test" : Return New frmR_oneway_test
+            Case "tsbR.pairwise.t.test" : Return New frmR_pairwise_t_test(df, ActiveData.RActiveData, New RFunction(RTest.PairwiseTTest))
+            Case "tsbR.anova" : Return New frmR_anova
+            Case "tsbR.manova" : Return New frmR_manova
+            Case "tsbR.lm" : Return New frmR_lm
+            Case "tsbR.glm" : Return New frmR_glm
+            Case "tsbR.glm.logistic" : Return New frmR_glm_ex(RTest.Logistic)
+            Case "tsbR.glm.probit" : Return New frmR_glm_ex(RTest.Probit)
+            Case "tsbR.glm.loglinear" : Return New frmR_glm_ex(RTest.LogLinear)
+            Case "tsbR.loess" : Return New frmR_loess
+            Case "tsbR.cor" : Return New frmR_cor
+            Case "tsbR.cor.test" : Return New frmRcor_test
+            Case "tsbR.chisq.test" : Return New frmR_chisq_test
+            Case "tsbR.fisher.test" : Return New frmR_fisher_test
+            Case "tsbR.mcnemar.test" : Return New frmR_mcnemar_test
+            Case "tsbR.mantelhaen.test" : Return New frmR_mantelhaen_test
+            Case "tsbR.binom.test" : Return New frmR_binom_test
+            Case "tsbR.prop.test.one" : Return New frmR_prop_test_one
+            Case "tsbR.prop.test.two" : Return New frmR_prop_test_two
+            Case "tsbR.shapiro.test" : Return New frmR_shapiro_test
+            Case "tsbR.table" : Return New frmR_table
+            Case "tsbR.table.stats" : Return New frmR_table_stats
+            Case "tsbR.xtabs" : Return New frmR_xtabs
+            Case "tsbR.summary" : Return New frmR_summary
+            Case "tsbR.Facto" : Return New frmR_Facto(df, ActiveData.RActiveData)
+            Case "tsbR.qplot.RQQPlot" : Return New frmR_qplot(df, ActiveData.RActiveData, New RFunction(RTest.RQQPlot))
+            Case "tsbR.qplot.QQNorm" : Return New frmR_qplot(df, ActiveData.RActiveData, New RFunction(RTest.QQNorm))
+            Case "tsbChartNew" : Return New frmNewChart
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>The sheet of a book, else the window itself, for the print functions of VST.</summary>
+    Private Function PrintItem(ByVal child As Form) As Object
+        If TypeOf child Is frmBook Then Return CType(child, frmBook).Book.ActiveSheet
+        Return child
+    End Function
+
+    ''' <summary>Save As in one format: the document's own dialog opened at that format's filter.</summary>
+    Private Sub SaveAsFormat(ByVal child As Form, ByVal key As String)
+        If TypeOf child Is frmBook Then
+            ' 1 vstz, 2 vstu, 3 xlsx, 4 xls, 5 xml, 6 htm, 7 pdf, 8 txt
+            CType(child, frmBook).SaveDocument(True, Array.IndexOf({"", "", "", "tsbFileSaveAsExcel", "", "", "tsbFileSaveAsHTML", "tsbFileSaveAsPDF", "tsbFileSaveAsText"}, key))
+        ElseIf TypeOf child Is frmChart Then
+            ' 2 vscd, 7 jpeg, 8 png
+            CType(child, frmChart).SaveDocument(True, If(key = "tsbFileSaveAsPNG", 8, If(key = "tsbFileSaveAsJPG", 7, 2)))
+        ElseIf TypeOf child Is frmReport Then
+            If key = "tsbFileSaveAsPDF" Then
+                Using dlg As New frmExport(child)
+                    dlg.ShowDialog()
+                End Using
+            Else
+                ' 2 rtf, 3 txt
+                CType(child, frmReport).SaveDocument(True, If(key = "tsbFileSaveAsText", 3, 2))
+            End If
+        ElseIf TypeOf child Is frmGrid Then
+            ' 2 xls, 3 pdf, 4 txt
+            CType(child, frmGrid).SaveDocument(True, If(key = "tsbFileSaveAsExcel", 2, If(key = "tsbFileSaveAsPDF", 3, 4)))
+        ElseIf TypeOf child Is frmScript Then
+            ' 2 htm, 3 rtf, 4 txt
+            CType(child, frmScript).SaveDocument(True, If(key = "tsbFileSaveAsHTML", 2, If(key = "tsbFileSaveAsRTF", 3, 4)))
+        End If
+    End Sub
+
+    ''' <summary>The item chosen in frmNewItem: a new document or one of the tool panes.</summary>
+    Private Sub NewItem(ByVal key As String)
+        Select Case key
+            Case "DataBook" : Create(New frmBook, DocumentClass.Book, True, "")
+            Case "DataChart" : Create(New frmChart, DocumentClass.Chart, True, "")
+            Case "DataGrid" : Create(New frmGrid, DocumentClass.Grid, True, "")
+            Case "DataReport" : Create(New frmReport, DocumentClass.Report, True, "")
+            Case "DataScript" : Create(New frmScript, DocumentClass.Script, True, "")
+            Case "CommandWindow" : ShowPanes(pnlCmdWindow, True)
+            Case "CommandHistory" : ShowPanes(pnlCommandHistory, True)
+            Case "BrowserWindow" : ShowPanes(pnlWeb, True)
+        End Select
+    End Sub
+
+    ''' <summary>Undo, redo and the clipboard in the text of a report or a script.</summary>
+    Private Sub EditText(ByVal child As Form, ByVal key As String)
+        Dim box As Object = Nothing
+        If TypeOf child Is frmReport Then
+            box = CType(child, frmReport).Report
+        ElseIf TypeOf child Is frmScript Then
+            box = If(child.ActiveControl Is CType(child, frmScript).Output, CType(CType(child, frmScript).Output, Object), CType(child, frmScript).Script)
+        End If
+        If box Is Nothing Then Exit Sub
+        Select Case key
+            Case "tsbEditUndo" : box.Undo()
+            Case "tsbEditRedo" : box.Redo()
+            Case "tsbEditCut" : box.Cut()
+            Case "tsbEditCopy" : box.Copy()
+            Case "tsbEditPaste", "tsbEditPasteAll" : box.Paste()
+            Case "tsbEditClear" : box.SelectedText = ""
+        End Select
+    End Sub
+
+    ''' <summary>Find, replace and go to line in a report.</summary>
+    Private Sub FindInReport(ByVal report As frmReport, ByVal key As String)
+        Select Case key
+            Case "tsbEditFind"
+                Using dlg As New FindReport(report.Report, report.Report.SelectedText)
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbEditReplace"
+                Using dlg As New FindReplaceReport(report.Report, report.Report.SelectedText, "")
+                    dlg.ShowDialog()
+                End Using
+            Case "tsbEditGoto"
+                Using dlg As New frmGotoReport(report.Report.Lines.Length)
+                    dlg.ShowDialog()
+                End Using
+        End Select
+    End Sub
+
+End Class
