@@ -937,6 +937,7 @@ Partial Class frmMain
         Dim ContextualTabGroup6 As New ContextualTabGroup("ContextGrid")
         Dim ContextualTabGroup7 As New ContextualTabGroup("ContextReport")
         Dim ContextualTabGroup8 As New ContextualTabGroup("ContextScript")
+        Dim ContextualTabGroup9 As New ContextualTabGroup("ContextSpelling")
         Dim RibbonTab1 As New RibbonTab("Home")
         Dim RibbonGroup1 As New RibbonGroup("Clipboard")
         Dim PopupMenuTool66 As New PopupMenuTool("tsbEditPaste")
@@ -2095,6 +2096,7 @@ Partial Class frmMain
         ContextualTabGroup6.Caption = "Grid Tools"
         ContextualTabGroup7.Caption = "Report Tools"
         ContextualTabGroup8.Caption = "Script Tools"
+        ContextualTabGroup9.Caption = "Spelling"
         RibbonTab1.Caption = "Home"
         RibbonGroup1.Caption = "Clipboard"
         RibbonGroup1.Tools.AddRange(New ToolBase() {PopupMenuTool66, ButtonTool411, ButtonTool412, ButtonTool413, PopupControlContainerTool5, PopupControlContainerTool6})
@@ -2233,7 +2235,7 @@ Partial Class frmMain
         RibbonGroup51.Caption = "Editing"
         RibbonGroup51.Tools.AddRange(New ToolBase() {PopupMenuTool85, StateButtonTool403, StateButtonTool404, TextBoxTool65, StateButtonTool405, StateButtonTool406, StateButtonTool407, TextBoxTool66, PopupColorPickerTool11, PopupColorPickerTool12})
         RibbonTab18.Groups.AddRange(New RibbonGroup() {RibbonGroup51})
-        Me.tlbManager.Ribbon.ContextualTabGroups.AddRange(New ContextualTabGroup() {ContextualTabGroup1, ContextualTabGroup2, ContextualTabGroup3, ContextualTabGroup4, ContextualTabGroup5, ContextualTabGroup6, ContextualTabGroup7, ContextualTabGroup8})
+        Me.tlbManager.Ribbon.ContextualTabGroups.AddRange(New ContextualTabGroup() {ContextualTabGroup1, ContextualTabGroup2, ContextualTabGroup3, ContextualTabGroup4, ContextualTabGroup5, ContextualTabGroup6, ContextualTabGroup7, ContextualTabGroup8, ContextualTabGroup9})
         Me.tlbManager.Ribbon.NonInheritedRibbonTabs.AddRange(New RibbonTab() {RibbonTab1, RibbonTab2, RibbonTab3, RibbonTab4, RibbonTab5, RibbonTab6, RibbonTab7, RibbonTab8, RibbonTab9, RibbonTab10, RibbonTab11, RibbonTab12, RibbonTab13, RibbonTab14, RibbonTab15, RibbonTab16, RibbonTab17, RibbonTab18})
         RibbonTab9.ContextualTabGroupKey = "ContextSheet"
         RibbonTab10.ContextualTabGroupKey = "ContextVariable"
@@ -2242,7 +2244,7 @@ Partial Class frmMain
         RibbonTab13.ContextualTabGroupKey = "ContextChart"
         RibbonTab14.ContextualTabGroupKey = "ContextGrid"
         RibbonTab15.ContextualTabGroupKey = "ContextReport"
-        RibbonTab16.ContextualTabGroupKey = "ContextReport"
+        RibbonTab16.ContextualTabGroupKey = "ContextSpelling"
         RibbonTab17.ContextualTabGroupKey = "ContextScript"
         RibbonTab18.ContextualTabGroupKey = "ContextScript"
         Me.tlbManager.Ribbon.Visible = True
@@ -2276,6 +2278,11 @@ Partial Class frmMain
         Me.tvwProject.Dock = DockStyle.Left
         Me.tvwProject.Width = 150
         Me.tvwProject.Name = "tvwProject"
+        Me.tvwProject.Nodes.Add("Book", "Data Books")
+        Me.tvwProject.Nodes.Add("Chart", "Charts")
+        Me.tvwProject.Nodes.Add("Report", "Reports")
+        Me.tvwProject.Nodes.Add("Script", "Scripts")
+        Me.tvwProject.Nodes.Add("Misc", "Miscellaneous")
         Me.sptProject.Dock = DockStyle.Left
         Me.sptProject.Name = "sptProject"
         Me.lvwProject.Dock = DockStyle.Fill

@@ -327,10 +327,14 @@ Namespace FarPoint.Win.Spread
         Public Sub SetText(row As Integer, column As Integer, value As String)
             Cells(row, column).Text = value
         End Sub
+        ' Row and column -1 together name the sheet itself.
+        Private sheetTag As Object
         Public Function GetTag(row As Integer, column As Integer) As Object
+            If row < 0 AndAlso column < 0 Then Return sheetTag
             Return Cells(row, column).Tag
         End Function
         Public Sub SetTag(row As Integer, column As Integer, value As Object)
+            If row < 0 AndAlso column < 0 Then sheetTag = value : Return
             Cells(row, column).Tag = value
         End Sub
         Public Function GetClip(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer) As String
