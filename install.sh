@@ -1,10 +1,10 @@
 #!/usr/bin/env bash
 # Installs what galdanex and RPackages need to build, start and be tested on Debian:
-# Mono (runs the net48 build), Xvfb (a display for the windows), R and the R packages that the R jobs load.
+# Mono (runs the net48 build), Xvfb and a window manager (a desktop for the windows), R and the R packages that the R jobs load.
 set -e
 export DEBIAN_FRONTEND=noninteractive
 apt-get update -qq
-apt-get install -y -qq mono-complete xvfb libgdiplus r-base-core \
+apt-get install -y -qq mono-complete xvfb matchbox-window-manager libgdiplus r-base-core \
   r-cran-nortest r-cran-car r-cran-multcomp r-cran-foreign r-cran-factominer r-cran-ggplot2 \
   r-cran-mvtnorm r-cran-vgam r-cran-ellipse r-cran-lattice r-cran-cluster r-cran-scatterplot3d \
   r-cran-leaps r-cran-e1071 > /dev/null
