@@ -2576,6 +2576,10 @@ Partial Class frmMain
         DockAreaPane1.Panes.AddRange(New Infragistics.Win.UltraWinDock.DockablePaneBase() {New Infragistics.Win.UltraWinDock.DockableControlPane("Project", Me.pnlProject) With {.Text = "Project"}, New Infragistics.Win.UltraWinDock.DockableControlPane("Property", Me.pnlProperty) With {.Text = "Properties"}})
         Dim DockAreaPane2 As New Infragistics.Win.UltraWinDock.DockAreaPane(Infragistics.Win.UltraWinDock.DockedLocation.DockedBottom, "BottomPanes")
         DockAreaPane2.Panes.AddRange(New Infragistics.Win.UltraWinDock.DockablePaneBase() {New Infragistics.Win.UltraWinDock.DockableControlPane("ErrorList", Me.pnlErrorList) With {.Text = "Error List"}, New Infragistics.Win.UltraWinDock.DockableControlPane("CommandWindow", Me.pnlCmdWindow) With {.Text = "Command Window"}, New Infragistics.Win.UltraWinDock.DockableControlPane("CommandHistory", Me.pnlCommandHistory) With {.Text = "Command History"}, New Infragistics.Win.UltraWinDock.DockableControlPane("BrowserWindow", Me.pnlWeb) With {.Text = "Web Browser"}})
+        DockAreaPane1.ChildPaneStyle = Infragistics.Win.UltraWinDock.ChildPaneStyle.HorizontalSplit
+        DockAreaPane1.Size = New System.Drawing.Size(280, 0)
+        DockAreaPane2.ChildPaneStyle = Infragistics.Win.UltraWinDock.ChildPaneStyle.TabGroup
+        DockAreaPane2.Size = New System.Drawing.Size(0, 190)
         Me.dockManager.DockAreas.AddRange(New Infragistics.Win.UltraWinDock.DockAreaPane() {DockAreaPane1, DockAreaPane2})
         '
         'tabMDIManager

@@ -147,7 +147,7 @@ Namespace Infragistics.Win.UltraWinDock
         End Sub
         Public Property Control As Control
         Private _text As String = "", _closed As Boolean, _mdi As Boolean, _side As DockedSide = DockedSide.None
-        Friend frame As Panel, caption As Label, splitter As Splitter, mdiForm As MdiChildForm
+        Friend frame As Panel, caption As Label, splitter As Splitter, mdiForm As MdiChildForm, page As TabPage
         Friend leaving As Boolean
         Public Overrides Property Text As String
             Get
@@ -156,6 +156,7 @@ Namespace Infragistics.Win.UltraWinDock
             Set(value As String)
                 _text = If(value, "")
                 If caption IsNot Nothing Then caption.Text = _text
+                If page IsNot Nothing Then page.Text = _text
                 If mdiForm IsNot Nothing Then mdiForm.Text = _text
             End Set
         End Property
@@ -227,6 +228,7 @@ Namespace Infragistics.Win.UltraWinDock
             If mdiForm IsNot Nothing Then
                 mdiForm.Activate()
             ElseIf Control IsNot Nothing Then
+                If page IsNot Nothing Then DirectCast(page.Parent, TabControl).SelectedTab = page
                 Control.Focus()
                 Manager?.OnPaneActivate(Me)
             End If
@@ -278,6 +280,8 @@ Namespace Infragistics.Win.UltraWinDock
         End Sub
         Public Property DockedLocation As DockedLocation
         Public Property ChildPaneStyle As ChildPaneStyle
+        ''' <summary>Frame holding the area's panes (as tabs or split) while more than one pane shares the area.</summary>
+        Friend host As Panel, hostSplitter As Splitter
         Public ReadOnly Property Panes As DockablePanesCollection
         Public Overrides Property Text As String = ""
         Public Overrides Property Closed As Boolean
@@ -505,8 +509,79 @@ Namespace Infragistics.Win.UltraWinDock
                 p.frame.Parent?.Controls.Remove(p.frame)
                 p.splitter?.Parent?.Controls.Remove(p.splitter)
                 p.frame.Dispose() : p.splitter?.Dispose()
-                p.frame = Nothing : p.splitter = Nothing : p.caption = Nothing
+                p.frame = Nothing : p.splitter = Nothing : p.caption = Nothing : p.page = Nothing
+                If Grouped(p) Then LayoutArea(p.Area)
             End If
+        End Sub
+        ''' <summary>A pane of an area with several panes, still at the area's side, shows in the area's shared frame.</summary>
+        Private Shared Function Grouped(p As DockableControlPane) As Boolean
+            If p.Area Is Nothing OrElse p.Area.Panes.Count < 2 Then Return False
+            Dim own = DockStyleOf(If(p.Area.DockedLocation = DockedLocation.DockedRight, DockedSide.Right, If(p.Area.DockedLocation = DockedLocation.DockedTop, DockedSide.Top, If(p.Area.DockedLocation = DockedLocation.DockedBottom, DockedSide.Bottom, DockedSide.Left))))
+            Return DockStyleOf(p.DockedSide) = own
+        End Function
+        Private Shared Function DockStyleOf(side As DockedSide) As DockStyle
+            Return If(side = DockedSide.Right, DockStyle.Right, If(side = DockedSide.Top, DockStyle.Top, If(side = DockedSide.Bottom, DockStyle.Bottom, DockStyle.Left)))
+        End Function
+        ''' <summary>Puts the framed panes of an area into its shared frame: tabs for a tab group, else one after another
+        ''' with splitters; the shared frame goes when no pane is left.</summary>
+        Private Sub LayoutArea(a As DockAreaPane)
+            Dim open = a.Panes.OfType(Of DockableControlPane)().Where(Function(x) x.frame IsNot Nothing AndAlso Grouped(x)).ToList()
+            If a.host IsNot Nothing Then
+                For Each x In open
+                    x.frame.Parent?.Controls.Remove(x.frame)
+                Next
+                For Each c In a.host.Controls.Cast(Of Control).ToArray()
+                    c.Dispose()
+                Next
+            End If
+            If open.Count = 0 Then
+                If a.host IsNot Nothing Then
+                    a.host.Parent?.Controls.Remove(a.host) : a.hostSplitter.Parent?.Controls.Remove(a.hostSplitter)
+                    a.host.Dispose() : a.hostSplitter.Dispose()
+                    a.host = Nothing : a.hostSplitter = Nothing
+                End If
+                Return
+            End If
+            Dim dock = DockStyleOf(open(0).DockedSide)
+            If a.host Is Nothing Then
+                a.host = New Panel With {.Dock = dock}
+                If dock = DockStyle.Left OrElse dock = DockStyle.Right Then a.host.Width = Math.Max(120, a.Size.Width) Else a.host.Height = Math.Max(80, a.Size.Height)
+                a.hostSplitter = New Splitter With {.Dock = dock}
+                Dim h = a.host
+                AddHandler h.Resize, Sub() ShareSplit(h)
+                _host.Controls.Add(a.hostSplitter)
+                _host.Controls.Add(a.host)
+            End If
+            If a.ChildPaneStyle = ChildPaneStyle.TabGroup Then
+                Dim tabs As New TabControl With {.Dock = DockStyle.Fill, .Alignment = TabAlignment.Bottom}
+                For Each x In open
+                    x.frame.Dock = DockStyle.Fill
+                    x.page = New TabPage(x.Text)
+                    x.page.Controls.Add(x.frame)
+                    tabs.TabPages.Add(x.page)
+                Next
+                a.host.Controls.Add(tabs)
+            Else
+                ' The last pane fills; the others get an equal share each, the first one outermost.
+                Dim across = a.ChildPaneStyle = ChildPaneStyle.VerticalSplit
+                open(open.Count - 1).frame.Dock = DockStyle.Fill
+                a.host.Controls.Add(open(open.Count - 1).frame)
+                For i = open.Count - 2 To 0 Step -1
+                    Dim f = open(i).frame
+                    f.Dock = If(across, DockStyle.Left, DockStyle.Top)
+                    a.host.Controls.Add(New Splitter With {.Dock = f.Dock})
+                    a.host.Controls.Add(f)
+                Next
+                ShareSplit(a.host)
+            End If
+        End Sub
+        ''' <summary>Gives each split pane of a shared frame an equal share of it.</summary>
+        Private Shared Sub ShareSplit(h As Panel)
+            Dim fs = h.Controls.OfType(Of Panel)().ToList()
+            For Each f In fs
+                If f.Dock = DockStyle.Top Then f.Height = h.ClientSize.Height \ fs.Count
+                If f.Dock = DockStyle.Left Then f.Width = h.ClientSize.Width \ fs.Count
+            Next
         End Sub
         ''' <summary>Shows the pane where it belongs (docked frame or MDI child), or hides it when closed.</summary>
         Friend Sub Place(p As DockableControlPane)
@@ -547,6 +622,13 @@ Namespace Infragistics.Win.UltraWinDock
             frame.Controls.Add(bar)
             AddHandler p.Control.Enter, Sub() OnPaneActivate(p)
             AddHandler p.Control.Leave, Sub() OnPaneDeactivate(p)
+            If Grouped(p) Then
+                p.frame = frame : p.caption = cap
+                LayoutArea(p.Area)
+                ArrangeHost()
+                RaiseEvent PaneDisplayed(Me, New ControlPaneEventArgs(p))
+                Return
+            End If
             Dim sp As New Splitter With {.Dock = dock}
             ' The splitter goes in first so the frame docks outside it.
             _host.Controls.Add(sp)
