@@ -919,7 +919,7 @@ Namespace Infragistics.Win.UltraWinTabbedMdi
                     _parent.Controls.Add(strip)
                     ' Just outside the MDI area.
                     Dim client = _parent.Controls.OfType(Of MdiClient)().FirstOrDefault()
-                    If client IsNot Nothing Then _parent.Controls.SetChildIndex(strip, Math.Max(0, _parent.Controls.GetChildIndex(client) + 1)) : client.BringToFront()
+                    If client IsNot Nothing Then strip.BringToFront() : client.BringToFront()
                 End If
                 For Each f In _parent.MdiChildren
                     Dim t = TabOf(f, True)
