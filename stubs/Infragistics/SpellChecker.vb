@@ -15,18 +15,12 @@ Namespace Infragistics.Win.UltraWinSpellChecker
     End Enum
     Public Enum LanguageType
         EnglishUS
-        EnglishUK
         French
         German
         Spanish
         Italian
         Dutch
         Brazilian
-        Portuguese
-        Danish
-        Finnish
-        Norwegian
-        Swedish
     End Enum
     Public Enum SpellErrorAction
         [Default]
@@ -132,18 +126,12 @@ Namespace Infragistics.Win.UltraWinSpellChecker
         Private Shared ReadOnly cache As New Dictionary(Of String, WordList)
         Private Shared Function CultureOf(l As LanguageType) As String
             Select Case l
-                Case LanguageType.EnglishUK : Return "en_GB"
                 Case LanguageType.French : Return "fr_FR"
                 Case LanguageType.German : Return "de_DE"
                 Case LanguageType.Spanish : Return "es_ES"
                 Case LanguageType.Italian : Return "it_IT"
                 Case LanguageType.Dutch : Return "nl_NL"
                 Case LanguageType.Brazilian : Return "pt_BR"
-                Case LanguageType.Portuguese : Return "pt_PT"
-                Case LanguageType.Danish : Return "da_DK"
-                Case LanguageType.Finnish : Return "fi_FI"
-                Case LanguageType.Norwegian : Return "nb_NO"
-                Case LanguageType.Swedish : Return "sv_SE"
                 Case Else : Return "en_US"
             End Select
         End Function
