@@ -283,7 +283,8 @@ Partial Public Class frmMain
         Me.Cursor = Cursors.WaitCursor
 
         Try
-            My.Computer.FileSystem.CopyFile(VST.VSTRLogCommand.DefaultFileLogWriter.FullLogFileName, sTmpFile, True)
+            ' Mono's FullLogFileName only names the log (.NET's opens, and so creates, it): no file yet is no history.
+            If My.Computer.FileSystem.FileExists(VST.VSTRLogCommand.DefaultFileLogWriter.FullLogFileName) Then My.Computer.FileSystem.CopyFile(VST.VSTRLogCommand.DefaultFileLogWriter.FullLogFileName, sTmpFile, True)
             Dim logStream As System.IO.StreamReader = System.IO.File.OpenText(sTmpFile)
             Dim item As ListViewItem
             Do While logStream.Peek() >= 0

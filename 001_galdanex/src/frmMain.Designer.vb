@@ -216,443 +216,445 @@ Partial Class frmMain
         Dim StateButtonTool21 As New StateButtonTool("tsbFormatOrientationTextUp")
         Dim StateButtonTool22 As New StateButtonTool("tsbFormatOrientationTextDown")
         Dim StateButtonTool23 As New StateButtonTool("tsbFormatOrientationVerticalText")
-        Dim ButtonTool35 As New ButtonTool("tsbEditFill")
-        Dim ButtonTool36 As New ButtonTool("tsbEditClear")
-        Dim ButtonTool37 As New ButtonTool("tsbEditFind")
-        Dim ButtonTool38 As New ButtonTool("tsbEditFindNext")
-        Dim ButtonTool39 As New ButtonTool("tsbEditGoto")
-        Dim ButtonTool40 As New ButtonTool("tsbEditGotoVariable")
-        Dim ButtonTool41 As New ButtonTool("tsbEditComment")
-        Dim ButtonTool42 As New ButtonTool("tsbFormula")
-        Dim PopupMenuTool4 As New PopupMenuTool("tsbEditSortFilter")
+        Dim PopupMenuTool4 As New PopupMenuTool("tsbSheetColumnInsert")
+        Dim ButtonTool35 As New ButtonTool("tsbVariableAdd")
+        Dim ButtonTool36 As New ButtonTool("tsbCaseAdd")
+        Dim ButtonTool37 As New ButtonTool("tsbCellInsert")
+        Dim ButtonTool38 As New ButtonTool("tsbCellDelete")
+        Dim ButtonTool39 As New ButtonTool("tsbInsertPageBreak")
+        Dim ButtonTool40 As New ButtonTool("tsbCellInsert")
+        Dim ButtonTool41 As New ButtonTool("tsbCellDelete")
+        Dim ButtonTool42 As New ButtonTool("tsbVariableFormat")
+        Dim ButtonTool43 As New ButtonTool("tsbVariableDataType")
+        Dim ButtonTool44 As New ButtonTool("tsbEditFill")
+        Dim ButtonTool45 As New ButtonTool("tsbEditClear")
+        Dim ButtonTool46 As New ButtonTool("tsbEditFind")
+        Dim ButtonTool47 As New ButtonTool("tsbEditFindNext")
+        Dim ButtonTool48 As New ButtonTool("tsbEditGoto")
+        Dim ButtonTool49 As New ButtonTool("tsbEditGotoVariable")
+        Dim ButtonTool50 As New ButtonTool("tsbEditComment")
+        Dim ButtonTool51 As New ButtonTool("tsbFormula")
+        Dim PopupMenuTool5 As New PopupMenuTool("tsbEditSortFilter")
         Dim StateButtonTool24 As New StateButtonTool("tsbVariableAutoSort")
         Dim StateButtonTool25 As New StateButtonTool("tsbVariableAutoFilter")
         Dim StateButtonTool26 As New StateButtonTool("tsbDataFilter")
-        Dim StateButtonTool27 As New StateButtonTool("tsbEditShowCollapser")
-        Dim ButtonTool43 As New ButtonTool("tsbFileImportText")
-        Dim ButtonTool44 As New ButtonTool("tsbFileImportExcel")
-        Dim ButtonTool45 As New ButtonTool("tsbR.dataset.import")
-        Dim PopupMenuTool5 As New PopupMenuTool("tsbR.dataset.view")
+        Dim ButtonTool52 As New ButtonTool("tsbFileImportText")
+        Dim ButtonTool53 As New ButtonTool("tsbFileImportExcel")
+        Dim ButtonTool54 As New ButtonTool("tsbR.dataset.import")
+        Dim PopupMenuTool6 As New PopupMenuTool("tsbR.dataset.view")
         Dim ListTool2 As New ListTool("tsbR.dataset.view.mru")
-        Dim ButtonTool46 As New ButtonTool("tsbSheetExport")
-        Dim ButtonTool47 As New ButtonTool("tsbR.dataset.export")
-        Dim PopupMenuTool6 As New PopupMenuTool("tsbSheetColumnInsert")
-        Dim ButtonTool48 As New ButtonTool("tsbVariableAdd")
-        Dim ButtonTool49 As New ButtonTool("tsbCaseAdd")
-        Dim ButtonTool50 As New ButtonTool("tsbCellInsert")
-        Dim ButtonTool51 As New ButtonTool("tsbCellDelete")
-        Dim ButtonTool52 As New ButtonTool("tsbInsertPageBreak")
+        Dim ButtonTool55 As New ButtonTool("tsbSheetExport")
+        Dim ButtonTool56 As New ButtonTool("tsbR.dataset.export")
         Dim PopupMenuTool7 As New PopupMenuTool("tsbVariableInsert")
-        Dim StateButtonTool28 As New StateButtonTool("tsbVariableInsertLeft")
-        Dim StateButtonTool29 As New StateButtonTool("tsbVariableInsertRight")
-        Dim ButtonTool53 As New ButtonTool("tsbVariableCopy")
-        Dim ButtonTool54 As New ButtonTool("tsbVariableCopyProperty")
-        Dim ButtonTool55 As New ButtonTool("tsbVariableMove")
-        Dim ButtonTool56 As New ButtonTool("tsbVariableList")
-        Dim ButtonTool57 As New ButtonTool("tsbVariableWidth")
-        Dim ButtonTool58 As New ButtonTool("tsbVariableRange")
-        Dim ButtonTool59 As New ButtonTool("tsbVariableAutoComplete")
+        Dim StateButtonTool27 As New StateButtonTool("tsbVariableInsertLeft")
+        Dim StateButtonTool28 As New StateButtonTool("tsbVariableInsertRight")
+        Dim ButtonTool57 As New ButtonTool("tsbVariableCopy")
+        Dim ButtonTool58 As New ButtonTool("tsbVariableCopyProperty")
+        Dim ButtonTool59 As New ButtonTool("tsbVariableMove")
+        Dim ButtonTool60 As New ButtonTool("tsbVariableList")
+        Dim ButtonTool61 As New ButtonTool("tsbVariableWidth")
+        Dim ButtonTool62 As New ButtonTool("tsbVariableRange")
+        Dim ButtonTool63 As New ButtonTool("tsbVariableAutoComplete")
         Dim PopupMenuTool8 As New PopupMenuTool("tsbVariableValidation")
-        Dim StateButtonTool30 As New StateButtonTool("tsbVariableValidationRequired")
-        Dim StateButtonTool31 As New StateButtonTool("tsbVariableValidationUnique")
-        Dim StateButtonTool32 As New StateButtonTool("tsbVariableValidationRange")
-        Dim StateButtonTool33 As New StateButtonTool("tsbVariableValidationList")
-        Dim StateButtonTool34 As New StateButtonTool("tsbVariableValidationMessage")
+        Dim StateButtonTool29 As New StateButtonTool("tsbVariableValidationRequired")
+        Dim StateButtonTool30 As New StateButtonTool("tsbVariableValidationUnique")
+        Dim StateButtonTool31 As New StateButtonTool("tsbVariableValidationRange")
+        Dim StateButtonTool32 As New StateButtonTool("tsbVariableValidationList")
+        Dim StateButtonTool33 As New StateButtonTool("tsbVariableValidationMessage")
         Dim PopupMenuTool9 As New PopupMenuTool("tsbVariableValidationFactor")
-        Dim ButtonTool60 As New ButtonTool("tsbVariableValidate")
-        Dim ButtonTool61 As New ButtonTool("tsbVariableFormat")
-        Dim ButtonTool62 As New ButtonTool("tsbVariableSpecifications")
-        Dim ButtonTool63 As New ButtonTool("tsbVariableDataType")
-        Dim ButtonTool64 As New ButtonTool("tsbCaseCopy")
-        Dim ButtonTool65 As New ButtonTool("tsbCaseMove")
-        Dim ButtonTool66 As New ButtonTool("tsbCaseHeight")
+        Dim ButtonTool64 As New ButtonTool("tsbVariableValidate")
+        Dim ButtonTool65 As New ButtonTool("tsbVariableSpecifications")
+        Dim ButtonTool66 As New ButtonTool("tsbCaseCopy")
+        Dim ButtonTool67 As New ButtonTool("tsbCaseMove")
+        Dim ButtonTool68 As New ButtonTool("tsbCaseHeight")
         Dim TextBoxTool1 As New TextBoxTool("tsbCaseName")
-        Dim ButtonTool67 As New ButtonTool("tsbSheetInsert")
-        Dim ButtonTool68 As New ButtonTool("tsbSheetCopy")
-        Dim ButtonTool69 As New ButtonTool("tsbSheetMove")
+        Dim ButtonTool69 As New ButtonTool("tsbSheetInsert")
+        Dim ButtonTool70 As New ButtonTool("tsbSheetCopy")
+        Dim ButtonTool71 As New ButtonTool("tsbSheetMove")
         Dim TextBoxTool2 As New TextBoxTool("tsbSheetName")
-        Dim ButtonTool70 As New ButtonTool("tsbSheetSort")
-        Dim ButtonTool71 As New ButtonTool("tsbSheetSplit")
-        Dim ButtonTool72 As New ButtonTool("tsbSheetSubset")
-        Dim ButtonTool73 As New ButtonTool("tsbSheetMerge")
-        Dim ButtonTool74 As New ButtonTool("tsbSheetGroup")
-        Dim ButtonTool75 As New ButtonTool("tsbSheetUngroup")
-        Dim ButtonTool76 As New ButtonTool("tsbSheetTranspose")
+        Dim ButtonTool72 As New ButtonTool("tsbSheetSplit")
+        Dim ButtonTool73 As New ButtonTool("tsbSheetSubset")
+        Dim ButtonTool74 As New ButtonTool("tsbSheetMerge")
+        Dim ButtonTool75 As New ButtonTool("tsbSheetTranspose")
         Dim PopupMenuTool10 As New PopupMenuTool("tsbSheetHideShow")
-        Dim ButtonTool77 As New ButtonTool("tsbSheetHide")
-        Dim ButtonTool78 As New ButtonTool("tsbSheetShow")
-        Dim ButtonTool79 As New ButtonTool("tsbBookFormat")
-        Dim ButtonTool80 As New ButtonTool("tsbVariableRecode")
-        Dim ButtonTool81 As New ButtonTool("tsbVariableStack")
-        Dim ButtonTool82 As New ButtonTool("tsbVariableUnstack")
-        Dim ButtonTool83 As New ButtonTool("tsbVariableTranspose")
-        Dim ButtonTool84 As New ButtonTool("tsbVectorCreate")
-        Dim ButtonTool85 As New ButtonTool("tsbVectorDelete")
-        Dim ButtonTool86 As New ButtonTool("tsbVectorCompute")
-        Dim ButtonTool87 As New ButtonTool("tsbVectorArithmetic")
-        Dim ButtonTool88 As New ButtonTool("tsbVectorCopyToColumn")
-        Dim ButtonTool89 As New ButtonTool("tsbVariableCopyToVector")
-        Dim ButtonTool90 As New ButtonTool("tsbMatrixCreate")
-        Dim ButtonTool91 As New ButtonTool("tsbMatrixDelete")
-        Dim ButtonTool92 As New ButtonTool("tsbMatrixCompute")
-        Dim ButtonTool93 As New ButtonTool("tsbMatrixArithmetic")
-        Dim ButtonTool94 As New ButtonTool("tsbMatrixCopyToColumn")
-        Dim ButtonTool95 As New ButtonTool("tsbVariableCopyToMatrix")
-        Dim ButtonTool96 As New ButtonTool("tsbStatSummaryDesc")
-        Dim ButtonTool97 As New ButtonTool("tsbStatSummaryFreq")
-        Dim ButtonTool98 As New ButtonTool("tsbStatSummaryTable")
-        Dim ButtonTool99 As New ButtonTool("tsbStatOneTTest")
-        Dim ButtonTool100 As New ButtonTool("tsbStatOneZTest")
-        Dim ButtonTool101 As New ButtonTool("tsbStatPairedTTest")
-        Dim ButtonTool102 As New ButtonTool("tsbStatUnpairedTTest")
-        Dim ButtonTool103 As New ButtonTool("tsbStatFTest")
-        Dim ButtonTool104 As New ButtonTool("tsbStatTwoKSTest")
-        Dim ButtonTool105 As New ButtonTool("tsbStatOneKSTest")
-        Dim ButtonTool106 As New ButtonTool("tsbStatKW")
-        Dim ButtonTool107 As New ButtonTool("tsbStatMW")
-        Dim ButtonTool108 As New ButtonTool("tsbStatRhoK")
-        Dim ButtonTool109 As New ButtonTool("tsbStatRhoS")
-        Dim ButtonTool110 As New ButtonTool("tsbStatSign")
-        Dim ButtonTool111 As New ButtonTool("tsbStatWOne")
-        Dim ButtonTool112 As New ButtonTool("tsbStatWPair")
-        Dim ButtonTool113 As New ButtonTool("tsbStatBowker")
-        Dim ButtonTool114 As New ButtonTool("tsbStatLikelihoodRatio")
-        Dim ButtonTool115 As New ButtonTool("tsbStatMcNemar")
-        Dim ButtonTool116 As New ButtonTool("tsbStatPearson")
-        Dim ButtonTool117 As New ButtonTool("tsbStatOneWayAnova")
-        Dim ButtonTool118 As New ButtonTool("tsbStatOneWayRanova")
-        Dim ButtonTool119 As New ButtonTool("tsbStatTwoWayAnova")
-        Dim ButtonTool120 As New ButtonTool("tsbStatTwoWayRanova")
-        Dim ButtonTool121 As New ButtonTool("tsbStatTwoWayRanovaTwo")
-        Dim ButtonTool122 As New ButtonTool("tsbStatCorrelation")
-        Dim ButtonTool123 As New ButtonTool("tsbStatRegression")
-        Dim ButtonTool124 As New ButtonTool("tsbStatGLM")
-        Dim ButtonTool125 As New ButtonTool("tsbStatCA")
-        Dim ButtonTool126 As New ButtonTool("tsbStatHCA")
-        Dim ButtonTool127 As New ButtonTool("tsbStatPCA")
+        Dim ButtonTool76 As New ButtonTool("tsbSheetHide")
+        Dim ButtonTool77 As New ButtonTool("tsbSheetShow")
+        Dim ButtonTool78 As New ButtonTool("tsbBookFormat")
+        Dim ButtonTool79 As New ButtonTool("tsbSheetSort")
+        Dim StateButtonTool34 As New StateButtonTool("tsbVariableAutoSort")
+        Dim StateButtonTool35 As New StateButtonTool("tsbVariableAutoFilter")
+        Dim StateButtonTool36 As New StateButtonTool("tsbDataFilter")
+        Dim ButtonTool80 As New ButtonTool("tsbSheetGroup")
+        Dim ButtonTool81 As New ButtonTool("tsbSheetUngroup")
+        Dim StateButtonTool37 As New StateButtonTool("tsbEditShowCollapser")
+        Dim ButtonTool82 As New ButtonTool("tsbVariableRecode")
+        Dim ButtonTool83 As New ButtonTool("tsbVariableStack")
+        Dim ButtonTool84 As New ButtonTool("tsbVariableUnstack")
+        Dim ButtonTool85 As New ButtonTool("tsbVariableTranspose")
+        Dim ButtonTool86 As New ButtonTool("tsbVectorCreate")
+        Dim ButtonTool87 As New ButtonTool("tsbVectorDelete")
+        Dim ButtonTool88 As New ButtonTool("tsbVectorCompute")
+        Dim ButtonTool89 As New ButtonTool("tsbVectorArithmetic")
+        Dim ButtonTool90 As New ButtonTool("tsbVectorCopyToColumn")
+        Dim ButtonTool91 As New ButtonTool("tsbVariableCopyToVector")
+        Dim ButtonTool92 As New ButtonTool("tsbMatrixCreate")
+        Dim ButtonTool93 As New ButtonTool("tsbMatrixDelete")
+        Dim ButtonTool94 As New ButtonTool("tsbMatrixCompute")
+        Dim ButtonTool95 As New ButtonTool("tsbMatrixArithmetic")
+        Dim ButtonTool96 As New ButtonTool("tsbMatrixCopyToColumn")
+        Dim ButtonTool97 As New ButtonTool("tsbVariableCopyToMatrix")
+        Dim ButtonTool98 As New ButtonTool("tsbStatSummaryDesc")
+        Dim ButtonTool99 As New ButtonTool("tsbStatSummaryFreq")
+        Dim ButtonTool100 As New ButtonTool("tsbStatSummaryTable")
+        Dim ButtonTool101 As New ButtonTool("tsbStatOneTTest")
+        Dim ButtonTool102 As New ButtonTool("tsbStatOneZTest")
+        Dim ButtonTool103 As New ButtonTool("tsbStatPairedTTest")
+        Dim ButtonTool104 As New ButtonTool("tsbStatUnpairedTTest")
+        Dim ButtonTool105 As New ButtonTool("tsbStatFTest")
+        Dim ButtonTool106 As New ButtonTool("tsbStatTwoKSTest")
+        Dim ButtonTool107 As New ButtonTool("tsbStatOneKSTest")
+        Dim ButtonTool108 As New ButtonTool("tsbStatKW")
+        Dim ButtonTool109 As New ButtonTool("tsbStatMW")
+        Dim ButtonTool110 As New ButtonTool("tsbStatRhoK")
+        Dim ButtonTool111 As New ButtonTool("tsbStatRhoS")
+        Dim ButtonTool112 As New ButtonTool("tsbStatSign")
+        Dim ButtonTool113 As New ButtonTool("tsbStatWOne")
+        Dim ButtonTool114 As New ButtonTool("tsbStatWPair")
+        Dim ButtonTool115 As New ButtonTool("tsbStatBowker")
+        Dim ButtonTool116 As New ButtonTool("tsbStatLikelihoodRatio")
+        Dim ButtonTool117 As New ButtonTool("tsbStatMcNemar")
+        Dim ButtonTool118 As New ButtonTool("tsbStatPearson")
+        Dim ButtonTool119 As New ButtonTool("tsbStatOneWayAnova")
+        Dim ButtonTool120 As New ButtonTool("tsbStatOneWayRanova")
+        Dim ButtonTool121 As New ButtonTool("tsbStatTwoWayAnova")
+        Dim ButtonTool122 As New ButtonTool("tsbStatTwoWayRanova")
+        Dim ButtonTool123 As New ButtonTool("tsbStatTwoWayRanovaTwo")
+        Dim ButtonTool124 As New ButtonTool("tsbStatCorrelation")
+        Dim ButtonTool125 As New ButtonTool("tsbStatRegression")
+        Dim ButtonTool126 As New ButtonTool("tsbStatGLM")
+        Dim ButtonTool127 As New ButtonTool("tsbStatCA")
+        Dim ButtonTool128 As New ButtonTool("tsbStatHCA")
+        Dim ButtonTool129 As New ButtonTool("tsbStatPCA")
         Dim PopupMenuTool11 As New PopupMenuTool("tsbProbability")
-        Dim ButtonTool128 As New ButtonTool("tsbProbability.Beta")
-        Dim ButtonTool129 As New ButtonTool("tsbProbability.Binomial")
-        Dim ButtonTool130 As New ButtonTool("tsbProbability.ChiSquare")
-        Dim ButtonTool131 As New ButtonTool("tsbProbability.Exponential")
-        Dim ButtonTool132 As New ButtonTool("tsbProbability.F")
-        Dim ButtonTool133 As New ButtonTool("tsbProbability.Gamma")
-        Dim ButtonTool134 As New ButtonTool("tsbProbability.Geometric")
-        Dim ButtonTool135 As New ButtonTool("tsbProbability.Logistic")
-        Dim ButtonTool136 As New ButtonTool("tsbProbability.LogNormal")
-        Dim ButtonTool137 As New ButtonTool("tsbProbability.NegativeBinomial")
-        Dim ButtonTool138 As New ButtonTool("tsbProbability.Normal")
-        Dim ButtonTool139 As New ButtonTool("tsbProbability.Poisson")
-        Dim ButtonTool140 As New ButtonTool("tsbProbability.Student")
-        Dim ButtonTool141 As New ButtonTool("tsbProbability.Triangular")
-        Dim ButtonTool142 As New ButtonTool("tsbProbability.Uniform")
-        Dim ButtonTool143 As New ButtonTool("tsbProbability.Weibull")
+        Dim ButtonTool130 As New ButtonTool("tsbProbability.Beta")
+        Dim ButtonTool131 As New ButtonTool("tsbProbability.Binomial")
+        Dim ButtonTool132 As New ButtonTool("tsbProbability.ChiSquare")
+        Dim ButtonTool133 As New ButtonTool("tsbProbability.Exponential")
+        Dim ButtonTool134 As New ButtonTool("tsbProbability.F")
+        Dim ButtonTool135 As New ButtonTool("tsbProbability.Gamma")
+        Dim ButtonTool136 As New ButtonTool("tsbProbability.Geometric")
+        Dim ButtonTool137 As New ButtonTool("tsbProbability.Logistic")
+        Dim ButtonTool138 As New ButtonTool("tsbProbability.LogNormal")
+        Dim ButtonTool139 As New ButtonTool("tsbProbability.NegativeBinomial")
+        Dim ButtonTool140 As New ButtonTool("tsbProbability.Normal")
+        Dim ButtonTool141 As New ButtonTool("tsbProbability.Poisson")
+        Dim ButtonTool142 As New ButtonTool("tsbProbability.Student")
+        Dim ButtonTool143 As New ButtonTool("tsbProbability.Triangular")
+        Dim ButtonTool144 As New ButtonTool("tsbProbability.Uniform")
+        Dim ButtonTool145 As New ButtonTool("tsbProbability.Weibull")
         Dim PopupMenuTool12 As New PopupMenuTool("tsbRandom")
-        Dim ButtonTool144 As New ButtonTool("tsbRandom.Binomial")
-        Dim ButtonTool145 As New ButtonTool("tsbRandom.Exponential")
-        Dim ButtonTool146 As New ButtonTool("tsbRandom.Gamma")
-        Dim ButtonTool147 As New ButtonTool("tsbRandom.LogNormal")
-        Dim ButtonTool148 As New ButtonTool("tsbRandom.Normal")
-        Dim ButtonTool149 As New ButtonTool("tsbRandom.Pareto")
-        Dim ButtonTool150 As New ButtonTool("tsbRandom.Poisson")
-        Dim ButtonTool151 As New ButtonTool("tsbRandom.Triangular")
-        Dim ButtonTool152 As New ButtonTool("tsbRandom.Uniform")
-        Dim ButtonTool153 As New ButtonTool("tsbRandom.Beta")
-        Dim ButtonTool154 As New ButtonTool("tsbRandom.Geometric")
-        Dim ButtonTool155 As New ButtonTool("tsbRandom.Weibull")
-        Dim ButtonTool156 As New ButtonTool("tsbChartNew")
-        Dim ButtonTool157 As New ButtonTool("tsbFileNewChart")
-        Dim ButtonTool158 As New ButtonTool("tsbR.t.test.one")
-        Dim ButtonTool159 As New ButtonTool("tsbR.t.test.two")
-        Dim ButtonTool160 As New ButtonTool("tsbR.t.test.paired")
-        Dim ButtonTool161 As New ButtonTool("tsbR.wilcox.test.one")
-        Dim ButtonTool162 As New ButtonTool("tsbR.wilcox.test.two")
-        Dim ButtonTool163 As New ButtonTool("tsbR.pairwise.t.test")
-        Dim ButtonTool164 As New ButtonTool("tsbR.var.test")
-        Dim ButtonTool165 As New ButtonTool("tsbR.ansari.test")
-        Dim ButtonTool166 As New ButtonTool("tsbR.mood.test")
-        Dim ButtonTool167 As New ButtonTool("tsbR.bartlett.test")
-        Dim ButtonTool168 As New ButtonTool("tsbR.fligner.test")
-        Dim ButtonTool169 As New ButtonTool("tsbR.leveneTest")
-        Dim ButtonTool170 As New ButtonTool("tsbR.kruskal.test")
-        Dim ButtonTool171 As New ButtonTool("tsbR.friedman.test")
-        Dim ButtonTool172 As New ButtonTool("tsbR.oneway.test")
-        Dim ButtonTool173 As New ButtonTool("tsbR.anova")
-        Dim ButtonTool174 As New ButtonTool("tsbR.manova")
-        Dim ButtonTool175 As New ButtonTool("tsbR.lm")
-        Dim ButtonTool176 As New ButtonTool("tsbR.glm")
-        Dim ButtonTool177 As New ButtonTool("tsbR.glm.logistic")
-        Dim ButtonTool178 As New ButtonTool("tsbR.glm.probit")
-        Dim ButtonTool179 As New ButtonTool("tsbR.glm.loglinear")
-        Dim ButtonTool180 As New ButtonTool("tsbR.loess")
-        Dim ButtonTool181 As New ButtonTool("tsbR.cor")
-        Dim ButtonTool182 As New ButtonTool("tsbR.cor.test")
-        Dim ButtonTool183 As New ButtonTool("tsbR.chisq.test")
-        Dim ButtonTool184 As New ButtonTool("tsbR.fisher.test")
-        Dim ButtonTool185 As New ButtonTool("tsbR.mcnemar.test")
-        Dim ButtonTool186 As New ButtonTool("tsbR.mantelhaen.test")
-        Dim ButtonTool187 As New ButtonTool("tsbR.binom.test")
-        Dim ButtonTool188 As New ButtonTool("tsbR.prop.test.one")
-        Dim ButtonTool189 As New ButtonTool("tsbR.prop.test.two")
-        Dim ButtonTool190 As New ButtonTool("tsbR.shapiro.test")
+        Dim ButtonTool146 As New ButtonTool("tsbRandom.Binomial")
+        Dim ButtonTool147 As New ButtonTool("tsbRandom.Exponential")
+        Dim ButtonTool148 As New ButtonTool("tsbRandom.Gamma")
+        Dim ButtonTool149 As New ButtonTool("tsbRandom.LogNormal")
+        Dim ButtonTool150 As New ButtonTool("tsbRandom.Normal")
+        Dim ButtonTool151 As New ButtonTool("tsbRandom.Pareto")
+        Dim ButtonTool152 As New ButtonTool("tsbRandom.Poisson")
+        Dim ButtonTool153 As New ButtonTool("tsbRandom.Triangular")
+        Dim ButtonTool154 As New ButtonTool("tsbRandom.Uniform")
+        Dim ButtonTool155 As New ButtonTool("tsbRandom.Beta")
+        Dim ButtonTool156 As New ButtonTool("tsbRandom.Geometric")
+        Dim ButtonTool157 As New ButtonTool("tsbRandom.Weibull")
+        Dim ButtonTool158 As New ButtonTool("tsbChartNew")
+        Dim ButtonTool159 As New ButtonTool("tsbFileNewChart")
+        Dim ButtonTool160 As New ButtonTool("tsbR.t.test.one")
+        Dim ButtonTool161 As New ButtonTool("tsbR.t.test.two")
+        Dim ButtonTool162 As New ButtonTool("tsbR.t.test.paired")
+        Dim ButtonTool163 As New ButtonTool("tsbR.wilcox.test.one")
+        Dim ButtonTool164 As New ButtonTool("tsbR.wilcox.test.two")
+        Dim ButtonTool165 As New ButtonTool("tsbR.pairwise.t.test")
+        Dim ButtonTool166 As New ButtonTool("tsbR.var.test")
+        Dim ButtonTool167 As New ButtonTool("tsbR.ansari.test")
+        Dim ButtonTool168 As New ButtonTool("tsbR.mood.test")
+        Dim ButtonTool169 As New ButtonTool("tsbR.bartlett.test")
+        Dim ButtonTool170 As New ButtonTool("tsbR.fligner.test")
+        Dim ButtonTool171 As New ButtonTool("tsbR.leveneTest")
+        Dim ButtonTool172 As New ButtonTool("tsbR.kruskal.test")
+        Dim ButtonTool173 As New ButtonTool("tsbR.friedman.test")
+        Dim ButtonTool174 As New ButtonTool("tsbR.oneway.test")
+        Dim ButtonTool175 As New ButtonTool("tsbR.anova")
+        Dim ButtonTool176 As New ButtonTool("tsbR.manova")
+        Dim ButtonTool177 As New ButtonTool("tsbR.lm")
+        Dim ButtonTool178 As New ButtonTool("tsbR.glm")
+        Dim ButtonTool179 As New ButtonTool("tsbR.glm.logistic")
+        Dim ButtonTool180 As New ButtonTool("tsbR.glm.probit")
+        Dim ButtonTool181 As New ButtonTool("tsbR.glm.loglinear")
+        Dim ButtonTool182 As New ButtonTool("tsbR.loess")
+        Dim ButtonTool183 As New ButtonTool("tsbR.cor")
+        Dim ButtonTool184 As New ButtonTool("tsbR.cor.test")
+        Dim ButtonTool185 As New ButtonTool("tsbR.chisq.test")
+        Dim ButtonTool186 As New ButtonTool("tsbR.fisher.test")
+        Dim ButtonTool187 As New ButtonTool("tsbR.mcnemar.test")
+        Dim ButtonTool188 As New ButtonTool("tsbR.mantelhaen.test")
+        Dim ButtonTool189 As New ButtonTool("tsbR.binom.test")
+        Dim ButtonTool190 As New ButtonTool("tsbR.prop.test.one")
+        Dim ButtonTool191 As New ButtonTool("tsbR.prop.test.two")
+        Dim ButtonTool192 As New ButtonTool("tsbR.shapiro.test")
         Dim PopupMenuTool13 As New PopupMenuTool("tsbR.normality")
-        Dim ButtonTool191 As New ButtonTool("tsbR.test.ShapiroWilk")
-        Dim ButtonTool192 As New ButtonTool("tsbR.test.ShapiroFrancia")
-        Dim ButtonTool193 As New ButtonTool("tsbR.test.AndersonDarling")
-        Dim ButtonTool194 As New ButtonTool("tsbR.test.CramerVonMises")
-        Dim ButtonTool195 As New ButtonTool("tsbR.test.Lilliefors")
-        Dim ButtonTool196 As New ButtonTool("tsbR.test.JarqueBera")
-        Dim ButtonTool197 As New ButtonTool("tsbR.test.RobustJarqueBera")
-        Dim ButtonTool198 As New ButtonTool("tsbR.test.SJTest")
-        Dim ButtonTool199 As New ButtonTool("tsbR.test.RGOFLaplace")
-        Dim ButtonTool200 As New ButtonTool("tsbR.qplot.RQQPlot")
-        Dim ButtonTool201 As New ButtonTool("tsbR.qplot.QQNorm")
-        Dim ButtonTool202 As New ButtonTool("tsbR.table")
-        Dim ButtonTool203 As New ButtonTool("tsbR.table.stats")
-        Dim ButtonTool204 As New ButtonTool("tsbR.xtabs")
-        Dim ButtonTool205 As New ButtonTool("tsbR.summary")
-        Dim ButtonTool206 As New ButtonTool("tsbR.Facto")
-        Dim ButtonTool207 As New ButtonTool("tsbFileNewScript")
-        Dim ButtonTool208 As New ButtonTool("tsbR.script.run")
-        Dim ButtonTool209 As New ButtonTool("tsbR.history.execute")
-        Dim ButtonTool210 As New ButtonTool("tsbR.help")
-        Dim StateButtonTool35 As New StateButtonTool("tsbViewProject")
-        Dim StateButtonTool36 As New StateButtonTool("tsbViewProperty")
-        Dim StateButtonTool37 As New StateButtonTool("tsbViewErrorList")
-        Dim StateButtonTool38 As New StateButtonTool("tsbViewCommandWindow")
-        Dim StateButtonTool39 As New StateButtonTool("tsbViewCommandHistory")
-        Dim StateButtonTool40 As New StateButtonTool("tsbViewBrowserWindow")
-        Dim StateButtonTool41 As New StateButtonTool("tsbViewTitle")
-        Dim StateButtonTool42 As New StateButtonTool("tsbViewSubtitle")
-        Dim StateButtonTool43 As New StateButtonTool("tsbViewVariableHeader")
-        Dim StateButtonTool44 As New StateButtonTool("tsbViewVariableFooter")
-        Dim StateButtonTool45 As New StateButtonTool("tsbViewCaseHeader")
-        Dim StateButtonTool46 As New StateButtonTool("tsbViewGroupBar")
-        Dim StateButtonTool47 As New StateButtonTool("tsbViewHorizontalGridlines")
-        Dim StateButtonTool48 As New StateButtonTool("tsbViewVerticalGridlines")
+        Dim ButtonTool193 As New ButtonTool("tsbR.test.ShapiroWilk")
+        Dim ButtonTool194 As New ButtonTool("tsbR.test.ShapiroFrancia")
+        Dim ButtonTool195 As New ButtonTool("tsbR.test.AndersonDarling")
+        Dim ButtonTool196 As New ButtonTool("tsbR.test.CramerVonMises")
+        Dim ButtonTool197 As New ButtonTool("tsbR.test.Lilliefors")
+        Dim ButtonTool198 As New ButtonTool("tsbR.test.JarqueBera")
+        Dim ButtonTool199 As New ButtonTool("tsbR.test.RobustJarqueBera")
+        Dim ButtonTool200 As New ButtonTool("tsbR.test.SJTest")
+        Dim ButtonTool201 As New ButtonTool("tsbR.test.RGOFLaplace")
+        Dim ButtonTool202 As New ButtonTool("tsbR.qplot.RQQPlot")
+        Dim ButtonTool203 As New ButtonTool("tsbR.qplot.QQNorm")
+        Dim ButtonTool204 As New ButtonTool("tsbR.table")
+        Dim ButtonTool205 As New ButtonTool("tsbR.table.stats")
+        Dim ButtonTool206 As New ButtonTool("tsbR.xtabs")
+        Dim ButtonTool207 As New ButtonTool("tsbR.summary")
+        Dim ButtonTool208 As New ButtonTool("tsbR.Facto")
+        Dim ButtonTool209 As New ButtonTool("tsbFileNewScript")
+        Dim ButtonTool210 As New ButtonTool("tsbR.script.run")
+        Dim ButtonTool211 As New ButtonTool("tsbR.history.execute")
+        Dim ButtonTool212 As New ButtonTool("tsbR.help")
+        Dim StateButtonTool38 As New StateButtonTool("tsbViewProject")
+        Dim StateButtonTool39 As New StateButtonTool("tsbViewProperty")
+        Dim StateButtonTool40 As New StateButtonTool("tsbViewErrorList")
+        Dim StateButtonTool41 As New StateButtonTool("tsbViewCommandWindow")
+        Dim StateButtonTool42 As New StateButtonTool("tsbViewCommandHistory")
+        Dim StateButtonTool43 As New StateButtonTool("tsbViewBrowserWindow")
+        Dim StateButtonTool44 As New StateButtonTool("tsbViewTitle")
+        Dim StateButtonTool45 As New StateButtonTool("tsbViewSubtitle")
+        Dim StateButtonTool46 As New StateButtonTool("tsbViewVariableHeader")
+        Dim StateButtonTool47 As New StateButtonTool("tsbViewVariableFooter")
+        Dim StateButtonTool48 As New StateButtonTool("tsbViewCaseHeader")
+        Dim StateButtonTool49 As New StateButtonTool("tsbViewGroupBar")
+        Dim StateButtonTool50 As New StateButtonTool("tsbViewHorizontalGridlines")
+        Dim StateButtonTool51 As New StateButtonTool("tsbViewVerticalGridlines")
         Dim PopupMenuTool14 As New PopupMenuTool("tsbFormatGridlines")
-        Dim StateButtonTool49 As New StateButtonTool("tsbFormatGridlinesBoth")
-        Dim StateButtonTool50 As New StateButtonTool("tsbFormatGrislinesHorizontal")
-        Dim StateButtonTool51 As New StateButtonTool("tsbFormatGridlinesVertical")
-        Dim StateButtonTool52 As New StateButtonTool("tsbFormatGridlinesNone")
+        Dim StateButtonTool52 As New StateButtonTool("tsbFormatGridlinesBoth")
+        Dim StateButtonTool53 As New StateButtonTool("tsbFormatGrislinesHorizontal")
+        Dim StateButtonTool54 As New StateButtonTool("tsbFormatGridlinesVertical")
+        Dim StateButtonTool55 As New StateButtonTool("tsbFormatGridlinesNone")
         Dim PopupColorPickerTool3 As New PopupColorPickerTool("tsbFormatAlternateCaseColor")
-        Dim ButtonTool211 As New ButtonTool("tsbViewZoom")
+        Dim ButtonTool213 As New ButtonTool("tsbViewZoom")
         Dim PopupMenuTool15 As New PopupMenuTool("tsbWindowFreeze")
-        Dim ButtonTool212 As New ButtonTool("tsbWindowFreezeCaseVariable")
-        Dim ButtonTool213 As New ButtonTool("tsbWindowUnFreeze")
+        Dim ButtonTool214 As New ButtonTool("tsbWindowFreezeCaseVariable")
+        Dim ButtonTool215 As New ButtonTool("tsbWindowUnFreeze")
         Dim PopupMenuTool16 As New PopupMenuTool("tsbWindowArrange")
-        Dim ButtonTool214 As New ButtonTool("tsbWindowCascade")
-        Dim ButtonTool215 As New ButtonTool("tsbWindowTileHorizontal")
-        Dim ButtonTool216 As New ButtonTool("tsbWindowTileVertical")
-        Dim ButtonTool217 As New ButtonTool("tsbWindowArrangeIcons")
-        Dim StateButtonTool53 As New StateButtonTool("tsbWindowTabbedMdi")
+        Dim ButtonTool216 As New ButtonTool("tsbWindowCascade")
+        Dim ButtonTool217 As New ButtonTool("tsbWindowTileHorizontal")
+        Dim ButtonTool218 As New ButtonTool("tsbWindowTileVertical")
+        Dim ButtonTool219 As New ButtonTool("tsbWindowArrangeIcons")
+        Dim StateButtonTool56 As New StateButtonTool("tsbWindowTabbedMdi")
         Dim MdiWindowListTool1 As New MdiWindowListTool("tsbWindowMDIWindowListTool")
-        Dim ButtonTool218 As New ButtonTool("tsbHelpContents")
-        Dim ButtonTool219 As New ButtonTool("tsbHelpIndex")
-        Dim ButtonTool220 As New ButtonTool("tsbHelpTipOfDay")
-        Dim ButtonTool221 As New ButtonTool("tsbHelpAbout")
+        Dim ButtonTool220 As New ButtonTool("tsbHelpContents")
+        Dim ButtonTool221 As New ButtonTool("tsbHelpIndex")
+        Dim ButtonTool222 As New ButtonTool("tsbHelpTipOfDay")
+        Dim ButtonTool223 As New ButtonTool("tsbHelpAbout")
         Dim PopupMenuTool17 As New PopupMenuTool("tsbSheetMargins")
-        Dim StateButtonTool54 As New StateButtonTool("tsbSheetMarginsNormal")
-        Dim StateButtonTool55 As New StateButtonTool("tsbSheetMarginsWide")
-        Dim StateButtonTool56 As New StateButtonTool("tsbSheetMarginsNarrow")
-        Dim StateButtonTool57 As New StateButtonTool("tsbSheetMarginsCustom")
+        Dim StateButtonTool57 As New StateButtonTool("tsbSheetMarginsNormal")
+        Dim StateButtonTool58 As New StateButtonTool("tsbSheetMarginsWide")
+        Dim StateButtonTool59 As New StateButtonTool("tsbSheetMarginsNarrow")
+        Dim StateButtonTool60 As New StateButtonTool("tsbSheetMarginsCustom")
         Dim PopupMenuTool18 As New PopupMenuTool("tsbSheetOrientation")
-        Dim StateButtonTool58 As New StateButtonTool("tsbSheetOrientationAuto")
-        Dim StateButtonTool59 As New StateButtonTool("tsbSheetOrientationPortrait")
-        Dim StateButtonTool60 As New StateButtonTool("tsbSheetOrientationLandscape")
+        Dim StateButtonTool61 As New StateButtonTool("tsbSheetOrientationAuto")
+        Dim StateButtonTool62 As New StateButtonTool("tsbSheetOrientationPortrait")
+        Dim StateButtonTool63 As New StateButtonTool("tsbSheetOrientationLandscape")
         Dim PopupMenuTool19 As New PopupMenuTool("tsbSheetPrintAreaMenu")
-        Dim ButtonTool222 As New ButtonTool("tsbSheetPrintArea")
-        Dim ButtonTool223 As New ButtonTool("tsbSheetPrintAreaClear")
-        Dim StateButtonTool61 As New StateButtonTool("tsbSheetGridLinesView")
-        Dim StateButtonTool62 As New StateButtonTool("tsbSheetGridLinesPrint")
-        Dim StateButtonTool63 As New StateButtonTool("tsbSheetHeaderView")
-        Dim StateButtonTool64 As New StateButtonTool("tsbSheetHeaderPrint")
-        Dim StateButtonTool65 As New StateButtonTool("tsbSheetTitleView")
-        Dim StateButtonTool66 As New StateButtonTool("tsbSheetTitlePrint")
-        Dim StateButtonTool67 As New StateButtonTool("tsbSheetSubTitleView")
-        Dim StateButtonTool68 As New StateButtonTool("tsbSheetSubTitlePrint")
-        Dim StateButtonTool69 As New StateButtonTool("tsbSheetLock")
-        Dim ButtonTool224 As New ButtonTool("tsbSheetFormat")
+        Dim ButtonTool224 As New ButtonTool("tsbSheetPrintArea")
+        Dim ButtonTool225 As New ButtonTool("tsbSheetPrintAreaClear")
+        Dim StateButtonTool64 As New StateButtonTool("tsbSheetGridLinesView")
+        Dim StateButtonTool65 As New StateButtonTool("tsbSheetGridLinesPrint")
+        Dim StateButtonTool66 As New StateButtonTool("tsbSheetHeaderView")
+        Dim StateButtonTool67 As New StateButtonTool("tsbSheetHeaderPrint")
+        Dim StateButtonTool68 As New StateButtonTool("tsbSheetTitleView")
+        Dim StateButtonTool69 As New StateButtonTool("tsbSheetTitlePrint")
+        Dim StateButtonTool70 As New StateButtonTool("tsbSheetSubTitleView")
+        Dim StateButtonTool71 As New StateButtonTool("tsbSheetSubTitlePrint")
+        Dim StateButtonTool72 As New StateButtonTool("tsbSheetLock")
+        Dim ButtonTool226 As New ButtonTool("tsbSheetFormat")
         Dim TextBoxTool3 As New TextBoxTool("tsbVariableName")
         Dim ComboBoxTool2 As New ComboBoxTool("tsbVariableType")
         Dim TextBoxTool4 As New TextBoxTool("tsbVariableSize")
         Dim TextBoxTool5 As New TextBoxTool("tsbVariableIndent")
-        Dim StateButtonTool70 As New StateButtonTool("tsbVariableVisible")
-        Dim StateButtonTool71 As New StateButtonTool("tsbVariableResizable")
-        Dim StateButtonTool72 As New StateButtonTool("tsbVariableLock")
-        Dim StateButtonTool73 As New StateButtonTool("tsbVariablePageBreak")
+        Dim StateButtonTool73 As New StateButtonTool("tsbVariableVisible")
+        Dim StateButtonTool74 As New StateButtonTool("tsbVariableResizable")
+        Dim StateButtonTool75 As New StateButtonTool("tsbVariableLock")
+        Dim StateButtonTool76 As New StateButtonTool("tsbVariablePageBreak")
         Dim TextBoxTool6 As New TextBoxTool("tsbVariableHeaderRowCount")
         Dim ComboBoxTool3 As New ComboBoxTool("tsbVariableHeaderRowIndex")
         Dim TextBoxTool7 As New TextBoxTool("tsbVariableHeaderRowHeight")
         Dim TextBoxTool8 As New TextBoxTool("tsbVariableHeaderRowIndent")
-        Dim StateButtonTool74 As New StateButtonTool("tsbVariableHeaderRowVisible")
-        Dim StateButtonTool75 As New StateButtonTool("tsbVariableHeaderRowResizable")
-        Dim StateButtonTool76 As New StateButtonTool("tsbVariableHeaderRowHorizontalGeneral")
-        Dim StateButtonTool77 As New StateButtonTool("tsbVariableHeaderRowHorizontalLeft")
-        Dim StateButtonTool78 As New StateButtonTool("tsbVariableHeaderRowHorizontalCenter")
-        Dim StateButtonTool79 As New StateButtonTool("tsbVariableHeaderRowHorizontalRight")
-        Dim StateButtonTool80 As New StateButtonTool("tsbVariableHeaderRowHorizontalJustify")
-        Dim StateButtonTool81 As New StateButtonTool("tsbVariableHeaderRowHorizontalDistributed")
-        Dim StateButtonTool82 As New StateButtonTool("tsbVariableHeaderRowVerticalGeneral")
-        Dim StateButtonTool83 As New StateButtonTool("tsbVariableHeaderRowVerticalTop")
-        Dim StateButtonTool84 As New StateButtonTool("tsbVariableHeaderRowVerticalCenter")
-        Dim StateButtonTool85 As New StateButtonTool("tsbVariableHeaderRowVerticalBottom")
-        Dim StateButtonTool86 As New StateButtonTool("tsbVariableHeaderRowVerticalJustify")
-        Dim StateButtonTool87 As New StateButtonTool("tsbVariableHeaderRowVerticalDistributed")
+        Dim StateButtonTool77 As New StateButtonTool("tsbVariableHeaderRowVisible")
+        Dim StateButtonTool78 As New StateButtonTool("tsbVariableHeaderRowResizable")
+        Dim StateButtonTool79 As New StateButtonTool("tsbVariableHeaderRowHorizontalGeneral")
+        Dim StateButtonTool80 As New StateButtonTool("tsbVariableHeaderRowHorizontalLeft")
+        Dim StateButtonTool81 As New StateButtonTool("tsbVariableHeaderRowHorizontalCenter")
+        Dim StateButtonTool82 As New StateButtonTool("tsbVariableHeaderRowHorizontalRight")
+        Dim StateButtonTool83 As New StateButtonTool("tsbVariableHeaderRowHorizontalJustify")
+        Dim StateButtonTool84 As New StateButtonTool("tsbVariableHeaderRowHorizontalDistributed")
+        Dim StateButtonTool85 As New StateButtonTool("tsbVariableHeaderRowVerticalGeneral")
+        Dim StateButtonTool86 As New StateButtonTool("tsbVariableHeaderRowVerticalTop")
+        Dim StateButtonTool87 As New StateButtonTool("tsbVariableHeaderRowVerticalCenter")
+        Dim StateButtonTool88 As New StateButtonTool("tsbVariableHeaderRowVerticalBottom")
+        Dim StateButtonTool89 As New StateButtonTool("tsbVariableHeaderRowVerticalJustify")
+        Dim StateButtonTool90 As New StateButtonTool("tsbVariableHeaderRowVerticalDistributed")
         Dim FontListTool2 As New FontListTool("tsbVariableHeaderFontName")
         Dim ComboBoxTool4 As New ComboBoxTool("tsbVariableHeaderFontSize")
-        Dim StateButtonTool88 As New StateButtonTool("tsbVariableHeaderBold")
-        Dim StateButtonTool89 As New StateButtonTool("tsbVariableHeaderItalic")
-        Dim StateButtonTool90 As New StateButtonTool("tsbVariableHeaderUnderline")
-        Dim StateButtonTool91 As New StateButtonTool("tsbVariableHeaderStrikeout")
-        Dim ButtonTool225 As New ButtonTool("tsbVariableHeaderResetFont")
+        Dim StateButtonTool91 As New StateButtonTool("tsbVariableHeaderBold")
+        Dim StateButtonTool92 As New StateButtonTool("tsbVariableHeaderItalic")
+        Dim StateButtonTool93 As New StateButtonTool("tsbVariableHeaderUnderline")
+        Dim StateButtonTool94 As New StateButtonTool("tsbVariableHeaderStrikeout")
+        Dim ButtonTool227 As New ButtonTool("tsbVariableHeaderResetFont")
         Dim TextBoxTool9 As New TextBoxTool("tsbVariableHeaderCellText")
         Dim TextBoxTool10 As New TextBoxTool("tsbVariableHeaderCellColumnSpan")
         Dim TextBoxTool11 As New TextBoxTool("tsbVariableHeaderCellRowSpan")
         Dim TextBoxTool12 As New TextBoxTool("tsbVariableHeaderCellIndent")
-        Dim StateButtonTool92 As New StateButtonTool("tsbVariableHeaderCellHorizontalLeft")
-        Dim StateButtonTool93 As New StateButtonTool("tsbVariableHeaderCellHorizontalCenter")
-        Dim StateButtonTool94 As New StateButtonTool("tsbVariableHeaderCellHorizontalRight")
-        Dim StateButtonTool95 As New StateButtonTool("tsbVariableHeaderCellHorizontalJustify")
-        Dim StateButtonTool96 As New StateButtonTool("tsbVariableHeaderCellHorizontalDistributed")
-        Dim StateButtonTool97 As New StateButtonTool("tsbVariableHeaderCellVerticalTop")
-        Dim StateButtonTool98 As New StateButtonTool("tsbVariableHeaderCellVerticalCenter")
-        Dim StateButtonTool99 As New StateButtonTool("tsbVariableHeaderCellVerticalBottom")
-        Dim StateButtonTool100 As New StateButtonTool("tsbVariableHeaderCellVerticalJustify")
-        Dim StateButtonTool101 As New StateButtonTool("tsbVariableHeaderCellVerticalDistributed")
+        Dim StateButtonTool95 As New StateButtonTool("tsbVariableHeaderCellHorizontalLeft")
+        Dim StateButtonTool96 As New StateButtonTool("tsbVariableHeaderCellHorizontalCenter")
+        Dim StateButtonTool97 As New StateButtonTool("tsbVariableHeaderCellHorizontalRight")
+        Dim StateButtonTool98 As New StateButtonTool("tsbVariableHeaderCellHorizontalJustify")
+        Dim StateButtonTool99 As New StateButtonTool("tsbVariableHeaderCellHorizontalDistributed")
+        Dim StateButtonTool100 As New StateButtonTool("tsbVariableHeaderCellVerticalTop")
+        Dim StateButtonTool101 As New StateButtonTool("tsbVariableHeaderCellVerticalCenter")
+        Dim StateButtonTool102 As New StateButtonTool("tsbVariableHeaderCellVerticalBottom")
+        Dim StateButtonTool103 As New StateButtonTool("tsbVariableHeaderCellVerticalJustify")
+        Dim StateButtonTool104 As New StateButtonTool("tsbVariableHeaderCellVerticalDistributed")
         Dim TextBoxTool13 As New TextBoxTool("tsbVariableFooterRowCount")
         Dim ComboBoxTool5 As New ComboBoxTool("tsbVariableFooterRowIndex")
         Dim TextBoxTool14 As New TextBoxTool("tsbVariableFooterRowHeight")
         Dim TextBoxTool15 As New TextBoxTool("tsbVariableFooterRowIndent")
-        Dim StateButtonTool102 As New StateButtonTool("tsbVariableFooterRowVisible")
-        Dim StateButtonTool103 As New StateButtonTool("tsbVariableFooterRowResizable")
-        Dim StateButtonTool104 As New StateButtonTool("tsbVariableFooterRowHorizontalGeneral")
-        Dim StateButtonTool105 As New StateButtonTool("tsbVariableFooterRowHorizontalLeft")
-        Dim StateButtonTool106 As New StateButtonTool("tsbVariableFooterRowHorizontalCenter")
-        Dim StateButtonTool107 As New StateButtonTool("tsbVariableFooterRowHorizontalRight")
-        Dim StateButtonTool108 As New StateButtonTool("tsbVariableFooterRowHorizontalJustify")
-        Dim StateButtonTool109 As New StateButtonTool("tsbVariableFooterRowHorizontalDistributed")
-        Dim StateButtonTool110 As New StateButtonTool("tsbVariableFooterRowVerticalGeneral")
-        Dim StateButtonTool111 As New StateButtonTool("tsbVariableFooterRowVerticalTop")
-        Dim StateButtonTool112 As New StateButtonTool("tsbVariableFooterRowVerticalCenter")
-        Dim StateButtonTool113 As New StateButtonTool("tsbVariableFooterRowVerticalBottom")
-        Dim StateButtonTool114 As New StateButtonTool("tsbVariableFooterRowVerticalJustify")
-        Dim StateButtonTool115 As New StateButtonTool("tsbVariableFooterRowVerticalDistributed")
+        Dim StateButtonTool105 As New StateButtonTool("tsbVariableFooterRowVisible")
+        Dim StateButtonTool106 As New StateButtonTool("tsbVariableFooterRowResizable")
+        Dim StateButtonTool107 As New StateButtonTool("tsbVariableFooterRowHorizontalGeneral")
+        Dim StateButtonTool108 As New StateButtonTool("tsbVariableFooterRowHorizontalLeft")
+        Dim StateButtonTool109 As New StateButtonTool("tsbVariableFooterRowHorizontalCenter")
+        Dim StateButtonTool110 As New StateButtonTool("tsbVariableFooterRowHorizontalRight")
+        Dim StateButtonTool111 As New StateButtonTool("tsbVariableFooterRowHorizontalJustify")
+        Dim StateButtonTool112 As New StateButtonTool("tsbVariableFooterRowHorizontalDistributed")
+        Dim StateButtonTool113 As New StateButtonTool("tsbVariableFooterRowVerticalGeneral")
+        Dim StateButtonTool114 As New StateButtonTool("tsbVariableFooterRowVerticalTop")
+        Dim StateButtonTool115 As New StateButtonTool("tsbVariableFooterRowVerticalCenter")
+        Dim StateButtonTool116 As New StateButtonTool("tsbVariableFooterRowVerticalBottom")
+        Dim StateButtonTool117 As New StateButtonTool("tsbVariableFooterRowVerticalJustify")
+        Dim StateButtonTool118 As New StateButtonTool("tsbVariableFooterRowVerticalDistributed")
         Dim FontListTool3 As New FontListTool("tsbVariableFooterFontName")
         Dim ComboBoxTool6 As New ComboBoxTool("tsbVariableFooterFontSize")
-        Dim StateButtonTool116 As New StateButtonTool("tsbVariableFooterBold")
-        Dim StateButtonTool117 As New StateButtonTool("tsbVariableFooterItalic")
-        Dim StateButtonTool118 As New StateButtonTool("tsbVariableFooterUnderline")
-        Dim ButtonTool226 As New ButtonTool("tsbVariableFooterResetFont")
+        Dim StateButtonTool119 As New StateButtonTool("tsbVariableFooterBold")
+        Dim StateButtonTool120 As New StateButtonTool("tsbVariableFooterItalic")
+        Dim StateButtonTool121 As New StateButtonTool("tsbVariableFooterUnderline")
+        Dim ButtonTool228 As New ButtonTool("tsbVariableFooterResetFont")
         Dim TextBoxTool16 As New TextBoxTool("tsbVariableFooterCellText")
         Dim TextBoxTool17 As New TextBoxTool("tsbVariableFooterCellColumnSpan")
         Dim TextBoxTool18 As New TextBoxTool("tsbVariableFooterCellRowSpan")
         Dim TextBoxTool19 As New TextBoxTool("tsbVariableFooterCellIndent")
-        Dim StateButtonTool119 As New StateButtonTool("tsbVariableFooterCellHorizontalLeft")
-        Dim StateButtonTool120 As New StateButtonTool("tsbVariableFooterCellHorizontalCenter")
-        Dim StateButtonTool121 As New StateButtonTool("tsbVariableFooterCellHorizontalRight")
-        Dim StateButtonTool122 As New StateButtonTool("tsbVariableFooterCellHorizontalJustify")
-        Dim StateButtonTool123 As New StateButtonTool("tsbVariableFooterCellHorizontalDistributed")
-        Dim StateButtonTool124 As New StateButtonTool("tsbVariableFooterCellVerticalTop")
-        Dim StateButtonTool125 As New StateButtonTool("tsbVariableFooterCellVerticalCenter")
-        Dim StateButtonTool126 As New StateButtonTool("tsbVariableFooterCellVerticalBottom")
-        Dim StateButtonTool127 As New StateButtonTool("tsbVariableFooterCellVerticalJustify")
-        Dim StateButtonTool128 As New StateButtonTool("tsbVariableFooterCellVerticalDistributed")
+        Dim StateButtonTool122 As New StateButtonTool("tsbVariableFooterCellHorizontalLeft")
+        Dim StateButtonTool123 As New StateButtonTool("tsbVariableFooterCellHorizontalCenter")
+        Dim StateButtonTool124 As New StateButtonTool("tsbVariableFooterCellHorizontalRight")
+        Dim StateButtonTool125 As New StateButtonTool("tsbVariableFooterCellHorizontalJustify")
+        Dim StateButtonTool126 As New StateButtonTool("tsbVariableFooterCellHorizontalDistributed")
+        Dim StateButtonTool127 As New StateButtonTool("tsbVariableFooterCellVerticalTop")
+        Dim StateButtonTool128 As New StateButtonTool("tsbVariableFooterCellVerticalCenter")
+        Dim StateButtonTool129 As New StateButtonTool("tsbVariableFooterCellVerticalBottom")
+        Dim StateButtonTool130 As New StateButtonTool("tsbVariableFooterCellVerticalJustify")
+        Dim StateButtonTool131 As New StateButtonTool("tsbVariableFooterCellVerticalDistributed")
         Dim TextBoxTool20 As New TextBoxTool("tsbCaseSize")
         Dim TextBoxTool21 As New TextBoxTool("tsbCaseIndent")
-        Dim StateButtonTool129 As New StateButtonTool("tsbCaseVisible")
-        Dim StateButtonTool130 As New StateButtonTool("tsbCaseResizable")
-        Dim StateButtonTool131 As New StateButtonTool("tsbCaseLock")
-        Dim StateButtonTool132 As New StateButtonTool("tsbCasePageBreak")
+        Dim StateButtonTool132 As New StateButtonTool("tsbCaseVisible")
+        Dim StateButtonTool133 As New StateButtonTool("tsbCaseResizable")
+        Dim StateButtonTool134 As New StateButtonTool("tsbCaseLock")
+        Dim StateButtonTool135 As New StateButtonTool("tsbCasePageBreak")
         Dim TextBoxTool22 As New TextBoxTool("tsbCaseHeaderColumnCount")
         Dim ComboBoxTool7 As New ComboBoxTool("tsbCaseHeaderColumnIndex")
         Dim TextBoxTool23 As New TextBoxTool("tsbCaseHeaderColumnWidth")
         Dim TextBoxTool24 As New TextBoxTool("tsbCaseHeaderColumnHeight")
         Dim TextBoxTool25 As New TextBoxTool("tsbCaseHeaderColumnIndent")
-        Dim StateButtonTool133 As New StateButtonTool("tsbCaseHeaderColumnVisible")
-        Dim StateButtonTool134 As New StateButtonTool("tsbCaseHeaderColumnResizable")
-        Dim StateButtonTool135 As New StateButtonTool("tsbCaseHeaderColumnHorizontalGeneral")
-        Dim StateButtonTool136 As New StateButtonTool("tsbCaseHeaderColumnHorizontalLeft")
-        Dim StateButtonTool137 As New StateButtonTool("tsbCaseHeaderColumnHorizontalCenter")
-        Dim StateButtonTool138 As New StateButtonTool("tsbCaseHeaderColumnHorizontalRight")
-        Dim StateButtonTool139 As New StateButtonTool("tsbCaseHeaderColumnHorizontalJustify")
-        Dim StateButtonTool140 As New StateButtonTool("tsbCaseHeaderColumnHorizontalDistributed")
-        Dim StateButtonTool141 As New StateButtonTool("tsbCaseHeaderColumnVerticalGeneral")
-        Dim StateButtonTool142 As New StateButtonTool("tsbCaseHeaderColumnVerticalTop")
-        Dim StateButtonTool143 As New StateButtonTool("tsbCaseHeaderColumnVerticalCenter")
-        Dim StateButtonTool144 As New StateButtonTool("tsbCaseHeaderColumnVerticalBottom")
-        Dim StateButtonTool145 As New StateButtonTool("tsbCaseHeaderColumnVerticalJustify")
-        Dim StateButtonTool146 As New StateButtonTool("tsbCaseHeaderColumnVerticalDistributed")
+        Dim StateButtonTool136 As New StateButtonTool("tsbCaseHeaderColumnVisible")
+        Dim StateButtonTool137 As New StateButtonTool("tsbCaseHeaderColumnResizable")
+        Dim StateButtonTool138 As New StateButtonTool("tsbCaseHeaderColumnHorizontalGeneral")
+        Dim StateButtonTool139 As New StateButtonTool("tsbCaseHeaderColumnHorizontalLeft")
+        Dim StateButtonTool140 As New StateButtonTool("tsbCaseHeaderColumnHorizontalCenter")
+        Dim StateButtonTool141 As New StateButtonTool("tsbCaseHeaderColumnHorizontalRight")
+        Dim StateButtonTool142 As New StateButtonTool("tsbCaseHeaderColumnHorizontalJustify")
+        Dim StateButtonTool143 As New StateButtonTool("tsbCaseHeaderColumnHorizontalDistributed")
+        Dim StateButtonTool144 As New StateButtonTool("tsbCaseHeaderColumnVerticalGeneral")
+        Dim StateButtonTool145 As New StateButtonTool("tsbCaseHeaderColumnVerticalTop")
+        Dim StateButtonTool146 As New StateButtonTool("tsbCaseHeaderColumnVerticalCenter")
+        Dim StateButtonTool147 As New StateButtonTool("tsbCaseHeaderColumnVerticalBottom")
+        Dim StateButtonTool148 As New StateButtonTool("tsbCaseHeaderColumnVerticalJustify")
+        Dim StateButtonTool149 As New StateButtonTool("tsbCaseHeaderColumnVerticalDistributed")
         Dim FontListTool4 As New FontListTool("tsbCaseHeaderFontName")
         Dim ComboBoxTool8 As New ComboBoxTool("tsbCaseHeaderFontSize")
-        Dim StateButtonTool147 As New StateButtonTool("tsbCaseHeaderBold")
-        Dim StateButtonTool148 As New StateButtonTool("tsbCaseHeaderItalic")
-        Dim StateButtonTool149 As New StateButtonTool("tsbCaseHeaderUnderline")
-        Dim ButtonTool227 As New ButtonTool("tsbCaseHeaderResetFont")
+        Dim StateButtonTool150 As New StateButtonTool("tsbCaseHeaderBold")
+        Dim StateButtonTool151 As New StateButtonTool("tsbCaseHeaderItalic")
+        Dim StateButtonTool152 As New StateButtonTool("tsbCaseHeaderUnderline")
+        Dim ButtonTool229 As New ButtonTool("tsbCaseHeaderResetFont")
         Dim TextBoxTool26 As New TextBoxTool("tsbCaseHeaderCellText")
         Dim TextBoxTool27 As New TextBoxTool("tsbCaseHeaderCellColumnSpan")
         Dim TextBoxTool28 As New TextBoxTool("tsbCaseHeaderCellRowSpan")
         Dim TextBoxTool29 As New TextBoxTool("tsbCaseHeaderCellIndent")
-        Dim StateButtonTool150 As New StateButtonTool("tsbCaseHeaderCellHorizontalLeft")
-        Dim StateButtonTool151 As New StateButtonTool("tsbCaseHeaderCellHorizontalCenter")
-        Dim StateButtonTool152 As New StateButtonTool("tsbCaseHeaderCellHorizontalRight")
-        Dim StateButtonTool153 As New StateButtonTool("tsbCaseHeaderCellHorizontalJustify")
-        Dim StateButtonTool154 As New StateButtonTool("tsbCaseHeaderCellHorizontalDistributed")
-        Dim StateButtonTool155 As New StateButtonTool("tsbCaseHeaderCellVerticalTop")
-        Dim StateButtonTool156 As New StateButtonTool("tsbCaseHeaderCellVerticalCenter")
-        Dim StateButtonTool157 As New StateButtonTool("tsbCaseHeaderCellVerticalBottom")
-        Dim StateButtonTool158 As New StateButtonTool("tsbCaseHeaderCellVerticalJustify")
-        Dim StateButtonTool159 As New StateButtonTool("tsbCaseHeaderCellVerticalDistributed")
-        Dim ButtonTool228 As New ButtonTool("tsbChartXAxis")
-        Dim ButtonTool229 As New ButtonTool("tsbChartYAxis")
-        Dim ButtonTool230 As New ButtonTool("tsbChartY2Axis")
-        Dim StateButtonTool160 As New StateButtonTool("tsbFormatAutoWordSelection")
-        Dim StateButtonTool161 As New StateButtonTool("tsbFormatHideSelection")
-        Dim StateButtonTool162 As New StateButtonTool("tsbFormatShowSelectionMargin")
-        Dim ButtonTool231 As New ButtonTool("tsbEditReplace")
-        Dim StateButtonTool163 As New StateButtonTool("tsbSpellingAutoCheck")
+        Dim StateButtonTool153 As New StateButtonTool("tsbCaseHeaderCellHorizontalLeft")
+        Dim StateButtonTool154 As New StateButtonTool("tsbCaseHeaderCellHorizontalCenter")
+        Dim StateButtonTool155 As New StateButtonTool("tsbCaseHeaderCellHorizontalRight")
+        Dim StateButtonTool156 As New StateButtonTool("tsbCaseHeaderCellHorizontalJustify")
+        Dim StateButtonTool157 As New StateButtonTool("tsbCaseHeaderCellHorizontalDistributed")
+        Dim StateButtonTool158 As New StateButtonTool("tsbCaseHeaderCellVerticalTop")
+        Dim StateButtonTool159 As New StateButtonTool("tsbCaseHeaderCellVerticalCenter")
+        Dim StateButtonTool160 As New StateButtonTool("tsbCaseHeaderCellVerticalBottom")
+        Dim StateButtonTool161 As New StateButtonTool("tsbCaseHeaderCellVerticalJustify")
+        Dim StateButtonTool162 As New StateButtonTool("tsbCaseHeaderCellVerticalDistributed")
+        Dim ButtonTool230 As New ButtonTool("tsbChartXAxis")
+        Dim ButtonTool231 As New ButtonTool("tsbChartYAxis")
+        Dim ButtonTool232 As New ButtonTool("tsbChartY2Axis")
+        Dim StateButtonTool163 As New StateButtonTool("tsbFormatAutoWordSelection")
+        Dim StateButtonTool164 As New StateButtonTool("tsbFormatHideSelection")
+        Dim StateButtonTool165 As New StateButtonTool("tsbFormatShowSelectionMargin")
+        Dim ButtonTool233 As New ButtonTool("tsbEditReplace")
+        Dim StateButtonTool166 As New StateButtonTool("tsbSpellingAutoCheck")
         Dim PopupMenuTool20 As New PopupMenuTool("tsbSpelling")
-        Dim ButtonTool232 As New ButtonTool("tsbSpellingLanguage")
-        Dim StateButtonTool164 As New StateButtonTool("tsbScriptShowLineNumbers")
-        Dim StateButtonTool165 As New StateButtonTool("tsbScriptShowWhitespaces")
-        Dim StateButtonTool166 As New StateButtonTool("tsbScriptShowIndentationGuidelines")
-        Dim StateButtonTool167 As New StateButtonTool("tsbScriptShowIndentationBlockBorders")
-        Dim StateButtonTool168 As New StateButtonTool("tsbScriptShowIndicatorMargin")
-        Dim StateButtonTool169 As New StateButtonTool("tsbScriptShowSelectionMargin")
-        Dim StateButtonTool170 As New StateButtonTool("tsbScriptShowUserMargin")
-        Dim StateButtonTool171 As New StateButtonTool("tsbScriptWordWrap")
-        Dim StateButtonTool172 As New StateButtonTool("tsbScriptWordWrapMarginVisible")
+        Dim ButtonTool234 As New ButtonTool("tsbSpellingLanguage")
+        Dim StateButtonTool167 As New StateButtonTool("tsbScriptShowLineNumbers")
+        Dim StateButtonTool168 As New StateButtonTool("tsbScriptShowWhitespaces")
+        Dim StateButtonTool169 As New StateButtonTool("tsbScriptShowIndentationGuidelines")
+        Dim StateButtonTool170 As New StateButtonTool("tsbScriptShowIndentationBlockBorders")
+        Dim StateButtonTool171 As New StateButtonTool("tsbScriptShowIndicatorMargin")
+        Dim StateButtonTool172 As New StateButtonTool("tsbScriptShowSelectionMargin")
+        Dim StateButtonTool173 As New StateButtonTool("tsbScriptShowUserMargin")
+        Dim StateButtonTool174 As New StateButtonTool("tsbScriptWordWrap")
+        Dim StateButtonTool175 As New StateButtonTool("tsbScriptWordWrapMarginVisible")
         Dim PopupMenuTool21 As New PopupMenuTool("tsbScriptAutoIndentMode")
-        Dim StateButtonTool173 As New StateButtonTool("tsbScriptAutoIndentModeNone")
-        Dim StateButtonTool174 As New StateButtonTool("tsbScriptAutoIndentModeBlock")
-        Dim StateButtonTool175 As New StateButtonTool("tsbScriptAutoIndentModeSmart")
-        Dim StateButtonTool176 As New StateButtonTool("tsbScriptUseTabs")
-        Dim StateButtonTool177 As New StateButtonTool("tsbScriptUseTabStops")
+        Dim StateButtonTool176 As New StateButtonTool("tsbScriptAutoIndentModeNone")
+        Dim StateButtonTool177 As New StateButtonTool("tsbScriptAutoIndentModeBlock")
+        Dim StateButtonTool178 As New StateButtonTool("tsbScriptAutoIndentModeSmart")
+        Dim StateButtonTool179 As New StateButtonTool("tsbScriptUseTabs")
+        Dim StateButtonTool180 As New StateButtonTool("tsbScriptUseTabStops")
         Dim TextBoxTool30 As New TextBoxTool("tsbScriptTabSize")
-        Dim StateButtonTool178 As New StateButtonTool("tsbScriptVirtualSpaceMode")
-        Dim StateButtonTool179 As New StateButtonTool("tsbScriptTransparentSelection")
-        Dim StateButtonTool180 As New StateButtonTool("tsbbScriptExtendSelectionToFarRight")
+        Dim StateButtonTool181 As New StateButtonTool("tsbScriptVirtualSpaceMode")
+        Dim StateButtonTool182 As New StateButtonTool("tsbScriptTransparentSelection")
+        Dim StateButtonTool183 As New StateButtonTool("tsbbScriptExtendSelectionToFarRight")
         Dim TextBoxTool31 As New TextBoxTool("tsbScriptSelectionMarginWidth")
         Dim PopupColorPickerTool4 As New PopupColorPickerTool("tsbScriptSelectionMarginForegroundColor")
         Dim PopupColorPickerTool5 As New PopupColorPickerTool("tsbScriptSelectionMarginBackgroundColor")
-        Dim ButtonTool233 As New ButtonTool("tsbFileSaveAsBook")
-        Dim ButtonTool234 As New ButtonTool("tsbFileSaveAsExcel")
-        Dim ButtonTool235 As New ButtonTool("tsbFileSaveAsText")
-        Dim ButtonTool236 As New ButtonTool("tsbFileSaveAsHTML")
-        Dim ButtonTool237 As New ButtonTool("tsbFileSaveAsPDF")
-        Dim ButtonTool238 As New ButtonTool("tsbFileSaveAsChart")
-        Dim ButtonTool239 As New ButtonTool("tsbFileSaveAsPNG")
-        Dim ButtonTool240 As New ButtonTool("tsbFileSaveAsJPG")
-        Dim ButtonTool241 As New ButtonTool("tsbFileSaveAsData")
-        Dim ButtonTool242 As New ButtonTool("tsbFileSaveAsGrid")
-        Dim ButtonTool243 As New ButtonTool("tsbFileSaveAsReport")
-        Dim ButtonTool244 As New ButtonTool("tsbFileSaveAsRTF")
-        Dim ButtonTool245 As New ButtonTool("tsbFileSaveAsScript")
-        Dim ButtonTool246 As New ButtonTool("tsbEditPasteAll")
-        Dim ButtonTool247 As New ButtonTool("tsbEditPaste2")
-        Dim StateButtonTool181 As New StateButtonTool("tsbVariableAutoSort")
-        Dim StateButtonTool182 As New StateButtonTool("tsbVariableAutoFilter")
-        Dim StateButtonTool183 As New StateButtonTool("tsbDataFilter")
+        Dim ButtonTool235 As New ButtonTool("tsbFileSaveAsBook")
+        Dim ButtonTool236 As New ButtonTool("tsbFileSaveAsExcel")
+        Dim ButtonTool237 As New ButtonTool("tsbFileSaveAsText")
+        Dim ButtonTool238 As New ButtonTool("tsbFileSaveAsHTML")
+        Dim ButtonTool239 As New ButtonTool("tsbFileSaveAsPDF")
+        Dim ButtonTool240 As New ButtonTool("tsbFileSaveAsChart")
+        Dim ButtonTool241 As New ButtonTool("tsbFileSaveAsPNG")
+        Dim ButtonTool242 As New ButtonTool("tsbFileSaveAsJPG")
+        Dim ButtonTool243 As New ButtonTool("tsbFileSaveAsData")
+        Dim ButtonTool244 As New ButtonTool("tsbFileSaveAsGrid")
+        Dim ButtonTool245 As New ButtonTool("tsbFileSaveAsReport")
+        Dim ButtonTool246 As New ButtonTool("tsbFileSaveAsRTF")
+        Dim ButtonTool247 As New ButtonTool("tsbFileSaveAsScript")
+        Dim ButtonTool248 As New ButtonTool("tsbEditPasteAll")
+        Dim ButtonTool249 As New ButtonTool("tsbEditPaste2")
         Dim StateButtonTool184 As New StateButtonTool("tsbFormatOrientationClockWise")
         Dim StateButtonTool185 As New StateButtonTool("tsbFormatOrientationCounterClockWise")
         Dim StateButtonTool186 As New StateButtonTool("tsbFormatOrientationTextUp")
@@ -669,14 +671,12 @@ Partial Class frmMain
         Dim StateButtonTool197 As New StateButtonTool("tsbSheetOrientationAuto")
         Dim StateButtonTool198 As New StateButtonTool("tsbSheetOrientationPortrait")
         Dim StateButtonTool199 As New StateButtonTool("tsbSheetOrientationLandscape")
-        Dim ButtonTool248 As New ButtonTool("tsbSheetPrintArea")
-        Dim ButtonTool249 As New ButtonTool("tsbSheetPrintAreaClear")
-        Dim ButtonTool250 As New ButtonTool("tsbSheetHide")
-        Dim ButtonTool251 As New ButtonTool("tsbSheetShow")
-        Dim ButtonTool252 As New ButtonTool("tsbVariableAdd")
-        Dim ButtonTool253 As New ButtonTool("tsbCaseAdd")
-        Dim ButtonTool254 As New ButtonTool("tsbCellInsert")
-        Dim ButtonTool255 As New ButtonTool("tsbCellDelete")
+        Dim ButtonTool250 As New ButtonTool("tsbSheetPrintArea")
+        Dim ButtonTool251 As New ButtonTool("tsbSheetPrintAreaClear")
+        Dim ButtonTool252 As New ButtonTool("tsbSheetHide")
+        Dim ButtonTool253 As New ButtonTool("tsbSheetShow")
+        Dim ButtonTool254 As New ButtonTool("tsbVariableAdd")
+        Dim ButtonTool255 As New ButtonTool("tsbCaseAdd")
         Dim ButtonTool256 As New ButtonTool("tsbInsertPageBreak")
         Dim StateButtonTool200 As New StateButtonTool("tsbVariableInsertLeft")
         Dim StateButtonTool201 As New StateButtonTool("tsbVariableInsertRight")
@@ -972,506 +972,516 @@ Partial Class frmMain
         Dim StateButtonTool262 As New StateButtonTool("tsbFormatMerge")
         Dim StateButtonTool263 As New StateButtonTool("tsbFormatWordWrap")
         Dim PopupMenuTool67 As New PopupMenuTool("tsbFormatOrientation")
-        Dim RibbonGroup4 As New RibbonGroup("Edit")
-        Dim ButtonTool415 As New ButtonTool("tsbEditFill")
-        Dim ButtonTool416 As New ButtonTool("tsbEditClear")
-        Dim ButtonTool417 As New ButtonTool("tsbEditFind")
-        Dim ButtonTool418 As New ButtonTool("tsbEditFindNext")
-        Dim ButtonTool419 As New ButtonTool("tsbEditGoto")
-        Dim ButtonTool420 As New ButtonTool("tsbEditGotoVariable")
-        Dim ButtonTool421 As New ButtonTool("tsbEditComment")
-        Dim ButtonTool422 As New ButtonTool("tsbFormula")
-        Dim PopupMenuTool68 As New PopupMenuTool("tsbEditSortFilter")
-        Dim StateButtonTool264 As New StateButtonTool("tsbEditShowCollapser")
+        Dim RibbonGroup4 As New RibbonGroup("Cells")
+        Dim PopupMenuTool68 As New PopupMenuTool("tsbSheetColumnInsert")
+        Dim ButtonTool415 As New ButtonTool("tsbCellInsert")
+        Dim ButtonTool416 As New ButtonTool("tsbCellDelete")
+        Dim ButtonTool417 As New ButtonTool("tsbVariableFormat")
+        Dim RibbonGroup5 As New RibbonGroup("DataType")
+        Dim ButtonTool418 As New ButtonTool("tsbVariableDataType")
+        Dim RibbonGroup6 As New RibbonGroup("Edit")
+        Dim ButtonTool419 As New ButtonTool("tsbEditFill")
+        Dim ButtonTool420 As New ButtonTool("tsbEditClear")
+        Dim ButtonTool421 As New ButtonTool("tsbEditFind")
+        Dim ButtonTool422 As New ButtonTool("tsbEditFindNext")
+        Dim ButtonTool423 As New ButtonTool("tsbEditGoto")
+        Dim ButtonTool424 As New ButtonTool("tsbEditGotoVariable")
+        Dim ButtonTool425 As New ButtonTool("tsbEditComment")
+        Dim ButtonTool426 As New ButtonTool("tsbFormula")
+        Dim PopupMenuTool69 As New PopupMenuTool("tsbEditSortFilter")
         Dim RibbonTab2 As New RibbonTab("Data")
-        Dim RibbonGroup5 As New RibbonGroup("Import")
-        Dim ButtonTool423 As New ButtonTool("tsbFileImportText")
-        Dim ButtonTool424 As New ButtonTool("tsbFileImportExcel")
-        Dim ButtonTool425 As New ButtonTool("tsbFileOpenODBC")
-        Dim ButtonTool426 As New ButtonTool("tsbR.dataset.import")
-        Dim PopupMenuTool69 As New PopupMenuTool("tsbR.dataset.view")
-        Dim RibbonGroup6 As New RibbonGroup("Export")
-        Dim ButtonTool427 As New ButtonTool("tsbFileExport")
-        Dim ButtonTool428 As New ButtonTool("tsbSheetExport")
-        Dim ButtonTool429 As New ButtonTool("tsbR.dataset.export")
-        Dim RibbonGroup7 As New RibbonGroup("Variables")
-        Dim PopupMenuTool70 As New PopupMenuTool("tsbSheetColumnInsert")
+        Dim RibbonGroup7 As New RibbonGroup("Import")
+        Dim ButtonTool427 As New ButtonTool("tsbFileImportText")
+        Dim ButtonTool428 As New ButtonTool("tsbFileImportExcel")
+        Dim ButtonTool429 As New ButtonTool("tsbFileOpenODBC")
+        Dim ButtonTool430 As New ButtonTool("tsbR.dataset.import")
+        Dim PopupMenuTool70 As New PopupMenuTool("tsbR.dataset.view")
+        Dim RibbonGroup8 As New RibbonGroup("Export")
+        Dim ButtonTool431 As New ButtonTool("tsbFileExport")
+        Dim ButtonTool432 As New ButtonTool("tsbSheetExport")
+        Dim ButtonTool433 As New ButtonTool("tsbR.dataset.export")
+        Dim RibbonGroup9 As New RibbonGroup("Variable")
         Dim PopupMenuTool71 As New PopupMenuTool("tsbVariableInsert")
-        Dim ButtonTool430 As New ButtonTool("tsbVariableCopy")
-        Dim ButtonTool431 As New ButtonTool("tsbVariableCopyProperty")
-        Dim ButtonTool432 As New ButtonTool("tsbVariableMove")
-        Dim ButtonTool433 As New ButtonTool("tsbVariableList")
-        Dim ButtonTool434 As New ButtonTool("tsbVariableWidth")
-        Dim ButtonTool435 As New ButtonTool("tsbVariableRange")
-        Dim ButtonTool436 As New ButtonTool("tsbVariableAutoComplete")
+        Dim ButtonTool434 As New ButtonTool("tsbVariableCopy")
+        Dim ButtonTool435 As New ButtonTool("tsbVariableCopyProperty")
+        Dim ButtonTool436 As New ButtonTool("tsbVariableMove")
+        Dim ButtonTool437 As New ButtonTool("tsbVariableList")
+        Dim ButtonTool438 As New ButtonTool("tsbVariableWidth")
+        Dim ButtonTool439 As New ButtonTool("tsbVariableRange")
+        Dim ButtonTool440 As New ButtonTool("tsbVariableAutoComplete")
         Dim PopupMenuTool72 As New PopupMenuTool("tsbVariableValidation")
-        Dim ButtonTool437 As New ButtonTool("tsbVariableFormat")
-        Dim ButtonTool438 As New ButtonTool("tsbVariableSpecifications")
-        Dim ButtonTool439 As New ButtonTool("tsbVariableDataType")
-        Dim RibbonGroup8 As New RibbonGroup("Cases")
-        Dim ButtonTool440 As New ButtonTool("tsbCaseCopy")
-        Dim ButtonTool441 As New ButtonTool("tsbCaseMove")
-        Dim ButtonTool442 As New ButtonTool("tsbCaseHeight")
+        Dim ButtonTool441 As New ButtonTool("tsbVariableFormat")
+        Dim ButtonTool442 As New ButtonTool("tsbVariableSpecifications")
+        Dim RibbonGroup10 As New RibbonGroup("Case")
+        Dim ButtonTool443 As New ButtonTool("tsbCaseCopy")
+        Dim ButtonTool444 As New ButtonTool("tsbCaseMove")
+        Dim ButtonTool445 As New ButtonTool("tsbCaseHeight")
         Dim TextBoxTool35 As New TextBoxTool("tsbCaseName")
-        Dim RibbonGroup9 As New RibbonGroup("Sheets")
-        Dim ButtonTool443 As New ButtonTool("tsbSheetInsert")
-        Dim ButtonTool444 As New ButtonTool("tsbSheetCopy")
-        Dim ButtonTool445 As New ButtonTool("tsbSheetMove")
+        Dim RibbonGroup11 As New RibbonGroup("Sheet")
+        Dim ButtonTool446 As New ButtonTool("tsbSheetInsert")
+        Dim ButtonTool447 As New ButtonTool("tsbSheetCopy")
+        Dim ButtonTool448 As New ButtonTool("tsbSheetMove")
         Dim TextBoxTool36 As New TextBoxTool("tsbSheetName")
-        Dim ButtonTool446 As New ButtonTool("tsbSheetSort")
-        Dim ButtonTool447 As New ButtonTool("tsbSheetSplit")
-        Dim ButtonTool448 As New ButtonTool("tsbSheetSubset")
-        Dim ButtonTool449 As New ButtonTool("tsbSheetMerge")
-        Dim ButtonTool450 As New ButtonTool("tsbSheetGroup")
-        Dim ButtonTool451 As New ButtonTool("tsbSheetUngroup")
+        Dim ButtonTool449 As New ButtonTool("tsbSheetSplit")
+        Dim ButtonTool450 As New ButtonTool("tsbSheetSubset")
+        Dim ButtonTool451 As New ButtonTool("tsbSheetMerge")
         Dim ButtonTool452 As New ButtonTool("tsbSheetTranspose")
         Dim PopupMenuTool73 As New PopupMenuTool("tsbSheetHideShow")
         Dim ButtonTool453 As New ButtonTool("tsbBookFormat")
+        Dim RibbonGroup12 As New RibbonGroup("Sort")
+        Dim ButtonTool454 As New ButtonTool("tsbSheetSort")
+        Dim StateButtonTool264 As New StateButtonTool("tsbVariableAutoSort")
+        Dim StateButtonTool265 As New StateButtonTool("tsbVariableAutoFilter")
+        Dim StateButtonTool266 As New StateButtonTool("tsbDataFilter")
+        Dim RibbonGroup13 As New RibbonGroup("Outline")
+        Dim ButtonTool455 As New ButtonTool("tsbSheetGroup")
+        Dim ButtonTool456 As New ButtonTool("tsbSheetUngroup")
+        Dim StateButtonTool267 As New StateButtonTool("tsbEditShowCollapser")
         Dim RibbonTab3 As New RibbonTab("Transform")
-        Dim RibbonGroup10 As New RibbonGroup("Compute")
-        Dim ButtonTool454 As New ButtonTool("tsbFormula")
-        Dim ButtonTool455 As New ButtonTool("tsbVariableRecode")
-        Dim ButtonTool456 As New ButtonTool("tsbVariableStack")
-        Dim ButtonTool457 As New ButtonTool("tsbVariableUnstack")
-        Dim ButtonTool458 As New ButtonTool("tsbVariableTranspose")
-        Dim RibbonGroup11 As New RibbonGroup("Vectors")
-        Dim ButtonTool459 As New ButtonTool("tsbVectorCreate")
-        Dim ButtonTool460 As New ButtonTool("tsbVectorDelete")
-        Dim ButtonTool461 As New ButtonTool("tsbVectorCompute")
-        Dim ButtonTool462 As New ButtonTool("tsbVectorArithmetic")
-        Dim ButtonTool463 As New ButtonTool("tsbVectorCopyToColumn")
-        Dim ButtonTool464 As New ButtonTool("tsbVariableCopyToVector")
-        Dim RibbonGroup12 As New RibbonGroup("Matrices")
-        Dim ButtonTool465 As New ButtonTool("tsbMatrixCreate")
-        Dim ButtonTool466 As New ButtonTool("tsbMatrixDelete")
-        Dim ButtonTool467 As New ButtonTool("tsbMatrixCompute")
-        Dim ButtonTool468 As New ButtonTool("tsbMatrixArithmetic")
-        Dim ButtonTool469 As New ButtonTool("tsbMatrixCopyToColumn")
-        Dim ButtonTool470 As New ButtonTool("tsbVariableCopyToMatrix")
+        Dim RibbonGroup14 As New RibbonGroup("Compute")
+        Dim ButtonTool457 As New ButtonTool("tsbFormula")
+        Dim ButtonTool458 As New ButtonTool("tsbVariableRecode")
+        Dim ButtonTool459 As New ButtonTool("tsbVariableStack")
+        Dim ButtonTool460 As New ButtonTool("tsbVariableUnstack")
+        Dim ButtonTool461 As New ButtonTool("tsbVariableTranspose")
+        Dim RibbonGroup15 As New RibbonGroup("Vectors")
+        Dim ButtonTool462 As New ButtonTool("tsbVectorCreate")
+        Dim ButtonTool463 As New ButtonTool("tsbVectorDelete")
+        Dim ButtonTool464 As New ButtonTool("tsbVectorCompute")
+        Dim ButtonTool465 As New ButtonTool("tsbVectorArithmetic")
+        Dim ButtonTool466 As New ButtonTool("tsbVectorCopyToColumn")
+        Dim ButtonTool467 As New ButtonTool("tsbVariableCopyToVector")
+        Dim RibbonGroup16 As New RibbonGroup("Matrices")
+        Dim ButtonTool468 As New ButtonTool("tsbMatrixCreate")
+        Dim ButtonTool469 As New ButtonTool("tsbMatrixDelete")
+        Dim ButtonTool470 As New ButtonTool("tsbMatrixCompute")
+        Dim ButtonTool471 As New ButtonTool("tsbMatrixArithmetic")
+        Dim ButtonTool472 As New ButtonTool("tsbMatrixCopyToColumn")
+        Dim ButtonTool473 As New ButtonTool("tsbVariableCopyToMatrix")
         Dim RibbonTab4 As New RibbonTab("Statistics")
-        Dim RibbonGroup13 As New RibbonGroup("Summary")
-        Dim ButtonTool471 As New ButtonTool("tsbStatSummaryDesc")
-        Dim ButtonTool472 As New ButtonTool("tsbStatSummaryFreq")
-        Dim ButtonTool473 As New ButtonTool("tsbStatSummaryTable")
-        Dim RibbonGroup14 As New RibbonGroup("Parametric")
-        Dim ButtonTool474 As New ButtonTool("tsbStatOneTTest")
-        Dim ButtonTool475 As New ButtonTool("tsbStatOneZTest")
-        Dim ButtonTool476 As New ButtonTool("tsbStatPairedTTest")
-        Dim ButtonTool477 As New ButtonTool("tsbStatUnpairedTTest")
-        Dim ButtonTool478 As New ButtonTool("tsbStatFTest")
-        Dim ButtonTool479 As New ButtonTool("tsbStatTwoKSTest")
-        Dim ButtonTool480 As New ButtonTool("tsbStatOneKSTest")
-        Dim RibbonGroup15 As New RibbonGroup("NonParametric")
-        Dim ButtonTool481 As New ButtonTool("tsbStatKW")
-        Dim ButtonTool482 As New ButtonTool("tsbStatMW")
-        Dim ButtonTool483 As New ButtonTool("tsbStatRhoK")
-        Dim ButtonTool484 As New ButtonTool("tsbStatRhoS")
-        Dim ButtonTool485 As New ButtonTool("tsbStatSign")
-        Dim ButtonTool486 As New ButtonTool("tsbStatWOne")
-        Dim ButtonTool487 As New ButtonTool("tsbStatWPair")
-        Dim RibbonGroup16 As New RibbonGroup("Count")
-        Dim ButtonTool488 As New ButtonTool("tsbStatBowker")
-        Dim ButtonTool489 As New ButtonTool("tsbStatLikelihoodRatio")
-        Dim ButtonTool490 As New ButtonTool("tsbStatMcNemar")
-        Dim ButtonTool491 As New ButtonTool("tsbStatPearson")
-        Dim RibbonGroup17 As New RibbonGroup("Anova")
-        Dim ButtonTool492 As New ButtonTool("tsbStatOneWayAnova")
-        Dim ButtonTool493 As New ButtonTool("tsbStatOneWayRanova")
-        Dim ButtonTool494 As New ButtonTool("tsbStatTwoWayAnova")
-        Dim ButtonTool495 As New ButtonTool("tsbStatTwoWayRanova")
-        Dim ButtonTool496 As New ButtonTool("tsbStatTwoWayRanovaTwo")
-        Dim RibbonGroup18 As New RibbonGroup("Regression")
-        Dim ButtonTool497 As New ButtonTool("tsbStatCorrelation")
-        Dim ButtonTool498 As New ButtonTool("tsbStatRegression")
-        Dim ButtonTool499 As New ButtonTool("tsbStatGLM")
-        Dim RibbonGroup19 As New RibbonGroup("Multivariate")
-        Dim ButtonTool500 As New ButtonTool("tsbStatCA")
-        Dim ButtonTool501 As New ButtonTool("tsbStatHCA")
-        Dim ButtonTool502 As New ButtonTool("tsbStatPCA")
-        Dim RibbonGroup20 As New RibbonGroup("Distributions")
+        Dim RibbonGroup17 As New RibbonGroup("Summary")
+        Dim ButtonTool474 As New ButtonTool("tsbStatSummaryDesc")
+        Dim ButtonTool475 As New ButtonTool("tsbStatSummaryFreq")
+        Dim ButtonTool476 As New ButtonTool("tsbStatSummaryTable")
+        Dim RibbonGroup18 As New RibbonGroup("Parametric")
+        Dim ButtonTool477 As New ButtonTool("tsbStatOneTTest")
+        Dim ButtonTool478 As New ButtonTool("tsbStatOneZTest")
+        Dim ButtonTool479 As New ButtonTool("tsbStatPairedTTest")
+        Dim ButtonTool480 As New ButtonTool("tsbStatUnpairedTTest")
+        Dim ButtonTool481 As New ButtonTool("tsbStatFTest")
+        Dim ButtonTool482 As New ButtonTool("tsbStatTwoKSTest")
+        Dim ButtonTool483 As New ButtonTool("tsbStatOneKSTest")
+        Dim RibbonGroup19 As New RibbonGroup("NonParametric")
+        Dim ButtonTool484 As New ButtonTool("tsbStatKW")
+        Dim ButtonTool485 As New ButtonTool("tsbStatMW")
+        Dim ButtonTool486 As New ButtonTool("tsbStatRhoK")
+        Dim ButtonTool487 As New ButtonTool("tsbStatRhoS")
+        Dim ButtonTool488 As New ButtonTool("tsbStatSign")
+        Dim ButtonTool489 As New ButtonTool("tsbStatWOne")
+        Dim ButtonTool490 As New ButtonTool("tsbStatWPair")
+        Dim RibbonGroup20 As New RibbonGroup("Count")
+        Dim ButtonTool491 As New ButtonTool("tsbStatBowker")
+        Dim ButtonTool492 As New ButtonTool("tsbStatLikelihoodRatio")
+        Dim ButtonTool493 As New ButtonTool("tsbStatMcNemar")
+        Dim ButtonTool494 As New ButtonTool("tsbStatPearson")
+        Dim RibbonGroup21 As New RibbonGroup("Anova")
+        Dim ButtonTool495 As New ButtonTool("tsbStatOneWayAnova")
+        Dim ButtonTool496 As New ButtonTool("tsbStatOneWayRanova")
+        Dim ButtonTool497 As New ButtonTool("tsbStatTwoWayAnova")
+        Dim ButtonTool498 As New ButtonTool("tsbStatTwoWayRanova")
+        Dim ButtonTool499 As New ButtonTool("tsbStatTwoWayRanovaTwo")
+        Dim RibbonGroup22 As New RibbonGroup("Regression")
+        Dim ButtonTool500 As New ButtonTool("tsbStatCorrelation")
+        Dim ButtonTool501 As New ButtonTool("tsbStatRegression")
+        Dim ButtonTool502 As New ButtonTool("tsbStatGLM")
+        Dim RibbonGroup23 As New RibbonGroup("Multivariate")
+        Dim ButtonTool503 As New ButtonTool("tsbStatCA")
+        Dim ButtonTool504 As New ButtonTool("tsbStatHCA")
+        Dim ButtonTool505 As New ButtonTool("tsbStatPCA")
+        Dim RibbonGroup24 As New RibbonGroup("Distributions")
         Dim PopupMenuTool74 As New PopupMenuTool("tsbProbability")
         Dim PopupMenuTool75 As New PopupMenuTool("tsbRandom")
         Dim RibbonTab5 As New RibbonTab("Graph")
-        Dim RibbonGroup21 As New RibbonGroup("Charts")
-        Dim ButtonTool503 As New ButtonTool("tsbChartNew")
-        Dim ButtonTool504 As New ButtonTool("tsbFileNewChart")
+        Dim RibbonGroup25 As New RibbonGroup("Chart")
+        Dim ButtonTool506 As New ButtonTool("tsbChartNew")
+        Dim ButtonTool507 As New ButtonTool("tsbFileNewChart")
         Dim RibbonTab6 As New RibbonTab("RAnalyze")
-        Dim RibbonGroup22 As New RibbonGroup("RMeans")
-        Dim ButtonTool505 As New ButtonTool("tsbR.t.test.one")
-        Dim ButtonTool506 As New ButtonTool("tsbR.t.test.two")
-        Dim ButtonTool507 As New ButtonTool("tsbR.t.test.paired")
-        Dim ButtonTool508 As New ButtonTool("tsbR.wilcox.test.one")
-        Dim ButtonTool509 As New ButtonTool("tsbR.wilcox.test.two")
-        Dim ButtonTool510 As New ButtonTool("tsbR.pairwise.t.test")
-        Dim RibbonGroup23 As New RibbonGroup("RVariances")
-        Dim ButtonTool511 As New ButtonTool("tsbR.var.test")
-        Dim ButtonTool512 As New ButtonTool("tsbR.ansari.test")
-        Dim ButtonTool513 As New ButtonTool("tsbR.mood.test")
-        Dim ButtonTool514 As New ButtonTool("tsbR.bartlett.test")
-        Dim ButtonTool515 As New ButtonTool("tsbR.fligner.test")
-        Dim ButtonTool516 As New ButtonTool("tsbR.leveneTest")
-        Dim RibbonGroup24 As New RibbonGroup("RAnova")
-        Dim ButtonTool517 As New ButtonTool("tsbR.kruskal.test")
-        Dim ButtonTool518 As New ButtonTool("tsbR.friedman.test")
-        Dim ButtonTool519 As New ButtonTool("tsbR.oneway.test")
-        Dim ButtonTool520 As New ButtonTool("tsbR.anova")
-        Dim ButtonTool521 As New ButtonTool("tsbR.manova")
-        Dim RibbonGroup25 As New RibbonGroup("RModels")
-        Dim ButtonTool522 As New ButtonTool("tsbR.lm")
-        Dim ButtonTool523 As New ButtonTool("tsbR.glm")
-        Dim ButtonTool524 As New ButtonTool("tsbR.glm.logistic")
-        Dim ButtonTool525 As New ButtonTool("tsbR.glm.probit")
-        Dim ButtonTool526 As New ButtonTool("tsbR.glm.loglinear")
-        Dim ButtonTool527 As New ButtonTool("tsbR.loess")
-        Dim ButtonTool528 As New ButtonTool("tsbR.cor")
-        Dim ButtonTool529 As New ButtonTool("tsbR.cor.test")
-        Dim RibbonGroup26 As New RibbonGroup("RCounts")
-        Dim ButtonTool530 As New ButtonTool("tsbR.chisq.test")
-        Dim ButtonTool531 As New ButtonTool("tsbR.fisher.test")
-        Dim ButtonTool532 As New ButtonTool("tsbR.mcnemar.test")
-        Dim ButtonTool533 As New ButtonTool("tsbR.mantelhaen.test")
-        Dim ButtonTool534 As New ButtonTool("tsbR.binom.test")
-        Dim ButtonTool535 As New ButtonTool("tsbR.prop.test.one")
-        Dim ButtonTool536 As New ButtonTool("tsbR.prop.test.two")
-        Dim RibbonGroup27 As New RibbonGroup("RNormality")
-        Dim ButtonTool537 As New ButtonTool("tsbR.shapiro.test")
+        Dim RibbonGroup26 As New RibbonGroup("RMeans")
+        Dim ButtonTool508 As New ButtonTool("tsbR.t.test.one")
+        Dim ButtonTool509 As New ButtonTool("tsbR.t.test.two")
+        Dim ButtonTool510 As New ButtonTool("tsbR.t.test.paired")
+        Dim ButtonTool511 As New ButtonTool("tsbR.wilcox.test.one")
+        Dim ButtonTool512 As New ButtonTool("tsbR.wilcox.test.two")
+        Dim ButtonTool513 As New ButtonTool("tsbR.pairwise.t.test")
+        Dim RibbonGroup27 As New RibbonGroup("RVariances")
+        Dim ButtonTool514 As New ButtonTool("tsbR.var.test")
+        Dim ButtonTool515 As New ButtonTool("tsbR.ansari.test")
+        Dim ButtonTool516 As New ButtonTool("tsbR.mood.test")
+        Dim ButtonTool517 As New ButtonTool("tsbR.bartlett.test")
+        Dim ButtonTool518 As New ButtonTool("tsbR.fligner.test")
+        Dim ButtonTool519 As New ButtonTool("tsbR.leveneTest")
+        Dim RibbonGroup28 As New RibbonGroup("RAnova")
+        Dim ButtonTool520 As New ButtonTool("tsbR.kruskal.test")
+        Dim ButtonTool521 As New ButtonTool("tsbR.friedman.test")
+        Dim ButtonTool522 As New ButtonTool("tsbR.oneway.test")
+        Dim ButtonTool523 As New ButtonTool("tsbR.anova")
+        Dim ButtonTool524 As New ButtonTool("tsbR.manova")
+        Dim RibbonGroup29 As New RibbonGroup("RModels")
+        Dim ButtonTool525 As New ButtonTool("tsbR.lm")
+        Dim ButtonTool526 As New ButtonTool("tsbR.glm")
+        Dim ButtonTool527 As New ButtonTool("tsbR.glm.logistic")
+        Dim ButtonTool528 As New ButtonTool("tsbR.glm.probit")
+        Dim ButtonTool529 As New ButtonTool("tsbR.glm.loglinear")
+        Dim ButtonTool530 As New ButtonTool("tsbR.loess")
+        Dim ButtonTool531 As New ButtonTool("tsbR.cor")
+        Dim ButtonTool532 As New ButtonTool("tsbR.cor.test")
+        Dim RibbonGroup30 As New RibbonGroup("RCounts")
+        Dim ButtonTool533 As New ButtonTool("tsbR.chisq.test")
+        Dim ButtonTool534 As New ButtonTool("tsbR.fisher.test")
+        Dim ButtonTool535 As New ButtonTool("tsbR.mcnemar.test")
+        Dim ButtonTool536 As New ButtonTool("tsbR.mantelhaen.test")
+        Dim ButtonTool537 As New ButtonTool("tsbR.binom.test")
+        Dim ButtonTool538 As New ButtonTool("tsbR.prop.test.one")
+        Dim ButtonTool539 As New ButtonTool("tsbR.prop.test.two")
+        Dim RibbonGroup31 As New RibbonGroup("RNormality")
+        Dim ButtonTool540 As New ButtonTool("tsbR.shapiro.test")
         Dim PopupMenuTool76 As New PopupMenuTool("tsbR.normality")
-        Dim ButtonTool538 As New ButtonTool("tsbR.qplot.RQQPlot")
-        Dim ButtonTool539 As New ButtonTool("tsbR.qplot.QQNorm")
-        Dim RibbonGroup28 As New RibbonGroup("RTables")
-        Dim ButtonTool540 As New ButtonTool("tsbR.table")
-        Dim ButtonTool541 As New ButtonTool("tsbR.table.stats")
-        Dim ButtonTool542 As New ButtonTool("tsbR.xtabs")
-        Dim ButtonTool543 As New ButtonTool("tsbR.summary")
-        Dim ButtonTool544 As New ButtonTool("tsbR.Facto")
+        Dim ButtonTool541 As New ButtonTool("tsbR.qplot.RQQPlot")
+        Dim ButtonTool542 As New ButtonTool("tsbR.qplot.QQNorm")
+        Dim RibbonGroup32 As New RibbonGroup("RTables")
+        Dim ButtonTool543 As New ButtonTool("tsbR.table")
+        Dim ButtonTool544 As New ButtonTool("tsbR.table.stats")
+        Dim ButtonTool545 As New ButtonTool("tsbR.xtabs")
+        Dim ButtonTool546 As New ButtonTool("tsbR.summary")
+        Dim ButtonTool547 As New ButtonTool("tsbR.Facto")
         Dim RibbonTab7 As New RibbonTab("RManage")
-        Dim RibbonGroup29 As New RibbonGroup("RScript")
-        Dim ButtonTool545 As New ButtonTool("tsbFileNewScript")
-        Dim ButtonTool546 As New ButtonTool("tsbR.script.run")
-        Dim ButtonTool547 As New ButtonTool("tsbR.history.execute")
-        Dim ButtonTool548 As New ButtonTool("tsbR.help")
+        Dim RibbonGroup33 As New RibbonGroup("RScript")
+        Dim ButtonTool548 As New ButtonTool("tsbFileNewScript")
+        Dim ButtonTool549 As New ButtonTool("tsbR.script.run")
+        Dim ButtonTool550 As New ButtonTool("tsbR.history.execute")
+        Dim ButtonTool551 As New ButtonTool("tsbR.help")
         Dim RibbonTab8 As New RibbonTab("View")
-        Dim RibbonGroup30 As New RibbonGroup("Panes")
-        Dim StateButtonTool265 As New StateButtonTool("tsbViewProject")
-        Dim StateButtonTool266 As New StateButtonTool("tsbViewProperty")
-        Dim StateButtonTool267 As New StateButtonTool("tsbViewErrorList")
-        Dim StateButtonTool268 As New StateButtonTool("tsbViewCommandWindow")
-        Dim StateButtonTool269 As New StateButtonTool("tsbViewCommandHistory")
-        Dim StateButtonTool270 As New StateButtonTool("tsbViewBrowserWindow")
-        Dim RibbonGroup31 As New RibbonGroup("Show")
-        Dim StateButtonTool271 As New StateButtonTool("tsbViewTitle")
-        Dim StateButtonTool272 As New StateButtonTool("tsbViewSubtitle")
-        Dim StateButtonTool273 As New StateButtonTool("tsbViewVariableHeader")
-        Dim StateButtonTool274 As New StateButtonTool("tsbViewVariableFooter")
-        Dim StateButtonTool275 As New StateButtonTool("tsbViewCaseHeader")
-        Dim StateButtonTool276 As New StateButtonTool("tsbViewGroupBar")
-        Dim StateButtonTool277 As New StateButtonTool("tsbViewHorizontalGridlines")
-        Dim StateButtonTool278 As New StateButtonTool("tsbViewVerticalGridlines")
+        Dim RibbonGroup34 As New RibbonGroup("Panes")
+        Dim StateButtonTool268 As New StateButtonTool("tsbViewProject")
+        Dim StateButtonTool269 As New StateButtonTool("tsbViewProperty")
+        Dim StateButtonTool270 As New StateButtonTool("tsbViewErrorList")
+        Dim StateButtonTool271 As New StateButtonTool("tsbViewCommandWindow")
+        Dim StateButtonTool272 As New StateButtonTool("tsbViewCommandHistory")
+        Dim StateButtonTool273 As New StateButtonTool("tsbViewBrowserWindow")
+        Dim RibbonGroup35 As New RibbonGroup("Show")
+        Dim StateButtonTool274 As New StateButtonTool("tsbViewTitle")
+        Dim StateButtonTool275 As New StateButtonTool("tsbViewSubtitle")
+        Dim StateButtonTool276 As New StateButtonTool("tsbViewVariableHeader")
+        Dim StateButtonTool277 As New StateButtonTool("tsbViewVariableFooter")
+        Dim StateButtonTool278 As New StateButtonTool("tsbViewCaseHeader")
+        Dim StateButtonTool279 As New StateButtonTool("tsbViewGroupBar")
+        Dim StateButtonTool280 As New StateButtonTool("tsbViewHorizontalGridlines")
+        Dim StateButtonTool281 As New StateButtonTool("tsbViewVerticalGridlines")
         Dim PopupMenuTool77 As New PopupMenuTool("tsbFormatGridlines")
         Dim PopupColorPickerTool8 As New PopupColorPickerTool("tsbFormatAlternateCaseColor")
-        Dim RibbonGroup32 As New RibbonGroup("Zoom")
-        Dim ButtonTool549 As New ButtonTool("tsbViewZoom")
-        Dim RibbonGroup33 As New RibbonGroup("Window")
+        Dim RibbonGroup36 As New RibbonGroup("Zoom")
+        Dim ButtonTool552 As New ButtonTool("tsbViewZoom")
+        Dim RibbonGroup37 As New RibbonGroup("Window")
         Dim PopupMenuTool78 As New PopupMenuTool("tsbWindowFreeze")
         Dim PopupMenuTool79 As New PopupMenuTool("tsbWindowArrange")
-        Dim StateButtonTool279 As New StateButtonTool("tsbWindowTabbedMdi")
+        Dim StateButtonTool282 As New StateButtonTool("tsbWindowTabbedMdi")
         Dim MdiWindowListTool2 As New MdiWindowListTool("tsbWindowMDIWindowListTool")
-        Dim RibbonGroup34 As New RibbonGroup("Help")
-        Dim ButtonTool550 As New ButtonTool("tsbHelpContents")
-        Dim ButtonTool551 As New ButtonTool("tsbHelpIndex")
-        Dim ButtonTool552 As New ButtonTool("tsbHelpTipOfDay")
-        Dim ButtonTool553 As New ButtonTool("tsbHelpAbout")
+        Dim RibbonGroup38 As New RibbonGroup("Help")
+        Dim ButtonTool553 As New ButtonTool("tsbHelpContents")
+        Dim ButtonTool554 As New ButtonTool("tsbHelpIndex")
+        Dim ButtonTool555 As New ButtonTool("tsbHelpTipOfDay")
+        Dim ButtonTool556 As New ButtonTool("tsbHelpAbout")
         Dim RibbonTab9 As New RibbonTab("SheetLayout")
-        Dim RibbonGroup35 As New RibbonGroup("PageSetup")
+        Dim RibbonGroup39 As New RibbonGroup("PageSetup")
         Dim PopupMenuTool80 As New PopupMenuTool("tsbSheetMargins")
         Dim PopupMenuTool81 As New PopupMenuTool("tsbSheetOrientation")
         Dim PopupMenuTool82 As New PopupMenuTool("tsbSheetPrintAreaMenu")
-        Dim ButtonTool554 As New ButtonTool("tsbFilePageSetup")
-        Dim RibbonGroup36 As New RibbonGroup("SheetOptions")
-        Dim StateButtonTool280 As New StateButtonTool("tsbSheetGridLinesView")
-        Dim StateButtonTool281 As New StateButtonTool("tsbSheetGridLinesPrint")
-        Dim StateButtonTool282 As New StateButtonTool("tsbSheetHeaderView")
-        Dim StateButtonTool283 As New StateButtonTool("tsbSheetHeaderPrint")
-        Dim StateButtonTool284 As New StateButtonTool("tsbSheetTitleView")
-        Dim StateButtonTool285 As New StateButtonTool("tsbSheetTitlePrint")
-        Dim StateButtonTool286 As New StateButtonTool("tsbSheetSubTitleView")
-        Dim StateButtonTool287 As New StateButtonTool("tsbSheetSubTitlePrint")
-        Dim StateButtonTool288 As New StateButtonTool("tsbSheetLock")
-        Dim ButtonTool555 As New ButtonTool("tsbSheetFormat")
+        Dim ButtonTool557 As New ButtonTool("tsbFilePageSetup")
+        Dim RibbonGroup40 As New RibbonGroup("SheetOptions")
+        Dim StateButtonTool283 As New StateButtonTool("tsbSheetGridLinesView")
+        Dim StateButtonTool284 As New StateButtonTool("tsbSheetGridLinesPrint")
+        Dim StateButtonTool285 As New StateButtonTool("tsbSheetHeaderView")
+        Dim StateButtonTool286 As New StateButtonTool("tsbSheetHeaderPrint")
+        Dim StateButtonTool287 As New StateButtonTool("tsbSheetTitleView")
+        Dim StateButtonTool288 As New StateButtonTool("tsbSheetTitlePrint")
+        Dim StateButtonTool289 As New StateButtonTool("tsbSheetSubTitleView")
+        Dim StateButtonTool290 As New StateButtonTool("tsbSheetSubTitlePrint")
+        Dim StateButtonTool291 As New StateButtonTool("tsbSheetLock")
+        Dim ButtonTool558 As New ButtonTool("tsbSheetFormat")
         Dim RibbonTab10 As New RibbonTab("SelectedVariable")
-        Dim RibbonGroup37 As New RibbonGroup("VariableProperties")
+        Dim RibbonGroup41 As New RibbonGroup("VariableProperties")
         Dim TextBoxTool37 As New TextBoxTool("tsbVariableName")
         Dim ComboBoxTool10 As New ComboBoxTool("tsbVariableType")
         Dim TextBoxTool38 As New TextBoxTool("tsbVariableSize")
         Dim TextBoxTool39 As New TextBoxTool("tsbVariableIndent")
-        Dim StateButtonTool289 As New StateButtonTool("tsbVariableVisible")
-        Dim StateButtonTool290 As New StateButtonTool("tsbVariableResizable")
-        Dim StateButtonTool291 As New StateButtonTool("tsbVariableLock")
-        Dim StateButtonTool292 As New StateButtonTool("tsbVariablePageBreak")
-        Dim RibbonGroup38 As New RibbonGroup("VariableHeader")
+        Dim StateButtonTool292 As New StateButtonTool("tsbVariableVisible")
+        Dim StateButtonTool293 As New StateButtonTool("tsbVariableResizable")
+        Dim StateButtonTool294 As New StateButtonTool("tsbVariableLock")
+        Dim StateButtonTool295 As New StateButtonTool("tsbVariablePageBreak")
+        Dim RibbonGroup42 As New RibbonGroup("VariableHeader")
         Dim TextBoxTool40 As New TextBoxTool("tsbVariableHeaderRowCount")
         Dim ComboBoxTool11 As New ComboBoxTool("tsbVariableHeaderRowIndex")
         Dim TextBoxTool41 As New TextBoxTool("tsbVariableHeaderRowHeight")
         Dim TextBoxTool42 As New TextBoxTool("tsbVariableHeaderRowIndent")
-        Dim StateButtonTool293 As New StateButtonTool("tsbVariableHeaderRowVisible")
-        Dim StateButtonTool294 As New StateButtonTool("tsbVariableHeaderRowResizable")
-        Dim StateButtonTool295 As New StateButtonTool("tsbVariableHeaderRowHorizontalGeneral")
-        Dim StateButtonTool296 As New StateButtonTool("tsbVariableHeaderRowHorizontalLeft")
-        Dim StateButtonTool297 As New StateButtonTool("tsbVariableHeaderRowHorizontalCenter")
-        Dim StateButtonTool298 As New StateButtonTool("tsbVariableHeaderRowHorizontalRight")
-        Dim StateButtonTool299 As New StateButtonTool("tsbVariableHeaderRowHorizontalJustify")
-        Dim StateButtonTool300 As New StateButtonTool("tsbVariableHeaderRowHorizontalDistributed")
-        Dim StateButtonTool301 As New StateButtonTool("tsbVariableHeaderRowVerticalGeneral")
-        Dim StateButtonTool302 As New StateButtonTool("tsbVariableHeaderRowVerticalTop")
-        Dim StateButtonTool303 As New StateButtonTool("tsbVariableHeaderRowVerticalCenter")
-        Dim StateButtonTool304 As New StateButtonTool("tsbVariableHeaderRowVerticalBottom")
-        Dim StateButtonTool305 As New StateButtonTool("tsbVariableHeaderRowVerticalJustify")
-        Dim StateButtonTool306 As New StateButtonTool("tsbVariableHeaderRowVerticalDistributed")
+        Dim StateButtonTool296 As New StateButtonTool("tsbVariableHeaderRowVisible")
+        Dim StateButtonTool297 As New StateButtonTool("tsbVariableHeaderRowResizable")
+        Dim StateButtonTool298 As New StateButtonTool("tsbVariableHeaderRowHorizontalGeneral")
+        Dim StateButtonTool299 As New StateButtonTool("tsbVariableHeaderRowHorizontalLeft")
+        Dim StateButtonTool300 As New StateButtonTool("tsbVariableHeaderRowHorizontalCenter")
+        Dim StateButtonTool301 As New StateButtonTool("tsbVariableHeaderRowHorizontalRight")
+        Dim StateButtonTool302 As New StateButtonTool("tsbVariableHeaderRowHorizontalJustify")
+        Dim StateButtonTool303 As New StateButtonTool("tsbVariableHeaderRowHorizontalDistributed")
+        Dim StateButtonTool304 As New StateButtonTool("tsbVariableHeaderRowVerticalGeneral")
+        Dim StateButtonTool305 As New StateButtonTool("tsbVariableHeaderRowVerticalTop")
+        Dim StateButtonTool306 As New StateButtonTool("tsbVariableHeaderRowVerticalCenter")
+        Dim StateButtonTool307 As New StateButtonTool("tsbVariableHeaderRowVerticalBottom")
+        Dim StateButtonTool308 As New StateButtonTool("tsbVariableHeaderRowVerticalJustify")
+        Dim StateButtonTool309 As New StateButtonTool("tsbVariableHeaderRowVerticalDistributed")
         Dim FontListTool6 As New FontListTool("tsbVariableHeaderFontName")
         Dim ComboBoxTool12 As New ComboBoxTool("tsbVariableHeaderFontSize")
-        Dim StateButtonTool307 As New StateButtonTool("tsbVariableHeaderBold")
-        Dim StateButtonTool308 As New StateButtonTool("tsbVariableHeaderItalic")
-        Dim StateButtonTool309 As New StateButtonTool("tsbVariableHeaderUnderline")
-        Dim StateButtonTool310 As New StateButtonTool("tsbVariableHeaderStrikeout")
-        Dim ButtonTool556 As New ButtonTool("tsbVariableHeaderResetFont")
+        Dim StateButtonTool310 As New StateButtonTool("tsbVariableHeaderBold")
+        Dim StateButtonTool311 As New StateButtonTool("tsbVariableHeaderItalic")
+        Dim StateButtonTool312 As New StateButtonTool("tsbVariableHeaderUnderline")
+        Dim StateButtonTool313 As New StateButtonTool("tsbVariableHeaderStrikeout")
+        Dim ButtonTool559 As New ButtonTool("tsbVariableHeaderResetFont")
         Dim TextBoxTool43 As New TextBoxTool("tsbVariableHeaderCellText")
         Dim TextBoxTool44 As New TextBoxTool("tsbVariableHeaderCellColumnSpan")
         Dim TextBoxTool45 As New TextBoxTool("tsbVariableHeaderCellRowSpan")
         Dim TextBoxTool46 As New TextBoxTool("tsbVariableHeaderCellIndent")
-        Dim StateButtonTool311 As New StateButtonTool("tsbVariableHeaderCellHorizontalLeft")
-        Dim StateButtonTool312 As New StateButtonTool("tsbVariableHeaderCellHorizontalCenter")
-        Dim StateButtonTool313 As New StateButtonTool("tsbVariableHeaderCellHorizontalRight")
-        Dim StateButtonTool314 As New StateButtonTool("tsbVariableHeaderCellHorizontalJustify")
-        Dim StateButtonTool315 As New StateButtonTool("tsbVariableHeaderCellHorizontalDistributed")
-        Dim StateButtonTool316 As New StateButtonTool("tsbVariableHeaderCellVerticalTop")
-        Dim StateButtonTool317 As New StateButtonTool("tsbVariableHeaderCellVerticalCenter")
-        Dim StateButtonTool318 As New StateButtonTool("tsbVariableHeaderCellVerticalBottom")
-        Dim StateButtonTool319 As New StateButtonTool("tsbVariableHeaderCellVerticalJustify")
-        Dim StateButtonTool320 As New StateButtonTool("tsbVariableHeaderCellVerticalDistributed")
-        Dim RibbonGroup39 As New RibbonGroup("VariableFooter")
+        Dim StateButtonTool314 As New StateButtonTool("tsbVariableHeaderCellHorizontalLeft")
+        Dim StateButtonTool315 As New StateButtonTool("tsbVariableHeaderCellHorizontalCenter")
+        Dim StateButtonTool316 As New StateButtonTool("tsbVariableHeaderCellHorizontalRight")
+        Dim StateButtonTool317 As New StateButtonTool("tsbVariableHeaderCellHorizontalJustify")
+        Dim StateButtonTool318 As New StateButtonTool("tsbVariableHeaderCellHorizontalDistributed")
+        Dim StateButtonTool319 As New StateButtonTool("tsbVariableHeaderCellVerticalTop")
+        Dim StateButtonTool320 As New StateButtonTool("tsbVariableHeaderCellVerticalCenter")
+        Dim StateButtonTool321 As New StateButtonTool("tsbVariableHeaderCellVerticalBottom")
+        Dim StateButtonTool322 As New StateButtonTool("tsbVariableHeaderCellVerticalJustify")
+        Dim StateButtonTool323 As New StateButtonTool("tsbVariableHeaderCellVerticalDistributed")
+        Dim RibbonGroup43 As New RibbonGroup("VariableFooter")
         Dim TextBoxTool47 As New TextBoxTool("tsbVariableFooterRowCount")
         Dim ComboBoxTool13 As New ComboBoxTool("tsbVariableFooterRowIndex")
         Dim TextBoxTool48 As New TextBoxTool("tsbVariableFooterRowHeight")
         Dim TextBoxTool49 As New TextBoxTool("tsbVariableFooterRowIndent")
-        Dim StateButtonTool321 As New StateButtonTool("tsbVariableFooterRowVisible")
-        Dim StateButtonTool322 As New StateButtonTool("tsbVariableFooterRowResizable")
-        Dim StateButtonTool323 As New StateButtonTool("tsbVariableFooterRowHorizontalGeneral")
-        Dim StateButtonTool324 As New StateButtonTool("tsbVariableFooterRowHorizontalLeft")
-        Dim StateButtonTool325 As New StateButtonTool("tsbVariableFooterRowHorizontalCenter")
-        Dim StateButtonTool326 As New StateButtonTool("tsbVariableFooterRowHorizontalRight")
-        Dim StateButtonTool327 As New StateButtonTool("tsbVariableFooterRowHorizontalJustify")
-        Dim StateButtonTool328 As New StateButtonTool("tsbVariableFooterRowHorizontalDistributed")
-        Dim StateButtonTool329 As New StateButtonTool("tsbVariableFooterRowVerticalGeneral")
-        Dim StateButtonTool330 As New StateButtonTool("tsbVariableFooterRowVerticalTop")
-        Dim StateButtonTool331 As New StateButtonTool("tsbVariableFooterRowVerticalCenter")
-        Dim StateButtonTool332 As New StateButtonTool("tsbVariableFooterRowVerticalBottom")
-        Dim StateButtonTool333 As New StateButtonTool("tsbVariableFooterRowVerticalJustify")
-        Dim StateButtonTool334 As New StateButtonTool("tsbVariableFooterRowVerticalDistributed")
+        Dim StateButtonTool324 As New StateButtonTool("tsbVariableFooterRowVisible")
+        Dim StateButtonTool325 As New StateButtonTool("tsbVariableFooterRowResizable")
+        Dim StateButtonTool326 As New StateButtonTool("tsbVariableFooterRowHorizontalGeneral")
+        Dim StateButtonTool327 As New StateButtonTool("tsbVariableFooterRowHorizontalLeft")
+        Dim StateButtonTool328 As New StateButtonTool("tsbVariableFooterRowHorizontalCenter")
+        Dim StateButtonTool329 As New StateButtonTool("tsbVariableFooterRowHorizontalRight")
+        Dim StateButtonTool330 As New StateButtonTool("tsbVariableFooterRowHorizontalJustify")
+        Dim StateButtonTool331 As New StateButtonTool("tsbVariableFooterRowHorizontalDistributed")
+        Dim StateButtonTool332 As New StateButtonTool("tsbVariableFooterRowVerticalGeneral")
+        Dim StateButtonTool333 As New StateButtonTool("tsbVariableFooterRowVerticalTop")
+        Dim StateButtonTool334 As New StateButtonTool("tsbVariableFooterRowVerticalCenter")
+        Dim StateButtonTool335 As New StateButtonTool("tsbVariableFooterRowVerticalBottom")
+        Dim StateButtonTool336 As New StateButtonTool("tsbVariableFooterRowVerticalJustify")
+        Dim StateButtonTool337 As New StateButtonTool("tsbVariableFooterRowVerticalDistributed")
         Dim FontListTool7 As New FontListTool("tsbVariableFooterFontName")
         Dim ComboBoxTool14 As New ComboBoxTool("tsbVariableFooterFontSize")
-        Dim StateButtonTool335 As New StateButtonTool("tsbVariableFooterBold")
-        Dim StateButtonTool336 As New StateButtonTool("tsbVariableFooterItalic")
-        Dim StateButtonTool337 As New StateButtonTool("tsbVariableFooterUnderline")
-        Dim ButtonTool557 As New ButtonTool("tsbVariableFooterResetFont")
+        Dim StateButtonTool338 As New StateButtonTool("tsbVariableFooterBold")
+        Dim StateButtonTool339 As New StateButtonTool("tsbVariableFooterItalic")
+        Dim StateButtonTool340 As New StateButtonTool("tsbVariableFooterUnderline")
+        Dim ButtonTool560 As New ButtonTool("tsbVariableFooterResetFont")
         Dim TextBoxTool50 As New TextBoxTool("tsbVariableFooterCellText")
         Dim TextBoxTool51 As New TextBoxTool("tsbVariableFooterCellColumnSpan")
         Dim TextBoxTool52 As New TextBoxTool("tsbVariableFooterCellRowSpan")
         Dim TextBoxTool53 As New TextBoxTool("tsbVariableFooterCellIndent")
-        Dim StateButtonTool338 As New StateButtonTool("tsbVariableFooterCellHorizontalLeft")
-        Dim StateButtonTool339 As New StateButtonTool("tsbVariableFooterCellHorizontalCenter")
-        Dim StateButtonTool340 As New StateButtonTool("tsbVariableFooterCellHorizontalRight")
-        Dim StateButtonTool341 As New StateButtonTool("tsbVariableFooterCellHorizontalJustify")
-        Dim StateButtonTool342 As New StateButtonTool("tsbVariableFooterCellHorizontalDistributed")
-        Dim StateButtonTool343 As New StateButtonTool("tsbVariableFooterCellVerticalTop")
-        Dim StateButtonTool344 As New StateButtonTool("tsbVariableFooterCellVerticalCenter")
-        Dim StateButtonTool345 As New StateButtonTool("tsbVariableFooterCellVerticalBottom")
-        Dim StateButtonTool346 As New StateButtonTool("tsbVariableFooterCellVerticalJustify")
-        Dim StateButtonTool347 As New StateButtonTool("tsbVariableFooterCellVerticalDistributed")
+        Dim StateButtonTool341 As New StateButtonTool("tsbVariableFooterCellHorizontalLeft")
+        Dim StateButtonTool342 As New StateButtonTool("tsbVariableFooterCellHorizontalCenter")
+        Dim StateButtonTool343 As New StateButtonTool("tsbVariableFooterCellHorizontalRight")
+        Dim StateButtonTool344 As New StateButtonTool("tsbVariableFooterCellHorizontalJustify")
+        Dim StateButtonTool345 As New StateButtonTool("tsbVariableFooterCellHorizontalDistributed")
+        Dim StateButtonTool346 As New StateButtonTool("tsbVariableFooterCellVerticalTop")
+        Dim StateButtonTool347 As New StateButtonTool("tsbVariableFooterCellVerticalCenter")
+        Dim StateButtonTool348 As New StateButtonTool("tsbVariableFooterCellVerticalBottom")
+        Dim StateButtonTool349 As New StateButtonTool("tsbVariableFooterCellVerticalJustify")
+        Dim StateButtonTool350 As New StateButtonTool("tsbVariableFooterCellVerticalDistributed")
         Dim RibbonTab11 As New RibbonTab("SelectedCase")
-        Dim RibbonGroup40 As New RibbonGroup("CaseProperties")
+        Dim RibbonGroup44 As New RibbonGroup("CaseProperties")
         Dim TextBoxTool54 As New TextBoxTool("tsbCaseName")
         Dim TextBoxTool55 As New TextBoxTool("tsbCaseSize")
         Dim TextBoxTool56 As New TextBoxTool("tsbCaseIndent")
-        Dim StateButtonTool348 As New StateButtonTool("tsbCaseVisible")
-        Dim StateButtonTool349 As New StateButtonTool("tsbCaseResizable")
-        Dim StateButtonTool350 As New StateButtonTool("tsbCaseLock")
-        Dim StateButtonTool351 As New StateButtonTool("tsbCasePageBreak")
-        Dim RibbonGroup41 As New RibbonGroup("CaseHeader")
+        Dim StateButtonTool351 As New StateButtonTool("tsbCaseVisible")
+        Dim StateButtonTool352 As New StateButtonTool("tsbCaseResizable")
+        Dim StateButtonTool353 As New StateButtonTool("tsbCaseLock")
+        Dim StateButtonTool354 As New StateButtonTool("tsbCasePageBreak")
+        Dim RibbonGroup45 As New RibbonGroup("CaseHeader")
         Dim TextBoxTool57 As New TextBoxTool("tsbCaseHeaderColumnCount")
         Dim ComboBoxTool15 As New ComboBoxTool("tsbCaseHeaderColumnIndex")
         Dim TextBoxTool58 As New TextBoxTool("tsbCaseHeaderColumnWidth")
         Dim TextBoxTool59 As New TextBoxTool("tsbCaseHeaderColumnHeight")
         Dim TextBoxTool60 As New TextBoxTool("tsbCaseHeaderColumnIndent")
-        Dim StateButtonTool352 As New StateButtonTool("tsbCaseHeaderColumnVisible")
-        Dim StateButtonTool353 As New StateButtonTool("tsbCaseHeaderColumnResizable")
-        Dim StateButtonTool354 As New StateButtonTool("tsbCaseHeaderColumnHorizontalGeneral")
-        Dim StateButtonTool355 As New StateButtonTool("tsbCaseHeaderColumnHorizontalLeft")
-        Dim StateButtonTool356 As New StateButtonTool("tsbCaseHeaderColumnHorizontalCenter")
-        Dim StateButtonTool357 As New StateButtonTool("tsbCaseHeaderColumnHorizontalRight")
-        Dim StateButtonTool358 As New StateButtonTool("tsbCaseHeaderColumnHorizontalJustify")
-        Dim StateButtonTool359 As New StateButtonTool("tsbCaseHeaderColumnHorizontalDistributed")
-        Dim StateButtonTool360 As New StateButtonTool("tsbCaseHeaderColumnVerticalGeneral")
-        Dim StateButtonTool361 As New StateButtonTool("tsbCaseHeaderColumnVerticalTop")
-        Dim StateButtonTool362 As New StateButtonTool("tsbCaseHeaderColumnVerticalCenter")
-        Dim StateButtonTool363 As New StateButtonTool("tsbCaseHeaderColumnVerticalBottom")
-        Dim StateButtonTool364 As New StateButtonTool("tsbCaseHeaderColumnVerticalJustify")
-        Dim StateButtonTool365 As New StateButtonTool("tsbCaseHeaderColumnVerticalDistributed")
+        Dim StateButtonTool355 As New StateButtonTool("tsbCaseHeaderColumnVisible")
+        Dim StateButtonTool356 As New StateButtonTool("tsbCaseHeaderColumnResizable")
+        Dim StateButtonTool357 As New StateButtonTool("tsbCaseHeaderColumnHorizontalGeneral")
+        Dim StateButtonTool358 As New StateButtonTool("tsbCaseHeaderColumnHorizontalLeft")
+        Dim StateButtonTool359 As New StateButtonTool("tsbCaseHeaderColumnHorizontalCenter")
+        Dim StateButtonTool360 As New StateButtonTool("tsbCaseHeaderColumnHorizontalRight")
+        Dim StateButtonTool361 As New StateButtonTool("tsbCaseHeaderColumnHorizontalJustify")
+        Dim StateButtonTool362 As New StateButtonTool("tsbCaseHeaderColumnHorizontalDistributed")
+        Dim StateButtonTool363 As New StateButtonTool("tsbCaseHeaderColumnVerticalGeneral")
+        Dim StateButtonTool364 As New StateButtonTool("tsbCaseHeaderColumnVerticalTop")
+        Dim StateButtonTool365 As New StateButtonTool("tsbCaseHeaderColumnVerticalCenter")
+        Dim StateButtonTool366 As New StateButtonTool("tsbCaseHeaderColumnVerticalBottom")
+        Dim StateButtonTool367 As New StateButtonTool("tsbCaseHeaderColumnVerticalJustify")
+        Dim StateButtonTool368 As New StateButtonTool("tsbCaseHeaderColumnVerticalDistributed")
         Dim FontListTool8 As New FontListTool("tsbCaseHeaderFontName")
         Dim ComboBoxTool16 As New ComboBoxTool("tsbCaseHeaderFontSize")
-        Dim StateButtonTool366 As New StateButtonTool("tsbCaseHeaderBold")
-        Dim StateButtonTool367 As New StateButtonTool("tsbCaseHeaderItalic")
-        Dim StateButtonTool368 As New StateButtonTool("tsbCaseHeaderUnderline")
-        Dim ButtonTool558 As New ButtonTool("tsbCaseHeaderResetFont")
+        Dim StateButtonTool369 As New StateButtonTool("tsbCaseHeaderBold")
+        Dim StateButtonTool370 As New StateButtonTool("tsbCaseHeaderItalic")
+        Dim StateButtonTool371 As New StateButtonTool("tsbCaseHeaderUnderline")
+        Dim ButtonTool561 As New ButtonTool("tsbCaseHeaderResetFont")
         Dim TextBoxTool61 As New TextBoxTool("tsbCaseHeaderCellText")
         Dim TextBoxTool62 As New TextBoxTool("tsbCaseHeaderCellColumnSpan")
         Dim TextBoxTool63 As New TextBoxTool("tsbCaseHeaderCellRowSpan")
         Dim TextBoxTool64 As New TextBoxTool("tsbCaseHeaderCellIndent")
-        Dim StateButtonTool369 As New StateButtonTool("tsbCaseHeaderCellHorizontalLeft")
-        Dim StateButtonTool370 As New StateButtonTool("tsbCaseHeaderCellHorizontalCenter")
-        Dim StateButtonTool371 As New StateButtonTool("tsbCaseHeaderCellHorizontalRight")
-        Dim StateButtonTool372 As New StateButtonTool("tsbCaseHeaderCellHorizontalJustify")
-        Dim StateButtonTool373 As New StateButtonTool("tsbCaseHeaderCellHorizontalDistributed")
-        Dim StateButtonTool374 As New StateButtonTool("tsbCaseHeaderCellVerticalTop")
-        Dim StateButtonTool375 As New StateButtonTool("tsbCaseHeaderCellVerticalCenter")
-        Dim StateButtonTool376 As New StateButtonTool("tsbCaseHeaderCellVerticalBottom")
-        Dim StateButtonTool377 As New StateButtonTool("tsbCaseHeaderCellVerticalJustify")
-        Dim StateButtonTool378 As New StateButtonTool("tsbCaseHeaderCellVerticalDistributed")
+        Dim StateButtonTool372 As New StateButtonTool("tsbCaseHeaderCellHorizontalLeft")
+        Dim StateButtonTool373 As New StateButtonTool("tsbCaseHeaderCellHorizontalCenter")
+        Dim StateButtonTool374 As New StateButtonTool("tsbCaseHeaderCellHorizontalRight")
+        Dim StateButtonTool375 As New StateButtonTool("tsbCaseHeaderCellHorizontalJustify")
+        Dim StateButtonTool376 As New StateButtonTool("tsbCaseHeaderCellHorizontalDistributed")
+        Dim StateButtonTool377 As New StateButtonTool("tsbCaseHeaderCellVerticalTop")
+        Dim StateButtonTool378 As New StateButtonTool("tsbCaseHeaderCellVerticalCenter")
+        Dim StateButtonTool379 As New StateButtonTool("tsbCaseHeaderCellVerticalBottom")
+        Dim StateButtonTool380 As New StateButtonTool("tsbCaseHeaderCellVerticalJustify")
+        Dim StateButtonTool381 As New StateButtonTool("tsbCaseHeaderCellVerticalDistributed")
         Dim RibbonTab12 As New RibbonTab("RDatasets")
-        Dim RibbonGroup42 As New RibbonGroup("RData")
-        Dim ButtonTool559 As New ButtonTool("tsbR.dataset.import")
-        Dim ButtonTool560 As New ButtonTool("tsbR.dataset.export")
+        Dim RibbonGroup46 As New RibbonGroup("RData")
+        Dim ButtonTool562 As New ButtonTool("tsbR.dataset.import")
+        Dim ButtonTool563 As New ButtonTool("tsbR.dataset.export")
         Dim PopupMenuTool83 As New PopupMenuTool("tsbR.dataset.view")
         Dim RibbonTab13 As New RibbonTab("ChartFormat")
-        Dim RibbonGroup43 As New RibbonGroup("ChartAxes")
-        Dim ButtonTool561 As New ButtonTool("tsbChartXAxis")
-        Dim ButtonTool562 As New ButtonTool("tsbChartYAxis")
-        Dim ButtonTool563 As New ButtonTool("tsbChartY2Axis")
+        Dim RibbonGroup47 As New RibbonGroup("ChartAxes")
+        Dim ButtonTool564 As New ButtonTool("tsbChartXAxis")
+        Dim ButtonTool565 As New ButtonTool("tsbChartYAxis")
+        Dim ButtonTool566 As New ButtonTool("tsbChartY2Axis")
         Dim RibbonTab14 As New RibbonTab("GridFormat")
-        Dim RibbonGroup44 As New RibbonGroup("GridFont")
+        Dim RibbonGroup48 As New RibbonGroup("GridFont")
         Dim FontListTool9 As New FontListTool("tsbFormatFontName")
         Dim ComboBoxTool17 As New ComboBoxTool("tsbFormatFontSize")
-        Dim StateButtonTool379 As New StateButtonTool("tsbFormatBold")
-        Dim StateButtonTool380 As New StateButtonTool("tsbFormatItalic")
-        Dim StateButtonTool381 As New StateButtonTool("tsbFormatUnderline")
-        Dim RibbonTab15 As New RibbonTab("ReportFormat")
-        Dim RibbonGroup45 As New RibbonGroup("ReportFont")
-        Dim FontListTool10 As New FontListTool("tsbFormatFontName")
-        Dim ComboBoxTool18 As New ComboBoxTool("tsbFormatFontSize")
         Dim StateButtonTool382 As New StateButtonTool("tsbFormatBold")
         Dim StateButtonTool383 As New StateButtonTool("tsbFormatItalic")
         Dim StateButtonTool384 As New StateButtonTool("tsbFormatUnderline")
-        Dim StateButtonTool385 As New StateButtonTool("tsbFormatStrikeout")
+        Dim RibbonTab15 As New RibbonTab("ReportFormat")
+        Dim RibbonGroup49 As New RibbonGroup("ReportFont")
+        Dim FontListTool10 As New FontListTool("tsbFormatFontName")
+        Dim ComboBoxTool18 As New ComboBoxTool("tsbFormatFontSize")
+        Dim StateButtonTool385 As New StateButtonTool("tsbFormatBold")
+        Dim StateButtonTool386 As New StateButtonTool("tsbFormatItalic")
+        Dim StateButtonTool387 As New StateButtonTool("tsbFormatUnderline")
+        Dim StateButtonTool388 As New StateButtonTool("tsbFormatStrikeout")
         Dim PopupColorPickerTool9 As New PopupColorPickerTool("tsbFormatFontColor")
         Dim PopupColorPickerTool10 As New PopupColorPickerTool("tsbFormatFillColor")
-        Dim RibbonGroup46 As New RibbonGroup("ReportParagraph")
-        Dim StateButtonTool386 As New StateButtonTool("tsbFormatHorizontalLeft")
-        Dim StateButtonTool387 As New StateButtonTool("tsbFormatHorizontalCenter")
-        Dim StateButtonTool388 As New StateButtonTool("tsbFormatHorizontalRight")
-        Dim StateButtonTool389 As New StateButtonTool("tsbFormatWordWrap")
-        Dim StateButtonTool390 As New StateButtonTool("tsbFormatAutoWordSelection")
-        Dim StateButtonTool391 As New StateButtonTool("tsbFormatHideSelection")
-        Dim StateButtonTool392 As New StateButtonTool("tsbFormatShowSelectionMargin")
-        Dim RibbonGroup47 As New RibbonGroup("ReportEdit")
-        Dim ButtonTool564 As New ButtonTool("tsbEditFind")
-        Dim ButtonTool565 As New ButtonTool("tsbEditReplace")
-        Dim ButtonTool566 As New ButtonTool("tsbEditGoto")
+        Dim RibbonGroup50 As New RibbonGroup("ReportParagraph")
+        Dim StateButtonTool389 As New StateButtonTool("tsbFormatHorizontalLeft")
+        Dim StateButtonTool390 As New StateButtonTool("tsbFormatHorizontalCenter")
+        Dim StateButtonTool391 As New StateButtonTool("tsbFormatHorizontalRight")
+        Dim StateButtonTool392 As New StateButtonTool("tsbFormatWordWrap")
+        Dim StateButtonTool393 As New StateButtonTool("tsbFormatAutoWordSelection")
+        Dim StateButtonTool394 As New StateButtonTool("tsbFormatHideSelection")
+        Dim StateButtonTool395 As New StateButtonTool("tsbFormatShowSelectionMargin")
+        Dim RibbonGroup51 As New RibbonGroup("ReportEdit")
+        Dim ButtonTool567 As New ButtonTool("tsbEditFind")
+        Dim ButtonTool568 As New ButtonTool("tsbEditReplace")
+        Dim ButtonTool569 As New ButtonTool("tsbEditGoto")
         Dim RibbonTab16 As New RibbonTab("ReportSpelling")
-        Dim RibbonGroup48 As New RibbonGroup("Spelling")
-        Dim StateButtonTool393 As New StateButtonTool("tsbSpellingAutoCheck")
+        Dim RibbonGroup52 As New RibbonGroup("Spelling")
+        Dim StateButtonTool396 As New StateButtonTool("tsbSpellingAutoCheck")
         Dim PopupMenuTool84 As New PopupMenuTool("tsbSpelling")
         Dim RibbonTab17 As New RibbonTab("ScriptFormat")
-        Dim RibbonGroup49 As New RibbonGroup("ScriptRun")
-        Dim ButtonTool567 As New ButtonTool("tsbR.script.run")
-        Dim RibbonGroup50 As New RibbonGroup("ScriptView")
-        Dim StateButtonTool394 As New StateButtonTool("tsbScriptShowLineNumbers")
-        Dim StateButtonTool395 As New StateButtonTool("tsbScriptShowWhitespaces")
-        Dim StateButtonTool396 As New StateButtonTool("tsbScriptShowIndentationGuidelines")
-        Dim StateButtonTool397 As New StateButtonTool("tsbScriptShowIndentationBlockBorders")
-        Dim StateButtonTool398 As New StateButtonTool("tsbScriptShowIndicatorMargin")
-        Dim StateButtonTool399 As New StateButtonTool("tsbScriptShowSelectionMargin")
-        Dim StateButtonTool400 As New StateButtonTool("tsbScriptShowUserMargin")
-        Dim StateButtonTool401 As New StateButtonTool("tsbScriptWordWrap")
-        Dim StateButtonTool402 As New StateButtonTool("tsbScriptWordWrapMarginVisible")
+        Dim RibbonGroup53 As New RibbonGroup("ScriptRun")
+        Dim ButtonTool570 As New ButtonTool("tsbR.script.run")
+        Dim RibbonGroup54 As New RibbonGroup("ScriptView")
+        Dim StateButtonTool397 As New StateButtonTool("tsbScriptShowLineNumbers")
+        Dim StateButtonTool398 As New StateButtonTool("tsbScriptShowWhitespaces")
+        Dim StateButtonTool399 As New StateButtonTool("tsbScriptShowIndentationGuidelines")
+        Dim StateButtonTool400 As New StateButtonTool("tsbScriptShowIndentationBlockBorders")
+        Dim StateButtonTool401 As New StateButtonTool("tsbScriptShowIndicatorMargin")
+        Dim StateButtonTool402 As New StateButtonTool("tsbScriptShowSelectionMargin")
+        Dim StateButtonTool403 As New StateButtonTool("tsbScriptShowUserMargin")
+        Dim StateButtonTool404 As New StateButtonTool("tsbScriptWordWrap")
+        Dim StateButtonTool405 As New StateButtonTool("tsbScriptWordWrapMarginVisible")
         Dim RibbonTab18 As New RibbonTab("ScriptLayout")
-        Dim RibbonGroup51 As New RibbonGroup("ScriptEditing")
+        Dim RibbonGroup55 As New RibbonGroup("ScriptEditing")
         Dim PopupMenuTool85 As New PopupMenuTool("tsbScriptAutoIndentMode")
-        Dim StateButtonTool403 As New StateButtonTool("tsbScriptUseTabs")
-        Dim StateButtonTool404 As New StateButtonTool("tsbScriptUseTabStops")
+        Dim StateButtonTool406 As New StateButtonTool("tsbScriptUseTabs")
+        Dim StateButtonTool407 As New StateButtonTool("tsbScriptUseTabStops")
         Dim TextBoxTool65 As New TextBoxTool("tsbScriptTabSize")
-        Dim StateButtonTool405 As New StateButtonTool("tsbScriptVirtualSpaceMode")
-        Dim StateButtonTool406 As New StateButtonTool("tsbScriptTransparentSelection")
-        Dim StateButtonTool407 As New StateButtonTool("tsbbScriptExtendSelectionToFarRight")
+        Dim StateButtonTool408 As New StateButtonTool("tsbScriptVirtualSpaceMode")
+        Dim StateButtonTool409 As New StateButtonTool("tsbScriptTransparentSelection")
+        Dim StateButtonTool410 As New StateButtonTool("tsbbScriptExtendSelectionToFarRight")
         Dim TextBoxTool66 As New TextBoxTool("tsbScriptSelectionMarginWidth")
         Dim PopupColorPickerTool11 As New PopupColorPickerTool("tsbScriptSelectionMarginForegroundColor")
         Dim PopupColorPickerTool12 As New PopupColorPickerTool("tsbScriptSelectionMarginBackgroundColor")
         Dim UltraToolbar1 As New UltraToolbar("tlbProject")
-        Dim StateButtonTool408 As New StateButtonTool("tbsProjectViewRightPane")
-        Dim StateButtonTool409 As New StateButtonTool("tsbProjectViewIconDetails")
-        Dim StateButtonTool410 As New StateButtonTool("tsbProjectViewIconLarge")
-        Dim StateButtonTool411 As New StateButtonTool("tsbProjectViewIconList")
-        Dim StateButtonTool412 As New StateButtonTool("tsbProjectViewIconThumbnails")
-        Dim StateButtonTool413 As New StateButtonTool("tsbProjectViewIconTiles")
-        Dim StateButtonTool414 As New StateButtonTool("tbsProjectViewRightPane")
-        Dim StateButtonTool415 As New StateButtonTool("tsbProjectViewIconDetails")
-        Dim StateButtonTool416 As New StateButtonTool("tsbProjectViewIconLarge")
-        Dim StateButtonTool417 As New StateButtonTool("tsbProjectViewIconList")
-        Dim StateButtonTool418 As New StateButtonTool("tsbProjectViewIconThumbnails")
-        Dim StateButtonTool419 As New StateButtonTool("tsbProjectViewIconTiles")
+        Dim StateButtonTool411 As New StateButtonTool("tbsProjectViewRightPane")
+        Dim StateButtonTool412 As New StateButtonTool("tsbProjectViewIconDetails")
+        Dim StateButtonTool413 As New StateButtonTool("tsbProjectViewIconLarge")
+        Dim StateButtonTool414 As New StateButtonTool("tsbProjectViewIconList")
+        Dim StateButtonTool415 As New StateButtonTool("tsbProjectViewIconThumbnails")
+        Dim StateButtonTool416 As New StateButtonTool("tsbProjectViewIconTiles")
+        Dim StateButtonTool417 As New StateButtonTool("tbsProjectViewRightPane")
+        Dim StateButtonTool418 As New StateButtonTool("tsbProjectViewIconDetails")
+        Dim StateButtonTool419 As New StateButtonTool("tsbProjectViewIconLarge")
+        Dim StateButtonTool420 As New StateButtonTool("tsbProjectViewIconList")
+        Dim StateButtonTool421 As New StateButtonTool("tsbProjectViewIconThumbnails")
+        Dim StateButtonTool422 As New StateButtonTool("tsbProjectViewIconTiles")
         Dim UltraToolbar2 As New UltraToolbar("tlbProperty")
-        Dim StateButtonTool420 As New StateButtonTool("tsbCategorized")
-        Dim StateButtonTool421 As New StateButtonTool("tsbAlphabetical")
-        Dim StateButtonTool422 As New StateButtonTool("tsbShowDescription")
-        Dim ButtonTool568 As New ButtonTool("tsbColumnPreview")
-        Dim ButtonTool569 As New ButtonTool("tsbColumnNext")
-        Dim ButtonTool570 As New ButtonTool("tsbRowPreview")
-        Dim ButtonTool571 As New ButtonTool("tsbRowNext")
         Dim StateButtonTool423 As New StateButtonTool("tsbCategorized")
         Dim StateButtonTool424 As New StateButtonTool("tsbAlphabetical")
         Dim StateButtonTool425 As New StateButtonTool("tsbShowDescription")
-        Dim ButtonTool572 As New ButtonTool("tsbColumnPreview")
-        Dim ButtonTool573 As New ButtonTool("tsbColumnNext")
-        Dim ButtonTool574 As New ButtonTool("tsbRowPreview")
-        Dim ButtonTool575 As New ButtonTool("tsbRowNext")
+        Dim ButtonTool571 As New ButtonTool("tsbColumnPreview")
+        Dim ButtonTool572 As New ButtonTool("tsbColumnNext")
+        Dim ButtonTool573 As New ButtonTool("tsbRowPreview")
+        Dim ButtonTool574 As New ButtonTool("tsbRowNext")
+        Dim StateButtonTool426 As New StateButtonTool("tsbCategorized")
+        Dim StateButtonTool427 As New StateButtonTool("tsbAlphabetical")
+        Dim StateButtonTool428 As New StateButtonTool("tsbShowDescription")
+        Dim ButtonTool575 As New ButtonTool("tsbColumnPreview")
+        Dim ButtonTool576 As New ButtonTool("tsbColumnNext")
+        Dim ButtonTool577 As New ButtonTool("tsbRowPreview")
+        Dim ButtonTool578 As New ButtonTool("tsbRowNext")
         Dim UltraToolbar3 As New UltraToolbar("tlbErrorList")
-        Dim StateButtonTool426 As New StateButtonTool("tsbError")
-        Dim StateButtonTool427 As New StateButtonTool("tsbWarning")
-        Dim StateButtonTool428 As New StateButtonTool("tsbInformation")
         Dim StateButtonTool429 As New StateButtonTool("tsbError")
         Dim StateButtonTool430 As New StateButtonTool("tsbWarning")
         Dim StateButtonTool431 As New StateButtonTool("tsbInformation")
+        Dim StateButtonTool432 As New StateButtonTool("tsbError")
+        Dim StateButtonTool433 As New StateButtonTool("tsbWarning")
+        Dim StateButtonTool434 As New StateButtonTool("tsbInformation")
         Dim UltraToolbar4 As New UltraToolbar("tlbCmdWindow")
-        Dim ButtonTool576 As New ButtonTool("tsbR.help")
-        Dim ButtonTool577 As New ButtonTool("tsbR.help")
+        Dim ButtonTool579 As New ButtonTool("tsbR.help")
+        Dim ButtonTool580 As New ButtonTool("tsbR.help")
         Dim UltraToolbar5 As New UltraToolbar("tlbCommandHistory")
-        Dim ButtonTool578 As New ButtonTool("tsbR.history.execute")
-        Dim ButtonTool579 As New ButtonTool("tsbR.history.execute")
+        Dim ButtonTool581 As New ButtonTool("tsbR.history.execute")
+        Dim ButtonTool582 As New ButtonTool("tsbR.history.execute")
         Dim UltraToolbar6 As New UltraToolbar("tlbWeb")
-        Dim ButtonTool580 As New ButtonTool("tsbWebBack")
-        Dim ButtonTool581 As New ButtonTool("tsbWebForward")
-        Dim ButtonTool582 As New ButtonTool("tsbWebStop")
-        Dim ButtonTool583 As New ButtonTool("tsbWebRefresh")
-        Dim ButtonTool584 As New ButtonTool("tsbWebHome")
-        Dim ButtonTool585 As New ButtonTool("tsbWebSearch")
-        Dim ButtonTool586 As New ButtonTool("tsbWebHistory")
-        Dim ButtonTool587 As New ButtonTool("tsbWebFavorites")
+        Dim ButtonTool583 As New ButtonTool("tsbWebBack")
+        Dim ButtonTool584 As New ButtonTool("tsbWebForward")
+        Dim ButtonTool585 As New ButtonTool("tsbWebStop")
+        Dim ButtonTool586 As New ButtonTool("tsbWebRefresh")
+        Dim ButtonTool587 As New ButtonTool("tsbWebHome")
+        Dim ButtonTool588 As New ButtonTool("tsbWebSearch")
+        Dim ButtonTool589 As New ButtonTool("tsbWebHistory")
+        Dim ButtonTool590 As New ButtonTool("tsbWebFavorites")
         Dim ComboBoxTool19 As New ComboBoxTool("tsbWebAddressBar")
-        Dim ButtonTool588 As New ButtonTool("tsbWebFilePageSetup")
-        Dim ButtonTool589 As New ButtonTool("tsbWebFilePrint")
-        Dim ButtonTool590 As New ButtonTool("tsbWebFilePrintPreview")
-        Dim ButtonTool591 As New ButtonTool("tsbWebFileProperty")
-        Dim ButtonTool592 As New ButtonTool("tsbWebBack")
-        Dim ButtonTool593 As New ButtonTool("tsbWebForward")
-        Dim ButtonTool594 As New ButtonTool("tsbWebStop")
-        Dim ButtonTool595 As New ButtonTool("tsbWebRefresh")
-        Dim ButtonTool596 As New ButtonTool("tsbWebHome")
-        Dim ButtonTool597 As New ButtonTool("tsbWebSearch")
-        Dim ButtonTool598 As New ButtonTool("tsbWebHistory")
-        Dim ButtonTool599 As New ButtonTool("tsbWebFavorites")
+        Dim ButtonTool591 As New ButtonTool("tsbWebFilePageSetup")
+        Dim ButtonTool592 As New ButtonTool("tsbWebFilePrint")
+        Dim ButtonTool593 As New ButtonTool("tsbWebFilePrintPreview")
+        Dim ButtonTool594 As New ButtonTool("tsbWebFileProperty")
+        Dim ButtonTool595 As New ButtonTool("tsbWebBack")
+        Dim ButtonTool596 As New ButtonTool("tsbWebForward")
+        Dim ButtonTool597 As New ButtonTool("tsbWebStop")
+        Dim ButtonTool598 As New ButtonTool("tsbWebRefresh")
+        Dim ButtonTool599 As New ButtonTool("tsbWebHome")
+        Dim ButtonTool600 As New ButtonTool("tsbWebSearch")
+        Dim ButtonTool601 As New ButtonTool("tsbWebHistory")
+        Dim ButtonTool602 As New ButtonTool("tsbWebFavorites")
         Dim ComboBoxTool20 As New ComboBoxTool("tsbWebAddressBar")
-        Dim ButtonTool600 As New ButtonTool("tsbWebFilePageSetup")
-        Dim ButtonTool601 As New ButtonTool("tsbWebFilePrint")
-        Dim ButtonTool602 As New ButtonTool("tsbWebFilePrintPreview")
-        Dim ButtonTool603 As New ButtonTool("tsbWebFileProperty")
+        Dim ButtonTool603 As New ButtonTool("tsbWebFilePageSetup")
+        Dim ButtonTool604 As New ButtonTool("tsbWebFilePrint")
+        Dim ButtonTool605 As New ButtonTool("tsbWebFilePrintPreview")
+        Dim ButtonTool606 As New ButtonTool("tsbWebFileProperty")
         CType(Me.tlbManager, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.tlbProject, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.tlbProperty, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1537,380 +1547,382 @@ Partial Class frmMain
         StateButtonTool18.SharedPropsInternal.Caption = "Word Wrap"
         PopupMenuTool3.SharedPropsInternal.Caption = "Orientation"
         PopupMenuTool3.Tools.AddRange(New ToolBase() {StateButtonTool19, StateButtonTool20, StateButtonTool21, StateButtonTool22, StateButtonTool23})
-        ButtonTool35.SharedPropsInternal.Caption = "Fill"
-        ButtonTool36.SharedPropsInternal.Caption = "Clear"
-        ButtonTool37.SharedPropsInternal.Caption = "Find"
-        ButtonTool38.SharedPropsInternal.Caption = "Find Next"
-        ButtonTool39.SharedPropsInternal.Caption = "Goto"
-        ButtonTool40.SharedPropsInternal.Caption = "Go to Variable..."
-        ButtonTool41.SharedPropsInternal.Caption = "Comment..."
-        ButtonTool42.SharedPropsInternal.Caption = "Formula..."
-        PopupMenuTool4.SharedPropsInternal.Caption = "Sort Filter"
-        PopupMenuTool4.Tools.AddRange(New ToolBase() {StateButtonTool24, StateButtonTool25, StateButtonTool26})
-        StateButtonTool27.SharedPropsInternal.Caption = "Show Collapser"
-        ButtonTool43.SharedPropsInternal.Caption = "Text File..."
-        ButtonTool44.SharedPropsInternal.Caption = "Excel File..."
-        ButtonTool45.SharedPropsInternal.Caption = "R Data Set..."
-        PopupMenuTool5.SharedPropsInternal.Caption = "R Data Sets"
-        PopupMenuTool5.Tools.AddRange(New ToolBase() {ListTool2})
-        ButtonTool46.SharedPropsInternal.Caption = "To Sheet..."
-        ButtonTool47.SharedPropsInternal.Caption = "Export to R..."
-        PopupMenuTool6.SharedPropsInternal.Caption = "Sheet Column Insert"
-        PopupMenuTool6.Tools.AddRange(New ToolBase() {ButtonTool48, ButtonTool49, ButtonTool50, ButtonTool51, ButtonTool52})
+        PopupMenuTool4.SharedPropsInternal.Caption = "Sheet Column Insert"
+        PopupMenuTool4.Tools.AddRange(New ToolBase() {ButtonTool35, ButtonTool36, ButtonTool37, ButtonTool38, ButtonTool39})
+        ButtonTool40.SharedPropsInternal.Caption = "Cell Insert"
+        ButtonTool41.SharedPropsInternal.Caption = "Cell Delete"
+        ButtonTool42.SharedPropsInternal.Caption = "Variable Format"
+        ButtonTool43.SharedPropsInternal.Caption = "Variable Data Type"
+        ButtonTool44.SharedPropsInternal.Caption = "Fill"
+        ButtonTool45.SharedPropsInternal.Caption = "Clear"
+        ButtonTool46.SharedPropsInternal.Caption = "Find"
+        ButtonTool47.SharedPropsInternal.Caption = "Find Next"
+        ButtonTool48.SharedPropsInternal.Caption = "Goto"
+        ButtonTool49.SharedPropsInternal.Caption = "Go to Variable..."
+        ButtonTool50.SharedPropsInternal.Caption = "Comment..."
+        ButtonTool51.SharedPropsInternal.Caption = "Formula..."
+        PopupMenuTool5.SharedPropsInternal.Caption = "Sort Filter"
+        PopupMenuTool5.Tools.AddRange(New ToolBase() {StateButtonTool24, StateButtonTool25, StateButtonTool26})
+        ButtonTool52.SharedPropsInternal.Caption = "Text File..."
+        ButtonTool53.SharedPropsInternal.Caption = "Excel File..."
+        ButtonTool54.SharedPropsInternal.Caption = "R Data Set..."
+        PopupMenuTool6.SharedPropsInternal.Caption = "R Data Sets"
+        PopupMenuTool6.Tools.AddRange(New ToolBase() {ListTool2})
+        ButtonTool55.SharedPropsInternal.Caption = "To Sheet..."
+        ButtonTool56.SharedPropsInternal.Caption = "Export to R..."
         PopupMenuTool7.SharedPropsInternal.Caption = "Variable Insert"
-        PopupMenuTool7.Tools.AddRange(New ToolBase() {StateButtonTool28, StateButtonTool29})
-        ButtonTool53.SharedPropsInternal.Caption = "Variable Copy"
-        ButtonTool54.SharedPropsInternal.Caption = "Variable Copy Property"
-        ButtonTool55.SharedPropsInternal.Caption = "Variable Move"
-        ButtonTool56.SharedPropsInternal.Caption = "Variable List"
-        ButtonTool57.SharedPropsInternal.Caption = "Variable Width"
-        ButtonTool58.SharedPropsInternal.Caption = "Variable Range"
-        ButtonTool59.SharedPropsInternal.Caption = "Variable Auto Complete"
+        PopupMenuTool7.Tools.AddRange(New ToolBase() {StateButtonTool27, StateButtonTool28})
+        ButtonTool57.SharedPropsInternal.Caption = "Variable Copy"
+        ButtonTool58.SharedPropsInternal.Caption = "Variable Copy Property"
+        ButtonTool59.SharedPropsInternal.Caption = "Variable Move"
+        ButtonTool60.SharedPropsInternal.Caption = "Variable List"
+        ButtonTool61.SharedPropsInternal.Caption = "Variable Width"
+        ButtonTool62.SharedPropsInternal.Caption = "Variable Range"
+        ButtonTool63.SharedPropsInternal.Caption = "Variable Auto Complete"
         PopupMenuTool8.SharedPropsInternal.Caption = "Variable Validation"
-        PopupMenuTool8.Tools.AddRange(New ToolBase() {StateButtonTool30, StateButtonTool31, StateButtonTool32, StateButtonTool33, StateButtonTool34, PopupMenuTool9, ButtonTool60})
-        ButtonTool61.SharedPropsInternal.Caption = "Variable Format"
-        ButtonTool62.SharedPropsInternal.Caption = "Variable Specifications"
-        ButtonTool63.SharedPropsInternal.Caption = "Variable Data Type"
-        ButtonTool64.SharedPropsInternal.Caption = "Case Copy"
-        ButtonTool65.SharedPropsInternal.Caption = "Case Move"
-        ButtonTool66.SharedPropsInternal.Caption = "Case Height"
+        PopupMenuTool8.Tools.AddRange(New ToolBase() {StateButtonTool29, StateButtonTool30, StateButtonTool31, StateButtonTool32, StateButtonTool33, PopupMenuTool9, ButtonTool64})
+        ButtonTool65.SharedPropsInternal.Caption = "Variable Specifications"
+        ButtonTool66.SharedPropsInternal.Caption = "Case Copy"
+        ButtonTool67.SharedPropsInternal.Caption = "Case Move"
+        ButtonTool68.SharedPropsInternal.Caption = "Case Height"
         TextBoxTool1.SharedPropsInternal.Caption = "Case Name"
-        ButtonTool67.SharedPropsInternal.Caption = "Sheet Insert"
-        ButtonTool68.SharedPropsInternal.Caption = "Sheet Copy"
-        ButtonTool69.SharedPropsInternal.Caption = "Sheet Move"
+        ButtonTool69.SharedPropsInternal.Caption = "Sheet Insert"
+        ButtonTool70.SharedPropsInternal.Caption = "Sheet Copy"
+        ButtonTool71.SharedPropsInternal.Caption = "Sheet Move"
         TextBoxTool2.SharedPropsInternal.Caption = "Sheet Name"
-        ButtonTool70.SharedPropsInternal.Caption = "Sheet Sort"
-        ButtonTool71.SharedPropsInternal.Caption = "Sheet Split"
-        ButtonTool72.SharedPropsInternal.Caption = "Sheet Subset"
-        ButtonTool73.SharedPropsInternal.Caption = "Sheet Merge"
-        ButtonTool74.SharedPropsInternal.Caption = "Sheet Group"
-        ButtonTool75.SharedPropsInternal.Caption = "Sheet Ungroup"
-        ButtonTool76.SharedPropsInternal.Caption = "Sheet Transpose"
+        ButtonTool72.SharedPropsInternal.Caption = "Sheet Split"
+        ButtonTool73.SharedPropsInternal.Caption = "Sheet Subset"
+        ButtonTool74.SharedPropsInternal.Caption = "Sheet Merge"
+        ButtonTool75.SharedPropsInternal.Caption = "Sheet Transpose"
         PopupMenuTool10.SharedPropsInternal.Caption = "Sheet Hide Show"
-        PopupMenuTool10.Tools.AddRange(New ToolBase() {ButtonTool77, ButtonTool78})
-        ButtonTool79.SharedPropsInternal.Caption = "Book Format..."
-        ButtonTool80.SharedPropsInternal.Caption = "Variable Recode"
-        ButtonTool81.SharedPropsInternal.Caption = "Variable Stack"
-        ButtonTool82.SharedPropsInternal.Caption = "Variable Unstack"
-        ButtonTool83.SharedPropsInternal.Caption = "Variable Transpose"
-        ButtonTool84.SharedPropsInternal.Caption = "Vector Create"
-        ButtonTool85.SharedPropsInternal.Caption = "Vector Delete"
-        ButtonTool86.SharedPropsInternal.Caption = "Vector Compute"
-        ButtonTool87.SharedPropsInternal.Caption = "Vector Arithmetic"
-        ButtonTool88.SharedPropsInternal.Caption = "Vector Copy To Column"
-        ButtonTool89.SharedPropsInternal.Caption = "Variable Copy To Vector"
-        ButtonTool90.SharedPropsInternal.Caption = "Matrix Create"
-        ButtonTool91.SharedPropsInternal.Caption = "Matrix Delete"
-        ButtonTool92.SharedPropsInternal.Caption = "Matrix Compute"
-        ButtonTool93.SharedPropsInternal.Caption = "Matrix Arithmetic"
-        ButtonTool94.SharedPropsInternal.Caption = "Matrix Copy To Column"
-        ButtonTool95.SharedPropsInternal.Caption = "Variable Copy To Matrix"
-        ButtonTool96.SharedPropsInternal.Caption = "Descriptive..."
-        ButtonTool97.SharedPropsInternal.Caption = "Frequencies..."
-        ButtonTool98.SharedPropsInternal.Caption = "Summary Table..."
-        ButtonTool99.SharedPropsInternal.Caption = "One-Sample t..."
-        ButtonTool100.SharedPropsInternal.Caption = "One-Sample z..."
-        ButtonTool101.SharedPropsInternal.Caption = "Paired t..."
-        ButtonTool102.SharedPropsInternal.Caption = "Unpaired t..."
-        ButtonTool103.SharedPropsInternal.Caption = "F Test..."
-        ButtonTool104.SharedPropsInternal.Caption = "Two-Sample KS..."
-        ButtonTool105.SharedPropsInternal.Caption = "One-Sample KS..."
-        ButtonTool106.SharedPropsInternal.Caption = "Kruskal-Wallis..."
-        ButtonTool107.SharedPropsInternal.Caption = "Mann-Whitney..."
-        ButtonTool108.SharedPropsInternal.Caption = "Kendall Tau..."
-        ButtonTool109.SharedPropsInternal.Caption = "Spearman Rho..."
-        ButtonTool110.SharedPropsInternal.Caption = "Sign Test..."
-        ButtonTool111.SharedPropsInternal.Caption = "Wilcoxon One-Sample..."
-        ButtonTool112.SharedPropsInternal.Caption = "Wilcoxon Paired..."
-        ButtonTool113.SharedPropsInternal.Caption = "Bowker..."
-        ButtonTool114.SharedPropsInternal.Caption = "Likelihood Ratio..."
-        ButtonTool115.SharedPropsInternal.Caption = "McNemar..."
-        ButtonTool116.SharedPropsInternal.Caption = "Pearson Chi-Square..."
-        ButtonTool117.SharedPropsInternal.Caption = "One-Way ANOVA..."
-        ButtonTool118.SharedPropsInternal.Caption = "One-Way Repeated..."
-        ButtonTool119.SharedPropsInternal.Caption = "Two-Way ANOVA..."
-        ButtonTool120.SharedPropsInternal.Caption = "Two-Way Repeated (One Factor)..."
-        ButtonTool121.SharedPropsInternal.Caption = "Two-Way Repeated (Two Factors)..."
-        ButtonTool122.SharedPropsInternal.Caption = "Correlation..."
-        ButtonTool123.SharedPropsInternal.Caption = "Linear Regression..."
-        ButtonTool124.SharedPropsInternal.Caption = "General Linear Model..."
-        ButtonTool125.SharedPropsInternal.Caption = "Correspondence Analysis..."
-        ButtonTool126.SharedPropsInternal.Caption = "Hierarchical Clustering..."
-        ButtonTool127.SharedPropsInternal.Caption = "Principal Components..."
+        PopupMenuTool10.Tools.AddRange(New ToolBase() {ButtonTool76, ButtonTool77})
+        ButtonTool78.SharedPropsInternal.Caption = "Book Format..."
+        ButtonTool79.SharedPropsInternal.Caption = "Sheet Sort"
+        StateButtonTool34.SharedPropsInternal.Caption = "Variable Auto Sort"
+        StateButtonTool35.SharedPropsInternal.Caption = "Variable Auto Filter"
+        StateButtonTool36.SharedPropsInternal.Caption = "Data Filter"
+        ButtonTool80.SharedPropsInternal.Caption = "Sheet Group"
+        ButtonTool81.SharedPropsInternal.Caption = "Sheet Ungroup"
+        StateButtonTool37.SharedPropsInternal.Caption = "Show Collapser"
+        ButtonTool82.SharedPropsInternal.Caption = "Variable Recode"
+        ButtonTool83.SharedPropsInternal.Caption = "Variable Stack"
+        ButtonTool84.SharedPropsInternal.Caption = "Variable Unstack"
+        ButtonTool85.SharedPropsInternal.Caption = "Variable Transpose"
+        ButtonTool86.SharedPropsInternal.Caption = "Vector Create"
+        ButtonTool87.SharedPropsInternal.Caption = "Vector Delete"
+        ButtonTool88.SharedPropsInternal.Caption = "Vector Compute"
+        ButtonTool89.SharedPropsInternal.Caption = "Vector Arithmetic"
+        ButtonTool90.SharedPropsInternal.Caption = "Vector Copy To Column"
+        ButtonTool91.SharedPropsInternal.Caption = "Variable Copy To Vector"
+        ButtonTool92.SharedPropsInternal.Caption = "Matrix Create"
+        ButtonTool93.SharedPropsInternal.Caption = "Matrix Delete"
+        ButtonTool94.SharedPropsInternal.Caption = "Matrix Compute"
+        ButtonTool95.SharedPropsInternal.Caption = "Matrix Arithmetic"
+        ButtonTool96.SharedPropsInternal.Caption = "Matrix Copy To Column"
+        ButtonTool97.SharedPropsInternal.Caption = "Variable Copy To Matrix"
+        ButtonTool98.SharedPropsInternal.Caption = "Descriptive..."
+        ButtonTool99.SharedPropsInternal.Caption = "Frequencies..."
+        ButtonTool100.SharedPropsInternal.Caption = "Summary Table..."
+        ButtonTool101.SharedPropsInternal.Caption = "One-Sample t..."
+        ButtonTool102.SharedPropsInternal.Caption = "One-Sample z..."
+        ButtonTool103.SharedPropsInternal.Caption = "Paired t..."
+        ButtonTool104.SharedPropsInternal.Caption = "Unpaired t..."
+        ButtonTool105.SharedPropsInternal.Caption = "F Test..."
+        ButtonTool106.SharedPropsInternal.Caption = "Two-Sample KS..."
+        ButtonTool107.SharedPropsInternal.Caption = "One-Sample KS..."
+        ButtonTool108.SharedPropsInternal.Caption = "Kruskal-Wallis..."
+        ButtonTool109.SharedPropsInternal.Caption = "Mann-Whitney..."
+        ButtonTool110.SharedPropsInternal.Caption = "Kendall Tau..."
+        ButtonTool111.SharedPropsInternal.Caption = "Spearman Rho..."
+        ButtonTool112.SharedPropsInternal.Caption = "Sign Test..."
+        ButtonTool113.SharedPropsInternal.Caption = "Wilcoxon One-Sample..."
+        ButtonTool114.SharedPropsInternal.Caption = "Wilcoxon Paired..."
+        ButtonTool115.SharedPropsInternal.Caption = "Bowker..."
+        ButtonTool116.SharedPropsInternal.Caption = "Likelihood Ratio..."
+        ButtonTool117.SharedPropsInternal.Caption = "McNemar..."
+        ButtonTool118.SharedPropsInternal.Caption = "Pearson Chi-Square..."
+        ButtonTool119.SharedPropsInternal.Caption = "One-Way ANOVA..."
+        ButtonTool120.SharedPropsInternal.Caption = "One-Way Repeated..."
+        ButtonTool121.SharedPropsInternal.Caption = "Two-Way ANOVA..."
+        ButtonTool122.SharedPropsInternal.Caption = "Two-Way Repeated (One Factor)..."
+        ButtonTool123.SharedPropsInternal.Caption = "Two-Way Repeated (Two Factors)..."
+        ButtonTool124.SharedPropsInternal.Caption = "Correlation..."
+        ButtonTool125.SharedPropsInternal.Caption = "Linear Regression..."
+        ButtonTool126.SharedPropsInternal.Caption = "General Linear Model..."
+        ButtonTool127.SharedPropsInternal.Caption = "Correspondence Analysis..."
+        ButtonTool128.SharedPropsInternal.Caption = "Hierarchical Clustering..."
+        ButtonTool129.SharedPropsInternal.Caption = "Principal Components..."
         PopupMenuTool11.SharedPropsInternal.Caption = "Probability"
-        PopupMenuTool11.Tools.AddRange(New ToolBase() {ButtonTool128, ButtonTool129, ButtonTool130, ButtonTool131, ButtonTool132, ButtonTool133, ButtonTool134, ButtonTool135, ButtonTool136, ButtonTool137, ButtonTool138, ButtonTool139, ButtonTool140, ButtonTool141, ButtonTool142, ButtonTool143})
+        PopupMenuTool11.Tools.AddRange(New ToolBase() {ButtonTool130, ButtonTool131, ButtonTool132, ButtonTool133, ButtonTool134, ButtonTool135, ButtonTool136, ButtonTool137, ButtonTool138, ButtonTool139, ButtonTool140, ButtonTool141, ButtonTool142, ButtonTool143, ButtonTool144, ButtonTool145})
         PopupMenuTool12.SharedPropsInternal.Caption = "Random Numbers"
-        PopupMenuTool12.Tools.AddRange(New ToolBase() {ButtonTool144, ButtonTool145, ButtonTool146, ButtonTool147, ButtonTool148, ButtonTool149, ButtonTool150, ButtonTool151, ButtonTool152, ButtonTool153, ButtonTool154, ButtonTool155})
-        ButtonTool156.SharedPropsInternal.Caption = "Chart Wizard..."
-        ButtonTool157.SharedPropsInternal.Caption = "New Chart..."
-        ButtonTool158.SharedPropsInternal.Caption = "t one test..."
-        ButtonTool159.SharedPropsInternal.Caption = "t two test..."
-        ButtonTool160.SharedPropsInternal.Caption = "t paired test..."
-        ButtonTool161.SharedPropsInternal.Caption = "wilcox one test..."
-        ButtonTool162.SharedPropsInternal.Caption = "wilcox two test..."
-        ButtonTool163.SharedPropsInternal.Caption = "pairwise t test..."
-        ButtonTool164.SharedPropsInternal.Caption = "var test..."
-        ButtonTool165.SharedPropsInternal.Caption = "ansari test..."
-        ButtonTool166.SharedPropsInternal.Caption = "mood test..."
-        ButtonTool167.SharedPropsInternal.Caption = "bartlett test..."
-        ButtonTool168.SharedPropsInternal.Caption = "fligner test..."
-        ButtonTool169.SharedPropsInternal.Caption = "Levene Test..."
-        ButtonTool170.SharedPropsInternal.Caption = "kruskal test..."
-        ButtonTool171.SharedPropsInternal.Caption = "friedman test..."
-        ButtonTool172.SharedPropsInternal.Caption = "oneway test..."
-        ButtonTool173.SharedPropsInternal.Caption = "ANOVA..."
-        ButtonTool174.SharedPropsInternal.Caption = "MANOVA..."
-        ButtonTool175.SharedPropsInternal.Caption = "Linear Model..."
-        ButtonTool176.SharedPropsInternal.Caption = "GLM..."
-        ButtonTool177.SharedPropsInternal.Caption = "Logistic..."
-        ButtonTool178.SharedPropsInternal.Caption = "Probit..."
-        ButtonTool179.SharedPropsInternal.Caption = "Log-Linear..."
-        ButtonTool180.SharedPropsInternal.Caption = "Loess..."
-        ButtonTool181.SharedPropsInternal.Caption = "Correlation Matrix..."
-        ButtonTool182.SharedPropsInternal.Caption = "Correlation Test..."
-        ButtonTool183.SharedPropsInternal.Caption = "chisq test..."
-        ButtonTool184.SharedPropsInternal.Caption = "fisher test..."
-        ButtonTool185.SharedPropsInternal.Caption = "mcnemar test..."
-        ButtonTool186.SharedPropsInternal.Caption = "mantelhaen test..."
-        ButtonTool187.SharedPropsInternal.Caption = "binom test..."
-        ButtonTool188.SharedPropsInternal.Caption = "prop one test..."
-        ButtonTool189.SharedPropsInternal.Caption = "prop two test..."
-        ButtonTool190.SharedPropsInternal.Caption = "shapiro test..."
+        PopupMenuTool12.Tools.AddRange(New ToolBase() {ButtonTool146, ButtonTool147, ButtonTool148, ButtonTool149, ButtonTool150, ButtonTool151, ButtonTool152, ButtonTool153, ButtonTool154, ButtonTool155, ButtonTool156, ButtonTool157})
+        ButtonTool158.SharedPropsInternal.Caption = "Chart Wizard..."
+        ButtonTool159.SharedPropsInternal.Caption = "New Chart..."
+        ButtonTool160.SharedPropsInternal.Caption = "t one test..."
+        ButtonTool161.SharedPropsInternal.Caption = "t two test..."
+        ButtonTool162.SharedPropsInternal.Caption = "t paired test..."
+        ButtonTool163.SharedPropsInternal.Caption = "wilcox one test..."
+        ButtonTool164.SharedPropsInternal.Caption = "wilcox two test..."
+        ButtonTool165.SharedPropsInternal.Caption = "pairwise t test..."
+        ButtonTool166.SharedPropsInternal.Caption = "var test..."
+        ButtonTool167.SharedPropsInternal.Caption = "ansari test..."
+        ButtonTool168.SharedPropsInternal.Caption = "mood test..."
+        ButtonTool169.SharedPropsInternal.Caption = "bartlett test..."
+        ButtonTool170.SharedPropsInternal.Caption = "fligner test..."
+        ButtonTool171.SharedPropsInternal.Caption = "Levene Test..."
+        ButtonTool172.SharedPropsInternal.Caption = "kruskal test..."
+        ButtonTool173.SharedPropsInternal.Caption = "friedman test..."
+        ButtonTool174.SharedPropsInternal.Caption = "oneway test..."
+        ButtonTool175.SharedPropsInternal.Caption = "ANOVA..."
+        ButtonTool176.SharedPropsInternal.Caption = "MANOVA..."
+        ButtonTool177.SharedPropsInternal.Caption = "Linear Model..."
+        ButtonTool178.SharedPropsInternal.Caption = "GLM..."
+        ButtonTool179.SharedPropsInternal.Caption = "Logistic..."
+        ButtonTool180.SharedPropsInternal.Caption = "Probit..."
+        ButtonTool181.SharedPropsInternal.Caption = "Log-Linear..."
+        ButtonTool182.SharedPropsInternal.Caption = "Loess..."
+        ButtonTool183.SharedPropsInternal.Caption = "Correlation Matrix..."
+        ButtonTool184.SharedPropsInternal.Caption = "Correlation Test..."
+        ButtonTool185.SharedPropsInternal.Caption = "chisq test..."
+        ButtonTool186.SharedPropsInternal.Caption = "fisher test..."
+        ButtonTool187.SharedPropsInternal.Caption = "mcnemar test..."
+        ButtonTool188.SharedPropsInternal.Caption = "mantelhaen test..."
+        ButtonTool189.SharedPropsInternal.Caption = "binom test..."
+        ButtonTool190.SharedPropsInternal.Caption = "prop one test..."
+        ButtonTool191.SharedPropsInternal.Caption = "prop two test..."
+        ButtonTool192.SharedPropsInternal.Caption = "shapiro test..."
         PopupMenuTool13.SharedPropsInternal.Caption = "Normality Tests"
-        PopupMenuTool13.Tools.AddRange(New ToolBase() {ButtonTool191, ButtonTool192, ButtonTool193, ButtonTool194, ButtonTool195, ButtonTool196, ButtonTool197, ButtonTool198, ButtonTool199})
-        ButtonTool200.SharedPropsInternal.Caption = "Q-Q Plot..."
-        ButtonTool201.SharedPropsInternal.Caption = "Normal Q-Q Plot..."
-        ButtonTool202.SharedPropsInternal.Caption = "Table..."
-        ButtonTool203.SharedPropsInternal.Caption = "Table Statistics..."
-        ButtonTool204.SharedPropsInternal.Caption = "Cross Tables..."
-        ButtonTool205.SharedPropsInternal.Caption = "Summary..."
-        ButtonTool206.SharedPropsInternal.Caption = "Factor Analysis..."
-        ButtonTool207.SharedPropsInternal.Caption = "New Script"
-        ButtonTool208.SharedPropsInternal.Caption = "Run Script"
-        ButtonTool209.SharedPropsInternal.Caption = "Execute"
-        ButtonTool210.SharedPropsInternal.Caption = "R Help"
-        StateButtonTool35.SharedPropsInternal.Caption = "Project"
-        StateButtonTool36.SharedPropsInternal.Caption = "Property"
-        StateButtonTool37.SharedPropsInternal.Caption = "Error List"
-        StateButtonTool38.SharedPropsInternal.Caption = "Command Window"
-        StateButtonTool39.SharedPropsInternal.Caption = "Command History"
-        StateButtonTool40.SharedPropsInternal.Caption = "Browser Window"
-        StateButtonTool41.SharedPropsInternal.Caption = "Title"
-        StateButtonTool42.SharedPropsInternal.Caption = "Subtitle"
-        StateButtonTool43.SharedPropsInternal.Caption = "Variable Header"
-        StateButtonTool44.SharedPropsInternal.Caption = "Variable Footer"
-        StateButtonTool45.SharedPropsInternal.Caption = "Case Header"
-        StateButtonTool46.SharedPropsInternal.Caption = "Group Bar"
-        StateButtonTool47.SharedPropsInternal.Caption = "Horizontal Gridlines"
-        StateButtonTool48.SharedPropsInternal.Caption = "Vertical Gridlines"
+        PopupMenuTool13.Tools.AddRange(New ToolBase() {ButtonTool193, ButtonTool194, ButtonTool195, ButtonTool196, ButtonTool197, ButtonTool198, ButtonTool199, ButtonTool200, ButtonTool201})
+        ButtonTool202.SharedPropsInternal.Caption = "Q-Q Plot..."
+        ButtonTool203.SharedPropsInternal.Caption = "Normal Q-Q Plot..."
+        ButtonTool204.SharedPropsInternal.Caption = "Table..."
+        ButtonTool205.SharedPropsInternal.Caption = "Table Statistics..."
+        ButtonTool206.SharedPropsInternal.Caption = "Cross Tables..."
+        ButtonTool207.SharedPropsInternal.Caption = "Summary..."
+        ButtonTool208.SharedPropsInternal.Caption = "Factor Analysis..."
+        ButtonTool209.SharedPropsInternal.Caption = "New Script"
+        ButtonTool210.SharedPropsInternal.Caption = "Run Script"
+        ButtonTool211.SharedPropsInternal.Caption = "Execute"
+        ButtonTool212.SharedPropsInternal.Caption = "R Help"
+        StateButtonTool38.SharedPropsInternal.Caption = "Project"
+        StateButtonTool39.SharedPropsInternal.Caption = "Property"
+        StateButtonTool40.SharedPropsInternal.Caption = "Error List"
+        StateButtonTool41.SharedPropsInternal.Caption = "Command Window"
+        StateButtonTool42.SharedPropsInternal.Caption = "Command History"
+        StateButtonTool43.SharedPropsInternal.Caption = "Browser Window"
+        StateButtonTool44.SharedPropsInternal.Caption = "Title"
+        StateButtonTool45.SharedPropsInternal.Caption = "Subtitle"
+        StateButtonTool46.SharedPropsInternal.Caption = "Variable Header"
+        StateButtonTool47.SharedPropsInternal.Caption = "Variable Footer"
+        StateButtonTool48.SharedPropsInternal.Caption = "Case Header"
+        StateButtonTool49.SharedPropsInternal.Caption = "Group Bar"
+        StateButtonTool50.SharedPropsInternal.Caption = "Horizontal Gridlines"
+        StateButtonTool51.SharedPropsInternal.Caption = "Vertical Gridlines"
         PopupMenuTool14.SharedPropsInternal.Caption = "Gridlines"
-        PopupMenuTool14.Tools.AddRange(New ToolBase() {StateButtonTool49, StateButtonTool50, StateButtonTool51, StateButtonTool52})
+        PopupMenuTool14.Tools.AddRange(New ToolBase() {StateButtonTool52, StateButtonTool53, StateButtonTool54, StateButtonTool55})
         PopupColorPickerTool3.SharedPropsInternal.Caption = "Alternate Case Color"
-        ButtonTool211.SharedPropsInternal.Caption = "Zoom..."
+        ButtonTool213.SharedPropsInternal.Caption = "Zoom..."
         PopupMenuTool15.SharedPropsInternal.Caption = "Freeze"
-        PopupMenuTool15.Tools.AddRange(New ToolBase() {ButtonTool212, ButtonTool213})
+        PopupMenuTool15.Tools.AddRange(New ToolBase() {ButtonTool214, ButtonTool215})
         PopupMenuTool16.SharedPropsInternal.Caption = "Arrange"
-        PopupMenuTool16.Tools.AddRange(New ToolBase() {ButtonTool214, ButtonTool215, ButtonTool216, ButtonTool217})
-        StateButtonTool53.SharedPropsInternal.Caption = "Tabbed Mdi"
+        PopupMenuTool16.Tools.AddRange(New ToolBase() {ButtonTool216, ButtonTool217, ButtonTool218, ButtonTool219})
+        StateButtonTool56.SharedPropsInternal.Caption = "Tabbed Mdi"
         MdiWindowListTool1.SharedPropsInternal.Caption = "Windows"
-        ButtonTool218.SharedPropsInternal.Caption = "Contents"
-        ButtonTool219.SharedPropsInternal.Caption = "Index"
-        ButtonTool220.SharedPropsInternal.Caption = "Tip of the Day"
-        ButtonTool221.SharedPropsInternal.Caption = "About..."
+        ButtonTool220.SharedPropsInternal.Caption = "Contents"
+        ButtonTool221.SharedPropsInternal.Caption = "Index"
+        ButtonTool222.SharedPropsInternal.Caption = "Tip of the Day"
+        ButtonTool223.SharedPropsInternal.Caption = "About..."
         PopupMenuTool17.SharedPropsInternal.Caption = "Sheet Margins"
-        PopupMenuTool17.Tools.AddRange(New ToolBase() {StateButtonTool54, StateButtonTool55, StateButtonTool56, StateButtonTool57})
+        PopupMenuTool17.Tools.AddRange(New ToolBase() {StateButtonTool57, StateButtonTool58, StateButtonTool59, StateButtonTool60})
         PopupMenuTool18.SharedPropsInternal.Caption = "Sheet Orientation"
-        PopupMenuTool18.Tools.AddRange(New ToolBase() {StateButtonTool58, StateButtonTool59, StateButtonTool60})
+        PopupMenuTool18.Tools.AddRange(New ToolBase() {StateButtonTool61, StateButtonTool62, StateButtonTool63})
         PopupMenuTool19.SharedPropsInternal.Caption = "Sheet Print Area Menu"
-        PopupMenuTool19.Tools.AddRange(New ToolBase() {ButtonTool222, ButtonTool223})
-        StateButtonTool61.SharedPropsInternal.Caption = "Sheet Grid Lines View"
-        StateButtonTool62.SharedPropsInternal.Caption = "Sheet Grid Lines Print"
-        StateButtonTool63.SharedPropsInternal.Caption = "Sheet Header View"
-        StateButtonTool64.SharedPropsInternal.Caption = "Sheet Header Print"
-        StateButtonTool65.SharedPropsInternal.Caption = "Sheet Title View"
-        StateButtonTool66.SharedPropsInternal.Caption = "Sheet Title Print"
-        StateButtonTool67.SharedPropsInternal.Caption = "Sheet Sub Title View"
-        StateButtonTool68.SharedPropsInternal.Caption = "Sheet Sub Title Print"
-        StateButtonTool69.SharedPropsInternal.Caption = "Sheet Lock"
-        ButtonTool224.SharedPropsInternal.Caption = "Sheet Format"
+        PopupMenuTool19.Tools.AddRange(New ToolBase() {ButtonTool224, ButtonTool225})
+        StateButtonTool64.SharedPropsInternal.Caption = "Sheet Grid Lines View"
+        StateButtonTool65.SharedPropsInternal.Caption = "Sheet Grid Lines Print"
+        StateButtonTool66.SharedPropsInternal.Caption = "Sheet Header View"
+        StateButtonTool67.SharedPropsInternal.Caption = "Sheet Header Print"
+        StateButtonTool68.SharedPropsInternal.Caption = "Sheet Title View"
+        StateButtonTool69.SharedPropsInternal.Caption = "Sheet Title Print"
+        StateButtonTool70.SharedPropsInternal.Caption = "Sheet Sub Title View"
+        StateButtonTool71.SharedPropsInternal.Caption = "Sheet Sub Title Print"
+        StateButtonTool72.SharedPropsInternal.Caption = "Sheet Lock"
+        ButtonTool226.SharedPropsInternal.Caption = "Sheet Format"
         TextBoxTool3.SharedPropsInternal.Caption = "Variable Name"
         ComboBoxTool2.SharedPropsInternal.Caption = "Variable Type"
         TextBoxTool4.SharedPropsInternal.Caption = "Variable Size"
         TextBoxTool5.SharedPropsInternal.Caption = "Variable Indent"
-        StateButtonTool70.SharedPropsInternal.Caption = "Variable Visible"
-        StateButtonTool71.SharedPropsInternal.Caption = "Variable Resizable"
-        StateButtonTool72.SharedPropsInternal.Caption = "Variable Lock"
-        StateButtonTool73.SharedPropsInternal.Caption = "Variable Page Break"
+        StateButtonTool73.SharedPropsInternal.Caption = "Variable Visible"
+        StateButtonTool74.SharedPropsInternal.Caption = "Variable Resizable"
+        StateButtonTool75.SharedPropsInternal.Caption = "Variable Lock"
+        StateButtonTool76.SharedPropsInternal.Caption = "Variable Page Break"
         TextBoxTool6.SharedPropsInternal.Caption = "Variable Header Row Count"
         ComboBoxTool3.SharedPropsInternal.Caption = "Variable Header Row Index"
         TextBoxTool7.SharedPropsInternal.Caption = "Variable Header Row Height"
         TextBoxTool8.SharedPropsInternal.Caption = "Variable Header Row Indent"
-        StateButtonTool74.SharedPropsInternal.Caption = "Variable Header Row Visible"
-        StateButtonTool75.SharedPropsInternal.Caption = "Variable Header Row Resizable"
-        StateButtonTool76.SharedPropsInternal.Caption = "Variable Header Row Horizontal General"
-        StateButtonTool77.SharedPropsInternal.Caption = "Variable Header Row Horizontal Left"
-        StateButtonTool78.SharedPropsInternal.Caption = "Variable Header Row Horizontal Center"
-        StateButtonTool79.SharedPropsInternal.Caption = "Variable Header Row Horizontal Right"
-        StateButtonTool80.SharedPropsInternal.Caption = "Variable Header Row Horizontal Justify"
-        StateButtonTool81.SharedPropsInternal.Caption = "Variable Header Row Horizontal Distributed"
-        StateButtonTool82.SharedPropsInternal.Caption = "Variable Header Row Vertical General"
-        StateButtonTool83.SharedPropsInternal.Caption = "Variable Header Row Vertical Top"
-        StateButtonTool84.SharedPropsInternal.Caption = "Variable Header Row Vertical Center"
-        StateButtonTool85.SharedPropsInternal.Caption = "Variable Header Row Vertical Bottom"
-        StateButtonTool86.SharedPropsInternal.Caption = "Variable Header Row Vertical Justify"
-        StateButtonTool87.SharedPropsInternal.Caption = "Variable Header Row Vertical Distributed"
+        StateButtonTool77.SharedPropsInternal.Caption = "Variable Header Row Visible"
+        StateButtonTool78.SharedPropsInternal.Caption = "Variable Header Row Resizable"
+        StateButtonTool79.SharedPropsInternal.Caption = "Variable Header Row Horizontal General"
+        StateButtonTool80.SharedPropsInternal.Caption = "Variable Header Row Horizontal Left"
+        StateButtonTool81.SharedPropsInternal.Caption = "Variable Header Row Horizontal Center"
+        StateButtonTool82.SharedPropsInternal.Caption = "Variable Header Row Horizontal Right"
+        StateButtonTool83.SharedPropsInternal.Caption = "Variable Header Row Horizontal Justify"
+        StateButtonTool84.SharedPropsInternal.Caption = "Variable Header Row Horizontal Distributed"
+        StateButtonTool85.SharedPropsInternal.Caption = "Variable Header Row Vertical General"
+        StateButtonTool86.SharedPropsInternal.Caption = "Variable Header Row Vertical Top"
+        StateButtonTool87.SharedPropsInternal.Caption = "Variable Header Row Vertical Center"
+        StateButtonTool88.SharedPropsInternal.Caption = "Variable Header Row Vertical Bottom"
+        StateButtonTool89.SharedPropsInternal.Caption = "Variable Header Row Vertical Justify"
+        StateButtonTool90.SharedPropsInternal.Caption = "Variable Header Row Vertical Distributed"
         FontListTool2.SharedPropsInternal.Caption = "Variable Header Font Name"
         ComboBoxTool4.SharedPropsInternal.Caption = "Variable Header Font Size"
-        StateButtonTool88.SharedPropsInternal.Caption = "Variable Header Bold"
-        StateButtonTool89.SharedPropsInternal.Caption = "Variable Header Italic"
-        StateButtonTool90.SharedPropsInternal.Caption = "Variable Header Underline"
-        StateButtonTool91.SharedPropsInternal.Caption = "Variable Header Strikeout"
-        ButtonTool225.SharedPropsInternal.Caption = "Variable Header Reset Font"
+        StateButtonTool91.SharedPropsInternal.Caption = "Variable Header Bold"
+        StateButtonTool92.SharedPropsInternal.Caption = "Variable Header Italic"
+        StateButtonTool93.SharedPropsInternal.Caption = "Variable Header Underline"
+        StateButtonTool94.SharedPropsInternal.Caption = "Variable Header Strikeout"
+        ButtonTool227.SharedPropsInternal.Caption = "Variable Header Reset Font"
         TextBoxTool9.SharedPropsInternal.Caption = "Variable Header Cell Text"
         TextBoxTool10.SharedPropsInternal.Caption = "Variable Header Cell Column Span"
         TextBoxTool11.SharedPropsInternal.Caption = "Variable Header Cell Row Span"
         TextBoxTool12.SharedPropsInternal.Caption = "Variable Header Cell Indent"
-        StateButtonTool92.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Left"
-        StateButtonTool93.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Center"
-        StateButtonTool94.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Right"
-        StateButtonTool95.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Justify"
-        StateButtonTool96.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Distributed"
-        StateButtonTool97.SharedPropsInternal.Caption = "Variable Header Cell Vertical Top"
-        StateButtonTool98.SharedPropsInternal.Caption = "Variable Header Cell Vertical Center"
-        StateButtonTool99.SharedPropsInternal.Caption = "Variable Header Cell Vertical Bottom"
-        StateButtonTool100.SharedPropsInternal.Caption = "Variable Header Cell Vertical Justify"
-        StateButtonTool101.SharedPropsInternal.Caption = "Variable Header Cell Vertical Distributed"
+        StateButtonTool95.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Left"
+        StateButtonTool96.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Center"
+        StateButtonTool97.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Right"
+        StateButtonTool98.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Justify"
+        StateButtonTool99.SharedPropsInternal.Caption = "Variable Header Cell Horizontal Distributed"
+        StateButtonTool100.SharedPropsInternal.Caption = "Variable Header Cell Vertical Top"
+        StateButtonTool101.SharedPropsInternal.Caption = "Variable Header Cell Vertical Center"
+        StateButtonTool102.SharedPropsInternal.Caption = "Variable Header Cell Vertical Bottom"
+        StateButtonTool103.SharedPropsInternal.Caption = "Variable Header Cell Vertical Justify"
+        StateButtonTool104.SharedPropsInternal.Caption = "Variable Header Cell Vertical Distributed"
         TextBoxTool13.SharedPropsInternal.Caption = "Variable Footer Row Count"
         ComboBoxTool5.SharedPropsInternal.Caption = "Variable Footer Row Index"
         TextBoxTool14.SharedPropsInternal.Caption = "Variable Footer Row Height"
         TextBoxTool15.SharedPropsInternal.Caption = "Variable Footer Row Indent"
-        StateButtonTool102.SharedPropsInternal.Caption = "Variable Footer Row Visible"
-        StateButtonTool103.SharedPropsInternal.Caption = "Variable Footer Row Resizable"
-        StateButtonTool104.SharedPropsInternal.Caption = "Variable Footer Row Horizontal General"
-        StateButtonTool105.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Left"
-        StateButtonTool106.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Center"
-        StateButtonTool107.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Right"
-        StateButtonTool108.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Justify"
-        StateButtonTool109.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Distributed"
-        StateButtonTool110.SharedPropsInternal.Caption = "Variable Footer Row Vertical General"
-        StateButtonTool111.SharedPropsInternal.Caption = "Variable Footer Row Vertical Top"
-        StateButtonTool112.SharedPropsInternal.Caption = "Variable Footer Row Vertical Center"
-        StateButtonTool113.SharedPropsInternal.Caption = "Variable Footer Row Vertical Bottom"
-        StateButtonTool114.SharedPropsInternal.Caption = "Variable Footer Row Vertical Justify"
-        StateButtonTool115.SharedPropsInternal.Caption = "Variable Footer Row Vertical Distributed"
+        StateButtonTool105.SharedPropsInternal.Caption = "Variable Footer Row Visible"
+        StateButtonTool106.SharedPropsInternal.Caption = "Variable Footer Row Resizable"
+        StateButtonTool107.SharedPropsInternal.Caption = "Variable Footer Row Horizontal General"
+        StateButtonTool108.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Left"
+        StateButtonTool109.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Center"
+        StateButtonTool110.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Right"
+        StateButtonTool111.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Justify"
+        StateButtonTool112.SharedPropsInternal.Caption = "Variable Footer Row Horizontal Distributed"
+        StateButtonTool113.SharedPropsInternal.Caption = "Variable Footer Row Vertical General"
+        StateButtonTool114.SharedPropsInternal.Caption = "Variable Footer Row Vertical Top"
+        StateButtonTool115.SharedPropsInternal.Caption = "Variable Footer Row Vertical Center"
+        StateButtonTool116.SharedPropsInternal.Caption = "Variable Footer Row Vertical Bottom"
+        StateButtonTool117.SharedPropsInternal.Caption = "Variable Footer Row Vertical Justify"
+        StateButtonTool118.SharedPropsInternal.Caption = "Variable Footer Row Vertical Distributed"
         FontListTool3.SharedPropsInternal.Caption = "Variable Footer Font Name"
         ComboBoxTool6.SharedPropsInternal.Caption = "Variable Footer Font Size"
-        StateButtonTool116.SharedPropsInternal.Caption = "Variable Footer Bold"
-        StateButtonTool117.SharedPropsInternal.Caption = "Variable Footer Italic"
-        StateButtonTool118.SharedPropsInternal.Caption = "Variable Footer Underline"
-        ButtonTool226.SharedPropsInternal.Caption = "Variable Footer Reset Font"
+        StateButtonTool119.SharedPropsInternal.Caption = "Variable Footer Bold"
+        StateButtonTool120.SharedPropsInternal.Caption = "Variable Footer Italic"
+        StateButtonTool121.SharedPropsInternal.Caption = "Variable Footer Underline"
+        ButtonTool228.SharedPropsInternal.Caption = "Variable Footer Reset Font"
         TextBoxTool16.SharedPropsInternal.Caption = "Variable Footer Cell Text"
         TextBoxTool17.SharedPropsInternal.Caption = "Variable Footer Cell Column Span"
         TextBoxTool18.SharedPropsInternal.Caption = "Variable Footer Cell Row Span"
         TextBoxTool19.SharedPropsInternal.Caption = "Variable Footer Cell Indent"
-        StateButtonTool119.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Left"
-        StateButtonTool120.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Center"
-        StateButtonTool121.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Right"
-        StateButtonTool122.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Justify"
-        StateButtonTool123.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Distributed"
-        StateButtonTool124.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Top"
-        StateButtonTool125.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Center"
-        StateButtonTool126.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Bottom"
-        StateButtonTool127.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Justify"
-        StateButtonTool128.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Distributed"
+        StateButtonTool122.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Left"
+        StateButtonTool123.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Center"
+        StateButtonTool124.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Right"
+        StateButtonTool125.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Justify"
+        StateButtonTool126.SharedPropsInternal.Caption = "Variable Footer Cell Horizontal Distributed"
+        StateButtonTool127.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Top"
+        StateButtonTool128.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Center"
+        StateButtonTool129.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Bottom"
+        StateButtonTool130.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Justify"
+        StateButtonTool131.SharedPropsInternal.Caption = "Variable Footer Cell Vertical Distributed"
         TextBoxTool20.SharedPropsInternal.Caption = "Case Size"
         TextBoxTool21.SharedPropsInternal.Caption = "Case Indent"
-        StateButtonTool129.SharedPropsInternal.Caption = "Case Visible"
-        StateButtonTool130.SharedPropsInternal.Caption = "Case Resizable"
-        StateButtonTool131.SharedPropsInternal.Caption = "Case Lock"
-        StateButtonTool132.SharedPropsInternal.Caption = "Case Page Break"
+        StateButtonTool132.SharedPropsInternal.Caption = "Case Visible"
+        StateButtonTool133.SharedPropsInternal.Caption = "Case Resizable"
+        StateButtonTool134.SharedPropsInternal.Caption = "Case Lock"
+        StateButtonTool135.SharedPropsInternal.Caption = "Case Page Break"
         TextBoxTool22.SharedPropsInternal.Caption = "Case Header Column Count"
         ComboBoxTool7.SharedPropsInternal.Caption = "Case Header Column Index"
         TextBoxTool23.SharedPropsInternal.Caption = "Case Header Column Width"
         TextBoxTool24.SharedPropsInternal.Caption = "Case Header Column Height"
         TextBoxTool25.SharedPropsInternal.Caption = "Case Header Column Indent"
-        StateButtonTool133.SharedPropsInternal.Caption = "Case Header Column Visible"
-        StateButtonTool134.SharedPropsInternal.Caption = "Case Header Column Resizable"
-        StateButtonTool135.SharedPropsInternal.Caption = "Case Header Column Horizontal General"
-        StateButtonTool136.SharedPropsInternal.Caption = "Case Header Column Horizontal Left"
-        StateButtonTool137.SharedPropsInternal.Caption = "Case Header Column Horizontal Center"
-        StateButtonTool138.SharedPropsInternal.Caption = "Case Header Column Horizontal Right"
-        StateButtonTool139.SharedPropsInternal.Caption = "Case Header Column Horizontal Justify"
-        StateButtonTool140.SharedPropsInternal.Caption = "Case Header Column Horizontal Distributed"
-        StateButtonTool141.SharedPropsInternal.Caption = "Case Header Column Vertical General"
-        StateButtonTool142.SharedPropsInternal.Caption = "Case Header Column Vertical Top"
-        StateButtonTool143.SharedPropsInternal.Caption = "Case Header Column Vertical Center"
-        StateButtonTool144.SharedPropsInternal.Caption = "Case Header Column Vertical Bottom"
-        StateButtonTool145.SharedPropsInternal.Caption = "Case Header Column Vertical Justify"
-        StateButtonTool146.SharedPropsInternal.Caption = "Case Header Column Vertical Distributed"
+        StateButtonTool136.SharedPropsInternal.Caption = "Case Header Column Visible"
+        StateButtonTool137.SharedPropsInternal.Caption = "Case Header Column Resizable"
+        StateButtonTool138.SharedPropsInternal.Caption = "Case Header Column Horizontal General"
+        StateButtonTool139.SharedPropsInternal.Caption = "Case Header Column Horizontal Left"
+        StateButtonTool140.SharedPropsInternal.Caption = "Case Header Column Horizontal Center"
+        StateButtonTool141.SharedPropsInternal.Caption = "Case Header Column Horizontal Right"
+        StateButtonTool142.SharedPropsInternal.Caption = "Case Header Column Horizontal Justify"
+        StateButtonTool143.SharedPropsInternal.Caption = "Case Header Column Horizontal Distributed"
+        StateButtonTool144.SharedPropsInternal.Caption = "Case Header Column Vertical General"
+        StateButtonTool145.SharedPropsInternal.Caption = "Case Header Column Vertical Top"
+        StateButtonTool146.SharedPropsInternal.Caption = "Case Header Column Vertical Center"
+        StateButtonTool147.SharedPropsInternal.Caption = "Case Header Column Vertical Bottom"
+        StateButtonTool148.SharedPropsInternal.Caption = "Case Header Column Vertical Justify"
+        StateButtonTool149.SharedPropsInternal.Caption = "Case Header Column Vertical Distributed"
         FontListTool4.SharedPropsInternal.Caption = "Case Header Font Name"
         ComboBoxTool8.SharedPropsInternal.Caption = "Case Header Font Size"
-        StateButtonTool147.SharedPropsInternal.Caption = "Case Header Bold"
-        StateButtonTool148.SharedPropsInternal.Caption = "Case Header Italic"
-        StateButtonTool149.SharedPropsInternal.Caption = "Case Header Underline"
-        ButtonTool227.SharedPropsInternal.Caption = "Case Header Reset Font"
+        StateButtonTool150.SharedPropsInternal.Caption = "Case Header Bold"
+        StateButtonTool151.SharedPropsInternal.Caption = "Case Header Italic"
+        StateButtonTool152.SharedPropsInternal.Caption = "Case Header Underline"
+        ButtonTool229.SharedPropsInternal.Caption = "Case Header Reset Font"
         TextBoxTool26.SharedPropsInternal.Caption = "Case Header Cell Text"
         TextBoxTool27.SharedPropsInternal.Caption = "Case Header Cell Column Span"
         TextBoxTool28.SharedPropsInternal.Caption = "Case Header Cell Row Span"
         TextBoxTool29.SharedPropsInternal.Caption = "Case Header Cell Indent"
-        StateButtonTool150.SharedPropsInternal.Caption = "Case Header Cell Horizontal Left"
-        StateButtonTool151.SharedPropsInternal.Caption = "Case Header Cell Horizontal Center"
-        StateButtonTool152.SharedPropsInternal.Caption = "Case Header Cell Horizontal Right"
-        StateButtonTool153.SharedPropsInternal.Caption = "Case Header Cell Horizontal Justify"
-        StateButtonTool154.SharedPropsInternal.Caption = "Case Header Cell Horizontal Distributed"
-        StateButtonTool155.SharedPropsInternal.Caption = "Case Header Cell Vertical Top"
-        StateButtonTool156.SharedPropsInternal.Caption = "Case Header Cell Vertical Center"
-        StateButtonTool157.SharedPropsInternal.Caption = "Case Header Cell Vertical Bottom"
-        StateButtonTool158.SharedPropsInternal.Caption = "Case Header Cell Vertical Justify"
-        StateButtonTool159.SharedPropsInternal.Caption = "Case Header Cell Vertical Distributed"
-        ButtonTool228.SharedPropsInternal.Caption = "Chart X Axis"
-        ButtonTool229.SharedPropsInternal.Caption = "Chart Y Axis"
-        ButtonTool230.SharedPropsInternal.Caption = "Chart Y 2 Axis"
-        StateButtonTool160.SharedPropsInternal.Caption = "Auto Word Selection"
-        StateButtonTool161.SharedPropsInternal.Caption = "Hide Selection"
-        StateButtonTool162.SharedPropsInternal.Caption = "Show Selection Margin"
-        ButtonTool231.SharedPropsInternal.Caption = "Replace..."
-        StateButtonTool163.SharedPropsInternal.Caption = "Auto Check"
+        StateButtonTool153.SharedPropsInternal.Caption = "Case Header Cell Horizontal Left"
+        StateButtonTool154.SharedPropsInternal.Caption = "Case Header Cell Horizontal Center"
+        StateButtonTool155.SharedPropsInternal.Caption = "Case Header Cell Horizontal Right"
+        StateButtonTool156.SharedPropsInternal.Caption = "Case Header Cell Horizontal Justify"
+        StateButtonTool157.SharedPropsInternal.Caption = "Case Header Cell Horizontal Distributed"
+        StateButtonTool158.SharedPropsInternal.Caption = "Case Header Cell Vertical Top"
+        StateButtonTool159.SharedPropsInternal.Caption = "Case Header Cell Vertical Center"
+        StateButtonTool160.SharedPropsInternal.Caption = "Case Header Cell Vertical Bottom"
+        StateButtonTool161.SharedPropsInternal.Caption = "Case Header Cell Vertical Justify"
+        StateButtonTool162.SharedPropsInternal.Caption = "Case Header Cell Vertical Distributed"
+        ButtonTool230.SharedPropsInternal.Caption = "Chart X Axis"
+        ButtonTool231.SharedPropsInternal.Caption = "Chart Y Axis"
+        ButtonTool232.SharedPropsInternal.Caption = "Chart Y 2 Axis"
+        StateButtonTool163.SharedPropsInternal.Caption = "Auto Word Selection"
+        StateButtonTool164.SharedPropsInternal.Caption = "Hide Selection"
+        StateButtonTool165.SharedPropsInternal.Caption = "Show Selection Margin"
+        ButtonTool233.SharedPropsInternal.Caption = "Replace..."
+        StateButtonTool166.SharedPropsInternal.Caption = "Auto Check"
         PopupMenuTool20.SharedPropsInternal.Caption = "Spelling"
-        PopupMenuTool20.Tools.AddRange(New ToolBase() {ButtonTool232})
-        StateButtonTool164.SharedPropsInternal.Caption = "Show Line Numbers"
-        StateButtonTool165.SharedPropsInternal.Caption = "Show Whitespaces"
-        StateButtonTool166.SharedPropsInternal.Caption = "Show Indentation Guidelines"
-        StateButtonTool167.SharedPropsInternal.Caption = "Show Indentation Block Borders"
-        StateButtonTool168.SharedPropsInternal.Caption = "Show Indicator Margin"
-        StateButtonTool169.SharedPropsInternal.Caption = "Show Selection Margin"
-        StateButtonTool170.SharedPropsInternal.Caption = "Show User Margin"
-        StateButtonTool171.SharedPropsInternal.Caption = "Word Wrap"
-        StateButtonTool172.SharedPropsInternal.Caption = "Word Wrap Margin Visible"
+        PopupMenuTool20.Tools.AddRange(New ToolBase() {ButtonTool234})
+        StateButtonTool167.SharedPropsInternal.Caption = "Show Line Numbers"
+        StateButtonTool168.SharedPropsInternal.Caption = "Show Whitespaces"
+        StateButtonTool169.SharedPropsInternal.Caption = "Show Indentation Guidelines"
+        StateButtonTool170.SharedPropsInternal.Caption = "Show Indentation Block Borders"
+        StateButtonTool171.SharedPropsInternal.Caption = "Show Indicator Margin"
+        StateButtonTool172.SharedPropsInternal.Caption = "Show Selection Margin"
+        StateButtonTool173.SharedPropsInternal.Caption = "Show User Margin"
+        StateButtonTool174.SharedPropsInternal.Caption = "Word Wrap"
+        StateButtonTool175.SharedPropsInternal.Caption = "Word Wrap Margin Visible"
         PopupMenuTool21.SharedPropsInternal.Caption = "Auto Indent Mode"
-        PopupMenuTool21.Tools.AddRange(New ToolBase() {StateButtonTool173, StateButtonTool174, StateButtonTool175})
-        StateButtonTool176.SharedPropsInternal.Caption = "Use Tabs"
-        StateButtonTool177.SharedPropsInternal.Caption = "Use Tab Stops"
+        PopupMenuTool21.Tools.AddRange(New ToolBase() {StateButtonTool176, StateButtonTool177, StateButtonTool178})
+        StateButtonTool179.SharedPropsInternal.Caption = "Use Tabs"
+        StateButtonTool180.SharedPropsInternal.Caption = "Use Tab Stops"
         TextBoxTool30.SharedPropsInternal.Caption = "Tab Size"
-        StateButtonTool178.SharedPropsInternal.Caption = "Virtual Space Mode"
-        StateButtonTool179.SharedPropsInternal.Caption = "Transparent Selection"
-        StateButtonTool180.SharedPropsInternal.Caption = "Extend Selection To Far Right"
+        StateButtonTool181.SharedPropsInternal.Caption = "Virtual Space Mode"
+        StateButtonTool182.SharedPropsInternal.Caption = "Transparent Selection"
+        StateButtonTool183.SharedPropsInternal.Caption = "Extend Selection To Far Right"
         TextBoxTool31.SharedPropsInternal.Caption = "Selection Margin Width"
         PopupColorPickerTool4.SharedPropsInternal.Caption = "Selection Margin Foreground Color"
         PopupColorPickerTool5.SharedPropsInternal.Caption = "Selection Margin Background Color"
-        ButtonTool233.SharedPropsInternal.Caption = "Data Book"
-        ButtonTool234.SharedPropsInternal.Caption = "Excel Workbook"
-        ButtonTool235.SharedPropsInternal.Caption = "Text File"
-        ButtonTool236.SharedPropsInternal.Caption = "HTML Page"
-        ButtonTool237.SharedPropsInternal.Caption = "PDF Document"
-        ButtonTool238.SharedPropsInternal.Caption = "Chart"
-        ButtonTool239.SharedPropsInternal.Caption = "PNG Image"
-        ButtonTool240.SharedPropsInternal.Caption = "JPEG Image"
-        ButtonTool241.SharedPropsInternal.Caption = "Chart Data"
-        ButtonTool242.SharedPropsInternal.Caption = "Grid"
-        ButtonTool243.SharedPropsInternal.Caption = "Report"
-        ButtonTool244.SharedPropsInternal.Caption = "Rich Text"
-        ButtonTool245.SharedPropsInternal.Caption = "Script"
-        ButtonTool246.SharedPropsInternal.Caption = "Paste All"
-        ButtonTool247.SharedPropsInternal.Caption = "Paste Values"
-        StateButtonTool181.SharedPropsInternal.Caption = "Variable Auto Sort"
-        StateButtonTool182.SharedPropsInternal.Caption = "Variable Auto Filter"
-        StateButtonTool183.SharedPropsInternal.Caption = "Data Filter"
+        ButtonTool235.SharedPropsInternal.Caption = "Data Book"
+        ButtonTool236.SharedPropsInternal.Caption = "Excel Workbook"
+        ButtonTool237.SharedPropsInternal.Caption = "Text File"
+        ButtonTool238.SharedPropsInternal.Caption = "HTML Page"
+        ButtonTool239.SharedPropsInternal.Caption = "PDF Document"
+        ButtonTool240.SharedPropsInternal.Caption = "Chart"
+        ButtonTool241.SharedPropsInternal.Caption = "PNG Image"
+        ButtonTool242.SharedPropsInternal.Caption = "JPEG Image"
+        ButtonTool243.SharedPropsInternal.Caption = "Chart Data"
+        ButtonTool244.SharedPropsInternal.Caption = "Grid"
+        ButtonTool245.SharedPropsInternal.Caption = "Report"
+        ButtonTool246.SharedPropsInternal.Caption = "Rich Text"
+        ButtonTool247.SharedPropsInternal.Caption = "Script"
+        ButtonTool248.SharedPropsInternal.Caption = "Paste All"
+        ButtonTool249.SharedPropsInternal.Caption = "Paste Values"
         StateButtonTool184.SharedPropsInternal.Caption = "Orientation Clock Wise"
         StateButtonTool185.SharedPropsInternal.Caption = "Orientation Counter Clock Wise"
         StateButtonTool186.SharedPropsInternal.Caption = "Orientation Text Up"
@@ -1927,14 +1939,12 @@ Partial Class frmMain
         StateButtonTool197.SharedPropsInternal.Caption = "Sheet Orientation Auto"
         StateButtonTool198.SharedPropsInternal.Caption = "Sheet Orientation Portrait"
         StateButtonTool199.SharedPropsInternal.Caption = "Sheet Orientation Landscape"
-        ButtonTool248.SharedPropsInternal.Caption = "Sheet Print Area"
-        ButtonTool249.SharedPropsInternal.Caption = "Sheet Print Area Clear"
-        ButtonTool250.SharedPropsInternal.Caption = "Sheet Hide"
-        ButtonTool251.SharedPropsInternal.Caption = "Sheet Show"
-        ButtonTool252.SharedPropsInternal.Caption = "Variable Add"
-        ButtonTool253.SharedPropsInternal.Caption = "Case Add"
-        ButtonTool254.SharedPropsInternal.Caption = "Cell Insert"
-        ButtonTool255.SharedPropsInternal.Caption = "Cell Delete"
+        ButtonTool250.SharedPropsInternal.Caption = "Sheet Print Area"
+        ButtonTool251.SharedPropsInternal.Caption = "Sheet Print Area Clear"
+        ButtonTool252.SharedPropsInternal.Caption = "Sheet Hide"
+        ButtonTool253.SharedPropsInternal.Caption = "Sheet Show"
+        ButtonTool254.SharedPropsInternal.Caption = "Variable Add"
+        ButtonTool255.SharedPropsInternal.Caption = "Case Add"
         ButtonTool256.SharedPropsInternal.Caption = "Insert Page Break"
         StateButtonTool200.SharedPropsInternal.Caption = "Variable Insert Left"
         StateButtonTool201.SharedPropsInternal.Caption = "Variable Insert Right"
@@ -2084,7 +2094,7 @@ Partial Class frmMain
         PopupMenuTool63.Tools.AddRange(New ToolBase() {StateButtonTool244})
         PopupMenuTool64.SharedPropsInternal.Caption = "Web"
         PopupMenuTool64.Tools.AddRange(New ToolBase() {StateButtonTool245})
-        Me.tlbManager.Tools.AddRange(New ToolBase() {ButtonTool1, ButtonTool2, ButtonTool3, ButtonTool4, ButtonTool5, PopupMenuTool1, ButtonTool19, ButtonTool20, ButtonTool21, ButtonTool22, ButtonTool23, ButtonTool24, ButtonTool25, ButtonTool26, ButtonTool27, ButtonTool28, ListTool1, PopupControlContainerTool1, PopupControlContainerTool2, PopupMenuTool2, ButtonTool31, ButtonTool32, ButtonTool33, FontListTool1, ComboBoxTool1, StateButtonTool1, StateButtonTool2, StateButtonTool3, StateButtonTool4, PopupColorPickerTool1, PopupColorPickerTool2, ButtonTool34, StateButtonTool5, StateButtonTool6, StateButtonTool7, StateButtonTool8, StateButtonTool9, StateButtonTool10, StateButtonTool11, StateButtonTool12, StateButtonTool13, StateButtonTool14, StateButtonTool15, StateButtonTool16, StateButtonTool17, StateButtonTool18, PopupMenuTool3, ButtonTool35, ButtonTool36, ButtonTool37, ButtonTool38, ButtonTool39, ButtonTool40, ButtonTool41, ButtonTool42, PopupMenuTool4, StateButtonTool27, ButtonTool43, ButtonTool44, ButtonTool45, PopupMenuTool5, ButtonTool46, ButtonTool47, PopupMenuTool6, PopupMenuTool7, ButtonTool53, ButtonTool54, ButtonTool55, ButtonTool56, ButtonTool57, ButtonTool58, ButtonTool59, PopupMenuTool8, ButtonTool61, ButtonTool62, ButtonTool63, ButtonTool64, ButtonTool65, ButtonTool66, TextBoxTool1, ButtonTool67, ButtonTool68, ButtonTool69, TextBoxTool2, ButtonTool70, ButtonTool71, ButtonTool72, ButtonTool73, ButtonTool74, ButtonTool75, ButtonTool76, PopupMenuTool10, ButtonTool79, ButtonTool80, ButtonTool81, ButtonTool82, ButtonTool83, ButtonTool84, ButtonTool85, ButtonTool86, ButtonTool87, ButtonTool88, ButtonTool89, ButtonTool90, ButtonTool91, ButtonTool92, ButtonTool93, ButtonTool94, ButtonTool95, ButtonTool96, ButtonTool97, ButtonTool98, ButtonTool99, ButtonTool100, ButtonTool101, ButtonTool102, ButtonTool103, ButtonTool104, ButtonTool105, ButtonTool106, ButtonTool107, ButtonTool108, ButtonTool109, ButtonTool110, ButtonTool111, ButtonTool112, ButtonTool113, ButtonTool114, ButtonTool115, ButtonTool116, ButtonTool117, ButtonTool118, ButtonTool119, ButtonTool120, ButtonTool121, ButtonTool122, ButtonTool123, ButtonTool124, ButtonTool125, ButtonTool126, ButtonTool127, PopupMenuTool11, PopupMenuTool12, ButtonTool156, ButtonTool157, ButtonTool158, ButtonTool159, ButtonTool160, ButtonTool161, ButtonTool162, ButtonTool163, ButtonTool164, ButtonTool165, ButtonTool166, ButtonTool167, ButtonTool168, ButtonTool169, ButtonTool170, ButtonTool171, ButtonTool172, ButtonTool173, ButtonTool174, ButtonTool175, ButtonTool176, ButtonTool177, ButtonTool178, ButtonTool179, ButtonTool180, ButtonTool181, ButtonTool182, ButtonTool183, ButtonTool184, ButtonTool185, ButtonTool186, ButtonTool187, ButtonTool188, ButtonTool189, ButtonTool190, PopupMenuTool13, ButtonTool200, ButtonTool201, ButtonTool202, ButtonTool203, ButtonTool204, ButtonTool205, ButtonTool206, ButtonTool207, ButtonTool208, ButtonTool209, ButtonTool210, StateButtonTool35, StateButtonTool36, StateButtonTool37, StateButtonTool38, StateButtonTool39, StateButtonTool40, StateButtonTool41, StateButtonTool42, StateButtonTool43, StateButtonTool44, StateButtonTool45, StateButtonTool46, StateButtonTool47, StateButtonTool48, PopupMenuTool14, PopupColorPickerTool3, ButtonTool211, PopupMenuTool15, PopupMenuTool16, StateButtonTool53, MdiWindowListTool1, ButtonTool218, ButtonTool219, ButtonTool220, ButtonTool221, PopupMenuTool17, PopupMenuTool18, PopupMenuTool19, StateButtonTool61, StateButtonTool62, StateButtonTool63, StateButtonTool64, StateButtonTool65, StateButtonTool66, StateButtonTool67, StateButtonTool68, StateButtonTool69, ButtonTool224, TextBoxTool3, ComboBoxTool2, TextBoxTool4, TextBoxTool5, StateButtonTool70, StateButtonTool71, StateButtonTool72, StateButtonTool73, TextBoxTool6, ComboBoxTool3, TextBoxTool7, TextBoxTool8, StateButtonTool74, StateButtonTool75, StateButtonTool76, StateButtonTool77, StateButtonTool78, StateButtonTool79, StateButtonTool80, StateButtonTool81, StateButtonTool82, StateButtonTool83, StateButtonTool84, StateButtonTool85, StateButtonTool86, StateButtonTool87, FontListTool2, ComboBoxTool4, StateButtonTool88, StateButtonTool89, StateButtonTool90, StateButtonTool91, ButtonTool225, TextBoxTool9, TextBoxTool10, TextBoxTool11, TextBoxTool12, StateButtonTool92, StateButtonTool93, StateButtonTool94, StateButtonTool95, StateButtonTool96, StateButtonTool97, StateButtonTool98, StateButtonTool99, StateButtonTool100, StateButtonTool101, TextBoxTool13, ComboBoxTool5, TextBoxTool14, TextBoxTool15, StateButtonTool102, StateButtonTool103, StateButtonTool104, StateButtonTool105, StateButtonTool106, StateButtonTool107, StateButtonTool108, StateButtonTool109, StateButtonTool110, StateButtonTool111, StateButtonTool112, StateButtonTool113, StateButtonTool114, StateButtonTool115, FontListTool3, ComboBoxTool6, StateButtonTool116, StateButtonTool117, StateButtonTool118, ButtonTool226, TextBoxTool16, TextBoxTool17, TextBoxTool18, TextBoxTool19, StateButtonTool119, StateButtonTool120, StateButtonTool121, StateButtonTool122, StateButtonTool123, StateButtonTool124, StateButtonTool125, StateButtonTool126, StateButtonTool127, StateButtonTool128, TextBoxTool20, TextBoxTool21, StateButtonTool129, StateButtonTool130, StateButtonTool131, StateButtonTool132, TextBoxTool22, ComboBoxTool7, TextBoxTool23, TextBoxTool24, TextBoxTool25, StateButtonTool133, StateButtonTool134, StateButtonTool135, StateButtonTool136, StateButtonTool137, StateButtonTool138, StateButtonTool139, StateButtonTool140, StateButtonTool141, StateButtonTool142, StateButtonTool143, StateButtonTool144, StateButtonTool145, StateButtonTool146, FontListTool4, ComboBoxTool8, StateButtonTool147, StateButtonTool148, StateButtonTool149, ButtonTool227, TextBoxTool26, TextBoxTool27, TextBoxTool28, TextBoxTool29, StateButtonTool150, StateButtonTool151, StateButtonTool152, StateButtonTool153, StateButtonTool154, StateButtonTool155, StateButtonTool156, StateButtonTool157, StateButtonTool158, StateButtonTool159, ButtonTool228, ButtonTool229, ButtonTool230, StateButtonTool160, StateButtonTool161, StateButtonTool162, ButtonTool231, StateButtonTool163, PopupMenuTool20, StateButtonTool164, StateButtonTool165, StateButtonTool166, StateButtonTool167, StateButtonTool168, StateButtonTool169, StateButtonTool170, StateButtonTool171, StateButtonTool172, PopupMenuTool21, StateButtonTool176, StateButtonTool177, TextBoxTool30, StateButtonTool178, StateButtonTool179, StateButtonTool180, TextBoxTool31, PopupColorPickerTool4, PopupColorPickerTool5, ButtonTool233, ButtonTool234, ButtonTool235, ButtonTool236, ButtonTool237, ButtonTool238, ButtonTool239, ButtonTool240, ButtonTool241, ButtonTool242, ButtonTool243, ButtonTool244, ButtonTool245, ButtonTool246, ButtonTool247, StateButtonTool181, StateButtonTool182, StateButtonTool183, StateButtonTool184, StateButtonTool185, StateButtonTool186, StateButtonTool187, StateButtonTool188, StateButtonTool189, StateButtonTool190, StateButtonTool191, StateButtonTool192, StateButtonTool193, StateButtonTool194, StateButtonTool195, StateButtonTool196, StateButtonTool197, StateButtonTool198, StateButtonTool199, ButtonTool248, ButtonTool249, ButtonTool250, ButtonTool251, ButtonTool252, ButtonTool253, ButtonTool254, ButtonTool255, ButtonTool256, StateButtonTool200, StateButtonTool201, StateButtonTool202, StateButtonTool203, StateButtonTool204, StateButtonTool205, StateButtonTool206, PopupMenuTool22, StateButtonTool211, StateButtonTool212, StateButtonTool213, StateButtonTool214, ButtonTool257, ButtonTool258, ButtonTool259, ButtonTool260, ButtonTool261, ButtonTool262, ButtonTool263, ListTool3, StateButtonTool215, StateButtonTool216, StateButtonTool217, ButtonTool264, ButtonTool265, ButtonTool266, ButtonTool267, ButtonTool268, ButtonTool269, ButtonTool270, ButtonTool271, ButtonTool272, ButtonTool273, ButtonTool274, ButtonTool275, ButtonTool276, ButtonTool277, ButtonTool278, ButtonTool279, ButtonTool280, ButtonTool281, ButtonTool282, ButtonTool283, ButtonTool284, ButtonTool285, ButtonTool286, ButtonTool287, ButtonTool288, ButtonTool289, ButtonTool290, ButtonTool291, ButtonTool292, ButtonTool293, ButtonTool294, ButtonTool295, ButtonTool296, ButtonTool297, ButtonTool298, ButtonTool299, ButtonTool300, ButtonTool301, PopupMenuTool23, PopupMenuTool24, PopupMenuTool25, ButtonTool305, ButtonTool306, ButtonTool307, PopupMenuTool26, PopupMenuTool30, PopupMenuTool31, PopupMenuTool32, PopupMenuTool33, ButtonTool328, ButtonTool329, PopupMenuTool35, PopupMenuTool37, PopupMenuTool39, PopupMenuTool41, PopupMenuTool43, StateButtonTool219, ButtonTool348, PopupMenuTool44, StateButtonTool231, StateButtonTool232, StateButtonTool233, StateButtonTool234, StateButtonTool235, StateButtonTool236, StateButtonTool237, StateButtonTool238, StateButtonTool239, StateButtonTool240, StateButtonTool241, PopupMenuTool45, PopupMenuTool46, PopupMenuTool47, PopupMenuTool48, PopupMenuTool49, PopupMenuTool50, PopupMenuTool51, ButtonTool370, PopupMenuTool52, ButtonTool374, PopupMenuTool53, PopupMenuTool54, PopupMenuTool55, PopupMenuTool56, PopupMenuTool57, PopupMenuTool58, PopupMenuTool59, PopupMenuTool60, PopupMenuTool61, PopupMenuTool62, PopupMenuTool63, PopupMenuTool64})
+        Me.tlbManager.Tools.AddRange(New ToolBase() {ButtonTool1, ButtonTool2, ButtonTool3, ButtonTool4, ButtonTool5, PopupMenuTool1, ButtonTool19, ButtonTool20, ButtonTool21, ButtonTool22, ButtonTool23, ButtonTool24, ButtonTool25, ButtonTool26, ButtonTool27, ButtonTool28, ListTool1, PopupControlContainerTool1, PopupControlContainerTool2, PopupMenuTool2, ButtonTool31, ButtonTool32, ButtonTool33, FontListTool1, ComboBoxTool1, StateButtonTool1, StateButtonTool2, StateButtonTool3, StateButtonTool4, PopupColorPickerTool1, PopupColorPickerTool2, ButtonTool34, StateButtonTool5, StateButtonTool6, StateButtonTool7, StateButtonTool8, StateButtonTool9, StateButtonTool10, StateButtonTool11, StateButtonTool12, StateButtonTool13, StateButtonTool14, StateButtonTool15, StateButtonTool16, StateButtonTool17, StateButtonTool18, PopupMenuTool3, PopupMenuTool4, ButtonTool40, ButtonTool41, ButtonTool42, ButtonTool43, ButtonTool44, ButtonTool45, ButtonTool46, ButtonTool47, ButtonTool48, ButtonTool49, ButtonTool50, ButtonTool51, PopupMenuTool5, ButtonTool52, ButtonTool53, ButtonTool54, PopupMenuTool6, ButtonTool55, ButtonTool56, PopupMenuTool7, ButtonTool57, ButtonTool58, ButtonTool59, ButtonTool60, ButtonTool61, ButtonTool62, ButtonTool63, PopupMenuTool8, ButtonTool65, ButtonTool66, ButtonTool67, ButtonTool68, TextBoxTool1, ButtonTool69, ButtonTool70, ButtonTool71, TextBoxTool2, ButtonTool72, ButtonTool73, ButtonTool74, ButtonTool75, PopupMenuTool10, ButtonTool78, ButtonTool79, StateButtonTool34, StateButtonTool35, StateButtonTool36, ButtonTool80, ButtonTool81, StateButtonTool37, ButtonTool82, ButtonTool83, ButtonTool84, ButtonTool85, ButtonTool86, ButtonTool87, ButtonTool88, ButtonTool89, ButtonTool90, ButtonTool91, ButtonTool92, ButtonTool93, ButtonTool94, ButtonTool95, ButtonTool96, ButtonTool97, ButtonTool98, ButtonTool99, ButtonTool100, ButtonTool101, ButtonTool102, ButtonTool103, ButtonTool104, ButtonTool105, ButtonTool106, ButtonTool107, ButtonTool108, ButtonTool109, ButtonTool110, ButtonTool111, ButtonTool112, ButtonTool113, ButtonTool114, ButtonTool115, ButtonTool116, ButtonTool117, ButtonTool118, ButtonTool119, ButtonTool120, ButtonTool121, ButtonTool122, ButtonTool123, ButtonTool124, ButtonTool125, ButtonTool126, ButtonTool127, ButtonTool128, ButtonTool129, PopupMenuTool11, PopupMenuTool12, ButtonTool158, ButtonTool159, ButtonTool160, ButtonTool161, ButtonTool162, ButtonTool163, ButtonTool164, ButtonTool165, ButtonTool166, ButtonTool167, ButtonTool168, ButtonTool169, ButtonTool170, ButtonTool171, ButtonTool172, ButtonTool173, ButtonTool174, ButtonTool175, ButtonTool176, ButtonTool177, ButtonTool178, ButtonTool179, ButtonTool180, ButtonTool181, ButtonTool182, ButtonTool183, ButtonTool184, ButtonTool185, ButtonTool186, ButtonTool187, ButtonTool188, ButtonTool189, ButtonTool190, ButtonTool191, ButtonTool192, PopupMenuTool13, ButtonTool202, ButtonTool203, ButtonTool204, ButtonTool205, ButtonTool206, ButtonTool207, ButtonTool208, ButtonTool209, ButtonTool210, ButtonTool211, ButtonTool212, StateButtonTool38, StateButtonTool39, StateButtonTool40, StateButtonTool41, StateButtonTool42, StateButtonTool43, StateButtonTool44, StateButtonTool45, StateButtonTool46, StateButtonTool47, StateButtonTool48, StateButtonTool49, StateButtonTool50, StateButtonTool51, PopupMenuTool14, PopupColorPickerTool3, ButtonTool213, PopupMenuTool15, PopupMenuTool16, StateButtonTool56, MdiWindowListTool1, ButtonTool220, ButtonTool221, ButtonTool222, ButtonTool223, PopupMenuTool17, PopupMenuTool18, PopupMenuTool19, StateButtonTool64, StateButtonTool65, StateButtonTool66, StateButtonTool67, StateButtonTool68, StateButtonTool69, StateButtonTool70, StateButtonTool71, StateButtonTool72, ButtonTool226, TextBoxTool3, ComboBoxTool2, TextBoxTool4, TextBoxTool5, StateButtonTool73, StateButtonTool74, StateButtonTool75, StateButtonTool76, TextBoxTool6, ComboBoxTool3, TextBoxTool7, TextBoxTool8, StateButtonTool77, StateButtonTool78, StateButtonTool79, StateButtonTool80, StateButtonTool81, StateButtonTool82, StateButtonTool83, StateButtonTool84, StateButtonTool85, StateButtonTool86, StateButtonTool87, StateButtonTool88, StateButtonTool89, StateButtonTool90, FontListTool2, ComboBoxTool4, StateButtonTool91, StateButtonTool92, StateButtonTool93, StateButtonTool94, ButtonTool227, TextBoxTool9, TextBoxTool10, TextBoxTool11, TextBoxTool12, StateButtonTool95, StateButtonTool96, StateButtonTool97, StateButtonTool98, StateButtonTool99, StateButtonTool100, StateButtonTool101, StateButtonTool102, StateButtonTool103, StateButtonTool104, TextBoxTool13, ComboBoxTool5, TextBoxTool14, TextBoxTool15, StateButtonTool105, StateButtonTool106, StateButtonTool107, StateButtonTool108, StateButtonTool109, StateButtonTool110, StateButtonTool111, StateButtonTool112, StateButtonTool113, StateButtonTool114, StateButtonTool115, StateButtonTool116, StateButtonTool117, StateButtonTool118, FontListTool3, ComboBoxTool6, StateButtonTool119, StateButtonTool120, StateButtonTool121, ButtonTool228, TextBoxTool16, TextBoxTool17, TextBoxTool18, TextBoxTool19, StateButtonTool122, StateButtonTool123, StateButtonTool124, StateButtonTool125, StateButtonTool126, StateButtonTool127, StateButtonTool128, StateButtonTool129, StateButtonTool130, StateButtonTool131, TextBoxTool20, TextBoxTool21, StateButtonTool132, StateButtonTool133, StateButtonTool134, StateButtonTool135, TextBoxTool22, ComboBoxTool7, TextBoxTool23, TextBoxTool24, TextBoxTool25, StateButtonTool136, StateButtonTool137, StateButtonTool138, StateButtonTool139, StateButtonTool140, StateButtonTool141, StateButtonTool142, StateButtonTool143, StateButtonTool144, StateButtonTool145, StateButtonTool146, StateButtonTool147, StateButtonTool148, StateButtonTool149, FontListTool4, ComboBoxTool8, StateButtonTool150, StateButtonTool151, StateButtonTool152, ButtonTool229, TextBoxTool26, TextBoxTool27, TextBoxTool28, TextBoxTool29, StateButtonTool153, StateButtonTool154, StateButtonTool155, StateButtonTool156, StateButtonTool157, StateButtonTool158, StateButtonTool159, StateButtonTool160, StateButtonTool161, StateButtonTool162, ButtonTool230, ButtonTool231, ButtonTool232, StateButtonTool163, StateButtonTool164, StateButtonTool165, ButtonTool233, StateButtonTool166, PopupMenuTool20, StateButtonTool167, StateButtonTool168, StateButtonTool169, StateButtonTool170, StateButtonTool171, StateButtonTool172, StateButtonTool173, StateButtonTool174, StateButtonTool175, PopupMenuTool21, StateButtonTool179, StateButtonTool180, TextBoxTool30, StateButtonTool181, StateButtonTool182, StateButtonTool183, TextBoxTool31, PopupColorPickerTool4, PopupColorPickerTool5, ButtonTool235, ButtonTool236, ButtonTool237, ButtonTool238, ButtonTool239, ButtonTool240, ButtonTool241, ButtonTool242, ButtonTool243, ButtonTool244, ButtonTool245, ButtonTool246, ButtonTool247, ButtonTool248, ButtonTool249, StateButtonTool184, StateButtonTool185, StateButtonTool186, StateButtonTool187, StateButtonTool188, StateButtonTool189, StateButtonTool190, StateButtonTool191, StateButtonTool192, StateButtonTool193, StateButtonTool194, StateButtonTool195, StateButtonTool196, StateButtonTool197, StateButtonTool198, StateButtonTool199, ButtonTool250, ButtonTool251, ButtonTool252, ButtonTool253, ButtonTool254, ButtonTool255, ButtonTool256, StateButtonTool200, StateButtonTool201, StateButtonTool202, StateButtonTool203, StateButtonTool204, StateButtonTool205, StateButtonTool206, PopupMenuTool22, StateButtonTool211, StateButtonTool212, StateButtonTool213, StateButtonTool214, ButtonTool257, ButtonTool258, ButtonTool259, ButtonTool260, ButtonTool261, ButtonTool262, ButtonTool263, ListTool3, StateButtonTool215, StateButtonTool216, StateButtonTool217, ButtonTool264, ButtonTool265, ButtonTool266, ButtonTool267, ButtonTool268, ButtonTool269, ButtonTool270, ButtonTool271, ButtonTool272, ButtonTool273, ButtonTool274, ButtonTool275, ButtonTool276, ButtonTool277, ButtonTool278, ButtonTool279, ButtonTool280, ButtonTool281, ButtonTool282, ButtonTool283, ButtonTool284, ButtonTool285, ButtonTool286, ButtonTool287, ButtonTool288, ButtonTool289, ButtonTool290, ButtonTool291, ButtonTool292, ButtonTool293, ButtonTool294, ButtonTool295, ButtonTool296, ButtonTool297, ButtonTool298, ButtonTool299, ButtonTool300, ButtonTool301, PopupMenuTool23, PopupMenuTool24, PopupMenuTool25, ButtonTool305, ButtonTool306, ButtonTool307, PopupMenuTool26, PopupMenuTool30, PopupMenuTool31, PopupMenuTool32, PopupMenuTool33, ButtonTool328, ButtonTool329, PopupMenuTool35, PopupMenuTool37, PopupMenuTool39, PopupMenuTool41, PopupMenuTool43, StateButtonTool219, ButtonTool348, PopupMenuTool44, StateButtonTool231, StateButtonTool232, StateButtonTool233, StateButtonTool234, StateButtonTool235, StateButtonTool236, StateButtonTool237, StateButtonTool238, StateButtonTool239, StateButtonTool240, StateButtonTool241, PopupMenuTool45, PopupMenuTool46, PopupMenuTool47, PopupMenuTool48, PopupMenuTool49, PopupMenuTool50, PopupMenuTool51, ButtonTool370, PopupMenuTool52, ButtonTool374, PopupMenuTool53, PopupMenuTool54, PopupMenuTool55, PopupMenuTool56, PopupMenuTool57, PopupMenuTool58, PopupMenuTool59, PopupMenuTool60, PopupMenuTool61, PopupMenuTool62, PopupMenuTool63, PopupMenuTool64})
         Me.tlbManager.Ribbon.ApplicationMenu.ToolAreaLeft.Tools.AddRange(New ToolBase() {ButtonTool395, ButtonTool396, ButtonTool397, ButtonTool398, ButtonTool399, PopupMenuTool65, ButtonTool400, ButtonTool401, ButtonTool402, ButtonTool403, ButtonTool404, ButtonTool405, ButtonTool406, ButtonTool407, ButtonTool408, ButtonTool409})
         Me.tlbManager.Ribbon.ApplicationMenu.ToolAreaRight.Tools.AddRange(New ToolBase() {ListTool4})
         Me.tlbManager.Ribbon.QuickAccessToolbar.Tools.AddRange(New ToolBase() {ButtonTool410, PopupControlContainerTool3, PopupControlContainerTool4})
@@ -2104,137 +2114,145 @@ Partial Class frmMain
         RibbonGroup2.Tools.AddRange(New ToolBase() {FontListTool5, ComboBoxTool9, StateButtonTool246, StateButtonTool247, StateButtonTool248, StateButtonTool249, PopupColorPickerTool6, PopupColorPickerTool7, ButtonTool414})
         RibbonGroup3.Caption = "Alignment"
         RibbonGroup3.Tools.AddRange(New ToolBase() {StateButtonTool250, StateButtonTool251, StateButtonTool252, StateButtonTool253, StateButtonTool254, StateButtonTool255, StateButtonTool256, StateButtonTool257, StateButtonTool258, StateButtonTool259, StateButtonTool260, StateButtonTool261, StateButtonTool262, StateButtonTool263, PopupMenuTool67})
-        RibbonGroup4.Caption = "Editing"
-        RibbonGroup4.Tools.AddRange(New ToolBase() {ButtonTool415, ButtonTool416, ButtonTool417, ButtonTool418, ButtonTool419, ButtonTool420, ButtonTool421, ButtonTool422, PopupMenuTool68, StateButtonTool264})
-        RibbonTab1.Groups.AddRange(New RibbonGroup() {RibbonGroup1, RibbonGroup2, RibbonGroup3, RibbonGroup4})
+        RibbonGroup4.Caption = "Cells"
+        RibbonGroup4.Tools.AddRange(New ToolBase() {PopupMenuTool68, ButtonTool415, ButtonTool416, ButtonTool417})
+        RibbonGroup5.Caption = "Data Type"
+        RibbonGroup5.Tools.AddRange(New ToolBase() {ButtonTool418})
+        RibbonGroup6.Caption = "Editing"
+        RibbonGroup6.Tools.AddRange(New ToolBase() {ButtonTool419, ButtonTool420, ButtonTool421, ButtonTool422, ButtonTool423, ButtonTool424, ButtonTool425, ButtonTool426, PopupMenuTool69})
+        RibbonTab1.Groups.AddRange(New RibbonGroup() {RibbonGroup1, RibbonGroup2, RibbonGroup3, RibbonGroup4, RibbonGroup5, RibbonGroup6})
         RibbonTab2.Caption = "Data"
-        RibbonGroup5.Caption = "Import"
-        RibbonGroup5.Tools.AddRange(New ToolBase() {ButtonTool423, ButtonTool424, ButtonTool425, ButtonTool426, PopupMenuTool69})
-        RibbonGroup6.Caption = "Export"
-        RibbonGroup6.Tools.AddRange(New ToolBase() {ButtonTool427, ButtonTool428, ButtonTool429})
-        RibbonGroup7.Caption = "Variables"
-        RibbonGroup7.Tools.AddRange(New ToolBase() {PopupMenuTool70, PopupMenuTool71, ButtonTool430, ButtonTool431, ButtonTool432, ButtonTool433, ButtonTool434, ButtonTool435, ButtonTool436, PopupMenuTool72, ButtonTool437, ButtonTool438, ButtonTool439})
-        RibbonGroup8.Caption = "Cases"
-        RibbonGroup8.Tools.AddRange(New ToolBase() {ButtonTool440, ButtonTool441, ButtonTool442, TextBoxTool35})
-        RibbonGroup9.Caption = "Sheets"
-        RibbonGroup9.Tools.AddRange(New ToolBase() {ButtonTool443, ButtonTool444, ButtonTool445, TextBoxTool36, ButtonTool446, ButtonTool447, ButtonTool448, ButtonTool449, ButtonTool450, ButtonTool451, ButtonTool452, PopupMenuTool73, ButtonTool453})
-        RibbonTab2.Groups.AddRange(New RibbonGroup() {RibbonGroup5, RibbonGroup6, RibbonGroup7, RibbonGroup8, RibbonGroup9})
+        RibbonGroup7.Caption = "Import"
+        RibbonGroup7.Tools.AddRange(New ToolBase() {ButtonTool427, ButtonTool428, ButtonTool429, ButtonTool430, PopupMenuTool70})
+        RibbonGroup8.Caption = "Export"
+        RibbonGroup8.Tools.AddRange(New ToolBase() {ButtonTool431, ButtonTool432, ButtonTool433})
+        RibbonGroup9.Caption = "Variables"
+        RibbonGroup9.Tools.AddRange(New ToolBase() {PopupMenuTool71, ButtonTool434, ButtonTool435, ButtonTool436, ButtonTool437, ButtonTool438, ButtonTool439, ButtonTool440, PopupMenuTool72, ButtonTool441, ButtonTool442})
+        RibbonGroup10.Caption = "Cases"
+        RibbonGroup10.Tools.AddRange(New ToolBase() {ButtonTool443, ButtonTool444, ButtonTool445, TextBoxTool35})
+        RibbonGroup11.Caption = "Sheets"
+        RibbonGroup11.Tools.AddRange(New ToolBase() {ButtonTool446, ButtonTool447, ButtonTool448, TextBoxTool36, ButtonTool449, ButtonTool450, ButtonTool451, ButtonTool452, PopupMenuTool73, ButtonTool453})
+        RibbonGroup12.Caption = "Sort and Filter"
+        RibbonGroup12.Tools.AddRange(New ToolBase() {ButtonTool454, StateButtonTool264, StateButtonTool265, StateButtonTool266})
+        RibbonGroup13.Caption = "Outline"
+        RibbonGroup13.Tools.AddRange(New ToolBase() {ButtonTool455, ButtonTool456, StateButtonTool267})
+        RibbonTab2.Groups.AddRange(New RibbonGroup() {RibbonGroup7, RibbonGroup8, RibbonGroup9, RibbonGroup10, RibbonGroup11, RibbonGroup12, RibbonGroup13})
         RibbonTab3.Caption = "Transform"
-        RibbonGroup10.Caption = "Compute"
-        RibbonGroup10.Tools.AddRange(New ToolBase() {ButtonTool454, ButtonTool455, ButtonTool456, ButtonTool457, ButtonTool458})
-        RibbonGroup11.Caption = "Vectors"
-        RibbonGroup11.Tools.AddRange(New ToolBase() {ButtonTool459, ButtonTool460, ButtonTool461, ButtonTool462, ButtonTool463, ButtonTool464})
-        RibbonGroup12.Caption = "Matrices"
-        RibbonGroup12.Tools.AddRange(New ToolBase() {ButtonTool465, ButtonTool466, ButtonTool467, ButtonTool468, ButtonTool469, ButtonTool470})
-        RibbonTab3.Groups.AddRange(New RibbonGroup() {RibbonGroup10, RibbonGroup11, RibbonGroup12})
+        RibbonGroup14.Caption = "Compute"
+        RibbonGroup14.Tools.AddRange(New ToolBase() {ButtonTool457, ButtonTool458, ButtonTool459, ButtonTool460, ButtonTool461})
+        RibbonGroup15.Caption = "Vectors"
+        RibbonGroup15.Tools.AddRange(New ToolBase() {ButtonTool462, ButtonTool463, ButtonTool464, ButtonTool465, ButtonTool466, ButtonTool467})
+        RibbonGroup16.Caption = "Matrices"
+        RibbonGroup16.Tools.AddRange(New ToolBase() {ButtonTool468, ButtonTool469, ButtonTool470, ButtonTool471, ButtonTool472, ButtonTool473})
+        RibbonTab3.Groups.AddRange(New RibbonGroup() {RibbonGroup14, RibbonGroup15, RibbonGroup16})
         RibbonTab4.Caption = "Statistics"
-        RibbonGroup13.Caption = "Summary"
-        RibbonGroup13.Tools.AddRange(New ToolBase() {ButtonTool471, ButtonTool472, ButtonTool473})
-        RibbonGroup14.Caption = "Parametric"
-        RibbonGroup14.Tools.AddRange(New ToolBase() {ButtonTool474, ButtonTool475, ButtonTool476, ButtonTool477, ButtonTool478, ButtonTool479, ButtonTool480})
-        RibbonGroup15.Caption = "Non-parametric"
-        RibbonGroup15.Tools.AddRange(New ToolBase() {ButtonTool481, ButtonTool482, ButtonTool483, ButtonTool484, ButtonTool485, ButtonTool486, ButtonTool487})
-        RibbonGroup16.Caption = "Counts"
-        RibbonGroup16.Tools.AddRange(New ToolBase() {ButtonTool488, ButtonTool489, ButtonTool490, ButtonTool491})
-        RibbonGroup17.Caption = "ANOVA"
-        RibbonGroup17.Tools.AddRange(New ToolBase() {ButtonTool492, ButtonTool493, ButtonTool494, ButtonTool495, ButtonTool496})
-        RibbonGroup18.Caption = "Regression"
-        RibbonGroup18.Tools.AddRange(New ToolBase() {ButtonTool497, ButtonTool498, ButtonTool499})
-        RibbonGroup19.Caption = "Multivariate"
-        RibbonGroup19.Tools.AddRange(New ToolBase() {ButtonTool500, ButtonTool501, ButtonTool502})
-        RibbonGroup20.Caption = "Distributions"
-        RibbonGroup20.Tools.AddRange(New ToolBase() {PopupMenuTool74, PopupMenuTool75})
-        RibbonTab4.Groups.AddRange(New RibbonGroup() {RibbonGroup13, RibbonGroup14, RibbonGroup15, RibbonGroup16, RibbonGroup17, RibbonGroup18, RibbonGroup19, RibbonGroup20})
+        RibbonGroup17.Caption = "Summary"
+        RibbonGroup17.Tools.AddRange(New ToolBase() {ButtonTool474, ButtonTool475, ButtonTool476})
+        RibbonGroup18.Caption = "Parametric"
+        RibbonGroup18.Tools.AddRange(New ToolBase() {ButtonTool477, ButtonTool478, ButtonTool479, ButtonTool480, ButtonTool481, ButtonTool482, ButtonTool483})
+        RibbonGroup19.Caption = "Non-parametric"
+        RibbonGroup19.Tools.AddRange(New ToolBase() {ButtonTool484, ButtonTool485, ButtonTool486, ButtonTool487, ButtonTool488, ButtonTool489, ButtonTool490})
+        RibbonGroup20.Caption = "Counts"
+        RibbonGroup20.Tools.AddRange(New ToolBase() {ButtonTool491, ButtonTool492, ButtonTool493, ButtonTool494})
+        RibbonGroup21.Caption = "ANOVA"
+        RibbonGroup21.Tools.AddRange(New ToolBase() {ButtonTool495, ButtonTool496, ButtonTool497, ButtonTool498, ButtonTool499})
+        RibbonGroup22.Caption = "Regression"
+        RibbonGroup22.Tools.AddRange(New ToolBase() {ButtonTool500, ButtonTool501, ButtonTool502})
+        RibbonGroup23.Caption = "Multivariate"
+        RibbonGroup23.Tools.AddRange(New ToolBase() {ButtonTool503, ButtonTool504, ButtonTool505})
+        RibbonGroup24.Caption = "Distributions"
+        RibbonGroup24.Tools.AddRange(New ToolBase() {PopupMenuTool74, PopupMenuTool75})
+        RibbonTab4.Groups.AddRange(New RibbonGroup() {RibbonGroup17, RibbonGroup18, RibbonGroup19, RibbonGroup20, RibbonGroup21, RibbonGroup22, RibbonGroup23, RibbonGroup24})
         RibbonTab5.Caption = "Graph"
-        RibbonGroup21.Caption = "Charts"
-        RibbonGroup21.Tools.AddRange(New ToolBase() {ButtonTool503, ButtonTool504})
-        RibbonTab5.Groups.AddRange(New RibbonGroup() {RibbonGroup21})
+        RibbonGroup25.Caption = "Charts"
+        RibbonGroup25.Tools.AddRange(New ToolBase() {ButtonTool506, ButtonTool507})
+        RibbonTab5.Groups.AddRange(New RibbonGroup() {RibbonGroup25})
         RibbonTab6.Caption = "R Analyze"
-        RibbonGroup22.Caption = "Means"
-        RibbonGroup22.Tools.AddRange(New ToolBase() {ButtonTool505, ButtonTool506, ButtonTool507, ButtonTool508, ButtonTool509, ButtonTool510})
-        RibbonGroup23.Caption = "Variances"
-        RibbonGroup23.Tools.AddRange(New ToolBase() {ButtonTool511, ButtonTool512, ButtonTool513, ButtonTool514, ButtonTool515, ButtonTool516})
-        RibbonGroup24.Caption = "ANOVA"
-        RibbonGroup24.Tools.AddRange(New ToolBase() {ButtonTool517, ButtonTool518, ButtonTool519, ButtonTool520, ButtonTool521})
-        RibbonGroup25.Caption = "Models"
-        RibbonGroup25.Tools.AddRange(New ToolBase() {ButtonTool522, ButtonTool523, ButtonTool524, ButtonTool525, ButtonTool526, ButtonTool527, ButtonTool528, ButtonTool529})
-        RibbonGroup26.Caption = "Counts"
-        RibbonGroup26.Tools.AddRange(New ToolBase() {ButtonTool530, ButtonTool531, ButtonTool532, ButtonTool533, ButtonTool534, ButtonTool535, ButtonTool536})
-        RibbonGroup27.Caption = "Normality"
-        RibbonGroup27.Tools.AddRange(New ToolBase() {ButtonTool537, PopupMenuTool76, ButtonTool538, ButtonTool539})
-        RibbonGroup28.Caption = "Tables"
-        RibbonGroup28.Tools.AddRange(New ToolBase() {ButtonTool540, ButtonTool541, ButtonTool542, ButtonTool543, ButtonTool544})
-        RibbonTab6.Groups.AddRange(New RibbonGroup() {RibbonGroup22, RibbonGroup23, RibbonGroup24, RibbonGroup25, RibbonGroup26, RibbonGroup27, RibbonGroup28})
+        RibbonGroup26.Caption = "Means"
+        RibbonGroup26.Tools.AddRange(New ToolBase() {ButtonTool508, ButtonTool509, ButtonTool510, ButtonTool511, ButtonTool512, ButtonTool513})
+        RibbonGroup27.Caption = "Variances"
+        RibbonGroup27.Tools.AddRange(New ToolBase() {ButtonTool514, ButtonTool515, ButtonTool516, ButtonTool517, ButtonTool518, ButtonTool519})
+        RibbonGroup28.Caption = "ANOVA"
+        RibbonGroup28.Tools.AddRange(New ToolBase() {ButtonTool520, ButtonTool521, ButtonTool522, ButtonTool523, ButtonTool524})
+        RibbonGroup29.Caption = "Models"
+        RibbonGroup29.Tools.AddRange(New ToolBase() {ButtonTool525, ButtonTool526, ButtonTool527, ButtonTool528, ButtonTool529, ButtonTool530, ButtonTool531, ButtonTool532})
+        RibbonGroup30.Caption = "Counts"
+        RibbonGroup30.Tools.AddRange(New ToolBase() {ButtonTool533, ButtonTool534, ButtonTool535, ButtonTool536, ButtonTool537, ButtonTool538, ButtonTool539})
+        RibbonGroup31.Caption = "Normality"
+        RibbonGroup31.Tools.AddRange(New ToolBase() {ButtonTool540, PopupMenuTool76, ButtonTool541, ButtonTool542})
+        RibbonGroup32.Caption = "Tables"
+        RibbonGroup32.Tools.AddRange(New ToolBase() {ButtonTool543, ButtonTool544, ButtonTool545, ButtonTool546, ButtonTool547})
+        RibbonTab6.Groups.AddRange(New RibbonGroup() {RibbonGroup26, RibbonGroup27, RibbonGroup28, RibbonGroup29, RibbonGroup30, RibbonGroup31, RibbonGroup32})
         RibbonTab7.Caption = "R"
-        RibbonGroup29.Caption = "Script"
-        RibbonGroup29.Tools.AddRange(New ToolBase() {ButtonTool545, ButtonTool546, ButtonTool547, ButtonTool548})
-        RibbonTab7.Groups.AddRange(New RibbonGroup() {RibbonGroup29})
+        RibbonGroup33.Caption = "Script"
+        RibbonGroup33.Tools.AddRange(New ToolBase() {ButtonTool548, ButtonTool549, ButtonTool550, ButtonTool551})
+        RibbonTab7.Groups.AddRange(New RibbonGroup() {RibbonGroup33})
         RibbonTab8.Caption = "View"
-        RibbonGroup30.Caption = "Panes"
-        RibbonGroup30.Tools.AddRange(New ToolBase() {StateButtonTool265, StateButtonTool266, StateButtonTool267, StateButtonTool268, StateButtonTool269, StateButtonTool270})
-        RibbonGroup31.Caption = "Show"
-        RibbonGroup31.Tools.AddRange(New ToolBase() {StateButtonTool271, StateButtonTool272, StateButtonTool273, StateButtonTool274, StateButtonTool275, StateButtonTool276, StateButtonTool277, StateButtonTool278, PopupMenuTool77, PopupColorPickerTool8})
-        RibbonGroup32.Caption = "Zoom"
-        RibbonGroup32.Tools.AddRange(New ToolBase() {ButtonTool549})
-        RibbonGroup33.Caption = "Window"
-        RibbonGroup33.Tools.AddRange(New ToolBase() {PopupMenuTool78, PopupMenuTool79, StateButtonTool279, MdiWindowListTool2})
-        RibbonGroup34.Caption = "Help"
-        RibbonGroup34.Tools.AddRange(New ToolBase() {ButtonTool550, ButtonTool551, ButtonTool552, ButtonTool553})
-        RibbonTab8.Groups.AddRange(New RibbonGroup() {RibbonGroup30, RibbonGroup31, RibbonGroup32, RibbonGroup33, RibbonGroup34})
+        RibbonGroup34.Caption = "Panes"
+        RibbonGroup34.Tools.AddRange(New ToolBase() {StateButtonTool268, StateButtonTool269, StateButtonTool270, StateButtonTool271, StateButtonTool272, StateButtonTool273})
+        RibbonGroup35.Caption = "Show"
+        RibbonGroup35.Tools.AddRange(New ToolBase() {StateButtonTool274, StateButtonTool275, StateButtonTool276, StateButtonTool277, StateButtonTool278, StateButtonTool279, StateButtonTool280, StateButtonTool281, PopupMenuTool77, PopupColorPickerTool8})
+        RibbonGroup36.Caption = "Zoom"
+        RibbonGroup36.Tools.AddRange(New ToolBase() {ButtonTool552})
+        RibbonGroup37.Caption = "Window"
+        RibbonGroup37.Tools.AddRange(New ToolBase() {PopupMenuTool78, PopupMenuTool79, StateButtonTool282, MdiWindowListTool2})
+        RibbonGroup38.Caption = "Help"
+        RibbonGroup38.Tools.AddRange(New ToolBase() {ButtonTool553, ButtonTool554, ButtonTool555, ButtonTool556})
+        RibbonTab8.Groups.AddRange(New RibbonGroup() {RibbonGroup34, RibbonGroup35, RibbonGroup36, RibbonGroup37, RibbonGroup38})
         RibbonTab9.Caption = "Page Layout"
-        RibbonGroup35.Caption = "Page Setup"
-        RibbonGroup35.Tools.AddRange(New ToolBase() {PopupMenuTool80, PopupMenuTool81, PopupMenuTool82, ButtonTool554})
-        RibbonGroup36.Caption = "Sheet Options"
-        RibbonGroup36.Tools.AddRange(New ToolBase() {StateButtonTool280, StateButtonTool281, StateButtonTool282, StateButtonTool283, StateButtonTool284, StateButtonTool285, StateButtonTool286, StateButtonTool287, StateButtonTool288, ButtonTool555})
-        RibbonTab9.Groups.AddRange(New RibbonGroup() {RibbonGroup35, RibbonGroup36})
+        RibbonGroup39.Caption = "Page Setup"
+        RibbonGroup39.Tools.AddRange(New ToolBase() {PopupMenuTool80, PopupMenuTool81, PopupMenuTool82, ButtonTool557})
+        RibbonGroup40.Caption = "Sheet Options"
+        RibbonGroup40.Tools.AddRange(New ToolBase() {StateButtonTool283, StateButtonTool284, StateButtonTool285, StateButtonTool286, StateButtonTool287, StateButtonTool288, StateButtonTool289, StateButtonTool290, StateButtonTool291, ButtonTool558})
+        RibbonTab9.Groups.AddRange(New RibbonGroup() {RibbonGroup39, RibbonGroup40})
         RibbonTab10.Caption = "Variable"
-        RibbonGroup37.Caption = "Properties"
-        RibbonGroup37.Tools.AddRange(New ToolBase() {TextBoxTool37, ComboBoxTool10, TextBoxTool38, TextBoxTool39, StateButtonTool289, StateButtonTool290, StateButtonTool291, StateButtonTool292})
-        RibbonGroup38.Caption = "Header"
-        RibbonGroup38.Tools.AddRange(New ToolBase() {TextBoxTool40, ComboBoxTool11, TextBoxTool41, TextBoxTool42, StateButtonTool293, StateButtonTool294, StateButtonTool295, StateButtonTool296, StateButtonTool297, StateButtonTool298, StateButtonTool299, StateButtonTool300, StateButtonTool301, StateButtonTool302, StateButtonTool303, StateButtonTool304, StateButtonTool305, StateButtonTool306, FontListTool6, ComboBoxTool12, StateButtonTool307, StateButtonTool308, StateButtonTool309, StateButtonTool310, ButtonTool556, TextBoxTool43, TextBoxTool44, TextBoxTool45, TextBoxTool46, StateButtonTool311, StateButtonTool312, StateButtonTool313, StateButtonTool314, StateButtonTool315, StateButtonTool316, StateButtonTool317, StateButtonTool318, StateButtonTool319, StateButtonTool320})
-        RibbonGroup39.Caption = "Footer"
-        RibbonGroup39.Tools.AddRange(New ToolBase() {TextBoxTool47, ComboBoxTool13, TextBoxTool48, TextBoxTool49, StateButtonTool321, StateButtonTool322, StateButtonTool323, StateButtonTool324, StateButtonTool325, StateButtonTool326, StateButtonTool327, StateButtonTool328, StateButtonTool329, StateButtonTool330, StateButtonTool331, StateButtonTool332, StateButtonTool333, StateButtonTool334, FontListTool7, ComboBoxTool14, StateButtonTool335, StateButtonTool336, StateButtonTool337, ButtonTool557, TextBoxTool50, TextBoxTool51, TextBoxTool52, TextBoxTool53, StateButtonTool338, StateButtonTool339, StateButtonTool340, StateButtonTool341, StateButtonTool342, StateButtonTool343, StateButtonTool344, StateButtonTool345, StateButtonTool346, StateButtonTool347})
-        RibbonTab10.Groups.AddRange(New RibbonGroup() {RibbonGroup37, RibbonGroup38, RibbonGroup39})
+        RibbonGroup41.Caption = "Properties"
+        RibbonGroup41.Tools.AddRange(New ToolBase() {TextBoxTool37, ComboBoxTool10, TextBoxTool38, TextBoxTool39, StateButtonTool292, StateButtonTool293, StateButtonTool294, StateButtonTool295})
+        RibbonGroup42.Caption = "Header"
+        RibbonGroup42.Tools.AddRange(New ToolBase() {TextBoxTool40, ComboBoxTool11, TextBoxTool41, TextBoxTool42, StateButtonTool296, StateButtonTool297, StateButtonTool298, StateButtonTool299, StateButtonTool300, StateButtonTool301, StateButtonTool302, StateButtonTool303, StateButtonTool304, StateButtonTool305, StateButtonTool306, StateButtonTool307, StateButtonTool308, StateButtonTool309, FontListTool6, ComboBoxTool12, StateButtonTool310, StateButtonTool311, StateButtonTool312, StateButtonTool313, ButtonTool559, TextBoxTool43, TextBoxTool44, TextBoxTool45, TextBoxTool46, StateButtonTool314, StateButtonTool315, StateButtonTool316, StateButtonTool317, StateButtonTool318, StateButtonTool319, StateButtonTool320, StateButtonTool321, StateButtonTool322, StateButtonTool323})
+        RibbonGroup43.Caption = "Footer"
+        RibbonGroup43.Tools.AddRange(New ToolBase() {TextBoxTool47, ComboBoxTool13, TextBoxTool48, TextBoxTool49, StateButtonTool324, StateButtonTool325, StateButtonTool326, StateButtonTool327, StateButtonTool328, StateButtonTool329, StateButtonTool330, StateButtonTool331, StateButtonTool332, StateButtonTool333, StateButtonTool334, StateButtonTool335, StateButtonTool336, StateButtonTool337, FontListTool7, ComboBoxTool14, StateButtonTool338, StateButtonTool339, StateButtonTool340, ButtonTool560, TextBoxTool50, TextBoxTool51, TextBoxTool52, TextBoxTool53, StateButtonTool341, StateButtonTool342, StateButtonTool343, StateButtonTool344, StateButtonTool345, StateButtonTool346, StateButtonTool347, StateButtonTool348, StateButtonTool349, StateButtonTool350})
+        RibbonTab10.Groups.AddRange(New RibbonGroup() {RibbonGroup41, RibbonGroup42, RibbonGroup43})
         RibbonTab11.Caption = "Case"
-        RibbonGroup40.Caption = "Properties"
-        RibbonGroup40.Tools.AddRange(New ToolBase() {TextBoxTool54, TextBoxTool55, TextBoxTool56, StateButtonTool348, StateButtonTool349, StateButtonTool350, StateButtonTool351})
-        RibbonGroup41.Caption = "Header"
-        RibbonGroup41.Tools.AddRange(New ToolBase() {TextBoxTool57, ComboBoxTool15, TextBoxTool58, TextBoxTool59, TextBoxTool60, StateButtonTool352, StateButtonTool353, StateButtonTool354, StateButtonTool355, StateButtonTool356, StateButtonTool357, StateButtonTool358, StateButtonTool359, StateButtonTool360, StateButtonTool361, StateButtonTool362, StateButtonTool363, StateButtonTool364, StateButtonTool365, FontListTool8, ComboBoxTool16, StateButtonTool366, StateButtonTool367, StateButtonTool368, ButtonTool558, TextBoxTool61, TextBoxTool62, TextBoxTool63, TextBoxTool64, StateButtonTool369, StateButtonTool370, StateButtonTool371, StateButtonTool372, StateButtonTool373, StateButtonTool374, StateButtonTool375, StateButtonTool376, StateButtonTool377, StateButtonTool378})
-        RibbonTab11.Groups.AddRange(New RibbonGroup() {RibbonGroup40, RibbonGroup41})
+        RibbonGroup44.Caption = "Properties"
+        RibbonGroup44.Tools.AddRange(New ToolBase() {TextBoxTool54, TextBoxTool55, TextBoxTool56, StateButtonTool351, StateButtonTool352, StateButtonTool353, StateButtonTool354})
+        RibbonGroup45.Caption = "Header"
+        RibbonGroup45.Tools.AddRange(New ToolBase() {TextBoxTool57, ComboBoxTool15, TextBoxTool58, TextBoxTool59, TextBoxTool60, StateButtonTool355, StateButtonTool356, StateButtonTool357, StateButtonTool358, StateButtonTool359, StateButtonTool360, StateButtonTool361, StateButtonTool362, StateButtonTool363, StateButtonTool364, StateButtonTool365, StateButtonTool366, StateButtonTool367, StateButtonTool368, FontListTool8, ComboBoxTool16, StateButtonTool369, StateButtonTool370, StateButtonTool371, ButtonTool561, TextBoxTool61, TextBoxTool62, TextBoxTool63, TextBoxTool64, StateButtonTool372, StateButtonTool373, StateButtonTool374, StateButtonTool375, StateButtonTool376, StateButtonTool377, StateButtonTool378, StateButtonTool379, StateButtonTool380, StateButtonTool381})
+        RibbonTab11.Groups.AddRange(New RibbonGroup() {RibbonGroup44, RibbonGroup45})
         RibbonTab12.Caption = "R Data"
-        RibbonGroup42.Caption = "Data Sets"
-        RibbonGroup42.Tools.AddRange(New ToolBase() {ButtonTool559, ButtonTool560, PopupMenuTool83})
-        RibbonTab12.Groups.AddRange(New RibbonGroup() {RibbonGroup42})
+        RibbonGroup46.Caption = "Data Sets"
+        RibbonGroup46.Tools.AddRange(New ToolBase() {ButtonTool562, ButtonTool563, PopupMenuTool83})
+        RibbonTab12.Groups.AddRange(New RibbonGroup() {RibbonGroup46})
         RibbonTab13.Caption = "Chart"
-        RibbonGroup43.Caption = "Axes"
-        RibbonGroup43.Tools.AddRange(New ToolBase() {ButtonTool561, ButtonTool562, ButtonTool563})
-        RibbonTab13.Groups.AddRange(New RibbonGroup() {RibbonGroup43})
-        RibbonTab14.Caption = "Grid"
-        RibbonGroup44.Caption = "Font"
-        RibbonGroup44.Tools.AddRange(New ToolBase() {FontListTool9, ComboBoxTool17, StateButtonTool379, StateButtonTool380, StateButtonTool381})
-        RibbonTab14.Groups.AddRange(New RibbonGroup() {RibbonGroup44})
-        RibbonTab15.Caption = "Report"
-        RibbonGroup45.Caption = "Font"
-        RibbonGroup45.Tools.AddRange(New ToolBase() {FontListTool10, ComboBoxTool18, StateButtonTool382, StateButtonTool383, StateButtonTool384, StateButtonTool385, PopupColorPickerTool9, PopupColorPickerTool10})
-        RibbonGroup46.Caption = "Paragraph"
-        RibbonGroup46.Tools.AddRange(New ToolBase() {StateButtonTool386, StateButtonTool387, StateButtonTool388, StateButtonTool389, StateButtonTool390, StateButtonTool391, StateButtonTool392})
-        RibbonGroup47.Caption = "Editing"
+        RibbonGroup47.Caption = "Axes"
         RibbonGroup47.Tools.AddRange(New ToolBase() {ButtonTool564, ButtonTool565, ButtonTool566})
-        RibbonTab15.Groups.AddRange(New RibbonGroup() {RibbonGroup45, RibbonGroup46, RibbonGroup47})
-        RibbonTab16.Caption = "Spelling"
-        RibbonGroup48.Caption = "Spelling"
-        RibbonGroup48.Tools.AddRange(New ToolBase() {StateButtonTool393, PopupMenuTool84})
-        RibbonTab16.Groups.AddRange(New RibbonGroup() {RibbonGroup48})
-        RibbonTab17.Caption = "Script"
-        RibbonGroup49.Caption = "Run"
-        RibbonGroup49.Tools.AddRange(New ToolBase() {ButtonTool567})
-        RibbonGroup50.Caption = "View"
-        RibbonGroup50.Tools.AddRange(New ToolBase() {StateButtonTool394, StateButtonTool395, StateButtonTool396, StateButtonTool397, StateButtonTool398, StateButtonTool399, StateButtonTool400, StateButtonTool401, StateButtonTool402})
-        RibbonTab17.Groups.AddRange(New RibbonGroup() {RibbonGroup49, RibbonGroup50})
-        RibbonTab18.Caption = "Script Layout"
+        RibbonTab13.Groups.AddRange(New RibbonGroup() {RibbonGroup47})
+        RibbonTab14.Caption = "Grid"
+        RibbonGroup48.Caption = "Font"
+        RibbonGroup48.Tools.AddRange(New ToolBase() {FontListTool9, ComboBoxTool17, StateButtonTool382, StateButtonTool383, StateButtonTool384})
+        RibbonTab14.Groups.AddRange(New RibbonGroup() {RibbonGroup48})
+        RibbonTab15.Caption = "Report"
+        RibbonGroup49.Caption = "Font"
+        RibbonGroup49.Tools.AddRange(New ToolBase() {FontListTool10, ComboBoxTool18, StateButtonTool385, StateButtonTool386, StateButtonTool387, StateButtonTool388, PopupColorPickerTool9, PopupColorPickerTool10})
+        RibbonGroup50.Caption = "Paragraph"
+        RibbonGroup50.Tools.AddRange(New ToolBase() {StateButtonTool389, StateButtonTool390, StateButtonTool391, StateButtonTool392, StateButtonTool393, StateButtonTool394, StateButtonTool395})
         RibbonGroup51.Caption = "Editing"
-        RibbonGroup51.Tools.AddRange(New ToolBase() {PopupMenuTool85, StateButtonTool403, StateButtonTool404, TextBoxTool65, StateButtonTool405, StateButtonTool406, StateButtonTool407, TextBoxTool66, PopupColorPickerTool11, PopupColorPickerTool12})
-        RibbonTab18.Groups.AddRange(New RibbonGroup() {RibbonGroup51})
+        RibbonGroup51.Tools.AddRange(New ToolBase() {ButtonTool567, ButtonTool568, ButtonTool569})
+        RibbonTab15.Groups.AddRange(New RibbonGroup() {RibbonGroup49, RibbonGroup50, RibbonGroup51})
+        RibbonTab16.Caption = "Spelling"
+        RibbonGroup52.Caption = "Spelling"
+        RibbonGroup52.Tools.AddRange(New ToolBase() {StateButtonTool396, PopupMenuTool84})
+        RibbonTab16.Groups.AddRange(New RibbonGroup() {RibbonGroup52})
+        RibbonTab17.Caption = "Script"
+        RibbonGroup53.Caption = "Run"
+        RibbonGroup53.Tools.AddRange(New ToolBase() {ButtonTool570})
+        RibbonGroup54.Caption = "View"
+        RibbonGroup54.Tools.AddRange(New ToolBase() {StateButtonTool397, StateButtonTool398, StateButtonTool399, StateButtonTool400, StateButtonTool401, StateButtonTool402, StateButtonTool403, StateButtonTool404, StateButtonTool405})
+        RibbonTab17.Groups.AddRange(New RibbonGroup() {RibbonGroup53, RibbonGroup54})
+        RibbonTab18.Caption = "Script Layout"
+        RibbonGroup55.Caption = "Editing"
+        RibbonGroup55.Tools.AddRange(New ToolBase() {PopupMenuTool85, StateButtonTool406, StateButtonTool407, TextBoxTool65, StateButtonTool408, StateButtonTool409, StateButtonTool410, TextBoxTool66, PopupColorPickerTool11, PopupColorPickerTool12})
+        RibbonTab18.Groups.AddRange(New RibbonGroup() {RibbonGroup55})
         Me.tlbManager.Ribbon.ContextualTabGroups.AddRange(New ContextualTabGroup() {ContextualTabGroup1, ContextualTabGroup2, ContextualTabGroup3, ContextualTabGroup4, ContextualTabGroup5, ContextualTabGroup6, ContextualTabGroup7, ContextualTabGroup8, ContextualTabGroup9})
         Me.tlbManager.Ribbon.NonInheritedRibbonTabs.AddRange(New RibbonTab() {RibbonTab1, RibbonTab2, RibbonTab3, RibbonTab4, RibbonTab5, RibbonTab6, RibbonTab7, RibbonTab8, RibbonTab9, RibbonTab10, RibbonTab11, RibbonTab12, RibbonTab13, RibbonTab14, RibbonTab15, RibbonTab16, RibbonTab17, RibbonTab18})
         RibbonTab9.ContextualTabGroupKey = "ContextSheet"
@@ -2247,6 +2265,8 @@ Partial Class frmMain
         RibbonTab16.ContextualTabGroupKey = "ContextSpelling"
         RibbonTab17.ContextualTabGroupKey = "ContextScript"
         RibbonTab18.ContextualTabGroupKey = "ContextScript"
+        Me.tlbManager.OptionSets.Add(New OptionSet("HoriontalAlignment"))
+        Me.tlbManager.OptionSets.Add(New OptionSet("VerticalAlignment"))
         Me.tlbManager.Ribbon.Visible = True
         '
         'formula bar: cell reference, formula of a book, value of a grid
@@ -2373,77 +2393,77 @@ Partial Class frmMain
         'tlbProject
         '
         Me.tlbProject.DockWithinContainer = Me.pnlProject
-        StateButtonTool408.SharedPropsInternal.Caption = "Right Pane"
-        StateButtonTool409.SharedPropsInternal.Caption = "Project View Icon Details"
-        StateButtonTool410.SharedPropsInternal.Caption = "Project View Icon Large"
-        StateButtonTool411.SharedPropsInternal.Caption = "Project View Icon List"
-        StateButtonTool412.SharedPropsInternal.Caption = "Project View Icon Thumbnails"
-        StateButtonTool413.SharedPropsInternal.Caption = "Project View Icon Tiles"
-        Me.tlbProject.Tools.AddRange(New ToolBase() {StateButtonTool408, StateButtonTool409, StateButtonTool410, StateButtonTool411, StateButtonTool412, StateButtonTool413})
-        UltraToolbar1.NonInheritedTools.AddRange(New ToolBase() {StateButtonTool414, StateButtonTool415, StateButtonTool416, StateButtonTool417, StateButtonTool418, StateButtonTool419})
+        StateButtonTool411.SharedPropsInternal.Caption = "Right Pane"
+        StateButtonTool412.SharedPropsInternal.Caption = "Project View Icon Details"
+        StateButtonTool413.SharedPropsInternal.Caption = "Project View Icon Large"
+        StateButtonTool414.SharedPropsInternal.Caption = "Project View Icon List"
+        StateButtonTool415.SharedPropsInternal.Caption = "Project View Icon Thumbnails"
+        StateButtonTool416.SharedPropsInternal.Caption = "Project View Icon Tiles"
+        Me.tlbProject.Tools.AddRange(New ToolBase() {StateButtonTool411, StateButtonTool412, StateButtonTool413, StateButtonTool414, StateButtonTool415, StateButtonTool416})
+        UltraToolbar1.NonInheritedTools.AddRange(New ToolBase() {StateButtonTool417, StateButtonTool418, StateButtonTool419, StateButtonTool420, StateButtonTool421, StateButtonTool422})
         Me.tlbProject.Toolbars.AddRange(New UltraToolbar() {UltraToolbar1})
         '
         'tlbProperty
         '
         Me.tlbProperty.DockWithinContainer = Me.pnlPropertyToolBar
-        StateButtonTool420.SharedPropsInternal.Caption = "Categorized"
-        StateButtonTool421.SharedPropsInternal.Caption = "Alphabetical"
-        StateButtonTool422.SharedPropsInternal.Caption = "Show Description"
-        ButtonTool568.SharedPropsInternal.Caption = "Column Preview"
-        ButtonTool569.SharedPropsInternal.Caption = "Column Next"
-        ButtonTool570.SharedPropsInternal.Caption = "Row Preview"
-        ButtonTool571.SharedPropsInternal.Caption = "Row Next"
-        Me.tlbProperty.Tools.AddRange(New ToolBase() {StateButtonTool420, StateButtonTool421, StateButtonTool422, ButtonTool568, ButtonTool569, ButtonTool570, ButtonTool571})
-        UltraToolbar2.NonInheritedTools.AddRange(New ToolBase() {StateButtonTool423, StateButtonTool424, StateButtonTool425, ButtonTool572, ButtonTool573, ButtonTool574, ButtonTool575})
+        StateButtonTool423.SharedPropsInternal.Caption = "Categorized"
+        StateButtonTool424.SharedPropsInternal.Caption = "Alphabetical"
+        StateButtonTool425.SharedPropsInternal.Caption = "Show Description"
+        ButtonTool571.SharedPropsInternal.Caption = "Column Preview"
+        ButtonTool572.SharedPropsInternal.Caption = "Column Next"
+        ButtonTool573.SharedPropsInternal.Caption = "Row Preview"
+        ButtonTool574.SharedPropsInternal.Caption = "Row Next"
+        Me.tlbProperty.Tools.AddRange(New ToolBase() {StateButtonTool423, StateButtonTool424, StateButtonTool425, ButtonTool571, ButtonTool572, ButtonTool573, ButtonTool574})
+        UltraToolbar2.NonInheritedTools.AddRange(New ToolBase() {StateButtonTool426, StateButtonTool427, StateButtonTool428, ButtonTool575, ButtonTool576, ButtonTool577, ButtonTool578})
         Me.tlbProperty.Toolbars.AddRange(New UltraToolbar() {UltraToolbar2})
         '
         'tlbErrorList
         '
         Me.tlbErrorList.DockWithinContainer = Me.pnlErrorList
-        StateButtonTool426.SharedPropsInternal.Caption = "Error"
-        StateButtonTool426.SharedPropsInternal.Tag = "Error"
-        StateButtonTool427.SharedPropsInternal.Caption = "Warning"
-        StateButtonTool427.SharedPropsInternal.Tag = "Warning"
-        StateButtonTool428.SharedPropsInternal.Caption = "Information"
-        StateButtonTool428.SharedPropsInternal.Tag = "Information"
-        Me.tlbErrorList.Tools.AddRange(New ToolBase() {StateButtonTool426, StateButtonTool427, StateButtonTool428})
-        UltraToolbar3.NonInheritedTools.AddRange(New ToolBase() {StateButtonTool429, StateButtonTool430, StateButtonTool431})
+        StateButtonTool429.SharedPropsInternal.Caption = "Error"
+        StateButtonTool429.SharedPropsInternal.Tag = "Error"
+        StateButtonTool430.SharedPropsInternal.Caption = "Warning"
+        StateButtonTool430.SharedPropsInternal.Tag = "Warning"
+        StateButtonTool431.SharedPropsInternal.Caption = "Information"
+        StateButtonTool431.SharedPropsInternal.Tag = "Information"
+        Me.tlbErrorList.Tools.AddRange(New ToolBase() {StateButtonTool429, StateButtonTool430, StateButtonTool431})
+        UltraToolbar3.NonInheritedTools.AddRange(New ToolBase() {StateButtonTool432, StateButtonTool433, StateButtonTool434})
         Me.tlbErrorList.Toolbars.AddRange(New UltraToolbar() {UltraToolbar3})
         '
         'tlbCmdWindow
         '
         Me.tlbCmdWindow.DockWithinContainer = Me.pnlCmdWindow
-        ButtonTool576.SharedPropsInternal.Caption = "R Help"
-        Me.tlbCmdWindow.Tools.AddRange(New ToolBase() {ButtonTool576})
-        UltraToolbar4.NonInheritedTools.AddRange(New ToolBase() {ButtonTool577})
+        ButtonTool579.SharedPropsInternal.Caption = "R Help"
+        Me.tlbCmdWindow.Tools.AddRange(New ToolBase() {ButtonTool579})
+        UltraToolbar4.NonInheritedTools.AddRange(New ToolBase() {ButtonTool580})
         Me.tlbCmdWindow.Toolbars.AddRange(New UltraToolbar() {UltraToolbar4})
         '
         'tlbCommandHistory
         '
         Me.tlbCommandHistory.DockWithinContainer = Me.pnlCommandHistory
-        ButtonTool578.SharedPropsInternal.Caption = "Execute"
-        Me.tlbCommandHistory.Tools.AddRange(New ToolBase() {ButtonTool578})
-        UltraToolbar5.NonInheritedTools.AddRange(New ToolBase() {ButtonTool579})
+        ButtonTool581.SharedPropsInternal.Caption = "Execute"
+        Me.tlbCommandHistory.Tools.AddRange(New ToolBase() {ButtonTool581})
+        UltraToolbar5.NonInheritedTools.AddRange(New ToolBase() {ButtonTool582})
         Me.tlbCommandHistory.Toolbars.AddRange(New UltraToolbar() {UltraToolbar5})
         '
         'tlbWeb
         '
         Me.tlbWeb.DockWithinContainer = Me.pnlWeb
-        ButtonTool580.SharedPropsInternal.Caption = "Back"
-        ButtonTool581.SharedPropsInternal.Caption = "Forward"
-        ButtonTool582.SharedPropsInternal.Caption = "Stop"
-        ButtonTool583.SharedPropsInternal.Caption = "Refresh"
-        ButtonTool584.SharedPropsInternal.Caption = "Home"
-        ButtonTool585.SharedPropsInternal.Caption = "Search"
-        ButtonTool586.SharedPropsInternal.Caption = "History"
-        ButtonTool587.SharedPropsInternal.Caption = "Favorites"
+        ButtonTool583.SharedPropsInternal.Caption = "Back"
+        ButtonTool584.SharedPropsInternal.Caption = "Forward"
+        ButtonTool585.SharedPropsInternal.Caption = "Stop"
+        ButtonTool586.SharedPropsInternal.Caption = "Refresh"
+        ButtonTool587.SharedPropsInternal.Caption = "Home"
+        ButtonTool588.SharedPropsInternal.Caption = "Search"
+        ButtonTool589.SharedPropsInternal.Caption = "History"
+        ButtonTool590.SharedPropsInternal.Caption = "Favorites"
         ComboBoxTool19.SharedPropsInternal.Caption = "Address Bar"
-        ButtonTool588.SharedPropsInternal.Caption = "File Page Setup"
-        ButtonTool589.SharedPropsInternal.Caption = "File Print"
-        ButtonTool590.SharedPropsInternal.Caption = "File Print Preview"
-        ButtonTool591.SharedPropsInternal.Caption = "File Property"
-        Me.tlbWeb.Tools.AddRange(New ToolBase() {ButtonTool580, ButtonTool581, ButtonTool582, ButtonTool583, ButtonTool584, ButtonTool585, ButtonTool586, ButtonTool587, ComboBoxTool19, ButtonTool588, ButtonTool589, ButtonTool590, ButtonTool591})
-        UltraToolbar6.NonInheritedTools.AddRange(New ToolBase() {ButtonTool592, ButtonTool593, ButtonTool594, ButtonTool595, ButtonTool596, ButtonTool597, ButtonTool598, ButtonTool599, ComboBoxTool20, ButtonTool600, ButtonTool601, ButtonTool602, ButtonTool603})
+        ButtonTool591.SharedPropsInternal.Caption = "File Page Setup"
+        ButtonTool592.SharedPropsInternal.Caption = "File Print"
+        ButtonTool593.SharedPropsInternal.Caption = "File Print Preview"
+        ButtonTool594.SharedPropsInternal.Caption = "File Property"
+        Me.tlbWeb.Tools.AddRange(New ToolBase() {ButtonTool583, ButtonTool584, ButtonTool585, ButtonTool586, ButtonTool587, ButtonTool588, ButtonTool589, ButtonTool590, ComboBoxTool19, ButtonTool591, ButtonTool592, ButtonTool593, ButtonTool594})
+        UltraToolbar6.NonInheritedTools.AddRange(New ToolBase() {ButtonTool595, ButtonTool596, ButtonTool597, ButtonTool598, ButtonTool599, ButtonTool600, ButtonTool601, ButtonTool602, ComboBoxTool20, ButtonTool603, ButtonTool604, ButtonTool605, ButtonTool606})
         Me.tlbWeb.Toolbars.AddRange(New UltraToolbar() {UltraToolbar6})
         Me._frmMain_Toolbars_Dock_Area_Left.DockedPosition = DockedPosition.Left
         Me._frmMain_Toolbars_Dock_Area_Left.ToolbarsManager = Me.tlbManager

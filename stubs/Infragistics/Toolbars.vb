@@ -587,9 +587,11 @@ Namespace Infragistics.Win.UltraWinToolbars
         Public Property AutoComplete As Boolean
         Public Property SelectedIndex As Integer
             Get
-                Return ValueList.ValueListItems.Cast(Of ValueListItem).ToList().FindIndex(Function(i) i.DisplayText = Text)
+                ' The item whose value is the tool's value (its text here): "0" is not the item of value 0 (an Integer).
+                Return ValueList.ValueListItems.Cast(Of ValueListItem).ToList().FindIndex(Function(i) Equals(i.DataValue, Text))
             End Get
             Set(value As Integer)
+                If value = SelectedIndex Then Return
                 If value >= 0 AndAlso value < ValueList.ValueListItems.Count Then Text = ValueList.ValueListItems(value).DisplayText Else Text = ""
             End Set
         End Property
