@@ -50,6 +50,8 @@ Partial Public Class frmMain
             My.Computer.FileSystem.DeleteFile(VSTCMD)
         End If
         Me.Cursor = Cursors.Default
+        ' The first activation shows the tip of the day when the TipOfDay option says so.
+        If m_Loading AndAlso OptionData.TipOfDay <> 0 Then BeginInvoke(New MethodInvoker(Sub() Call New frmTipOfDay().Show(Me)))
         ' Loading is marked finished on the first activation, after any queued files are opened.
         m_Loading = False
     End Sub

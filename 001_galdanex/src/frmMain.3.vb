@@ -182,6 +182,7 @@ Partial Public Class frmMain
             .SetValue("ValidationAutoAdd", VST.OptionData.ValidationAutoAdd)
 
             .SetValue("TabbedMdi", VST.OptionData.TabbedMdi)
+            .SetValue("TipOfDay", VST.OptionData.TipOfDay)
 
             'Text Import
             .SetValue("TextImportVariableDelimiter", VST.OptionData.TextImportVariableDelimiter)

@@ -3,6 +3,8 @@ Public Class frmTipOfDay
     Dim m_CurrentTip As Integer
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        ' "Show tip at start up" is the TipOfDay option (1 shows the tip when the main window opens).
+        OptionData.TipOfDay = If(chkShowTip.Checked, 1, 0)
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
@@ -14,6 +16,7 @@ Public Class frmTipOfDay
 
     Private Sub frmTipOfDay_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim lsFile As String
+        chkShowTip.Checked = (OptionData.TipOfDay <> 0)
         '
         For Each lsFile In My.Computer.FileSystem.GetFiles(frmMain.msSupportDir & "\Hints And Tips")
             ' Only names ending in "htm" are kept, compared case-sensitively, so ".html" and

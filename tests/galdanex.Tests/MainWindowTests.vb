@@ -31,6 +31,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub TipOfDayShowsAtStartUntilTheUserUnticksIt()
+        ' A new user has the TipOfDay option on: the tip opened with the main window.
+        Dim caption = App.Run(Function()
+                                  Dim tip = Application.OpenForms.OfType(Of frmTipOfDay)().Single(Function(f) f.Visible)
+                                  Assert.True(tip.chkShowTip.Checked)
+                                  tip.chkShowTip.Checked = False
+                                  Dim text = tip.grbTip.Text
+                                  tip.OK_Button.PerformClick()
+                                  Return text
+                              End Function)
+        Assert.Matches("^Tip ([1-9]|1[0-2]) of 12$", caption)
+        Assert.Equal(0, App.Run(Function() OptionData.TipOfDay))
+        ' From the ribbon the box shows the choice kept.
+        Dim shown As Boolean = True
+        App.Dialog(Of frmTipOfDay)(Sub() App.Click("tsbHelpTipOfDay"), Sub(d) shown = d.chkShowTip.Checked)
+        Assert.False(shown)
+    End Sub
+
+    <Fact>
     Public Sub StartLoadsTheAutoCorrectListOfEachLanguage()
         App.Run(Sub()
                     With App.Main
