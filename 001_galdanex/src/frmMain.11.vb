@@ -50,8 +50,6 @@ Partial Public Class frmMain
             My.Computer.FileSystem.DeleteFile(VSTCMD)
         End If
         Me.Cursor = Cursors.Default
-        ' The first activation shows the tip of the day when the TipOfDay option says so.
-        If m_Loading AndAlso OptionData.TipOfDay <> 0 Then BeginInvoke(New MethodInvoker(Sub() Call New frmTipOfDay().Show(Me)))
         ' Loading is marked finished on the first activation, after any queued files are opened.
         m_Loading = False
     End Sub
@@ -412,7 +410,18 @@ Partial Public Class frmMain
         End If
 
         If OptionData.SoftwareChecking Then CheckLatestVersion()
+    End Sub
 
+    ''' <summary>The tip of the day opens over the window, once shown and active, when the TipOfDay option says so.</summary>
+    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If OptionData.TipOfDay = 0 Then Return
+        Dim tip As EventHandler = Nothing
+        tip = Sub()
+                  RemoveHandler Activated, tip
+                  BeginInvoke(New MethodInvoker(Sub() Call New frmTipOfDay().Show(Me)))
+              End Sub
+        ' After the first activation (m_Loading False) the tip opens now, otherwise on that activation.
+        If Not m_Loading Then tip(Me, EventArgs.Empty) Else AddHandler Activated, tip
     End Sub
 
     ''' <summary>
