@@ -6,6 +6,7 @@ Namespace FarPoint.Win.Spread
     Friend Module TextIO
         Function ToText(sh As SheetView, flags As TextFileFlags, headers As IncludeHeaders, rowDelim As String, colDelim As String, cellDelim As String) As String
             Dim sb As New System.Text.StringBuilder
+            If rowDelim = "" Then rowDelim = vbCrLf   ' an empty row delimiter means a line break
             Dim nr = sh.GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1, nc = sh.GetLastNonEmptyColumn(NonEmptyItemFlag.Data) + 1
             Dim rowHdr = (headers And IncludeHeaders.RowHeadersCustomOnly) <> 0, colHdr = (headers And IncludeHeaders.ColumnHeadersCustomOnly) <> 0
             Dim q = Function(t As String) cellDelim & t & cellDelim
