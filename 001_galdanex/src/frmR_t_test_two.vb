@@ -141,6 +141,7 @@ Public Class frmR_t_test_two
                         ' paired comes from the option's DataValue ("TRUE"/"FALSE"), and var.equal
                         ' is upper-cased to match R's logical literals.
                         RScript.Add(".res <- t.test(formula = " & Names(item.Key) & " ~ " & Names(itemGroup.Key) & ", data = " & dataframe & ", alternative = '" & alternative & "', mu = " & Mu & ", conf.level = " & CI & ", paired = " & optPaired.CheckedItem.DataValue.ToString() & ", var.equal = " & chkVarEqual.Checked.ToString().ToUpper() & ")")
+                        RScript.Add(".res")
                        
                         If DirectCast(cboAlternative.SelectedItem.DataValue, KeyValuePair(Of VST.RAlternative, String)).Key = VST.RAlternative.TwoSided Then
                             RScript.Add("## Find two-tailed critical values:")

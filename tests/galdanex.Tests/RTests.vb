@@ -33,16 +33,21 @@ Public Class RTests
 
     ''' <summary>Runs the ribbon command's dialog, lets work set it, clicks OK; returns the text of the report written.</summary>
     Private Shared Function RunDialog(Of T As Form)(key As String, Optional work As Action(Of T) = Nothing) As String
-        Dim before As Integer = App.Run(Function() App.Main.MdiChildren.OfType(Of frmReport).Count)
+        Dim before = App.Run(Function() App.Main.MdiChildren.OfType(Of frmReport).ToDictionary(Function(f) f, Function(f) f.Report.TextLength))
         Assert.Equal(GetType(T).Name, App.Dialog(Of T)(Sub() App.Click(key),
             Sub(dlg)
                 If work IsNot Nothing Then work(dlg)
                 CType(dlg.Controls.Find("OK_Button", True)(0), Button).PerformClick()
             End Sub))
+        ' The report written: a new one, or the text added to an open one.
         Return App.Run(Function()
-                           Dim reports = App.Main.MdiChildren.OfType(Of frmReport).ToList
-                           Assert.True(reports.Count > before, "no report")
-                           Return reports.Last.Report.Text
+                           For Each f In App.Main.MdiChildren.OfType(Of frmReport)
+                               Dim n As Integer = 0
+                               before.TryGetValue(f, n)
+                               If f.Report.TextLength > n OrElse Not before.ContainsKey(f) Then Return f.Report.Text.Substring(n)
+                           Next
+                           Assert.Fail("no report")
+                           Return ""
                        End Function)
     End Function
 
@@ -68,5 +73,68 @@ Public Class RTests
         Dim report = RunDialog(Of frmR_t_test_one)("tsbR.t.test.one", Sub(d) d.txtHypMean.Text = "5")
         Near(3.569625885, After(report, "t ="))
         Near(0.009101473, After(report, "p-value ="))
+    End Sub
+    Private Shared ReadOnly G As Object() = Enumerable.Repeat(Of Object)("a", 8).Concat(Enumerable.Repeat(Of Object)("b", 8)).ToArray
+
+    <Fact>
+    Public Sub TwoSampleTTestByGroupPrintsRsWelchTest()
+        NewSheet({"v", "g"}, Num(X).Concat(Num(Y)).ToArray, G)
+        Dim report = RunDialog(Of frmR_t_test_two)("tsbR.t.test.two", Sub(d)
+                                                                          d.chkGrouping.Checked = True
+                                                                          d.lvwVariables.SelectedItems.Add(d.lvwVariables.Items(0))
+                                                                          d.lvwVariables2.SelectedItems.Add(d.lvwVariables2.Items(1))
+                                                                      End Sub)
+        Assert.Contains("Welch Two Sample t-test", report)
+        Near(4.212944641, After(report, "t ="))
+        Near(0.0009143771, After(report, "p-value ="))
+    End Sub
+
+    <Fact>
+    Public Sub VarianceTestOfTwoColumnsGivesRsF()
+        NewSheet({"x", "y"}, Num(X), Num(Y))
+        Dim report = RunDialog(Of frmR_var_test)("tsbR.var.test", Sub(d)
+                                                                      d.lvwVariables.SelectedItems.Add(d.lvwVariables.Items(0))
+                                                                      d.lvwVariables2.SelectedItems.Add(d.lvwVariables2.Items(1))
+                                                                  End Sub)
+        Near(1.375391032, After(report, "F ="))
+        Near(0.6846823147, After(report, "p-value ="))
+    End Sub
+
+    <Fact>
+    Public Sub LinearModelSummaryGivesRsCoefficients()
+        NewSheet({"x", "y"}, Num(X), Num(Y))
+        Dim report = RunDialog(Of frmR_lm)("tsbR.lm", Sub(d)
+                                                          d.cboDependent.SelectedIndex = 1
+                                                          d.lvwIndependent.SelectedItems.Add(d.lvwIndependent.Items(0))
+                                                      End Sub)
+        Near(3.798711145, After(report, "(Intercept)"))
+        Near(0.1539044731, After(report, vbLf & "x"))
+    End Sub
+
+    <Fact>
+    Public Sub ChiSquareTestOfTwoFactorsGivesRsStatistic()
+        NewSheet({"a", "b"}, {"u", "u", "v", "v", "u", "v", "u", "u", "v", "u", "v", "v", "u", "u", "v", "v"}, {"p", "q", "p", "q", "p", "p", "q", "p", "q", "q", "q", "p", "p", "p", "q", "q"})
+        Dim report = RunDialog(Of frmR_chisq_test)("tsbR.chisq.test", Sub(d)
+                                                                          d.lvwVariables.SelectedItems.Add(d.lvwVariables.Items(0))
+                                                                          d.lvwVariables2.SelectedItems.Add(d.lvwVariables2.Items(1))
+                                                                      End Sub)
+        Assert.Contains("Yates' continuity correction", report)
+        Near(0.25, After(report, "X-squared ="))
+        Near(0.6170750775, After(report, "p-value ="))
+    End Sub
+
+    <Fact>
+    Public Sub ShapiroTestGivesRsW()
+        NewSheet({"x"}, Num(X))
+        Dim report = RunDialog(Of frmR_shapiro_test)("tsbR.shapiro.test")
+        Near(0.9362048816, After(report, "W ="))
+        Near(0.5741679459, After(report, "p-value ="))
+    End Sub
+
+    <Fact>
+    Public Sub TableCountsTheLevelsOfAColumn()
+        NewSheet({"a"}, {"u", "u", "v", "w", "u"})
+        Dim report = RunDialog(Of frmR_table)("tsbR.table")
+        Assert.Matches("u\s+v\s+w\s*\r?\n\s*3\s+1\s+1", report)
     End Sub
 End Class
