@@ -38,6 +38,16 @@ Public Class frmR_test
 
     Private Sub frmR_test_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim myColumns As FarPoint.Win.Spread.Columns = frmMain.ActiveData.Book.ActiveSheet.Columns
+        ' The numeric columns up to the last one holding data; the key is the column index.
+        For Each col As FarPoint.Win.Spread.Column In myColumns
+            If col.Index > frmMain.ActiveData.Book.ActiveSheet.GetLastNonEmptyColumn(FarPoint.Win.Spread.NonEmptyItemFlag.Data) Then Exit For
+            If Not ColumnIsNumeric(col) Then Continue For
+            With lvwVariables.Items.Add(CStr(col.Index))
+                .Appearance.Image = ColumnGetImage(col)
+                .Value = col.Label
+                .Tag = col
+            End With
+        Next
         If lvwVariables.Items.Count > 0 Then
             ' Preselecting the first variable lets OK pass the selection check at once.
             lvwVariables.SelectedItems.Add(lvwVariables.Items(0))
@@ -69,13 +79,21 @@ Public Class frmR_test
             Dim MySLD = CreateObject("StatConnTools.StringLogDevice")
             Dim Cmd As String = ""
 
+            If Not RActivated(MySLD) Then Return False
             ' Load packages
             If Not RLoadPackages(VSTRConnector, m_RFunction.Packages) Then Return False
+            Dim sheet As FarPoint.Win.Spread.SheetView = frmMain.ActiveData.Book.ActiveSheet
+            Dim data As String = frmMain.ActiveData.RActiveData
+            RScriptDataFrame(sheet, data, VSTRConnector)
+            Dim names As New List(Of String)(RNames(data, sheet.RowHeader.GetClip(-1, 0, -1, 1).Replace(vbTab, "").Replace(vbCrLf, "").Length > 0))
 
             ' The command for R
             For Each Item As Infragistics.Win.UltraWinListView.UltraListViewItem In lvwVariables.SelectedItems
+                Dim x As String = data & "$" & names(CInt(Item.Key))
                 If (m_RFunction.OmitNA) Then
+                    x = "na.omit(" & x & ")"
                 End If
+                Cmd = Cmd & ".Test <- " & m_RFunction.Key & "(" & x & m_RFunction.Options & ")" & vbCrLf
                 Cmd = Cmd & "print(.Test)" & vbCrLf
             Next
             Cmd = Cmd & "remove(.Test)" & vbCrLf
