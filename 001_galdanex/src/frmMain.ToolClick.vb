@@ -157,6 +157,9 @@ Partial Public Class frmMain
                 End If
             Case "tsbR.help"
                 RHelp()
+            Case "tsbR.dataset.view.mru"
+                ' A data frame of R's workspace, picked in the list, is shown in a new book.
+                If e.ListToolItem IsNot Nothing Then RDataFrame2Sheet(e.ListToolItem.Key, CType(Create(New frmBook, DocumentClass.Book, True, e.ListToolItem.Key), frmBook).Book.ActiveSheet, True)
             Case "tsbWindowCascade"
                 Me.LayoutMdi(MdiLayout.Cascade)
             Case "tsbWindowTileHorizontal"

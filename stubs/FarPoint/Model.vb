@@ -248,6 +248,8 @@ Namespace FarPoint.Win.Spread
         Public Function GetClip(row As Integer, col As Integer, rc As Integer, cc As Integer, formatted As Boolean) As String
             If row < 0 Then row = 0 : rc = RowCount
             If col < 0 Then col = 0 : cc = ColumnCount
+            If rc < 0 Then rc = RowCount - row   ' a count of -1: up to the last row (column)
+            If cc < 0 Then cc = ColumnCount - col
             Dim sb As New System.Text.StringBuilder
             For r = row To row + rc - 1
                 For c = col To col + cc - 1
@@ -266,6 +268,8 @@ Namespace FarPoint.Win.Spread
         Public Sub SetClip(row As Integer, col As Integer, rc As Integer, cc As Integer, text As String, formatted As Boolean)
             If row < 0 Then row = 0 : rc = RowCount
             If col < 0 Then col = 0 : cc = ColumnCount
+            If rc < 0 Then rc = RowCount - row   ' a count of -1: up to the last row (column)
+            If cc < 0 Then cc = ColumnCount - col
             If text Is Nothing Then text = ""
             Dim lines = text.Replace(vbCrLf, vbLf).Split(ChrW(10))
             Dim n = lines.Length

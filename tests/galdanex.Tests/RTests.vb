@@ -137,4 +137,56 @@ Public Class RTests
         Dim report = RunDialog(Of frmR_table)("tsbR.table")
         Assert.Matches("u\s+v\s+w\s*\r?\n\s*3\s+1\s+1", report)
     End Sub
+    <Fact>
+    Public Sub LillieforsNormalityTestLoadsNortestAndGivesRsD()
+        NewSheet({"x"}, Num(X))
+        Dim report = RunDialog(Of frmR_test)("tsbR.test.Lilliefors")
+        Near(0.1626929534, After(report, "D ="))
+        Near(0.7703876624, After(report, "p-value ="))
+    End Sub
+
+    <Fact>
+    Public Sub CommandWindowPrintsRsAnswer()
+        SetupR()
+        Dim text = App.Run(Function()
+                               App.Main.txtCommand.WriteText("qt(0.975, 7)" & vbLf)
+                               Return App.Main.txtCommand.Text
+                           End Function)
+        Assert.Contains("[1] 2.364624", text)
+    End Sub
+
+    <Fact>
+    Public Sub ScriptWindowRunsTheScriptInRAndSavesIt()
+        SetupR()
+        Dim file As String = Path.Combine(NewFolder(), "s.r")
+        Dim output = App.Run(Function()
+                                 App.Click("tsbFileNewScript")
+                                 Dim script = CType(App.Main.ActiveMdiChild, frmScript)
+                                 script.Script.Text = "z <- c(2, 4, 9)" & vbCrLf & "mean(z) * 10"
+                                 App.Click("tsbR.script.run")
+                                 CType(GetType(frmScript).GetMethod("Save", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(script, {file}), Boolean).ToString()
+                                 Return script.Output.Text
+                             End Function)
+        Assert.Contains("[1] 50", output)
+        Assert.Equal("z <- c(2, 4, 9)" & vbCrLf & "mean(z) * 10", IO.File.ReadAllText(file).TrimEnd())
+    End Sub
+
+    <Fact>
+    Public Sub DataSetViewListsRsDataFramesAndShowsOneInABook()
+        NewSheet({"x"}, Num(X))
+        RunDialog(Of frmR_shapiro_test)("tsbR.shapiro.test")
+        Dim sheet = App.Run(Function()
+                                Dim args As New Infragistics.Win.UltraWinToolbars.BeforeToolDropdownEventArgs(App.Main.tlbManager.Tools("tsbR.dataset.view"), Nothing)
+                                App.Main.GetType().GetMethod("tlbManager_BeforeToolDropdown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App.Main, {App.Main.tlbManager, args})
+                                Assert.False(args.Cancel)
+                                Dim list = CType(App.Main.tlbManager.Tools("tsbR.dataset.view.mru"), Infragistics.Win.UltraWinToolbars.ListTool)
+                                Dim item = list.ListToolItems.Cast(Of Infragistics.Win.UltraWinToolbars.ListToolItem).First(Function(i) i.Key = "XSheet1")
+                                App.Main.tlbManager_ToolClick(App.Main.tlbManager, New Infragistics.Win.UltraWinToolbars.ToolClickEventArgs(list, item))
+                                Return App.Main.ActiveData.Book.ActiveSheet
+                            End Function)
+        App.Run(Sub()
+                    Assert.Equal("x", sheet.ColumnHeader.Cells(0, 0).Text)
+                    Assert.Equal(6.2, CDbl(sheet.Cells(2, 0).Value))
+                End Sub)
+    End Sub
 End Class
