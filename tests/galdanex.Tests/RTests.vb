@@ -189,4 +189,15 @@ Public Class RTests
                     Assert.Equal(6.2, CDbl(sheet.Cells(2, 0).Value))
                 End Sub)
     End Sub
+    <Fact>
+    Public Sub HelpRequestInTheCommandWindowShowsRsHelpPage()
+        ' Without a working web browser pane (Mono) the request falls back to R's text help.
+        SetupR()
+        Dim text = App.Run(Function()
+                               App.Main.txtCommand.WriteText("?t.test" & vbLf)
+                               Return App.Main.txtCommand.Text
+                           End Function)
+        Assert.Contains("Student's t-Test", text)
+        Assert.Contains("Performs one and two sample t-tests", text)
+    End Sub
 End Class
