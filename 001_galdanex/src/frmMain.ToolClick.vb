@@ -83,13 +83,10 @@ Partial Public Class frmMain
                 VST.PrintPreview(PrintItem(child))
             Case "tsbFilePageSetup"
                 VST.PageSetup(PrintItem(child))
-            Case "tsbFileImportText"
-                Using dlg As New frmImport(ActiveData, New ieType(ieMode.SheetText, ""))
-                    dlg.ShowDialog()
-                End Using
-            Case "tsbFileImportExcel"
-                Using dlg As New frmImport(ActiveData, New ieType(ieMode.SheetExcel, ""))
-                    dlg.ShowDialog()
+            Case "tsbFileImportText", "tsbFileImportExcel"
+                ' The imported sheet goes into the active book as a new sheet.
+                Using dlg As New frmImport(ActiveData, New ieType(If(key = "tsbFileImportText", ieMode.SheetText, ieMode.SheetExcel), ""))
+                    If dlg.ShowDialog() = DialogResult.OK AndAlso ActiveData IsNot Nothing Then ActiveData.NewSheet(dlg.mSheet)
                 End Using
             Case "tsbR.dataset.import"
                 Using dlg As New frmImportDataset(ActiveData, New ieType(ieMode.SheetText, ""))

@@ -68,7 +68,7 @@ Namespace FarPoint.Win.Spread
             AddHandler doc.BeginPrint, Sub()
                                            nextRow = 0 : page = 0
                                        End Sub
-            AddHandler doc.PrintPage,
+            Dim printPage As PrintPageEventHandler =
                 Sub(s, e)
                     page += 1
                     Dim g = e.Graphics, m = e.MarginBounds
@@ -107,6 +107,28 @@ Namespace FarPoint.Win.Spread
                     End Using
                     e.HasMorePages = nextRow < nr
                 End Sub
+            AddHandler doc.PrintPage, printPage
+            If pi.PrintToPdf Then
+                ' Letter pages at 100 dpi drawn as images, one per PDF page (PDFsharp); needs no printer.
+                Dim pdf As New PdfSharp.Pdf.PdfDocument
+                Dim more As Boolean = True
+                While more
+                    Using bmp As New Bitmap(850, 1100), g = Graphics.FromImage(bmp), ms As New IO.MemoryStream
+                        g.Clear(Color.White)
+                        Dim e As New PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing)
+                        printPage(doc, e)
+                        more = e.HasMorePages
+                        bmp.Save(ms, Imaging.ImageFormat.Png)
+                        ms.Position = 0
+                        Dim pg = pdf.AddPage()
+                        Using gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(pg)
+                            gfx.DrawImage(PdfSharp.Drawing.XImage.FromStream(ms), 0, 0, pg.Width.Point, pg.Height.Point)
+                        End Using
+                    End Using
+                End While
+                pdf.Save(pi.PdfFileName)
+                Return
+            End If
             If pi.Preview Then
                 Using dlg As New PrintPreviewDialog With {.Document = doc}
                     Dim ctl = dlg.Controls.OfType(Of PrintPreviewControl)().FirstOrDefault()

@@ -651,6 +651,7 @@ Namespace FarPoint.Win.Spread
             Return True
         End Function
         Public Function LoadTextFile(fileName As String, flags As TextFileFlags, headers As IncludeHeaders, rowDelimiter As String, columnDelimiter As String, cellDelimiter As String, encoding As System.Text.Encoding) As Boolean
+            If Not File.Exists(fileName) Then Return False
             TextIO.FromText(Me, File.ReadAllText(fileName, encoding), flags, headers, rowDelimiter, columnDelimiter, cellDelimiter)
             Return True
         End Function

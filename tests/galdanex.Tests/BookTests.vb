@@ -22,6 +22,24 @@ Public Class BookTests
         App.Run(Sub() App.Click(key))
     End Sub
 
+    ''' <summary>Starts action on the window's thread without waiting (it may show a modal dialog).</summary>
+    Private Shared Function Start(action As Action) As IAsyncResult
+        Return App.Main.BeginInvoke(action)
+    End Function
+
+    ''' <summary>Waits for a shown dialog of type T and lets it finish loading.</summary>
+    Private Shared Function Find(Of T As Form)() As T
+        For i As Integer = 1 To 150
+            Threading.Thread.Sleep(200)
+            Dim f As T = App.Run(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible))
+            If f IsNot Nothing Then
+                Threading.Thread.Sleep(500)
+                Return f
+            End If
+        Next
+        Throw New TimeoutException(GetType(T).Name)
+    End Function
+
     Private Shared Function Sheet() As SheetView
         Return App.Run(Function() App.Main.ActiveData.Book.ActiveSheet)
     End Function
@@ -61,6 +79,126 @@ Public Class BookTests
                     Assert.Equal(3.0, CDbl(opened.Book.ActiveSheet.Cells(2, 0).Value))
                     Assert.Equal("c", opened.Book.ActiveSheet.Cells(2, 1).Text)
                 End Sub)
+        Click("tsbFileClose")
+    End Sub
+
+    <Fact>
+    Public Sub PropertiesSetAPasswordThatAWrongEntryCannotPass()
+        Dim file As String = Path.Combine(Dir, "locked.vstz")
+        Dim book = NewBook()
+        ' Properties: a new password is asked again to confirm, then kept with the title.
+        Dim shown = Start(Sub() Click("tsbFileProperty"))
+        Dim dlg = Find(Of frmFileProperty)()
+        App.Run(Sub()
+                    dlg.txtTitle.Text = "Trial"
+                    dlg.txtPassword.Text = "secret"
+                End Sub)
+        Dim ok = Start(Sub() dlg.OK_Button.PerformClick())
+        Dim confirm = Find(Of frmPassword)()
+        App.Run(Sub()
+                    confirm.txtPassword.Text = "secret"
+                    confirm.OK_Button.PerformClick()
+                End Sub)
+        App.Main.EndInvoke(ok)
+        App.Main.EndInvoke(shown)
+        App.Run(Sub()
+                    Assert.Equal("Trial", book.XData.Summary.Title)
+                    book.XData.Summary.FileName = file
+                End Sub)
+        Click("tsbFileSave")
+        Click("tsbFileClose")
+        ' Opening asks for it: a wrong one is refused and the dialog stays; cancelling opens nothing.
+        Dim opened As Form = Nothing
+        App.Dialog(Of frmPassword)(Sub() opened = App.Main.OpenDocument(file),
+            Sub(p)
+                p.txtPassword.Text = "guess"
+                Assert.NotEqual("", Answer(Sub() p.OK_Button.PerformClick()))
+                Assert.True(p.Visible)
+                p.Cancel_Button.PerformClick()
+            End Sub)
+        Assert.Null(opened)
+        App.Dialog(Of frmPassword)(Sub() opened = App.Main.OpenDocument(file),
+            Sub(p)
+                p.txtPassword.Text = "secret"
+                p.OK_Button.PerformClick()
+            End Sub)
+        App.Run(Sub()
+                    Assert.Equal("Trial", CType(opened, frmBook).XData.Summary.Title)
+                    Assert.Equal(2.0, CDbl(CType(opened, frmBook).Book.ActiveSheet.Cells(1, 0).Value))
+                End Sub)
+        Click("tsbFileClose")
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsOtherFormatsWritesTheSheet()
+        Dim book = NewBook()
+        For Each ext As String In {"xlsx", "xls", "txt", "csv", "htm", "pdf", "xml"}
+            Dim file As String = Path.Combine(Dir, "out." & ext)
+            App.Run(Sub() book.XData.Summary.FileName = file)
+            Click("tsbFileSave")
+            Assert.True(IO.File.Exists(file), file)
+        Next
+        Assert.Contains("3,c", IO.File.ReadAllText(Path.Combine(Dir, "out.csv")))
+        Assert.Contains(">c<", IO.File.ReadAllText(Path.Combine(Dir, "out.htm")))
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(Path.Combine(Dir, "out.pdf")))
+        ' Excel and text files become the book's name; csv, htm, pdf and xml are exports that leave it.
+        App.Run(Sub() Assert.Equal("out.txt", book.Text))
+        Dim excel As frmBook = App.Run(Function() CType(App.Main.OpenDocument(Path.Combine(Dir, "out.xlsx")), frmBook))
+        App.Run(Sub() Assert.Equal("b", excel.Book.ActiveSheet.Cells(1, 1).Text))
+        ' Closing a book kept in another format asks whether to keep that format.
+        Assert.NotEqual("", Answer(Sub() Click("tsbFileClose")))
+        Answer(Sub() Click("tsbFileClose"))
+    End Sub
+
+    <Fact>
+    Public Sub ImportTextFileFillsAQuerySheet()
+        Dim file As String = Path.Combine(Dir, "in.txt")
+        IO.File.WriteAllText(file, "x" & vbTab & "y" & vbCrLf & "1.5" & vbTab & "u" & vbCrLf & "2.5" & vbTab & "v" & vbCrLf)
+        NewBook()
+        Dim shown = Start(Sub() Click("tsbFileImportText"))
+        Dim dlg = Find(Of frmImport)()
+        App.Run(Sub()
+                    dlg.txtFileName.Text = file
+                    dlg.chkImportHeadersVariable.Checked = Not dlg.chkImportHeadersVariable.Checked
+                    dlg.chkImportHeadersVariable.Checked = True
+                    dlg.OK_Button.PerformClick()
+                End Sub)
+        App.Main.EndInvoke(shown)
+        App.Run(Sub()
+                    Dim sh As SheetView = App.Main.ActiveData.Book.ActiveSheet
+                    Assert.Equal("x", sh.ColumnHeader.Cells(0, 0).Text)
+                    Assert.Equal("2.5", sh.Cells(1, 0).Text)
+                    Assert.Equal("v", sh.Cells(1, 1).Text)
+                End Sub)
+        Click("tsbFileClose")
+    End Sub
+
+    <Fact>
+    Public Sub EditingUndoCopyPasteFillGotoComment()
+        Dim book = NewBook()
+        App.Run(Sub()
+                    Dim sh As SheetView = book.Book.ActiveSheet
+                    sh.AddSelection(0, 0, 2, 1)
+                    App.Click("tsbEditCopy")
+                    sh.ClearSelection()
+                    sh.SetActiveCell(0, 3)
+                    App.Click("tsbEditPaste")
+                    Assert.Equal("2", sh.Cells(1, 3).Text)
+                    sh.ClearSelection()
+                    sh.AddSelection(0, 0, 3, 1)
+                    App.Click("tsbEditFill")
+                    Assert.Equal("1", sh.Cells(2, 0).Text)
+                End Sub)
+        App.Dialog(Of frmGoto)(Sub() Click("tsbEditGoto"),
+            Sub(dlg)
+                dlg.txtCaseNumber.Value = 3
+                dlg.cboColumn.SelectedIndex = 1
+                dlg.OK_Button.PerformClick()
+            End Sub)
+        App.Run(Sub() Assert.Equal("2 1", Sheet().ActiveRowIndex & " " & Sheet().ActiveColumnIndex))
+        App.Dialog(Of frmComment)(Sub() Click("tsbEditComment"), Sub(dlg) dlg.txtComment.Text = " note ")
+        App.Run(Sub() Assert.Equal("note", Sheet().Cells(2, 1).Note))
+        App.Run(Sub() book.SetChange(False))
         Click("tsbFileClose")
     End Sub
 End Class
