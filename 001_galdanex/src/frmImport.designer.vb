@@ -466,6 +466,8 @@ Partial Class frmImport
         'tlpImport
         '
         resources.ApplyResources(Me.tlpImport, "tlpImport")
+        Me.tlpImport.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.tlpImport.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.tlpImport.Controls.Add(Me.UltraGroupBox4, 0, 0)
         Me.tlpImport.Controls.Add(Me.UltraGroupBox1, 1, 0)
         Me.tlpImport.Name = "tlpImport"

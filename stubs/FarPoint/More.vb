@@ -424,10 +424,25 @@ Namespace FarPoint.Win.Spread
 
         ' ---- files: the whole book ----
         Public Function Save(fileName As String, dataOnly As Boolean) As Boolean
-            XmlIO.SaveSheets(Sheets, fileName) : Return True
+            ' A serializable Tag of the spread is kept in the file (binary, base64), as the book's data.
+            Dim root = XmlIO.ToXml(Sheets)
+            If Tag IsNot Nothing AndAlso Tag.GetType().IsSerializable Then
+                Using ms As New MemoryStream
+                    Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(ms, Tag)
+                    root.Add(New Xml.Linq.XElement("Tag", Convert.ToBase64String(ms.ToArray())))
+                End Using
+            End If
+            root.Save(fileName) : Return True
         End Function
         Public Function Open(fileName As String) As Boolean
-            Dim l = XmlIO.LoadSheets(fileName)
+            Dim xroot = Xml.Linq.XElement.Load(fileName)
+            Dim l = XmlIO.FromXml(xroot)
+            Tag = Nothing
+            If xroot.Element("Tag") IsNot Nothing Then
+                Using ms As New MemoryStream(Convert.FromBase64String(xroot.Element("Tag").Value))
+                    Tag = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(ms)
+                End Using
+            End If
             Sheets.Clear()
             For Each s In l : Sheets.Add(s) : Next
             ActiveSheetIndex = 0

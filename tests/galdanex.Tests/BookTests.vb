@@ -109,13 +109,13 @@ Public Class BookTests
         Click("tsbFileClose")
         ' Opening asks for it: a wrong one is refused and the dialog stays; cancelling opens nothing.
         Dim opened As Form = Nothing
-        App.Dialog(Of frmPassword)(Sub() opened = App.Main.OpenDocument(file),
+        Assert.Equal("frmPassword", App.Dialog(Of frmPassword)(Sub() opened = App.Main.OpenDocument(file),
             Sub(p)
                 p.txtPassword.Text = "guess"
                 Assert.NotEqual("", Answer(Sub() p.OK_Button.PerformClick()))
                 Assert.True(p.Visible)
                 p.Cancel_Button.PerformClick()
-            End Sub)
+            End Sub))
         Assert.Null(opened)
         App.Dialog(Of frmPassword)(Sub() opened = App.Main.OpenDocument(file),
             Sub(p)
