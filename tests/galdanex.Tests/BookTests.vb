@@ -138,6 +138,8 @@ Public Class BookTests
             Click("tsbFileSave")
             Assert.True(IO.File.Exists(file), file)
         Next
+        ' The book's key stays its last own-format file (set here in place of the Save As dialog).
+        App.Run(Sub() book.XData.Summary.FileName = Path.Combine(Dir, "out.txt"))
         Assert.Contains("3,c", IO.File.ReadAllText(Path.Combine(Dir, "out.csv")))
         Assert.Contains(">c<", IO.File.ReadAllText(Path.Combine(Dir, "out.htm")))
         Assert.StartsWith("%PDF", IO.File.ReadAllText(Path.Combine(Dir, "out.pdf")))
@@ -169,6 +171,7 @@ Public Class BookTests
                     Assert.Equal("x", sh.ColumnHeader.Cells(0, 0).Text)
                     Assert.Equal("2.5", sh.Cells(1, 0).Text)
                     Assert.Equal("v", sh.Cells(1, 1).Text)
+                    App.Main.ActiveData.SetChange(False)
                 End Sub)
         Click("tsbFileClose")
     End Sub
