@@ -204,4 +204,21 @@ Public Class BookTests
         App.Run(Sub() book.SetChange(False))
         Click("tsbFileClose")
     End Sub
+
+    <Fact>
+    Public Sub ExportWritesTheBookToTheChosenType()
+        Dim book = NewBook()
+        Dim written As String = ""
+        Dim shown = Start(Sub() Click("tsbFileExport"))
+        Dim dlg = Find(Of frmExport)()
+        App.Run(Sub()
+                    dlg.txtFileName.Text = Path.Combine(Dir, "exp.txt")
+                    written = Path.Combine(Dir, "exp" & CType(dlg.cboType.SelectedItem, ieType).Extension)
+                    dlg.OK_Button.PerformClick()
+                End Sub)
+        App.Main.EndInvoke(shown)
+        Assert.True(IO.File.Exists(written), written)
+        App.Run(Sub() book.SetChange(False))
+        Click("tsbFileClose")
+    End Sub
 End Class
