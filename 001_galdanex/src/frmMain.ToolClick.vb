@@ -16,6 +16,7 @@ Partial Public Class frmMain
             Cursor.Current = Cursors.WaitCursor
             If RunDocumentCommand(key, e) Then Exit Sub
             If ActiveData Is Nothing Then Exit Sub
+            If RunFormatCommand(ActiveData, key, e) Then Exit Sub
             If VSTLicenseFailed AndAlso IsAnalysisCommand(key) Then
                 Throw New System.Exception(mainres.GetString("reg.lock"))
             End If
@@ -440,6 +441,116 @@ Partial Public Class frmMain
             Case "tsbChartNew" : Return New frmNewChart
         End Select
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The state buttons of the format, sheet, window and view groups on the active book's sheet:
+    ''' font styles, alignment, merge, word wrap and text orientation of the selection or of a
+    ''' header, footer or case-header cell, row or column; grid lines, margins, page orientation,
+    ''' frozen panes and shown parts of the sheet. Returns False for a key it does not know.
+    ''' </summary>
+    Private Function RunFormatCommand(ByVal lFRM As frmBook, ByVal key As String, ByVal e As ToolClickEventArgs) As Boolean
+        Dim sheet As SheetView = lFRM.Book.ActiveSheet
+        Dim checked As Boolean = TypeOf e.Tool Is StateButtonTool AndAlso CType(e.Tool, StateButtonTool).Checked
+        Dim m As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(key, "^(tsbFormat|tsbVariableHeader|tsbVariableFooter|tsbCaseHeader)(Cell|Row|Column|)(Bold|Italic|Underline|Strikeout|Horizontal|Vertical|Merge|WordWrap|Orientation|Visible|Resizable)(\w*)$")
+        If m.Success Then
+            Dim target As Object = FormatTarget(sheet, m.Groups(1).Value, m.Groups(2).Value)
+            Dim value As String = m.Groups(4).Value
+            Select Case m.Groups(3).Value
+                Case "Bold", "Italic", "Underline", "Strikeout"
+                    Dim fnt As Font = If(target.Font, lFRM.Book.Font)
+                    Dim style As FontStyle = CType([Enum].Parse(GetType(FontStyle), m.Groups(3).Value), FontStyle)
+                    target.Font = New Font(fnt, If(checked, fnt.Style Or style, fnt.Style And Not style))
+                Case "Horizontal"
+                    target.HorizontalAlignment = [Enum].Parse(GetType(CellHorizontalAlignment), value)
+                Case "Vertical"
+                    target.VerticalAlignment = [Enum].Parse(GetType(CellVerticalAlignment), value)
+                Case "Merge"
+                    Dim sel As Model.CellRange = sheet.GetSelection(0)
+                    sheet.Cells(Math.Max(sel.Row, 0), Math.Max(sel.Column, 0)).RowSpan = If(checked, sel.RowCount, 1)
+                    sheet.Cells(Math.Max(sel.Row, 0), Math.Max(sel.Column, 0)).ColumnSpan = If(checked, sel.ColumnCount, 1)
+                Case "WordWrap", "Orientation"
+                    ' Text settings live in the cell type; cells without an editable one get a text cell type.
+                    Dim ct As CellType.EditBaseCellType = If(TryCast(target.CellType, CellType.EditBaseCellType), New CellType.TextCellType)
+                    If key = "tsbFormatWordWrap" Then
+                        ct.WordWrap = checked
+                        ct.Multiline = checked
+                    Else
+                        Dim angle As Integer = If(value = "CounterClockWise", 45, If(value = "ClockWise", -45, 0))
+                        ct.TextOrientation = If(Not checked, FarPoint.Win.TextOrientation.TextHorizontal, If(angle <> 0, FarPoint.Win.TextOrientation.TextRotateCustom, If(value = "VerticalText", FarPoint.Win.TextOrientation.TextTopDown, If(value = "TextUp", FarPoint.Win.TextOrientation.TextVerticalFlipped, FarPoint.Win.TextOrientation.TextVertical))))
+                        ct.TextRotationAngle = angle
+                    End If
+                    target.CellType = ct
+                Case "Visible"
+                    target.Visible = checked
+                Case "Resizable"
+                    target.Resizable = checked
+            End Select
+        Else
+            Select Case key
+                Case "tsbFormatGridlinesBoth", "tsbFormatGrislinesHorizontal", "tsbFormatGridlinesVertical", "tsbFormatGridlinesNone"
+                    sheet.HorizontalGridLine = New GridLine(If(key.EndsWith("Both") OrElse key.EndsWith("Horizontal"), GridLineType.Flat, GridLineType.None))
+                    sheet.VerticalGridLine = New GridLine(If(key.EndsWith("Both") OrElse key.EndsWith("Vertical"), GridLineType.Flat, GridLineType.None))
+                Case "tsbViewHorizontalGridlines"
+                    sheet.HorizontalGridLine = New GridLine(If(checked, GridLineType.Flat, GridLineType.None))
+                Case "tsbViewVerticalGridlines"
+                    sheet.VerticalGridLine = New GridLine(If(checked, GridLineType.Flat, GridLineType.None))
+                Case "tsbViewCaseHeader" : sheet.RowHeaderVisible = checked
+                Case "tsbViewVariableHeader" : sheet.ColumnHeaderVisible = checked
+                Case "tsbViewVariableFooter" : sheet.ColumnFooterVisible = checked
+                Case "tsbViewSubtitle" : sheet.TitleInfo.Visible = checked
+                Case "tsbViewTitle" : lFRM.Book.TitleInfo.Visible = checked
+                Case "tsbViewGroupBar"
+                    sheet.AllowGroup = checked
+                    sheet.GroupBarVisible = checked
+                ' The presets are the ones the margins menu recognises when it drops down.
+                Case "tsbSheetMarginsNormal" : sheet.PrintInfo.Margin = New PrintMargin(75, 75, 70, 70, 30, 30)
+                Case "tsbSheetMarginsWide" : sheet.PrintInfo.Margin = New PrintMargin(100, 100, 100, 100, 50, 50)
+                Case "tsbSheetMarginsNarrow" : sheet.PrintInfo.Margin = New PrintMargin(75, 75, 25, 25, 30, 30)
+                Case "tsbSheetMarginsCustom"
+                    With lFRM.mCustomMargin
+                        sheet.PrintInfo.Margin = New PrintMargin(.Top, .Bottom, .Left, .Right, .Header, .Footer)
+                    End With
+                Case "tsbSheetOrientationAuto", "tsbSheetOrientationLandscape", "tsbSheetOrientationPortrait"
+                    sheet.PrintInfo.Orientation = CType([Enum].Parse(GetType(PrintOrientation), key.Substring(19)), PrintOrientation)
+                Case "tsbWindowFreezeCaseVariable"
+                    sheet.FrozenRowCount = Math.Max(sheet.ActiveRowIndex, 0)
+                    sheet.FrozenColumnCount = Math.Max(sheet.ActiveColumnIndex, 0)
+                Case "tsbWindowUnFreeze"
+                    sheet.FrozenRowCount = 0
+                    sheet.FrozenColumnCount = 0
+                    sheet.FrozenTrailingRowCount = 0
+                    sheet.FrozenTrailingColumnCount = 0
+                Case Else
+                    Return False
+            End Select
+        End If
+        lFRM.SetChange(True)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' What a format tool changes: a header, footer or case-header cell (at the index chosen in
+    ''' its tool and the active column or row) or its whole row or column; else the selection as
+    ''' the font tools resolve it (the whole sheet's default style, full rows, full columns or a
+    ''' block of cells), with the active cell when nothing is selected.
+    ''' </summary>
+    Private Function FormatTarget(ByVal sheet As SheetView, ByVal area As String, ByVal part As String) As Object
+        Select Case area
+            Case "tsbVariableHeader", "tsbVariableFooter"
+                Dim rows As Object = If(area = "tsbVariableHeader", CObj(sheet.ColumnHeader), CObj(sheet.ColumnFooter))
+                Dim index As Integer = CInt(CType(tlbManager.Tools.Item(area & "RowIndex"), ComboBoxTool).Text)
+                Return If(part = "Row", rows.Rows(index), rows.Cells(index, sheet.ActiveColumnIndex))
+            Case "tsbCaseHeader"
+                Dim index As Integer = CInt(CType(tlbManager.Tools.Item("tsbCaseHeaderColumnIndex"), ComboBoxTool).Text)
+                Return If(part = "Column", CObj(sheet.RowHeader.Columns(index)), CObj(sheet.RowHeader.Cells(sheet.ActiveRowIndex, index)))
+        End Select
+        If sheet.GetSelection(0) Is Nothing Then sheet.AddSelection(sheet.ActiveRowIndex, sheet.ActiveColumnIndex, 1, 1)
+        Dim sel As Model.CellRange = sheet.GetSelection(0)
+        If sel.Column = -1 And sel.Row = -1 Then Return sheet.DefaultStyle
+        If sel.Column = -1 Then Return sheet.Rows(sel.Row, sel.Row + sel.RowCount - 1)
+        If sel.Row = -1 Then Return sheet.Columns(sel.Column, sel.Column + sel.ColumnCount - 1)
+        Return sheet.Cells(sel.Row, sel.Column, sel.Row + sel.RowCount - 1, sel.Column + sel.ColumnCount - 1)
     End Function
 
     ''' <summary>The sheet of a book, else the window itself, for the print functions of VST.</summary>

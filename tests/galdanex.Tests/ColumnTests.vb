@@ -1,0 +1,59 @@
+Imports FarPoint.Win.Spread
+
+''' <summary>Variables, cases, sheets, vectors and matrices from the ribbon of a data book.</summary>
+Public Class ColumnTests
+    ''' <summary>A new book whose first sheet holds the columns given (label, values).</summary>
+    Private Shared Function NewBook(ParamArray columns() As Object) As SheetView
+        App.Run(Sub() App.Click("tsbFileNew"))
+        Return App.Run(Function()
+                           Dim sheet As SheetView = App.Main.ActiveData.Book.ActiveSheet
+                           For c As Integer = 0 To columns.Length \ 2 - 1
+                               sheet.Columns(c).Label = CStr(columns(2 * c))
+                               Dim values() As Double = CType(columns(2 * c + 1), Double())
+                               For r As Integer = 0 To values.Length - 1
+                                   sheet.Cells(r, c).Value = values(r)
+                               Next
+                           Next
+                           Return sheet
+                       End Function)
+    End Function
+
+    <Fact>
+    Public Sub StackPutsTheChosenColumnsUnderOneAnotherWithTheirNamesOnANewSheet()
+        NewBook("a", New Double() {1, 2}, "b", New Double() {3, 4, 5})
+        App.Dialog(Of frmColumnStack)(Sub() App.Click("tsbVariableStack"),
+                                      Sub(dlg)
+                                          dlg.lvwColumns.SelectedItems.Clear()
+                                          For Each item In dlg.lvwColumns.Items
+                                              dlg.lvwColumns.SelectedItems.Add(item)
+                                          Next
+                                          dlg.cboSheet.Text = "stacked"
+                                          dlg.cboStack.Text = "value"
+                                          dlg.cboLevel.Text = "group"
+                                          dlg.OK_Button.PerformClick()
+                                      End Sub)
+        App.Run(Sub()
+                    Dim sheet As SheetView = App.Main.ActiveData.Book.ActiveSheet
+                    Assert.Equal("stacked", sheet.SheetName)
+                    Assert.Equal("value", sheet.Columns(0).Label)
+                    Assert.Equal("group", sheet.Columns(1).Label)
+                    Assert.Equal({"1", "2", "3", "4", "5"}, Enumerable.Range(0, 5).Select(Function(r) sheet.Cells(r, 0).Text))
+                    Assert.Equal({"a", "a", "b", "b", "b"}, Enumerable.Range(0, 5).Select(Function(r) sheet.Cells(r, 1).Text))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FormulaComputesANewColumnFromOthersByName()
+        Dim sheet As SheetView = NewBook("x", New Double() {1, 2, 3}, "y", New Double() {10, 20, 30})
+        App.Dialog(Of frmFormula)(Sub() App.Click("tsbFormula"),
+                                  Sub(dlg)
+                                      dlg.txtFormula.Text = "x*2+y"
+                                      dlg.cboColumn.Text = "z"
+                                      dlg.OK_Button.PerformClick()
+                                  End Sub)
+        App.Run(Sub()
+                    Assert.Equal("z", sheet.Columns(2).Label)
+                    Assert.Equal({12.0, 24.0, 36.0}, Enumerable.Range(0, 3).Select(Function(r) CDbl(sheet.Cells(r, 2).Value)))
+                End Sub)
+    End Sub
+End Class
