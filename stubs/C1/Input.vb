@@ -218,7 +218,8 @@ Namespace C1.Win.C1Input
             Return False
         End Function
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            UpdateValueWithCurrentText()
+            ' A box out of sight (on a hidden tab or panel) can hold no input to commit: Mono's Form.Close validates every nested control.
+            If Visible Then UpdateValueWithCurrentText()
             MyBase.OnValidating(e)
         End Sub
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
