@@ -218,8 +218,9 @@ Namespace C1.Win.C1Input
             Return False
         End Function
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            ' A box out of sight (on a hidden tab or panel) can hold no input to commit: Mono's Form.Close validates every nested control.
-            If Visible Then UpdateValueWithCurrentText()
+            ' A box out of sight (on a hidden tab or panel), or left empty with no value, has no input to commit:
+            ' Mono's Form.Close validates every nested control.
+            If Visible AndAlso Not (MyBase.Text.Trim = "" AndAlso (m_Value Is Nothing OrElse IsDBNull(m_Value))) Then UpdateValueWithCurrentText()
             MyBase.OnValidating(e)
         End Sub
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)

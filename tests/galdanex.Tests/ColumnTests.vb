@@ -56,4 +56,26 @@ Public Class ColumnTests
                     Assert.Equal({12.0, 24.0, 36.0}, Enumerable.Range(0, 3).Select(Function(r) CDbl(sheet.Cells(r, 2).Value)))
                 End Sub)
     End Sub
+    <Fact>
+    Public Sub RecodeByCutPointsNamesHalfOpenIntervalsClosingTheLastAndLeavesValuesOutsideEmpty()
+        Dim sheet As SheetView = NewBook("x", New Double() {0.5, 1, 2.9, 3, 6, 7})
+        App.Run(Sub() sheet.Columns(0).CellType = New CellType.NumberCellType)
+        App.Dialog(Of frmRecode)(Sub() App.Click("tsbVariableRecode"),
+                                 Sub(dlg)
+                                     For i As Integer = 1 To 20
+                                         If dlg.lstNum2CatCutPoint.Items.Count = 0 Then Exit For
+                                         dlg.lstNum2CatCutPoint.SelectedIndex = 0
+                                         dlg.cmdNum2CatRemoveCutPoint.PerformClick()
+                                     Next
+                                     For Each cut As Double In {1, 3, 6}
+                                         dlg.txtNum2CatCutPoint.Value = cut
+                                         dlg.cmdNum2CatAddCutPoint.PerformClick()
+                                     Next
+                                     dlg.OK_Button.PerformClick()
+                                 End Sub)
+        App.Run(Sub()
+                    Assert.Equal("C_x", sheet.Columns(1).Label)
+                    Assert.Equal({"", "[1 ; 3[", "[1 ; 3[", "[3 ; 6]", "[3 ; 6]", ""}, Enumerable.Range(0, 6).Select(Function(r) sheet.Cells(r, 1).Text))
+                End Sub)
+    End Sub
 End Class
