@@ -348,9 +348,21 @@ Partial Public Class frmMain
         End Select
         If dlg IsNot Nothing Then
             Using dlg
-                dlg.ShowDialog(Me)
+                If dlg.ShowDialog(Me) = DialogResult.OK Then KeepDataMath(dlg)
             End Using
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The vector or matrix that a vector or matrix dialog hands back (its Vector or Matrix
+    ''' field) goes into the book under its key, replacing the one it was computed into.
+    ''' </summary>
+    Private Sub KeepDataMath(ByVal dlg As Form)
+        Dim field As Reflection.FieldInfo = If(dlg.GetType().GetField("Vector"), dlg.GetType().GetField("Matrix"))
+        Dim item As Object = If(field Is Nothing, Nothing, field.GetValue(dlg))
+        If item Is Nothing Then Exit Sub
+        If TypeOf item Is DataVector Then ActiveData.XData.Vectors(item.Key) = item Else ActiveData.XData.Matrices(item.Key) = item
+        ActiveData.SetChange(True)
     End Sub
 
     ''' <summary>

@@ -78,4 +78,42 @@ Public Class ColumnTests
                     Assert.Equal({"", "[1 ; 3[", "[1 ; 3[", "[3 ; 6]", "[3 ; 6]", ""}, Enumerable.Range(0, 6).Select(Function(r) sheet.Cells(r, 1).Text))
                 End Sub)
     End Sub
+    <Fact>
+    Public Sub AddCasesInsertsEmptyRowsBeforeTheGivenRow()
+        Dim sheet As SheetView = NewBook("x", New Double() {1, 2, 3})
+        Dim rows As Integer = App.Run(Function() sheet.RowCount)
+        App.Dialog(Of frmRowAdd)(Sub() App.Click("tsbCaseAdd"),
+                                 Sub(dlg)
+                                     dlg.txtAfter.Value = 1
+                                     dlg.txtCount.Value = 2
+                                     dlg.OK_Button.PerformClick()
+                                 End Sub)
+        App.Run(Sub()
+                    Assert.Equal(rows + 2, sheet.RowCount)
+                    Assert.Equal({"1", "", "", "2", "3"}, Enumerable.Range(0, 5).Select(Function(r) sheet.Cells(r, 0).Text))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ColumnCopiedToAVectorIsKeptInTheBookAndComputesItsNorm()
+        NewBook("x", New Double() {1, 2, 3})
+        App.Dialog(Of frmColumnCopyToVector)(Sub() App.Click("tsbVariableCopyToVector"),
+                                             Sub(dlg)
+                                                 dlg.cboVector.Text = "v"
+                                                 dlg.OK_Button.PerformClick()
+                                             End Sub)
+        App.Dialog(Of frmVectorCompute)(Sub() App.Click("tsbVectorCompute"),
+                                        Sub(dlg)
+                                            dlg.cboVectorA.SelectedIndex = 0
+                                            dlg.cboVector.Text = "norm"
+                                            dlg.rdbCompute.CheckedIndex = 2
+                                            dlg.OK_Button.PerformClick()
+                                        End Sub)
+        App.Run(Sub()
+                    Dim vectors = App.Main.ActiveData.XData.Vectors.Values.ToDictionary(Function(v) v.Text, Function(v) v.Table)
+                    Assert.Equal({1.0, 2.0, 3.0}, vectors("v").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))))
+                    ' sqrt(1 + 4 + 9), from R: sqrt(sum((1:3)^2))
+                    Assert.Equal(3.7416573867739413, CDbl(vectors("norm").Rows(0)(0)), 12)
+                End Sub)
+    End Sub
 End Class
