@@ -116,4 +116,17 @@ Public Class ColumnTests
                     Assert.Equal(3.7416573867739413, CDbl(vectors("norm").Rows(0)(0)), 12)
                 End Sub)
     End Sub
+    <Fact>
+    Public Sub SortSheetOrdersWholeRowsByTheCheckedColumnDescending()
+        Dim sheet As SheetView = NewBook("g", New Double() {2, 1, 2, 1}, "y", New Double() {10, 20, 30, 40})
+        App.Dialog(Of frmSheetSort)(Sub() App.Click("tsbSheetSort"),
+                                    Sub(dlg)
+                                        dlg.rdbSortOrder.CheckedIndex = 1
+                                        dlg.OK_Button.PerformClick()
+                                    End Sub)
+        App.Run(Sub()
+                    Assert.Equal({"2", "2", "1", "1"}, Enumerable.Range(0, 4).Select(Function(r) sheet.Cells(r, 0).Text))
+                    Assert.Equal({"10", "30"}, Enumerable.Range(0, 2).Select(Function(r) sheet.Cells(r, 1).Text).OrderBy(Function(t) t))
+                End Sub)
+    End Sub
 End Class
