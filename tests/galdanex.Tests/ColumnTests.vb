@@ -19,11 +19,10 @@ Public Class ColumnTests
     End Function
 
     <Fact>
-    Public Sub StackPutsTheChosenColumnsUnderOneAnotherWithTheirNamesOnANewSheet()
+    Public Sub StackThenUnstackGivesBackTheColumnsUnderTheirNames()
         NewBook("a", New Double() {1, 2}, "b", New Double() {3, 4, 5})
         App.Dialog(Of frmColumnStack)(Sub() App.Click("tsbVariableStack"),
                                       Sub(dlg)
-                                          dlg.lvwColumns.SelectedItems.Clear()
                                           For Each item In dlg.lvwColumns.Items
                                               dlg.lvwColumns.SelectedItems.Add(item)
                                           Next
@@ -32,13 +31,24 @@ Public Class ColumnTests
                                           dlg.cboLevel.Text = "group"
                                           dlg.OK_Button.PerformClick()
                                       End Sub)
+        Dim stacked As SheetView = App.Run(Function() App.Main.ActiveData.Book.ActiveSheet)
+        App.Run(Sub()
+                    Assert.Equal({"stacked", "value", "group"}, {stacked.SheetName, stacked.Columns(0).Label, stacked.Columns(1).Label})
+                    Assert.Equal({"1", "2", "3", "4", "5"}, Enumerable.Range(0, 5).Select(Function(r) stacked.Cells(r, 0).Text))
+                    Assert.Equal({"a", "a", "b", "b", "b"}, Enumerable.Range(0, 5).Select(Function(r) stacked.Cells(r, 1).Text))
+                End Sub)
+        App.Dialog(Of frmColumnUnstack)(Sub() App.Click("tsbVariableUnstack"),
+                                        Sub(dlg)
+                                            dlg.cboColumn.SelectedIndex = 1
+                                            dlg.cboSheet.Text = "unstacked"
+                                            dlg.OK_Button.PerformClick()
+                                        End Sub)
         App.Run(Sub()
                     Dim sheet As SheetView = App.Main.ActiveData.Book.ActiveSheet
-                    Assert.Equal("stacked", sheet.SheetName)
-                    Assert.Equal("value", sheet.Columns(0).Label)
-                    Assert.Equal("group", sheet.Columns(1).Label)
-                    Assert.Equal({"1", "2", "3", "4", "5"}, Enumerable.Range(0, 5).Select(Function(r) sheet.Cells(r, 0).Text))
-                    Assert.Equal({"a", "a", "b", "b", "b"}, Enumerable.Range(0, 5).Select(Function(r) sheet.Cells(r, 1).Text))
+                    Assert.Equal("unstacked", sheet.SheetName)
+                    Dim columns = Enumerable.Range(0, 2).ToDictionary(Function(c) sheet.Columns(c).Label, Function(c) String.Join(",", Enumerable.Range(0, 3).Select(Function(r) sheet.Cells(r, c).Text)))
+                    Assert.Equal("1,2,", columns("value_a"))
+                    Assert.Equal("3,4,5", columns("value_b"))
                 End Sub)
     End Sub
 
