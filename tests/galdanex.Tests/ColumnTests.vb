@@ -1,7 +1,23 @@
 Imports FarPoint.Win.Spread
 
+''' <summary>Closes, without the save prompt, the books that a test opened, so the window is left as found.</summary>
+Public MustInherit Class BookTests
+    Implements IDisposable
+    Private ReadOnly before As Form() = App.Run(Function() App.Main.MdiChildren)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        App.Run(Sub()
+                    For Each book In App.Main.MdiChildren.Except(before).OfType(Of frmBook)()
+                        book.mForceClosing = True
+                        book.Close()
+                    Next
+                End Sub)
+    End Sub
+End Class
+
 ''' <summary>Variables, cases, sheets, vectors and matrices from the ribbon of a data book.</summary>
 Public Class ColumnTests
+    Inherits BookTests
     ''' <summary>A new book whose first sheet holds the columns given (label, values).</summary>
     Private Shared Function NewBook(ParamArray columns() As Object) As SheetView
         App.Run(Sub() App.Click("tsbFileNew"))
