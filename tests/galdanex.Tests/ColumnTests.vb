@@ -1,7 +1,7 @@
 Imports FarPoint.Win.Spread
 
 ''' <summary>Closes, without the save prompt, the books that a test opened, so the window is left as found.</summary>
-Public MustInherit Class BookTests
+Public MustInherit Class ClosesItsBooks
     Implements IDisposable
     Private ReadOnly before As Form() = App.Run(Function() App.Main.MdiChildren)
 
@@ -17,7 +17,7 @@ End Class
 
 ''' <summary>Variables, cases, sheets, vectors and matrices from the ribbon of a data book.</summary>
 Public Class ColumnTests
-    Inherits BookTests
+    Inherits ClosesItsBooks
     ''' <summary>A new book whose first sheet holds the columns given (label, values).</summary>
     Private Shared Function NewBook(ParamArray columns() As Object) As SheetView
         App.Run(Sub() App.Click("tsbFileNew"))

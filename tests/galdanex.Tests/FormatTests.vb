@@ -3,7 +3,7 @@ Imports Infragistics.Win.UltraWinToolbars
 
 ''' <summary>Formatting of the active sheet from the ribbon's state buttons.</summary>
 Public Class FormatTests
-    Inherits BookTests
+    Inherits ClosesItsBooks
     ''' <summary>Sets a state button as the user's click leaves it, then runs its command.</summary>
     Private Shared Sub Toggle(key As String, Optional checked As Boolean = True)
         CType(App.Main.tlbManager.Tools(key), StateButtonTool).Checked = checked

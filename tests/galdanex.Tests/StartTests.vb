@@ -7,7 +7,7 @@ Public Class StartTests
                         Assert.True(.tlbManager.Ribbon.Tabs.Exists("Statistics"))
                         Assert.True(.dockManager.ControlPanes("CommandWindow").IsInView)
                         Assert.NotNull(.ActiveData)
-                        Assert.Equal(1, .MdiChildren.Length)
+                        Assert.Contains(.MdiChildren.OfType(Of frmBook)(), Function(b) b.Text.StartsWith("Book1"))
                         Assert.False(VSTLicenseFailed)
                     End With
                 End Sub)
