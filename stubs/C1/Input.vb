@@ -214,11 +214,14 @@ Namespace C1.Win.C1Input
                 Case Else
                     Value = m_Value
             End Select
-            If ErrorInfo.ErrorMessage <> "" Then MessageBox.Show(ErrorInfo.ErrorMessage, ErrorInfo.ErrorMessageCaption)
+            ' Only the actions that ask for a message show one; the others act silently.
+            If ErrorInfo.ErrorMessage <> "" AndAlso (ErrorInfo.ErrorAction = ErrorActionEnum.ErrorMessage OrElse ErrorInfo.ErrorAction = ErrorActionEnum.ShowMessageBox) Then MessageBox.Show(ErrorInfo.ErrorMessage, ErrorInfo.ErrorMessageCaption)
             Return False
         End Function
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            UpdateValueWithCurrentText()
+            ' A hidden box or a closing dialog is not validated.
+            Dim f = FindForm()
+            If Visible AndAlso f IsNot Nothing AndAlso f.Visible AndAlso Not f.Disposing AndAlso f.DialogResult = DialogResult.None Then UpdateValueWithCurrentText()
             MyBase.OnValidating(e)
         End Sub
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)

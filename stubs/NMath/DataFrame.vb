@@ -741,13 +741,18 @@ Namespace CenterSpace.NMath.Stats
             Dim data = m_Cols(IndexOfColumn(dataCol))
             Dim df As New DataFrame
             df.RowKeyHeader = rowCol
-            For b = 0 To cf.NumberOfLevels - 1
+            ' The last row and column ("Overall") hold the function of each column's and row's level, and of all data.
+            Dim rg = Subset.GetGroupings(rf), cg = Subset.GetGroupings(cf)
+            For b = 0 To cf.NumberOfLevels
                 Dim bb = b
-                Dim vals = Enumerable.Range(0, rf.NumberOfLevels).Select(Function(a) f(data.SubColumn(g(a, bb)))).ToArray
-                If asInt Then df.AddColumn(New DFIntColumn(cf.Levels(b).ToString, vals)) Else df.AddColumn(New DFNumericColumn(cf.Levels(b).ToString, vals))
+                Dim vals = Enumerable.Range(0, rf.NumberOfLevels).Select(Function(a) f(data.SubColumn(If(bb < cf.NumberOfLevels, g(a, bb), rg(a))))).ToList
+                vals.Add(f(If(bb < cf.NumberOfLevels, data.SubColumn(cg(bb)), data)))
+                Dim name = If(b < cf.NumberOfLevels, cf.Levels(b).ToString, "Overall")
+                If asInt Then df.AddColumn(New DFIntColumn(name, vals.ToArray)) Else df.AddColumn(New DFNumericColumn(name, vals.ToArray))
             Next
             df.m_Keys.Clear()
             df.m_Keys.AddRange(rf.Levels)
+            df.m_Keys.Add("Overall")
             Return df
         End Function
     End Class

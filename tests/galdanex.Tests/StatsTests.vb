@@ -1,0 +1,115 @@
+Imports FarPoint.Win.Spread
+
+''' <summary>Basic statistics dialogs (summaries, parametric, non-parametric and count tests), run from the ribbon on a
+''' new book; the statistics and p values are checked against Debian's R.</summary>
+Public Class StatsTests
+    ''' <summary>A new book whose numeric columns x1, x2, ... hold the values given (NaN leaves a cell empty).</summary>
+    Private Shared Sub NewBook(ParamArray columns()() As Double)
+        App.Run(Sub()
+                    App.Click("tsbFileNew")
+                    Dim shv = App.Main.ActiveData.Book.ActiveSheet
+                    For j = 0 To columns.Length - 1
+                        shv.Columns(j).CellType = New CellType.NumberCellType
+                        shv.Columns(j).Label = "x" & (j + 1)
+                        For i = 0 To columns(j).Length - 1
+                            If Not Double.IsNaN(columns(j)(i)) Then shv.SetValue(i, j, columns(j)(i))
+                        Next
+                    Next
+                End Sub)
+    End Sub
+
+    ''' <summary>Opens the dialog of a ribbon key, selects the variables of the given indexes, runs work, presses OK
+    ''' and returns the text of the report written (the newest report window).</summary>
+    Private Shared Function Report(Of T As Form)(key As String, variables As Integer(), Optional work As Action(Of T) = Nothing, Optional list As String = "lvwVariables") As String
+        Dim before = App.Run(Function() App.Main.MdiChildren.OfType(Of frmReport).ToDictionary(Function(r) r, Function(r) r.Report.TextLength))
+        Assert.Equal(GetType(T).Name, App.Dialog(Of T)(Sub() App.Click(key),
+            Sub(dlg)
+                Dim bar = dlg.Controls.Find("exbData", True).OfType(Of Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar).FirstOrDefault
+                If bar IsNot Nothing Then bar.SelectedGroup = bar.Groups.Cast(Of Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup).First(Function(g) g.Key = "Column")
+                ' Two-list dialogs (lvwData1, lvwData2) take one variable from each.
+                For Each l In If(list = "", {"lvwData1", "lvwData2"}, {list})
+                    Dim lvw = CType(dlg.Controls.Find(l, True)(0), Infragistics.Win.UltraWinListView.UltraListView)
+                    lvw.SelectedItems.Clear()
+                    For Each i In If(list = "", {variables(If(l = "lvwData1", 0, 1))}, variables)
+                        lvw.SelectedItems.Add(lvw.Items(i))
+                    Next
+                Next
+                If work IsNot Nothing Then work(dlg)
+                CType(dlg.Controls.Find("OK_Button", True)(0), Button).PerformClick()
+            End Sub))
+        Return App.Run(Function()
+                           ' The text added to a new report or to the one written to.
+                           Dim written = App.Main.MdiChildren.OfType(Of frmReport).Single(Function(r) Not before.ContainsKey(r) OrElse r.Report.TextLength > before(r))
+                           IO.File.WriteAllText("/tmp/bs/" & key & ".txt", written.Report.Text)
+                           Return written.Report.Text.Substring(If(before.ContainsKey(written), before(written), 0))
+                       End Function)
+    End Function
+
+    ''' <summary>Asserts that the report holds each number, to the tolerance of its shown decimals.</summary>
+    Private Shared Sub HasNumbers(text As String, ParamArray expected() As Double)
+        Dim shown = System.Text.RegularExpressions.Regex.Matches(text, "-?\d+(\.\d+)?(E-?\d+)?").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) Double.Parse(m.Value, Globalization.CultureInfo.InvariantCulture)).ToList
+        For Each x In expected
+            Assert.True(shown.Any(Function(s) Math.Abs(s - x) <= 0.00015 + Math.Abs(x) * 0.0001), x & " not in: " & text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub OneSampleTTest()
+        NewBook({5.1, 4.9, 6.2, 5.8, 6.0, 5.5, 5.3, 6.4})
+        Dim text = Report(Of frmParametricOneTTest)("tsbStatOneTTest", {0}, Sub(dlg) dlg.txtHypMean.Value = 5.0)
+        ' R: t.test(x, mu = 5)
+        HasNumbers(text, 3.422407236, 0.01109905303, 5.200899219, 6.099100781)
+    End Sub
+
+    Private Shared ReadOnly Xs As Double() = {5.1, 4.9, 6.2, 5.8, 6.0, 5.5, 5.3, 6.4}
+    Private Shared ReadOnly Ys As Double() = {4.2, 5.0, 4.8, 5.6, 4.4, 4.9, 5.2, 4.1}
+
+    <Fact>
+    Public Sub DescriptiveStatistics()
+        NewBook(Xs)
+        ' R: mean(x), sd(x), median(x)
+        HasNumbers(Report(Of frmSummaryDesc)("tsbStatSummaryDesc", {0}), 5.65, 0.5371884479)
+    End Sub
+
+    <Fact>
+    Public Sub UnpairedTTest()
+        NewBook(Xs, Ys)
+        ' R: t.test(x, y, var.equal = TRUE)
+        HasNumbers(Report(Of frmParametricUnpairedTTest)("tsbStatUnpairedTTest", {0, 1}, list:=""), 3.32633674318, 0.004993627773)
+    End Sub
+
+    <Fact>
+    Public Sub PairedTTest()
+        NewBook(Xs, Ys)
+        ' R: t.test(x, y, paired = TRUE)
+        HasNumbers(Report(Of frmParametricPairedTTest)("tsbStatPairedTTest", {0, 1}, list:=""), 2.95352264805, 0.02130003604)
+    End Sub
+
+    <Fact>
+    Public Sub FTest()
+        NewBook(Xs, Ys)
+        ' R: var.test(x, y)
+        HasNumbers(Report(Of frmParametricFTest)("tsbStatFTest", {0, 1}, list:=""), 1.0889487871, 0.9133863797)
+    End Sub
+
+    <Fact>
+    Public Sub MannWhitney()
+        NewBook(Xs, Ys)
+        ' R: wilcox.test(x, y) gives W = 56.5 (U of y: 8 * 8 - 56.5) with continuity correction
+        HasNumbers(Report(Of frmNonParametricMW)("tsbStatMW", {0, 1}, list:=""), 7.5, 0.01165705038)
+    End Sub
+
+    <Fact>
+    Public Sub SpearmanRho()
+        NewBook(Xs, Ys)
+        ' R: cor.test(x, y, method = "spearman")
+        HasNumbers(Report(Of frmNonParametricRhoS)("tsbStatRhoS", {0, 1}, list:=""), -0.4047619048)
+    End Sub
+
+    <Fact>
+    Public Sub PearsonChiSquare()
+        NewBook({1, 1, 2, 2, 1, 2, 1, 1, 2, 2, 1, 2}, {1, 2, 2, 2, 1, 1, 1, 2, 2, 2, 1, 2})
+        ' R: chisq.test(table(a, b), correct = FALSE)
+        HasNumbers(Report(Of frmCountPearson)("tsbStatPearson", {0, 1}, list:=""), 3.08571428571, 0.07898257926)
+    End Sub
+End Class
