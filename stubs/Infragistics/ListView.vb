@@ -560,7 +560,7 @@ Namespace Infragistics.Win.UltraWinListView
                 Return _sel
             End Get
             Set(value As SelectionType)
-                _sel = value : If Owner IsNot Nothing Then Owner.MultiSelect = (value = SelectionType.Extended)
+                _sel = value : If Owner IsNot Nothing Then Owner.MultiSelect = (value = SelectionType.Extended OrElse value = SelectionType.Default)
             End Set
         End Property
         Public Property AllowEdit As DefaultableBoolean
@@ -709,7 +709,8 @@ Namespace Infragistics.Win.UltraWinListView
             ViewSettingsDetails = New UltraListViewDetailsSettings With {.Owner = Me}
             MyBase.View = Windows.Forms.View.Details
             MyBase.HideSelection = True
-            MyBase.MultiSelect = False
+            ' The default selection type (Default) is extended selection.
+            MyBase.MultiSelect = True
             SmallImageList = New ImageList With {.ColorDepth = ColorDepth.Depth32Bit, .ImageSize = New Size(16, 16)}
             LargeImageList = New ImageList With {.ColorDepth = ColorDepth.Depth32Bit, .ImageSize = New Size(32, 32)}
             RebuildColumns()

@@ -112,4 +112,86 @@ Public Class StatsTests
         ' R: chisq.test(table(a, b), correct = FALSE)
         HasNumbers(Report(Of frmCountPearson)("tsbStatPearson", {0, 1}, list:=""), 3.08571428571, 0.07898257926)
     End Sub
+    Private Shared ReadOnly A As Double() = {1, 1, 2, 2, 1, 2, 1, 1, 2, 2, 1, 2}
+    Private Shared ReadOnly B As Double() = {1, 2, 2, 2, 1, 1, 1, 2, 2, 2, 1, 2}
+
+    <Fact>
+    Public Sub Frequencies()
+        NewBook(B)
+        ' 5 ones and 7 twos of 12
+        HasNumbers(Report(Of frmSummaryFreq)("tsbStatSummaryFreq", {0}), 5, 7, 41.6667, 58.3333)
+    End Sub
+
+    <Fact>
+    Public Sub OneSampleZTest()
+        NewBook(Xs)
+        ' R: z <- (mean(x) - 5) / (0.5 / sqrt(8)); 2 * pnorm(-abs(z))
+        HasNumbers(Report(Of frmParametricOneZTest)("tsbStatOneZTest", {0}, Sub(dlg)
+                                                                              dlg.txtHypMean.Value = 5.0
+                                                                              dlg.txtHypStdDeviation.Value = 0.5
+                                                                          End Sub), 3.67695526217, 0.0002360344165)
+    End Sub
+
+    <Fact>
+    Public Sub TwoSampleKolmogorovSmirnov()
+        NewBook(Xs, {4.2, 5.0, 4.8, 5.6, 4.4, 4.95, 5.2, 4.1})
+        ' R: ks.test(x, y), exact (no ties)
+        HasNumbers(Report(Of frmParametricTwoKSTest)("tsbStatTwoKSTest", {0, 1}, list:=""), 0.625, 0.08702408702)
+    End Sub
+
+    <Fact>
+    Public Sub KruskalWallis()
+        NewBook(Xs, Ys)
+        ' R: kruskal.test(list(x, y))
+        HasNumbers(Report(Of frmNonParametricKW)("tsbStatKW", {0, 1}, list:="lvwData"), 6.63015463918, 0.01002665595)
+    End Sub
+
+    <Fact>
+    Public Sub KendallTau()
+        NewBook(Xs, Ys)
+        ' R: cor.test(x, y, method = "kendall")
+        HasNumbers(Report(Of frmNonParametricRhoK)("tsbStatRhoK", {0, 1}, list:=""), -0.2857142857)
+    End Sub
+
+    <Fact>
+    Public Sub SignTest()
+        NewBook(Xs, Ys)
+        ' R: binom.test(sum(x > y), 8): 7 of 8
+        HasNumbers(Report(Of frmNonParametricSign)("tsbStatSign", {0, 1}, list:=""), 7, 0.0703125)
+    End Sub
+
+    <Fact>
+    Public Sub WilcoxonOneSample()
+        NewBook(Xs)
+        ' R: wilcox.test(x, mu = 5, exact = FALSE, correct = FALSE): V = 34.5, signed rank sum 2 * 34.5 - 36
+        HasNumbers(Report(Of frmNonParametricWOne)("tsbStatWOne", {0}, Sub(dlg) dlg.txtHypMedian.Value = 5.0), 33, 0.02070621647)
+    End Sub
+
+    <Fact>
+    Public Sub WilcoxonPaired()
+        NewBook(Xs, Ys)
+        ' R: wilcox.test(x, y, paired = TRUE, exact = FALSE, correct = FALSE): V = 34.5, signed rank sum 33
+        HasNumbers(Report(Of frmNonParametricWPair)("tsbStatWPair", {0, 1}, list:=""), 33, 0.02070621647)
+    End Sub
+
+    <Fact>
+    Public Sub McNemar()
+        NewBook(A, B)
+        ' R: mcnemar.test(table(a, b), correct = FALSE)
+        HasNumbers(Report(Of frmCountMcNemar)("tsbStatMcNemar", {0, 1}, list:=""), 0.3333333333, 0.5637028617)
+    End Sub
+
+    <Fact>
+    Public Sub LikelihoodRatio()
+        NewBook(A, B)
+        ' R: E <- outer(rowSums(t), colSums(t)) / 12; G <- 2 * sum(t * log(t / E)); 1 - pchisq(G, 1)
+        HasNumbers(Report(Of frmCountLikelihoodRatio)("tsbStatLikelihoodRatio", {0, 1}, list:=""), 3.25573385786, 0.07117407117)
+    End Sub
+
+    <Fact>
+    Public Sub Bowker()
+        NewBook(A, B)
+        ' On a 2 x 2 table Bowker's statistic is McNemar's without correction.
+        HasNumbers(Report(Of frmCountBowker)("tsbStatBowker", {0, 1}, list:=""), 0.3333333333, 0.5637028617)
+    End Sub
 End Class
