@@ -194,4 +194,45 @@ Public Class StatsTests
         ' On a 2 x 2 table Bowker's statistic is McNemar's without correction.
         HasNumbers(Report(Of frmCountBowker)("tsbStatBowker", {0, 1}, list:=""), 0.3333333333, 0.5637028617)
     End Sub
+
+    <Fact>
+    Public Sub SummaryTableCrossTabulates()
+        NewBook(A, B)
+        ' R: table(a, b) = 4 2 / 1 5, margins 6 6 and 5 7 of 12
+        Dim text = Report(Of frmSummaryTable)("tsbStatSummaryTable", {}, Sub(dlg)
+                                                                           dlg.lvwRow.SelectedItems.Add(dlg.lvwRow.Items(0))
+                                                                           dlg.lvwColumn.SelectedItems.Add(dlg.lvwColumn.Items(1))
+                                                                       End Sub, "lvwRow")
+        HasNumbers(text, 4, 2, 1, 5, 6, 7, 12)
+    End Sub
+
+    <Fact>
+    Public Sub OneSampleKolmogorovSmirnov()
+        NewBook(Xs)
+        ' R: ks.test(x, "pnorm", 5.5, 0.5)
+        HasNumbers(Report(Of xfrmParametricOneKSTest)("tsbStatOneKSTest", {0}, Sub(dlg)
+                                                                                  dlg.txtParam0.Value = 5.5
+                                                                                  dlg.txtParam1.Value = 0.5
+                                                                              End Sub), 0.2257468822, 0.7316200977)
+    End Sub
+
+    <Fact>
+    Public Sub InvalidNumbersKeepTheLastValueWithoutMessage()
+        NewBook(Xs)
+        ' Typed text that is no number (or out of range) is dropped on leaving: the test runs at the 95 % level.
+        Dim text = Report(Of frmParametricOneTTest)("tsbStatOneTTest", {0}, Sub(dlg)
+                                                                              dlg.txtHypMean.Value = 5.0
+                                                                              dlg.txtCI.Text = "abc"
+                                                                              dlg.txtSampleStdDeviation.Text = "-1"
+                                                                              dlg.ValidateChildren()
+                                                                          End Sub)
+        HasNumbers(text, 5.200899219, 6.099100781)
+        ' Cancelling with an invalid box closes the dialog with no message.
+        Assert.Equal("frmParametricOneTTest", App.Dialog(Of frmParametricOneTTest)(Sub() App.Click("tsbStatOneTTest"),
+            Sub(dlg)
+                dlg.txtCI.Text = ""
+                dlg.Cancel_Button.PerformClick()
+                Assert.False(dlg.Visible)
+            End Sub))
+    End Sub
 End Class
