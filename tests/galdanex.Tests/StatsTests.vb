@@ -3,6 +3,19 @@ Imports FarPoint.Win.Spread
 ''' <summary>Basic statistics dialogs (summaries, parametric, non-parametric and count tests), run from the ribbon on a
 ''' new book; the statistics and p values are checked against Debian's R.</summary>
 Public Class StatsTests
+    Implements IDisposable
+    Private ReadOnly before As Form() = App.Run(Function() App.Main.MdiChildren)
+
+    ''' <summary>Closes the books, reports and charts that the test opened, unsaved, as they were.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        App.Run(Sub()
+                    For Each f In App.Main.MdiChildren.Except(before)
+                        f.Text = f.Text.Replace("*", "")
+                        f.Close()
+                    Next
+                End Sub)
+    End Sub
+
     ''' <summary>A new book whose numeric columns x1, x2, ... hold the values given (NaN leaves a cell empty).</summary>
     Private Shared Sub NewBook(ParamArray columns()() As Double)
         App.Run(Sub()
@@ -40,7 +53,6 @@ Public Class StatsTests
         Return App.Run(Function()
                            ' The text added to a new report or to the one written to.
                            Dim written = App.Main.MdiChildren.OfType(Of frmReport).Single(Function(r) Not before.ContainsKey(r) OrElse r.Report.TextLength > before(r))
-                           IO.File.WriteAllText("/tmp/bs/" & key & ".txt", written.Report.Text)
                            Return written.Report.Text.Substring(If(before.ContainsKey(written), before(written), 0))
                        End Function)
     End Function
