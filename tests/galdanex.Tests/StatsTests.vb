@@ -247,4 +247,17 @@ Public Class StatsTests
                 Assert.False(dlg.Visible)
             End Sub))
     End Sub
+
+    <Fact>
+    Public Sub OneSampleTTestFromSummaryFigures()
+        NewBook(Xs)
+        ' The "Data" group takes typed n, mean and standard deviation (those of x): R's t.test(x, mu = 5) again.
+        HasNumbers(Report(Of frmParametricOneTTest)("tsbStatOneTTest", {}, Sub(dlg)
+                                                                             dlg.exbData.SelectedGroup = dlg.exbData.Groups.Cast(Of Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup).First(Function(g) g.Key = "Data")
+                                                                             dlg.txtSampleSize.Value = 8
+                                                                             dlg.txtSampleMean.Value = 5.65
+                                                                             dlg.txtSampleStdDeviation.Value = 0.5371884479
+                                                                             dlg.txtHypMean.Value = 5.0
+                                                                         End Sub), 3.422407236, 0.01109905303, 5.200899219, 6.099100781)
+    End Sub
 End Class
