@@ -260,4 +260,15 @@ Public Class StatsTests
                                                                              dlg.txtHypMean.Value = 5.0
                                                                          End Sub), 3.422407236, 0.01109905303, 5.200899219, 6.099100781)
     End Sub
+
+    <Fact>
+    Public Sub UnpairedTTestByFactorLevels()
+        NewBook(Xs.Concat(Ys).ToArray, {1, 1, 1, 1, 1, 1, 1, 1, 2, 2, 2, 2, 2, 2, 2, 2})
+        ' The "Factor" group splits x1 by the levels 1 and 2 of x2: R's t.test(x, y, var.equal = TRUE) again.
+        HasNumbers(Report(Of frmParametricUnpairedTTest)("tsbStatUnpairedTTest", {}, Sub(dlg)
+                                                                                      dlg.exbData.SelectedGroup = dlg.exbData.Groups.Cast(Of Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup).First(Function(g) g.Key = "Factor")
+                                                                                      dlg.cboFactor.SelectedIndex = 1
+                                                                                      dlg.lvwData.SelectedItems.Add(dlg.lvwData.Items(0))
+                                                                                  End Sub, "lvwData"), 3.32633674318, 0.004993627773)
+    End Sub
 End Class
