@@ -214,13 +214,16 @@ Namespace C1.Win.C1Input
                 Case Else
                     Value = m_Value
             End Select
-            If ErrorInfo.ErrorMessage <> "" Then MessageBox.Show(ErrorInfo.ErrorMessage, ErrorInfo.ErrorMessageCaption)
+            ' Only the actions that ask for a message show one; the others act silently.
+            If ErrorInfo.ErrorMessage <> "" AndAlso (ErrorInfo.ErrorAction = ErrorActionEnum.ErrorMessage OrElse ErrorInfo.ErrorAction = ErrorActionEnum.ShowMessageBox) Then MessageBox.Show(ErrorInfo.ErrorMessage, ErrorInfo.ErrorMessageCaption)
             Return False
         End Function
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            ' A box out of sight (on a hidden tab or panel), or left empty with no value, has no input to commit:
-            ' Mono's Form.Close validates every nested control.
-            If Visible AndAlso Not (MyBase.Text.Trim = "" AndAlso (m_Value Is Nothing OrElse IsDBNull(m_Value))) Then UpdateValueWithCurrentText()
+            ' A box out of sight (on a hidden tab or panel), left empty with no value, or in a dialog that is
+            ' closing is not validated: Mono's Form.Close validates every nested control.
+            Dim f = FindForm()
+            If Visible AndAlso Not (MyBase.Text.Trim = "" AndAlso (m_Value Is Nothing OrElse IsDBNull(m_Value))) AndAlso
+                f IsNot Nothing AndAlso f.Visible AndAlso Not f.Disposing AndAlso f.DialogResult = DialogResult.None Then UpdateValueWithCurrentText()
             MyBase.OnValidating(e)
         End Sub
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)

@@ -709,7 +709,8 @@ Namespace Infragistics.Win.UltraWinListView
             ViewSettingsDetails = New UltraListViewDetailsSettings With {.Owner = Me}
             MyBase.View = Windows.Forms.View.Details
             MyBase.HideSelection = True
-            MyBase.MultiSelect = True ' the items' default selection type is Extended
+            ' The default selection type (Default) is extended selection.
+            MyBase.MultiSelect = True
             SmallImageList = New ImageList With {.ColorDepth = ColorDepth.Depth32Bit, .ImageSize = New Size(16, 16)}
             LargeImageList = New ImageList With {.ColorDepth = ColorDepth.Depth32Bit, .ImageSize = New Size(32, 32)}
             RebuildColumns()
