@@ -8,6 +8,23 @@ Namespace Global.VSTPrintRTF.VSTRichTextBoxPrintCtrl
         Inherits RichTextBox
 
         ''' <summary>
+        ''' Mono's RichTextBox throws NullReferenceException from SelectionAlignment right after text
+        ''' is replaced (its paragraph lookup finds no line yet); the alignment then reads as Left.
+        ''' </summary>
+        Public Shadows Property SelectionAlignment As HorizontalAlignment
+            Get
+                Try
+                    Return MyBase.SelectionAlignment
+                Catch ex As NullReferenceException
+                    Return HorizontalAlignment.Left
+                End Try
+            End Get
+            Set(value As HorizontalAlignment)
+                MyBase.SelectionAlignment = value
+            End Set
+        End Property
+
+        ''' <summary>
         ''' Draws the characters from charFrom up to charTo into the margin bounds of the page, line by
         ''' line with word wrap, and returns the index of the first character that did not fit
         ''' (charTo when all of them were drawn).

@@ -46,9 +46,7 @@ Partial Public Class frmMain
                     If dlg.ShowDialog() = DialogResult.OK Then NewItem(dlg.NewItem.Key)
                 End Using
             Case "tsbFileNewChart"
-                Using dlg As New frmNewChart
-                    dlg.ShowDialog()
-                End Using
+                NewChart()
             Case "tsbFileNewScript"
                 Create(New frmScript, DocumentClass.Script, True, "")
             Case "tsbFileOpen"
@@ -342,6 +340,8 @@ Partial Public Class frmMain
                 dlg = New frmMatrixCopyToColumn(ActiveData)
             Case "tsbVariableCopyToMatrix"
                 dlg = New frmColumnCopyToMatrix(ActiveData)
+            Case "tsbChartNew"
+                NewChart()
             Case Else
                 dlg = StatisticsDialog(key, ActiveData.ActiveDataFrame(Nothing), sheet.Columns, book)
         End Select
@@ -437,7 +437,6 @@ Partial Public Class frmMain
             Case "tsbR.Facto" : Return New frmR_Facto(df, ActiveData.RActiveData)
             Case "tsbR.qplot.RQQPlot" : Return New frmR_qplot(df, ActiveData.RActiveData, New RFunction(RTest.RQQPlot))
             Case "tsbR.qplot.QQNorm" : Return New frmR_qplot(df, ActiveData.RActiveData, New RFunction(RTest.QQNorm))
-            Case "tsbChartNew" : Return New frmNewChart
         End Select
         Return Nothing
     End Function
@@ -507,20 +506,36 @@ Partial Public Class frmMain
         End Select
     End Sub
 
+    ''' <summary>New chart: the chart type chosen in frmNewChart opens the chart wizard on the active book.</summary>
+    Private Sub NewChart()
+        Using dlg As New frmNewChart
+            If dlg.ShowDialog() = DialogResult.OK AndAlso ActiveData IsNot Nothing AndAlso dlg.mItem IsNot Nothing Then ChartWizard(dlg.mItem, dlg.mGroup)
+        End Using
+    End Sub
+
     ''' <summary>Find, replace and go to line in a report.</summary>
     Private Sub FindInReport(ByVal report As frmReport, ByVal key As String)
         Select Case key
             Case "tsbEditFind"
-                Using dlg As New FindReport(report.Report, report.Report.SelectedText)
+                Using dlg As New FindReport(report.Report, report.mLastFindText)
                     dlg.ShowDialog()
+                    report.mLastFindText = dlg.mFind
+                    report.mLastFindOption = dlg.mOption
                 End Using
             Case "tsbEditReplace"
-                Using dlg As New FindReplaceReport(report.Report, report.Report.SelectedText, "")
+                Using dlg As New FindReplaceReport(report.Report, report.mLastFindText, report.mLastReplaceText)
                     dlg.ShowDialog()
+                    report.mLastFindText = dlg.mFind
+                    report.mLastReplaceText = dlg.mReplace
+                    report.mLastFindOption = dlg.mOption
                 End Using
             Case "tsbEditGoto"
                 Using dlg As New frmGotoReport(report.Report.Lines.Length)
-                    dlg.ShowDialog()
+                    If dlg.ShowDialog() = DialogResult.OK Then
+                        ' LineIndex is 1-based: the caret goes to the start of that line.
+                        report.Report.Select(report.Report.GetFirstCharIndexFromLine(dlg.LineIndex - 1), 0)
+                        report.Report.ScrollToCaret()
+                    End If
                 End Using
         End Select
     End Sub

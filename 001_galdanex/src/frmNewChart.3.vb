@@ -177,7 +177,7 @@ Partial Public Class frmNewChart
         exbChartTree.Groups(0).Items(sParts0).Checked = True
         ' A new group and item are built on every focus change, so the last variant to gain focus
         ' is the selection the dialog leaves in mGroup and mItem.
-        mGroup = New GalleryToolItemGroup(sParts1)
+        mGroup = New GalleryToolItemGroup(sParts0)
         mItem = New GalleryToolItem(sParts1)
         mItem.ToolTipText = ttpChart.GetToolTip(CType(sender, C1.Win.C1Input.C1Button))
 

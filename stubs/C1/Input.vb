@@ -19,6 +19,7 @@ Namespace C1.Win.C1Input
     End Class
 
     ''' <summary>A range of allowed values, bounds included or not.</summary>
+    <System.ComponentModel.TypeConverter(GetType(ValueIntervalConverter))>
     Public Class ValueInterval
         Public Property MinValue As Object
         Public Property MaxValue As Object
@@ -41,6 +42,18 @@ Namespace C1.Win.C1Input
                 If v > m OrElse (v = m AndAlso Not IncludeMax) Then Return False
             End If
             Return True
+        End Function
+    End Class
+    ''' <summary>Reads an interval of a form's resources written as "min;max" (bounds included).</summary>
+    Public Class ValueIntervalConverter
+        Inherits System.ComponentModel.TypeConverter
+        Public Overrides Function CanConvertFrom(context As System.ComponentModel.ITypeDescriptorContext, sourceType As Type) As Boolean
+            Return sourceType Is GetType(String) OrElse MyBase.CanConvertFrom(context, sourceType)
+        End Function
+        Public Overrides Function ConvertFrom(context As System.ComponentModel.ITypeDescriptorContext, culture As Globalization.CultureInfo, value As Object) As Object
+            If Not TypeOf value Is String Then Return MyBase.ConvertFrom(context, culture, value)
+            Dim b = CStr(value).Split(";"c)
+            Return New ValueInterval(Double.Parse(b(0), Globalization.CultureInfo.InvariantCulture), Double.Parse(b(1), Globalization.CultureInfo.InvariantCulture), True, True)
         End Function
     End Class
     Public Class ValueIntervalCollection

@@ -413,6 +413,17 @@ Namespace Infragistics.Win.UltraWinExplorerBar
         Public Property AnimationEnabled As Boolean
         Public Property UseAppStyling As Boolean = True
         Public Property NavigationMaxGroupHeaders As Integer = -1
+        Private _border As UIElementBorderStyle
+        ''' <summary>Infragistics' border styles (not the panel's): None none, Solid a line, others a 3D edge.</summary>
+        Public Shadows Property BorderStyle As UIElementBorderStyle
+            Get
+                Return _border
+            End Get
+            Set(value As UIElementBorderStyle)
+                _border = value
+                MyBase.BorderStyle = If(value = UIElementBorderStyle.None OrElse value = UIElementBorderStyle.Default, System.Windows.Forms.BorderStyle.None, If(value = UIElementBorderStyle.Solid, System.Windows.Forms.BorderStyle.FixedSingle, System.Windows.Forms.BorderStyle.Fixed3D))
+            End Set
+        End Property
         Public Event ActiveGroupChanged As EventHandler(Of GroupEventArgs)
         Public Event ActiveGroupChanging As EventHandler(Of CancelableGroupEventArgs)
         Public Event SelectedGroupChanged As EventHandler(Of GroupEventArgs)
@@ -526,7 +537,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
             For Each it In g.Items
                 If it.Settings.Style = ItemStyle.Separator Then
                     it.button = Nothing
-                    g.itemPanel.Controls.Add(New Label With {.Height = 2, .BorderStyle = BorderStyle.Fixed3D, .Width = 100})
+                    g.itemPanel.Controls.Add(New Label With {.Height = 2, .BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D, .Width = 100})
                     Continue For
                 End If
                 Dim b As New Button With {.Text = it.Text, .FlatStyle = FlatStyle.Flat, .TextAlign = ContentAlignment.MiddleLeft, .Height = 22, .Visible = it.Visible, .Tag = it}

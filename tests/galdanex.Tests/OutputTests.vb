@@ -1,0 +1,168 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>Reports (find, replace, go to line, save as RTF/PDF), grids and charts.</summary>
+Public Class OutputTests
+    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>
+    ''' Runs action on the window's thread while closing every message box it shows (as OK would),
+    ''' and while answering a save dialog with file (when given). Returns the boxes' texts.
+    ''' </summary>
+    Private Shared Function Answer(action As Action, Optional file As String = Nothing) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim finished As Boolean = False
+        Dim closer As New MethodInvoker(Sub()
+                                            If finished Then Return
+                                            For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible).ToList()
+                                                If f.GetType().Name = "MessageBoxForm" Then
+                                                    texts.Add(CStr(f.GetType().GetField("msgbox_text", Hidden).GetValue(f)))
+                                                    f.Close()
+                                                ElseIf file IsNot Nothing AndAlso f.AcceptButton IsNot Nothing AndAlso f.GetType().Name = "DialogForm" Then
+                                                    Dim name As ComboBox = Controls(f).OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                    name.Text = file
+                                                    file = Nothing
+                                                    CType(f.AcceptButton, Button).PerformClick()
+                                                End If
+                                            Next
+                                        End Sub)
+        ' Posted, never waited for: the window's thread may be the one running action.
+        Dim watcher As New Thread(Sub()
+                                      Do Until finished
+                                          Thread.Sleep(200)
+                                          App.Main.BeginInvoke(closer)
+                                      Loop
+                                  End Sub)
+        watcher.IsBackground = True
+        watcher.Start()
+        Try
+            App.Run(action)
+        Finally
+            finished = True
+        End Try
+        Return texts
+    End Function
+
+    Private Shared Iterator Function Controls(parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each d In Controls(c)
+                Yield d
+            Next
+        Next
+    End Function
+
+    ''' <summary>A new report window holding text, the caret at its start.</summary>
+    Private Shared Function NewReport(text As String) As frmReport
+        Return App.Run(Function()
+                           Dim r = CType(App.Main.Create(New frmReport, VST.DocumentClass.Report, True, ""), frmReport)
+                           r.Report.Text = text
+                           r.Report.Select(0, 0)
+                           r.Activate()
+                           Return r
+                       End Function)
+    End Function
+
+    Private Shared Function TempFile(ext As String) As String
+        Return Path.Combine(Path.GetTempPath(), "galdanex-output-" & Guid.NewGuid().ToString("N") & ext)
+    End Function
+
+    ' --- job 24: reports ---
+
+    <Fact>
+    Public Sub ReportReplaceAllReplacesEveryOccurrence()
+        Dim r = NewReport("alpha beta alpha" & vbLf & "gamma Alpha alpha")
+        Dim boxes As List(Of String) = Nothing
+        App.Dialog(Of FindReplaceReport)(Sub() App.Click("tsbEditReplace"),
+                                         Sub(d)
+                                             d.txtFind.Text = "alpha"
+                                             d.txtReplace.Text = "omega"
+                                             d.chkMatchCase.Checked = True
+                                             boxes = Answer(Sub() d.cmdreplaceAll.PerformClick())
+                                         End Sub)
+        Assert.Equal("omega beta omega" & vbLf & "gamma Alpha omega", App.Run(Function() r.Report.Text))
+        Assert.Contains("3", Assert.Single(boxes))
+        ' The dialog's texts are kept by the report for the next search.
+        Assert.Equal("omega", App.Run(Function() r.mLastReplaceText))
+        App.Run(Sub() r.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ReportFindSelectsTheNextMatchThenTellsWhenNoneRemains()
+        Dim r = NewReport("one two" & vbLf & "two three")
+        Dim boxes As New List(Of String)
+        App.Dialog(Of FindReport)(Sub() App.Click("tsbEditFind"),
+                                  Sub(d)
+                                      d.txtFind.Text = "two"
+                                      boxes.AddRange(Answer(Sub() d.OK_Button.PerformClick()))
+                                      Assert.Equal(4, r.Report.SelectionStart)
+                                      boxes.AddRange(Answer(Sub() d.OK_Button.PerformClick()))
+                                      Assert.Equal(8, r.Report.SelectionStart)
+                                      boxes.AddRange(Answer(Sub() d.OK_Button.PerformClick()))
+                                  End Sub)
+        Assert.Equal(XVST.mainres.GetString("find.end"), Assert.Single(boxes))
+        App.Run(Sub() r.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ReportGotoLineMovesTheCaretToThatLine()
+        Dim r = NewReport("first" & vbLf & "second" & vbLf & "third")
+        App.Dialog(Of frmGotoReport)(Sub() App.Click("tsbEditGoto"),
+                                     Sub(d)
+                                         Assert.EndsWith("(1-3):", d.lblLineNumber.Text)
+                                         d.txtLineNumber.Value = 3
+                                         Assert.Empty(Answer(Sub() d.OK_Button.PerformClick()))
+                                     End Sub)
+        Assert.Equal(13, App.Run(Function() r.Report.SelectionStart))
+        App.Run(Sub() r.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ReportSavedAsPdfIsAPdfHoldingTheReportText()
+        Dim r = NewReport("Mean of weight 72.5" & vbLf & "Variance 3.25")
+        Dim file = TempFile(".pdf")
+        App.Dialog(Of frmExport)(Sub() App.Click("tsbFileSaveAsPDF"),
+                                 Sub(d)
+                                     d.cboType.SelectedIndex = 3
+                                     d.txtFileName.Text = file
+                                     d.OK_Button.PerformClick()
+                                 End Sub)
+        Dim bytes = System.IO.File.ReadAllBytes(file)
+        Assert.Equal("%PDF-", Text.Encoding.ASCII.GetString(bytes, 0, 5))
+        Dim shown = PdfText(file)
+        Assert.Contains("Mean of weight 72.5", shown)
+        Assert.Contains("Variance 3.25", shown)
+        App.Run(Sub() r.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ReportSavedAsRtfKeepsItsTextAndTakesTheFileName()
+        Dim r = NewReport("Median 12")
+        Dim file = TempFile(".rtf")
+        Assert.Empty(Answer(Sub() App.Click("tsbFileSaveAsRTF"), file))
+        Assert.StartsWith("{\rtf", System.IO.File.ReadAllText(file))
+        Using box As New RichTextBox
+            box.LoadFile(file, RichTextBoxStreamType.RichText)
+            Assert.Equal("Median 12", box.Text.TrimEnd())
+        End Using
+        Assert.Equal(Path.GetFileName(file), App.Run(Function() r.Text))
+        App.Run(Sub() r.Close())
+    End Sub
+
+    ''' <summary>The text shown by a PDF: the strings of the text operators in its compressed content streams.</summary>
+    Private Shared Function PdfText(file As String) As String
+        Dim latin = Text.Encoding.GetEncoding(28591)
+        Dim raw = latin.GetString(System.IO.File.ReadAllBytes(file))
+        Dim shown As New Text.StringBuilder
+        For Each s As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(raw, "/Length (\d+)/Filter/FlateDecode>>\nstream\n")
+            Dim data = latin.GetBytes(raw.Substring(s.Index + s.Length + 2, CInt(s.Groups(1).Value) - 2))
+            Using z As New Compression.DeflateStream(New MemoryStream(data), Compression.CompressionMode.Decompress), rd As New StreamReader(z, latin)
+                For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(rd.ReadToEnd(), "\((.*?)\) Tj")
+                    shown.Append(m.Groups(1).Value)
+                Next
+            End Using
+        Next
+        Return shown.ToString()
+    End Function
+End Class
