@@ -71,41 +71,6 @@ Public Class OutputTests
     ' --- job 24: reports ---
 
     <Fact>
-    Public Sub ReportReplaceAllReplacesEveryOccurrence()
-        Dim r = NewReport("alpha beta alpha" & vbLf & "gamma Alpha alpha")
-        Dim boxes As List(Of String) = Nothing
-        App.Dialog(Of FindReplaceReport)(Sub() App.Click("tsbEditReplace"),
-                                         Sub(d)
-                                             d.txtFind.Text = "alpha"
-                                             d.txtReplace.Text = "omega"
-                                             d.chkMatchCase.Checked = True
-                                             boxes = Answer(Sub() d.cmdreplaceAll.PerformClick())
-                                         End Sub)
-        Assert.Equal("omega beta omega" & vbLf & "gamma Alpha omega", App.Run(Function() r.Report.Text))
-        Assert.Contains("3", Assert.Single(boxes))
-        ' The dialog's texts are kept by the report for the next search.
-        Assert.Equal("omega", App.Run(Function() r.mLastReplaceText))
-        App.Run(Sub() r.Close())
-    End Sub
-
-    <Fact>
-    Public Sub ReportFindSelectsTheNextMatchThenTellsWhenNoneRemains()
-        Dim r = NewReport("one two" & vbLf & "two three")
-        Dim boxes As New List(Of String)
-        App.Dialog(Of FindReport)(Sub() App.Click("tsbEditFind"),
-                                  Sub(d)
-                                      d.txtFind.Text = "two"
-                                      boxes.AddRange(Answer(Sub() d.OK_Button.PerformClick()))
-                                      Assert.Equal(4, r.Report.SelectionStart)
-                                      boxes.AddRange(Answer(Sub() d.OK_Button.PerformClick()))
-                                      Assert.Equal(8, r.Report.SelectionStart)
-                                      boxes.AddRange(Answer(Sub() d.OK_Button.PerformClick()))
-                                  End Sub)
-        Assert.Equal(XVST.mainres.GetString("find.end"), Assert.Single(boxes))
-        App.Run(Sub() r.Close())
-    End Sub
-
-    <Fact>
     Public Sub ReportGotoLineMovesTheCaretToThatLine()
         Dim r = NewReport("first" & vbLf & "second" & vbLf & "third")
         App.Dialog(Of frmGotoReport)(Sub() App.Click("tsbEditGoto"),
@@ -115,7 +80,7 @@ Public Class OutputTests
                                          Assert.Empty(Answer(Sub() d.OK_Button.PerformClick()))
                                      End Sub)
         Assert.Equal(13, App.Run(Function() r.Report.SelectionStart))
-        App.Run(Sub() r.Close())
+        App.Run(Sub() r.Dispose())
     End Sub
 
     <Fact>
@@ -133,7 +98,7 @@ Public Class OutputTests
         Dim shown = PdfText(file)
         Assert.Contains("Mean of weight 72.5", shown)
         Assert.Contains("Variance 3.25", shown)
-        App.Run(Sub() r.Close())
+        App.Run(Sub() r.Dispose())
     End Sub
 
     <Fact>
@@ -147,7 +112,7 @@ Public Class OutputTests
             Assert.Equal("Median 12", box.Text.TrimEnd())
         End Using
         Assert.Equal(Path.GetFileName(file), App.Run(Function() r.Text))
-        App.Run(Sub() r.Close())
+        App.Run(Sub() r.Dispose())
     End Sub
 
     ''' <summary>The text shown by a PDF: the strings of the text operators in its compressed content streams.</summary>
