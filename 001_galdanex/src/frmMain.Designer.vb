@@ -348,7 +348,7 @@ Partial Class frmMain
         Dim ButtonTool139 As New ButtonTool("tsbProbability.NegativeBinomial")
         Dim ButtonTool140 As New ButtonTool("tsbProbability.Normal")
         Dim ButtonTool141 As New ButtonTool("tsbProbability.Poisson")
-        Dim ButtonTool142 As New ButtonTool("tsbProbability.Student")
+        Dim ButtonTool142 As New ButtonTool("tsbProbability.T")
         Dim ButtonTool143 As New ButtonTool("tsbProbability.Triangular")
         Dim ButtonTool144 As New ButtonTool("tsbProbability.Uniform")
         Dim ButtonTool145 As New ButtonTool("tsbProbability.Weibull")
@@ -717,7 +717,7 @@ Partial Class frmMain
         Dim ButtonTool273 As New ButtonTool("tsbProbability.NegativeBinomial")
         Dim ButtonTool274 As New ButtonTool("tsbProbability.Normal")
         Dim ButtonTool275 As New ButtonTool("tsbProbability.Poisson")
-        Dim ButtonTool276 As New ButtonTool("tsbProbability.Student")
+        Dim ButtonTool276 As New ButtonTool("tsbProbability.T")
         Dim ButtonTool277 As New ButtonTool("tsbProbability.Triangular")
         Dim ButtonTool278 As New ButtonTool("tsbProbability.Uniform")
         Dim ButtonTool279 As New ButtonTool("tsbProbability.Weibull")
@@ -1982,7 +1982,7 @@ Partial Class frmMain
         ButtonTool273.SharedPropsInternal.Caption = "Negative Binomial"
         ButtonTool274.SharedPropsInternal.Caption = "Normal"
         ButtonTool275.SharedPropsInternal.Caption = "Poisson"
-        ButtonTool276.SharedPropsInternal.Caption = "Student"
+        ButtonTool276.SharedPropsInternal.Caption = "Student t"
         ButtonTool277.SharedPropsInternal.Caption = "Triangular"
         ButtonTool278.SharedPropsInternal.Caption = "Uniform"
         ButtonTool279.SharedPropsInternal.Caption = "Weibull"
