@@ -25,6 +25,16 @@ Namespace Global.VSTPrintRTF.VSTRichTextBoxPrintCtrl
         End Property
 
         ''' <summary>
+        ''' Mono's Find returns where the match starts but leaves the selection as it was; the match
+        ''' becomes the selection, as FindReport and FindReplaceReport expect.
+        ''' </summary>
+        Public Shadows Function Find(ByVal str As String, ByVal start As Integer, ByVal options As RichTextBoxFinds) As Integer
+            Dim index As Integer = MyBase.Find(str, start, options)
+            If index >= 0 Then Me.Select(index, str.Length)
+            Return index
+        End Function
+
+        ''' <summary>
         ''' Draws the characters from charFrom up to charTo into the margin bounds of the page, line by
         ''' line with word wrap, and returns the index of the first character that did not fit
         ''' (charTo when all of them were drawn).

@@ -84,6 +84,33 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub ReportFindSelectsTheMatch()
+        Dim r = NewReport("alpha beta alpha beta")
+        App.Dialog(Of FindReport)(Sub() App.Click("tsbEditFind"),
+                                  Sub(d)
+                                      d.txtFind.Text = "beta"
+                                      Assert.Empty(Answer(Sub() d.OK_Button.PerformClick()))
+                                  End Sub)
+        Assert.Equal({6, 4}, App.Run(Function() {r.Report.SelectionStart, r.Report.SelectionLength}))
+        App.Run(Sub() r.Dispose())
+    End Sub
+
+    <Fact>
+    Public Sub ReportReplaceAllReplacesEveryMatchAndReturns()
+        Dim r = NewReport("a cat, a cat" & vbLf & "and a cat")
+        Dim boxes As List(Of String) = Nothing
+        App.Dialog(Of FindReplaceReport)(Sub() App.Click("tsbEditReplace"),
+                                         Sub(d)
+                                             d.txtFind.Text = "cat"
+                                             d.txtReplace.Text = "cats"
+                                             boxes = Answer(Sub() d.cmdreplaceAll.PerformClick())
+                                         End Sub)
+        Assert.Equal("a cats, a cats" & vbLf & "and a cats", App.Run(Function() r.Report.Text))
+        Assert.Contains("3", Assert.Single(boxes))
+        App.Run(Sub() r.Dispose())
+    End Sub
+
+    <Fact>
     Public Sub ReportSavedAsPdfIsAPdfHoldingTheReportText()
         Dim r = NewReport("Mean of weight 72.5" & vbLf & "Variance 3.25")
         Dim file = TempFile(".pdf")
