@@ -88,8 +88,17 @@ Partial Public Class frmMain
                     If dlg.ShowDialog() = DialogResult.OK AndAlso ActiveData IsNot Nothing Then ActiveData.NewSheet(dlg.mSheet)
                 End Using
             Case "tsbR.dataset.import"
-                Using dlg As New frmImportDataset(ActiveData, New ieType(ieMode.SheetText, ""))
-                    dlg.ShowDialog()
+                ' The dialog reads its file through R as it loads and names the data set after it,
+                ' so the file is asked for first; its extension picks the reader, as in the
+                ' dialog's Browse.
+                Dim kinds As String() = {"sav", "xpt", "mtp", "dbf", "dta", "rec", "syd"}
+                Dim modes As ieMode() = {ieMode.SheetSPSS, ieMode.SheetSAS, ieMode.SheetMinitab, ieMode.SheetDBase, ieMode.SheetStata, ieMode.SheetEpiInfo, ieMode.SheetSystat}
+                Using pick As New OpenFileDialog With {.Filter = String.Join("|", {"txt.csv.tsv"}.Concat(kinds).Concat({"all"}).Select(Function(k) mainres.GetString("filter." & k)))}
+                    If pick.ShowDialog() <> DialogResult.OK Then Exit Select
+                    Dim i As Integer = Array.IndexOf(kinds, IO.Path.GetExtension(pick.FileName).ToLower.TrimStart("."c))
+                    Using dlg As New frmImportDataset(ActiveData, New ieType(If(i < 0, ieMode.SheetText, modes(i)), pick.FileName))
+                        dlg.ShowDialog()
+                    End Using
                 End Using
             Case "tsbFileExport"
                 If child IsNot Nothing Then

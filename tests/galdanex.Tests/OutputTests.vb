@@ -8,9 +8,9 @@ Public Class OutputTests
 
     ''' <summary>
     ''' Runs action on the window's thread while closing every message box it shows (as OK would),
-    ''' and while answering a save dialog with file (when given). Returns the boxes' texts.
+    ''' and while answering a file dialog with file (when given). Returns the boxes' texts.
     ''' </summary>
-    Private Shared Function Answer(action As Action, Optional file As String = Nothing) As List(Of String)
+    Friend Shared Function Answer(action As Action, Optional file As String = Nothing) As List(Of String)
         Dim texts As New List(Of String)
         Dim finished As Boolean = False
         Dim closer As New MethodInvoker(Sub()

@@ -200,4 +200,68 @@ Public Class RTests
         Assert.Contains("Student's t-Test", text)
         Assert.Contains("Performs one and two sample t-tests", text)
     End Sub
+
+    ' --- jobs 6 and 7: R data sets ---
+
+    ''' <summary>Types lines into the command window; returns what R answered.</summary>
+    Private Shared Function Command(lines As String) As String
+        Return App.Run(Function()
+                           Dim n = App.Main.txtCommand.TextLength
+                           App.Main.txtCommand.WriteText(lines & vbLf)
+                           Return App.Main.txtCommand.Text.Substring(n)
+                       End Function)
+    End Function
+
+    <Fact>
+    Public Sub ImportDatasetReadsATextFileIntoAnRDataFrame()
+        SetupR()
+        Dim file As String = Path.Combine(NewFolder(), "plants.txt")
+        IO.File.WriteAllText(file, "height" & vbTab & "kind" & vbLf & "4.5" & vbTab & "a" & vbLf & "6" & vbTab & "b" & vbLf & "7.25" & vbTab & "a" & vbLf)
+        App.Dialog(Of frmImportDataset)(Sub() OutputTests.Answer(Sub() App.Click("tsbR.dataset.import"), file),
+                                        Sub(d)
+                                            Assert.Equal("plants", d.cboDataset.Text)
+                                            Dim preview = d.DataView.ActiveSheet
+                                            Assert.Equal({"height", "3", "b"}, {preview.ColumnHeader.Cells(0, 0).Text, CStr(preview.RowCount), preview.Cells(1, 1).Text})
+                                            d.OK_Button.PerformClick()
+                                        End Sub)
+        ' R: d <- read.delim("plants.txt"); dim(d); mean(d$height)
+        Dim answer = Command("dim(plants); mean(plants$height)")
+        Assert.Contains("[1] 3 2", answer)
+        Assert.Contains("[1] 5.916667", answer)
+    End Sub
+
+    <Fact>
+    Public Sub ExportDatasetWritesAnRDataFrameThatRReadsBack()
+        SetupR()
+        Command("trees3 <- head(trees, 3)")
+        Dim file As String = Path.Combine(NewFolder(), "trees3.txt")
+        App.Dialog(Of frmExportDataset)(Sub() App.Click("tsbR.dataset.export"),
+                                        Sub(d)
+                                            d.lstDataFrame.SelectedItem = "trees3"
+                                            d.txtFileName.Text = file
+                                            d.OK_Button.PerformClick()
+                                        End Sub)
+        ' R: sum(head(trees, 3)$Volume) is 30.8
+        Assert.Contains("[1] 30.8", Command("sum(read.delim(""" & file & """)$Volume)"))
+    End Sub
+
+    <Fact>
+    Public Sub ExportToSheetCopiesAnRDataFrameIntoTheChosenBook()
+        NewSheet({"x"}, Num(X))
+        Command("pair <- data.frame(u = c(1.5, 2.5), w = c(""p"", ""q""))")
+        Dim book = App.Run(Function() App.Main.ActiveData)
+        Dim sheets = App.Run(Function() book.Book.Sheets.Count)
+        App.Dialog(Of frmExport2Sheet)(Sub() App.Click("tsbSheetExport"),
+                                       Sub(d)
+                                           d.cboBook.SelectedItem = d.cboBook.Items.Cast(Of Infragistics.Win.ValueListItem).First(Function(i) i.Tag Is book)
+                                           d.lstDataFrame.SelectedItem = "pair"
+                                           d.cboSheet.Text = "pairs"
+                                           d.OK_Button.PerformClick()
+                                       End Sub)
+        App.Run(Sub()
+                    Dim sheet = book.Book.ActiveSheet
+                    Assert.Equal({"pairs", "u", "w", "2.5", "q"}, {sheet.SheetName, sheet.ColumnHeader.Cells(0, 0).Text, sheet.ColumnHeader.Cells(0, 1).Text, sheet.Cells(1, 0).Text, sheet.Cells(1, 1).Text})
+                    Assert.Equal(sheets + 1, book.Book.Sheets.Count)
+                End Sub)
+    End Sub
 End Class
