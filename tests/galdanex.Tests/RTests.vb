@@ -90,6 +90,27 @@ Public Class RTests
     End Sub
 
     <Fact>
+    Public Sub PairwiseTTestGivesRsAdjustedPValues()
+        ' z <- c(5.6, 5.9, 4.7, 5.2, 5.0, 6.3, 4.8, 5.4); pairwise.t.test(c(X, Y, z), rep(c("a", "b", "c"), each = 8),
+        '   p.adjust.method = "bonferroni", pool.sd = FALSE)$p.value  # b-a 0.002743131387, c-a 1, c-b 0.03970513304
+        NewSheet({"v", "g"}, Num(X).Concat(Num(Y)).Concat(Num({5.6, 5.9, 4.7, 5.2, 5.0, 6.3, 4.8, 5.4})).ToArray, G.Concat(Enumerable.Repeat(Of Object)("c", 8)).ToArray)
+        Dim report = RunDialog(Of frmR_pairwise_t_test)("tsbR.pairwise.t.test", Sub(d)
+                                                                                    d.lvwVariables.SelectedItems.Add(d.lvwVariables.Items(0))
+                                                                                    d.UltraListView1.SelectedItems.Add(d.UltraListView1.Items(0))
+                                                                                    d.cboPAdjustMethod.SelectedIndex = 3
+                                                                                    d.chkPooledSD.Checked = False
+                                                                                End Sub)
+        Assert.Contains("non-pooled SD", report)
+        Assert.Contains("bonferroni", report)
+        Dim p = Text.RegularExpressions.Regex.Match(report, "\nb\s+([0-9.]+).*\nc\s+([0-9.]+)\s+([0-9.]+)", Text.RegularExpressions.RegexOptions.Singleline)
+        Dim expected As Double() = {0.002743131387, 1, 0.03970513304}
+        For i As Integer = 0 To 2
+            ' R prints them with 4 decimals.
+            Assert.InRange(Double.Parse(p.Groups(i + 1).Value, Globalization.CultureInfo.InvariantCulture), expected(i) - 0.00005, expected(i) + 0.00005)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub VarianceTestOfTwoColumnsGivesRsF()
         NewSheet({"x", "y"}, Num(X), Num(Y))
         Dim report = RunDialog(Of frmR_var_test)("tsbR.var.test", Sub(d)
