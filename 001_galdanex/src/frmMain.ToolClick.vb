@@ -355,11 +355,23 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The vector or matrix that a vector or matrix dialog hands back (its Vector or Matrix
-    ''' field) goes into the book under its key, replacing the one it was computed into.
+    ''' field) goes into the book under its key, replacing the one it was computed into. What a
+    ''' statistics dialog saves (a computed Matrix, or its lists Vectors and Matrices of named
+    ''' results) goes into the book as new vectors and matrices.
     ''' </summary>
     Private Sub KeepDataMath(ByVal dlg As Form)
         Dim field As Reflection.FieldInfo = If(dlg.GetType().GetField("Vector"), dlg.GetType().GetField("Matrix"))
         Dim item As Object = If(field Is Nothing, Nothing, field.GetValue(dlg))
+        Dim saved As New List(Of KeyValuePair(Of String, Object))
+        If TypeOf item Is CenterSpace.NMath.Core.DoubleMatrix Then saved.Add(New KeyValuePair(Of String, Object)(dlg.Text, item)) : item = Nothing
+        For Each list As Reflection.FieldInfo In {dlg.GetType().GetField("Vectors"), dlg.GetType().GetField("Matrices")}
+            If list IsNot Nothing Then saved.AddRange(From r In CType(list.GetValue(dlg), IEnumerable).Cast(Of Object) Select New KeyValuePair(Of String, Object)(r.Key, r.Value))
+        Next
+        For i As Integer = 0 To saved.Count - 1
+            Dim key As String = (Date.Now.Ticks + i).ToString
+            If TypeOf saved(i).Value Is CenterSpace.NMath.Core.DoubleVector Then ActiveData.XData.Vectors(key) = New DataVector(key, ActiveData.GetFreeVectorText(saved(i).Key), CType(saved(i).Value, CenterSpace.NMath.Core.DoubleVector)) Else ActiveData.XData.Matrices(key) = New DataMatrix(key, ActiveData.GetFreeMatrixText(saved(i).Key), CType(saved(i).Value, CenterSpace.NMath.Core.DoubleMatrix))
+        Next
+        If saved.Count > 0 Then ActiveData.SetChange(True)
         If item Is Nothing Then Exit Sub
         If TypeOf item Is DataVector Then ActiveData.XData.Vectors(item.Key) = item Else ActiveData.XData.Matrices(item.Key) = item
         ActiveData.SetChange(True)

@@ -84,7 +84,7 @@ Public Class frmTwoWayAnova
                     oDataFrame2 = New DataFrame("S" & vbTab & _
                                               Math.Sqrt(oTableANOVA.ErrorSumOfSquares / oTableANOVA.ErrorDegreesOfFreedom).ToString("E") & vbCrLf & _
                                                   mainres.GetString("test.owa.r2") & vbTab & (1 - (oTableANOVA.ErrorSumOfSquares / oTableANOVA.TotalSumOfSquares)).ToString("P") & vbCrLf & _
-                                                  mainres.GetString("test.owa.ra") & vbTab & (1 - ((oTableANOVA.ErrorSumOfSquares / oTableANOVA.TotalSumOfSquares * oTableANOVA.TotalDegreesOfFreedom) / (oTableANOVA.TotalDegreesOfFreedom - oTableANOVA.ErrorDegreesOfFreedom + 1))).ToString("P") & vbCrLf, False, True, vbTab, False)
+                                                  mainres.GetString("test.owa.ra") & vbTab & (1 - ((oTableANOVA.ErrorSumOfSquares / oTableANOVA.TotalSumOfSquares * oTableANOVA.TotalDegreesOfFreedom) / oTableANOVA.ErrorDegreesOfFreedom)).ToString("P") & vbCrLf, False, True, vbTab, False)
                     ' These figures are computed before ANOVASetLabel is applied, and only the
                     ' relabelled table is written out.
                     oTableANOVA = VST.ANOVASetLabel(oAnova.AnovaTable)
