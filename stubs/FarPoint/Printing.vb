@@ -71,8 +71,11 @@ Namespace FarPoint.Win.Spread
             Dim printPage As PrintPageEventHandler =
                 Sub(s, e)
                     page += 1
-                    Dim g = e.Graphics, m = e.MarginBounds
-                    Using f As New Font("Microsoft Sans Serif", 8.0F), bold As New Font("Microsoft Sans Serif", 10.0F, FontStyle.Bold)
+                    Dim g = e.Graphics, m = e.MarginBounds, k = If(pi.PrintToPdf OrElse doc.PrintController.IsPreview, 1.0F, 0.72F)
+                    ' On a printer Mono places text in points whatever the page unit: there the page is drawn
+                    ' in points scaled to its hundredths of an inch, with fonts enlarged to match.
+                    If k < 1 Then g.PageUnit = GraphicsUnit.Point : g.ScaleTransform(k, k)
+                    Using f As New Font("Microsoft Sans Serif", 8.0F / k), bold As New Font("Microsoft Sans Serif", 10.0F / k, FontStyle.Bold)
                         Dim y As Single = m.Top
                         If page = 1 AndAlso sheet.TitleInfo.Visible AndAlso sheet.TitleInfo.Text <> "" Then
                             g.DrawString(sheet.TitleInfo.Text, bold, Brushes.Black, m.Left, y) : y += bold.GetHeight(g) + 4

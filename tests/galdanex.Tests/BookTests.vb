@@ -27,11 +27,11 @@ Public Class BookTests
         Return App.Main.BeginInvoke(action)
     End Function
 
-    ''' <summary>Waits for a shown dialog of type T and lets it finish loading.</summary>
-    Private Shared Function Find(Of T As Form)() As T
+    ''' <summary>Waits for a shown dialog of type T (and modal, if asked) and lets it finish loading.</summary>
+    Private Shared Function Find(Of T As Form)(Optional modal As Boolean = False) As T
         For i As Integer = 1 To 150
             Threading.Thread.Sleep(200)
-            Dim f As T = App.Run(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible))
+            Dim f As T = App.Run(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (x.Modal OrElse Not modal)))
             If f IsNot Nothing Then
                 Threading.Thread.Sleep(500)
                 Return f
@@ -218,6 +218,41 @@ Public Class BookTests
                 End Sub)
         App.Main.EndInvoke(shown)
         Assert.True(IO.File.Exists(written), written)
+        App.Run(Sub() book.SetChange(False))
+        Click("tsbFileClose")
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewShowsPagesAndPrintWritesTheCells()
+        Dim book = NewBook()
+        ' The preview, titled with the sheet's name, has the sheet's page.
+        App.Dialog(Of PrintPreviewDialog)(Sub() Click("tsbFilePrintPreview"),
+            Sub(dlg)
+                Dim preview As New Drawing.Printing.PreviewPrintController
+                Assert.Equal(Sheet().SheetName, dlg.Text)
+                dlg.Document.PrintController = preview
+                dlg.Document.Print()
+                Assert.Single(preview.GetPreviewPageInfo())
+            End Sub)
+        ' Printed from the print dialog on the default printer, install.sh's PDF printer, which writes to the user's ~/PDF.
+        Dim home As String = IO.File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(u) u(0) = Environment.UserName)(5)
+        Dim out As String = Directory.CreateDirectory(Path.Combine(home, "PDF")).FullName
+        Dim before = Directory.GetFiles(out)
+        Dim printed = Start(Sub() Click("tsbPrint"))
+        Dim dialog = Find(Of Form)(True)
+        App.Run(Sub() dialog.AcceptButton.PerformClick())
+        App.Main.EndInvoke(printed)
+        Dim text As String = ""
+        For i As Integer = 1 To 60
+            Threading.Thread.Sleep(500)
+            For Each pdf In Directory.GetFiles(out).Except(before)
+                Using p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    text = p.StandardOutput.ReadToEnd()
+                End Using
+            Next
+            If text.Contains("a" & vbLf & "b" & vbLf & "c") Then Exit For
+        Next
+        Assert.Contains("a" & vbLf & "b" & vbLf & "c", text)
         App.Run(Sub() book.SetChange(False))
         Click("tsbFileClose")
     End Sub
