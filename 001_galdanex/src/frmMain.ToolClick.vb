@@ -185,9 +185,62 @@ Partial Public Class frmMain
             Case "tsbEditFind", "tsbEditReplace", "tsbEditGoto"
                 If TypeOf child Is frmBook Then Return False
                 If TypeOf child Is frmReport Then FindInReport(CType(child, frmReport), key)
+            Case "tsbEditDeleteClipboard"
+                My.Computer.Clipboard.Clear()
+            Case "tsbChartXAxis", "tsbChartYAxis", "tsbChartY2Axis"
+                ' The axis opens in the property pane, which edits the chart's parts.
+                If Not TypeOf child Is frmChart Then Return False
+                ShowPanes(pnlProperty, True, False)
+                UpdatePropertyGrid(Nothing, Nothing)
+                cboProperty.SelectedIndex = Array.IndexOf({"", "", "tsbChartXAxis", "tsbChartYAxis", "tsbChartY2Axis"}, key)
             Case Else
-                Return False
+                Return RunChildCommand(child, key, e)
         End Select
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The state buttons of the report and script tabs and the spelling commands, on the active
+    ''' report or script. Returns False for a key it does not know or another kind of window.
+    ''' </summary>
+    Private Function RunChildCommand(ByVal child As Form, ByVal key As String, ByVal e As ToolClickEventArgs) As Boolean
+        Dim checked As Boolean = TypeOf e.Tool Is StateButtonTool AndAlso CType(e.Tool, StateButtonTool).Checked
+        If TypeOf child Is frmReport Then
+            Dim report As frmReport = CType(child, frmReport)
+            Select Case key
+                Case "tsbFormatBold", "tsbFormatItalic", "tsbFormatUnderline", "tsbFormatStrikeout"
+                    report.Report.SelectionFont = report.GetCurrentFontInfo()
+                Case "tsbFormatHorizontalLeft", "tsbFormatHorizontalCenter", "tsbFormatHorizontalRight"
+                    report.Report.SelectionAlignment = CType([Enum].Parse(GetType(HorizontalAlignment), key.Substring(19)), HorizontalAlignment)
+                Case "tsbFormatWordWrap", "tsbFormatAutoWordSelection", "tsbFormatHideSelection", "tsbFormatShowSelectionMargin"
+                    CallByName(report.Report, key.Substring(9), CallType.Let, checked)
+                Case "tsbSpellingAutoCheck"
+                    report.spellingChecker.Mode = If(checked, Infragistics.Win.UltraWinSpellChecker.SpellCheckingMode.AsYouType, Infragistics.Win.UltraWinSpellChecker.SpellCheckingMode.Manual)
+                Case "tsbSpellingAutoCorrect"
+                    Using dlg As New frmAutoCorrect(report.spellingChecker.SpellOptions.LanguageParser, report.mCulture)
+                        dlg.ShowDialog()
+                    End Using
+                Case Else
+                    Return False
+            End Select
+        ElseIf TypeOf child Is frmScript AndAlso (key.StartsWith("tsbScript") OrElse key = "tsbbScriptExtendSelectionToFarRight" OrElse key = "tsbEditShowCollapser") Then
+            ' The script's setting takes the state, then goes onto its editor.
+            Dim script As frmScript = CType(child, frmScript)
+            If key.StartsWith("tsbScriptAutoIndentMode") Then
+                script.XData.Setting.AutoIndentMode = [Enum].Parse(GetType(Syncfusion.Windows.Forms.Edit.Enums.AutoIndentMode), key.Substring(23))
+            Else
+                CallByName(script.XData.Setting, If(key = "tsbEditShowCollapser", "ShowOutliningCollapsers", key.Replace("tsbbScript", "").Replace("tsbScript", "")), CallType.Let, checked)
+            End If
+            script.ApplySetting()
+            script.SetChange(True)
+        ElseIf TypeOf child Is frmGrid AndAlso Array.IndexOf({"tsbFormatBold", "tsbFormatItalic", "tsbFormatUnderline"}, key) >= 0 Then
+            With CType(child, frmGrid).Grid.Selection.StyleNew
+                Dim style As FontStyle = CType([Enum].Parse(GetType(FontStyle), key.Substring(9)), FontStyle)
+                .Font = New Font(.Font, If(checked, .Font.Style Or style, .Font.Style And Not style))
+            End With
+        Else
+            Return False
+        End If
         Return True
     End Function
 
@@ -210,7 +263,7 @@ Partial Public Class frmMain
                 VST.SheetViewCut(sheet)
             Case "tsbEditCopy"
                 sheet.ClipboardCopy()
-            Case "tsbEditPaste", "tsbEditPasteAll"
+            Case "tsbEditPaste", "tsbEditPasteAll", "tsbProjectPaste"
                 sheet.ClipboardPaste(Model.ClipboardPasteOptions.All)
             Case "tsbEditPaste2"
                 sheet.ClipboardPaste(Model.ClipboardPasteOptions.Values)
@@ -256,7 +309,7 @@ Partial Public Class frmMain
                 dlg = New frmColumnRange(column)
             Case "tsbVariableAutoComplete"
                 dlg = New frmColumnAutoComplete(column)
-            Case "tsbVariableValidate"
+            Case "tsbVariableValidate", "tsbVariableValidationRange", "tsbVariableValidationList", "tsbVariableValidationMessage"
                 dlg = New frmColumnValidate(book)
             Case "tsbVariableFormat"
                 dlg = New frmColumnFormat(sheet)
@@ -509,8 +562,46 @@ Partial Public Class frmMain
                 Case "tsbViewCaseHeader" : sheet.RowHeaderVisible = checked
                 Case "tsbViewVariableHeader" : sheet.ColumnHeaderVisible = checked
                 Case "tsbViewVariableFooter" : sheet.ColumnFooterVisible = checked
-                Case "tsbViewSubtitle" : sheet.TitleInfo.Visible = checked
-                Case "tsbViewTitle" : lFRM.Book.TitleInfo.Visible = checked
+                Case "tsbViewSubtitle", "tsbSheetSubTitleView" : sheet.TitleInfo.Visible = checked
+                Case "tsbViewTitle", "tsbSheetTitleView" : lFRM.Book.TitleInfo.Visible = checked
+                Case "tsbSheetGridLinesView" : ViewGridLines(sheet, checked, checked)
+                Case "tsbSheetGridLinesPrint" : sheet.PrintInfo.ShowGrid = checked
+                Case "tsbSheetHeaderView"
+                    sheet.ColumnHeaderVisible = checked
+                    sheet.RowHeaderVisible = checked
+                Case "tsbSheetHeaderPrint"
+                    sheet.PrintInfo.ShowColumnHeader = If(checked, PrintHeader.Show, PrintHeader.Hide)
+                    sheet.PrintInfo.ShowRowHeader = sheet.PrintInfo.ShowColumnHeader
+                Case "tsbSheetTitlePrint" : sheet.PrintInfo.ShowTitle = If(checked, PrintTitle.Show, PrintTitle.Hide)
+                Case "tsbSheetSubTitlePrint" : sheet.PrintInfo.ShowSubtitle = If(checked, PrintTitle.Show, PrintTitle.Hide)
+                Case "tsbSheetLock" : sheet.Protect = checked
+                Case "tsbSheetHide" : sheet.Visible = False
+                Case "tsbSheetPrintArea", "tsbSheetPrintAreaClear"
+                    ' The selection becomes the printed block; -1 bounds (clear) print the whole sheet.
+                    Dim sel As Model.CellRange = If(key = "tsbSheetPrintArea", sheet.GetSelection(0), Nothing)
+                    With sheet.PrintInfo
+                        .RowStart = If(sel Is Nothing, -1, sel.Row)
+                        .RowEnd = If(sel Is Nothing OrElse sel.Row = -1, -1, sel.Row + sel.RowCount - 1)
+                        .ColStart = If(sel Is Nothing, -1, sel.Column)
+                        .ColEnd = If(sel Is Nothing OrElse sel.Column = -1, -1, sel.Column + sel.ColumnCount - 1)
+                    End With
+                Case "tsbInsertPageBreak"
+                    ' Breaks go before the active case and before the active variable.
+                    If sheet.ActiveRowIndex > 0 Then sheet.ActiveRow.PageBreak = True
+                    If sheet.ActiveColumnIndex > 0 Then sheet.ActiveColumn.PageBreak = True
+                Case "tsbCaseLock", "tsbCaseResizable", "tsbCaseVisible", "tsbCasePageBreak", "tsbVariableLock", "tsbVariableResizable", "tsbVariableVisible", "tsbVariablePageBreak"
+                    ' The active case or variable, as the ribbon shows it.
+                    Dim line As Object = If(key.StartsWith("tsbCase"), CObj(sheet.ActiveRow), CObj(sheet.ActiveColumn))
+                    CallByName(line, key.Replace("tsbCase", "").Replace("tsbVariable", "").Replace("Lock", "Locked"), CallType.Let, checked)
+                Case "tsbVariableAutoSort" : sheet.ActiveColumn.AllowAutoSort = checked
+                Case "tsbVariableAutoFilter", "tsbDataFilter" : sheet.ActiveColumn.AllowAutoFilter = checked
+                Case "tsbVariableValidationRequired" : VST.ColumnGetValidation(sheet.ActiveColumn).Required = checked
+                Case "tsbVariableValidationUnique" : VST.ColumnGetValidation(sheet.ActiveColumn).Unique = checked
+                Case "tsbVariableValidationFactorIndexedItems" : VST.ColumnGetValidation(sheet.ActiveColumn).IndexedItems = checked
+                Case "tsbVariableValidationFactorAllow", "tsbVariableValidationFactorDisallow", "tsbVariableValidationFactorAutoAdd"
+                    VST.ColumnGetValidation(sheet.ActiveColumn).MisplacedItem = CType([Enum].Parse(GetType(VST.MisplacedItem), key.Substring(27)), VST.MisplacedItem)
+                Case "tsbVariableInsertLeft", "tsbVariableInsertRight"
+                    sheet.Columns(Math.Max(sheet.ActiveColumnIndex, 0) + If(key.EndsWith("Right"), 1, 0)).Add()
                 Case "tsbViewGroupBar"
                     sheet.AllowGroup = checked
                     sheet.GroupBarVisible = checked

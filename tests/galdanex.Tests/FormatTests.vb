@@ -5,7 +5,7 @@ Imports Infragistics.Win.UltraWinToolbars
 Public Class FormatTests
     Inherits ClosesItsBooks
     ''' <summary>Sets a state button as the user's click leaves it, then runs its command.</summary>
-    Private Shared Sub Toggle(key As String, Optional checked As Boolean = True)
+    Friend Shared Sub Toggle(key As String, Optional checked As Boolean = True)
         CType(App.Main.tlbManager.Tools(key), StateButtonTool).Checked = checked
         App.Click(key)
     End Sub
