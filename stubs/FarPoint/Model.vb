@@ -40,6 +40,8 @@ Namespace FarPoint.Win.Spread
         Public Label As String
         Public SortIndicator As Model.SortIndicator
         Public MergePolicy As Model.MergePolicy
+        Public AllowAutoSort As Boolean
+        Public AllowAutoFilter As Boolean
         Public Function Copy() As LineInfo
             Return CType(MemberwiseClone(), LineInfo)
         End Function
@@ -645,7 +647,21 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
         Public Property AllowAutoSort As Boolean
+            Get
+                Return I0().AllowAutoSort
+            End Get
+            Set(v As Boolean)
+                Apply(Sub(x) x.AllowAutoSort = v)
+            End Set
+        End Property
         Public Property AllowAutoFilter As Boolean
+            Get
+                Return I0().AllowAutoFilter
+            End Get
+            Set(v As Boolean)
+                Apply(Sub(x) x.AllowAutoFilter = v)
+            End Set
+        End Property
         Public Function GetPreferredWidth() As Single
             Dim sh = Store.Sheet
             If sh Is Nothing Then Return Width
