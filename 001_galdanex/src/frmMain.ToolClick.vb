@@ -200,8 +200,8 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' The state buttons of the report and script tabs and the spelling commands, on the active
-    ''' report or script. Returns False for a key it does not know or another kind of window.
+    ''' The state buttons of the report, grid and script tabs and the spelling commands, on the
+    ''' active window of that kind. Returns False for a key it does not know or another kind of window.
     ''' </summary>
     Private Function RunChildCommand(ByVal child As Form, ByVal key As String, ByVal e As ToolClickEventArgs) As Boolean
         Dim checked As Boolean = TypeOf e.Tool Is StateButtonTool AndAlso CType(e.Tool, StateButtonTool).Checked
@@ -511,7 +511,10 @@ Partial Public Class frmMain
     ''' The state buttons of the format, sheet, window and view groups on the active book's sheet:
     ''' font styles, alignment, merge, word wrap and text orientation of the selection or of a
     ''' header, footer or case-header cell, row or column; grid lines, margins, page orientation,
-    ''' frozen panes and shown parts of the sheet. Returns False for a key it does not know.
+    ''' frozen panes and shown parts of the sheet; print settings, print area, page breaks, lock and
+    ''' hiding of the sheet; lock, visibility, page break, sorting, filter and validation of the
+    ''' active case or variable, and a variable inserted beside it. Returns False for a key it does
+    ''' not know.
     ''' </summary>
     Private Function RunFormatCommand(ByVal lFRM As frmBook, ByVal key As String, ByVal e As ToolClickEventArgs) As Boolean
         Dim sheet As SheetView = lFRM.Book.ActiveSheet
