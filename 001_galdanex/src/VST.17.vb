@@ -154,7 +154,7 @@ Partial Public Module VST
           m_Labels.Add(XVST.mainres.GetString("dist..beta"))
           m_Params.Add(1)
           m_Params.Add(1)
-          m_Text = XVST.mainres.GetString("dist.Gamma")
+          m_Text = XVST.mainres.GetString("dist.Beta")
           m_DataTypes.Add(GetType(Double))
           m_DataTypes.Add(GetType(Double))
           m_Intervals.Add(New ValueInterval(0, Double.PositiveInfinity, False, False))
@@ -392,7 +392,7 @@ Partial Public Module VST
               End If
             Case ProbaDistribution.Triangular
               If Not TypeOf pmt0 Is DBNull AndAlso Not TypeOf pmt1 Is DBNull AndAlso Not TypeOf pmt2 Is DBNull Then
-                m_Dist = New LognormalDistribution(CDbl(pmt0), CDbl(pmt1))
+                m_Dist = New TriangularDistribution(CDbl(pmt0), CDbl(pmt1), CDbl(pmt2))
               End If
             Case ProbaDistribution.Uniform
               If Not TypeOf pmt0 Is DBNull AndAlso Not TypeOf pmt1 Is DBNull Then

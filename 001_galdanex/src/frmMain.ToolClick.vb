@@ -355,9 +355,20 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The vector or matrix that a vector or matrix dialog hands back (its Vector or Matrix
-    ''' field) goes into the book under its key, replacing the one it was computed into.
+    ''' field) goes into the book under its key, replacing the one it was computed into. The
+    ''' results that a multivariate dialog was asked to save (its Vectors and Matrices lists) go
+    ''' into the book under their names. A sheet that a probability or random numbers dialog
+    ''' wrote into is marked changed.
     ''' </summary>
     Private Sub KeepDataMath(ByVal dlg As Form)
+        If TypeOf dlg Is frmProbability OrElse TypeOf dlg Is frmRandom Then ActiveData.SetChange(True)
+        Dim vectors = TryCast(dlg.GetType().GetField("Vectors")?.GetValue(dlg), List(Of KeyValuePair(Of String, CenterSpace.NMath.Core.DoubleVector)))
+        If vectors IsNot Nothing Then
+            Dim matrices = CType(dlg.GetType().GetField("Matrices").GetValue(dlg), List(Of KeyValuePair(Of String, CenterSpace.NMath.Core.DoubleMatrix)))
+            For Each kv In vectors : ActiveData.XData.Vectors(kv.Key) = New DataVector(kv.Key, kv.Key, kv.Value) : Next
+            For Each kv In matrices : ActiveData.XData.Matrices(kv.Key) = New DataMatrix(kv.Key, kv.Key, kv.Value) : Next
+            If vectors.Count + matrices.Count > 0 Then ActiveData.SetChange(True)
+        End If
         Dim field As Reflection.FieldInfo = If(dlg.GetType().GetField("Vector"), dlg.GetType().GetField("Matrix"))
         Dim item As Object = If(field Is Nothing, Nothing, field.GetValue(dlg))
         If item Is Nothing Then Exit Sub

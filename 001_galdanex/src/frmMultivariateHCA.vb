@@ -223,7 +223,7 @@ Public Class frmMultivariateHCA
             ' characters: with lidi 4, "Alpha12" becomes "Alph".
             For i1 = 0 To ARBRE0.Length - 1
                 If ARBRE0(i1) = "" Then
-                    ARBRE0(i1) = (i1 + 1).ToString
+                    ARBRE0(i1) = i1.ToString
                 End If
                 ARBRE0(i1) = Strings.Left(ARBRE0(i1).PadRight(ColumnWidth - 1), ColumnWidth - 1)
             Next

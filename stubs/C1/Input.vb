@@ -127,6 +127,7 @@ Namespace C1.Win.C1Input
         Inherits C1TextBox
         Private m_Value As Object = 0.0
         Private m_Type As Type = GetType(Double)
+        Private quiet As Boolean
         Public Event ValueChanged As EventHandler
         Public Event DropDownClosed As DropDownClosedEventHandler
         Public Event UpDownButtonClick As UpDownButtonClickEventHandler
@@ -159,7 +160,8 @@ Namespace C1.Win.C1Input
             End Get
             Set(v As Type)
                 m_Type = If(v, GetType(Double))
-                If m_Value IsNot Nothing AndAlso Not IsDBNull(m_Value) Then Value = m_Value
+                ' The value is converted to the new type without a ValueChanged event.
+                If m_Value IsNot Nothing AndAlso Not IsDBNull(m_Value) Then quiet = True : Value = m_Value : quiet = False
             End Set
         End Property
         Public Overrides Property Value As Object
@@ -184,7 +186,7 @@ Namespace C1.Win.C1Input
                     End Try
                     MyBase.Text = Format(Convert.ToDouble(m_Value))
                 End If
-                RaiseEvent ValueChanged(Me, EventArgs.Empty)
+                If Not quiet Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
         Public Property DoubleValue As Double

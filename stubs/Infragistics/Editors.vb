@@ -306,13 +306,25 @@ Namespace Infragistics.Win.UltraWinEditors
             End Get
             Set(value As Object)
                 If value Is Nothing OrElse IsDBNull(value) OrElse (TypeOf value Is String AndAlso CStr(value).Trim() = "") Then
+                    isNull = Nullable
                     If Nullable Then MyBase.Text = ""
                     Return
                 End If
                 Dim d = ToDec(value)
+                isNull = False
                 MyBase.Value = Math.Max(Minimum, Math.Min(Maximum, d))
+                UpdateEditText()
             End Set
         End Property
+        ' An emptied nullable editor stays empty when the base control rewrites its text (EndInit, new limits).
+        Private isNull As Boolean
+        Protected Overrides Sub UpdateEditText()
+            If isNull Then MyBase.Text = "" Else MyBase.UpdateEditText()
+        End Sub
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            If MyBase.Text.Trim() <> "" Then isNull = False
+            MyBase.OnTextChanged(e)
+        End Sub
         ''' <summary>The value as a Decimal, limited to the Decimal range.</summary>
         Friend Shared Function ToDec(value As Object) As Decimal
             Dim d = CDbl(value)

@@ -473,23 +473,23 @@ Namespace CenterSpace.NMath.Core
     Public Class RandGenNormal
         Inherits RandomNumberGenerator
         Private ReadOnly m As Double, v As Double
-        ''' <summary>Mean and standard deviation (as the random numbers dialog asks them).</summary>
-        Public Sub New(mean As Double, stdDev As Double, Optional seed As Integer? = Nothing)
-            MyBase.New(seed) : m = mean : v = stdDev
+        ''' <summary>Mean and variance (as the random numbers dialog asks them).</summary>
+        Public Sub New(mean As Double, variance As Double, Optional seed As Integer? = Nothing)
+            MyBase.New(seed) : m = mean : v = variance
         End Sub
         Protected Overrides Function Draw() As Double
-            Return MathNet.Numerics.Distributions.Normal.Sample(rng, m, v)
+            Return MathNet.Numerics.Distributions.Normal.Sample(rng, m, Math.Sqrt(v))
         End Function
     End Class
     Public Class RandGenLogNormal
         Inherits RandomNumberGenerator
         Private ReadOnly m As Double, v As Double
-        ''' <summary>Mean and standard deviation of the logarithm.</summary>
-        Public Sub New(mean As Double, stdDev As Double, Optional seed As Integer? = Nothing)
-            MyBase.New(seed) : m = mean : v = stdDev
+        ''' <summary>Mean and variance of the logarithm.</summary>
+        Public Sub New(mean As Double, variance As Double, Optional seed As Integer? = Nothing)
+            MyBase.New(seed) : m = mean : v = variance
         End Sub
         Protected Overrides Function Draw() As Double
-            Return MathNet.Numerics.Distributions.LogNormal.Sample(rng, m, v)
+            Return MathNet.Numerics.Distributions.LogNormal.Sample(rng, m, Math.Sqrt(v))
         End Function
     End Class
     Public Class RandGenUniform

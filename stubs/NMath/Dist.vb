@@ -15,7 +15,7 @@ Namespace CenterSpace.NMath.Stats
             Return If(x = Math.Floor(x), d.Probability(CInt(x)), 0)
         End Function
         Public Overridable Function CDF(x As Double) As Double
-            Return If(c IsNot Nothing, c.CumulativeDistribution(x), d.CumulativeDistribution(x))
+            Return If(c IsNot Nothing, c.CumulativeDistribution(x), d.CumulativeDistribution(Math.Floor(x)))
         End Function
         ''' <summary>The x with CDF(x) = p; for a count distribution the smallest k with CDF(k) >= p.</summary>
         Public Overridable Function InverseCDF(p As Double) As Double
