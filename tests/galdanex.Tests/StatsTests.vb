@@ -17,7 +17,7 @@ Public Class StatsTests
     End Sub
 
     ''' <summary>A new book whose numeric columns x1, x2, ... hold the values given (NaN leaves a cell empty).</summary>
-    Private Shared Sub NewBook(ParamArray columns()() As Double)
+    Friend Shared Sub NewBook(ParamArray columns()() As Double)
         App.Run(Sub()
                     App.Click("tsbFileNew")
                     Dim shv = App.Main.ActiveData.Book.ActiveSheet
@@ -33,7 +33,7 @@ Public Class StatsTests
 
     ''' <summary>Opens the dialog of a ribbon key, selects the variables of the given indexes, runs work, presses OK
     ''' and returns the text of the report written (the newest report window).</summary>
-    Private Shared Function Report(Of T As Form)(key As String, variables As Integer(), Optional work As Action(Of T) = Nothing, Optional list As String = "lvwVariables") As String
+    Friend Shared Function Report(Of T As Form)(key As String, variables As Integer(), Optional work As Action(Of T) = Nothing, Optional list As String = "lvwVariables") As String
         Dim before = App.Run(Function() App.Main.MdiChildren.OfType(Of frmReport).ToDictionary(Function(r) r, Function(r) r.Report.TextLength))
         Assert.Equal(GetType(T).Name, App.Dialog(Of T)(Sub() App.Click(key),
             Sub(dlg)
@@ -58,7 +58,7 @@ Public Class StatsTests
     End Function
 
     ''' <summary>Asserts that the report holds each number, to the tolerance of its shown decimals.</summary>
-    Private Shared Sub HasNumbers(text As String, ParamArray expected() As Double)
+    Friend Shared Sub HasNumbers(text As String, ParamArray expected() As Double)
         Dim shown = System.Text.RegularExpressions.Regex.Matches(text, "-?\d+(\.\d+)?(E-?\d+)?").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) Double.Parse(m.Value, Globalization.CultureInfo.InvariantCulture)).ToList
         For Each x In expected
             Assert.True(shown.Any(Function(s) Math.Abs(s - x) <= 0.00015 + Math.Abs(x) * 0.0001), x & " not in: " & text)
