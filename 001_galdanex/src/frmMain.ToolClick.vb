@@ -419,9 +419,11 @@ Partial Public Class frmMain
     ''' The vector or matrix that a vector or matrix dialog hands back (its Vector or Matrix
     ''' field) goes into the book under its key, replacing the one it was computed into. What a
     ''' statistics dialog saves (a computed Matrix, or its lists Vectors and Matrices of named
-    ''' results) goes into the book as new vectors and matrices.
+    ''' results) goes into the book as new vectors and matrices. A sheet that a probability or random
+    ''' numbers dialog wrote into is marked changed.
     ''' </summary>
     Private Sub KeepDataMath(ByVal dlg As Form)
+        If TypeOf dlg Is frmProbability OrElse TypeOf dlg Is frmRandom Then ActiveData.SetChange(True)
         Dim field As Reflection.FieldInfo = If(dlg.GetType().GetField("Vector"), dlg.GetType().GetField("Matrix"))
         Dim item As Object = If(field Is Nothing, Nothing, field.GetValue(dlg))
         Dim saved As New List(Of KeyValuePair(Of String, Object))
