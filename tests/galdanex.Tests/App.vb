@@ -29,6 +29,13 @@ Public NotInheritable Class App
             ui.Start()
             If Not shown.WaitOne(120000) Then Throw New TimeoutException("The main window did not open.")
             window = created
+            ' At the end the test process unloads this domain, which aborts the window's thread wherever it is:
+            ' aborted in a message, Mono ends the program with its save questions, that nobody answers. The
+            ' thread is ended first, as the program's last window closes, without those questions.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                                 created.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+                                                                 ui.Join(30000)
+                                                             End Sub
         End SyncLock
     End Sub
 
