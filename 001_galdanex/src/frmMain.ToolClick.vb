@@ -138,9 +138,12 @@ Partial Public Class frmMain
                     dlg.ShowDialog()
                 End Using
             Case "tsbR.history.execute"
-                For Each item As ListViewItem In lvwCommandHistory.SelectedItems
+                ' Each command runs once as one entered in the command window: echoed, run, then a new prompt.
+                For Each item As ListViewItem In lvwCommandHistory.SelectedItems.Cast(Of ListViewItem).ToArray
                     txtCommand.WriteText(item.Text & vbCrLf)
-                    RAddCommand(item.Text)
+                    txtCommand.AddCommandHistory(item.Text)
+                    txtCommand_CommandEntered(txtCommand, New UILibrary.CommandEnteredEventArgs(item.Text))
+                    txtCommand.WriteText(vbCrLf & txtCommand.Prompt)
                 Next
             Case "tsbR.script.run"
                 If TypeOf child Is frmScript AndAlso RStatconnInstalled() Then

@@ -15,7 +15,7 @@ Namespace UILibrary
         Inherits TextBox
 
         Private ReadOnly m_History As New List(Of String)
-        Private m_HistoryIndex As Integer, m_InputStart As Integer, m_Running As Boolean, m_Prompt As String = "> "
+        Private m_HistoryIndex As Integer, m_InputStart As Integer, m_Prompt As String = "> "
 
         Public Event CommandEntered As EventHandler(Of CommandEnteredEventArgs)
 
@@ -57,17 +57,13 @@ Namespace UILibrary
             End Set
         End Property
 
-        ''' <summary>Appends text at the end. Written at the prompt (not as the output of a command), it is
-        ''' part of the command being typed, and a final line break enters that command.</summary>
+        ''' <summary>Appends text at the end: written at the prompt, it is part of the command being typed.</summary>
         Public Sub WriteText(text As String)
             If text Is Nothing Then Return
-            If Not m_Running AndAlso text.EndsWith(vbLf) Then
-                AppendText(text.TrimEnd(ControlChars.Cr, ControlChars.Lf))
-                Submit()
-            Else
-                AppendText(text)
-                SelectionStart = TextLength
-            End If
+            AppendText(text)
+            ' Text that ends with the prompt starts a new command line, as the prompt after a command does.
+            If m_Prompt <> "" AndAlso text.EndsWith(m_Prompt) Then m_InputStart = TextLength
+            SelectionStart = TextLength
         End Sub
 
         Private Sub Submit()
@@ -75,11 +71,9 @@ Namespace UILibrary
             Dim command As String = Text.Substring(m_InputStart)
             AppendText(vbCrLf)
             If command.Trim <> "" Then AddCommandHistory(command)
-            m_Running = True
             Try
                 RaiseEvent CommandEntered(Me, New CommandEnteredEventArgs(command))
             Finally
-                m_Running = False
                 WritePrompt()
             End Try
         End Sub

@@ -145,14 +145,38 @@ Public Class RTests
         Near(0.7703876624, After(report, "p-value ="))
     End Sub
 
+    ''' <summary>Types the command in the command window and presses Enter; returns the window's text.</summary>
+    Private Shared Function Enter(command As String) As String
+        SetupR()
+        Return App.Run(Function()
+                           App.Main.txtCommand.WriteText(command)
+                           GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App.Main.txtCommand, {New KeyEventArgs(Keys.Enter)})
+                           Return App.Main.txtCommand.Text
+                       End Function)
+    End Function
+
     <Fact>
     Public Sub CommandWindowPrintsRsAnswer()
-        SetupR()
-        Dim text = App.Run(Function()
-                               App.Main.txtCommand.WriteText("qt(0.975, 7)" & vbLf)
-                               Return App.Main.txtCommand.Text
-                           End Function)
-        Assert.Contains("[1] 2.364624", text)
+        Assert.Contains("[1] 2.364624", Enter("qt(0.975, 7)"))
+    End Sub
+
+    <Fact>
+    Public Sub CommandHistoryExecuteRunsTheCommandOnce()
+        Enter("qt(0.95, 7)")
+        Dim counts = App.Run(Function()
+                                 With App.Main
+                                     Dim runs = Function() Split(.txtCommand.Text, "[1] 1.894579").Length - 1
+                                     Dim entries = Function() .lvwCommandHistory.Items.Cast(Of ListViewItem).Count(Function(i) i.Text = "qt(0.95, 7)")
+                                     Dim before = {runs(), entries()}
+                                     .dockManager.ControlPanes("CommandHistory").Activate()
+                                     .lvwCommandHistory.SelectedItems.Clear()
+                                     .lvwCommandHistory.Items.Cast(Of ListViewItem).Last(Function(i) i.Text = "qt(0.95, 7)").Selected = True
+                                     .tlbManager_ToolClick(.tlbCommandHistory, New Infragistics.Win.UltraWinToolbars.ToolClickEventArgs(.tlbCommandHistory.Tools("tsbR.history.execute"), Nothing))
+                                     Return {runs() - before(0), entries() - before(1)}
+                                 End With
+                             End Function)
+        ' Rscript: qt(0.95, 7) is 1.894579; one more answer and one more history entry.
+        Assert.Equal({1, 1}, counts)
     End Sub
 
     <Fact>
@@ -192,11 +216,7 @@ Public Class RTests
     <Fact>
     Public Sub HelpRequestInTheCommandWindowShowsRsHelpPage()
         ' Without a working web browser pane (Mono) the request falls back to R's text help.
-        SetupR()
-        Dim text = App.Run(Function()
-                               App.Main.txtCommand.WriteText("?t.test" & vbLf)
-                               Return App.Main.txtCommand.Text
-                           End Function)
+        Dim text = Enter("?t.test")
         Assert.Contains("Student's t-Test", text)
         Assert.Contains("Performs one and two sample t-tests", text)
     End Sub
