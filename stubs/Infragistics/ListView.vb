@@ -265,97 +265,54 @@ Namespace Infragistics.Win.UltraWinListView
 
     ''' <summary>Items of a list view, by index or key.</summary>
     Public Class UltraListViewItemsCollection
-        Implements IEnumerable
+        Inherits UltraWinToolbars.KeyedList(Of UltraListViewItem)
         Private ReadOnly owner As UltraListView
-        Private ReadOnly list As New List(Of UltraListViewItem)
         Friend Sub New(owner As UltraListView)
+            MyBase.New(Function(i) i.Key, Nothing)
             Me.owner = owner
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(index As Integer) As UltraListViewItem
-            Get
-                Return list(index)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(key As String) As UltraListViewItem
-            Get
-                Dim i = IndexOf(key)
-                If i < 0 Then Throw New ArgumentException("No item with key " & key)
-                Return list(i)
-            End Get
-        End Property
-        Public Function Add(key As String, value As Object) As UltraListViewItem
-            Dim it As New UltraListViewItem(value, Nothing, key)
-            Add(it)
-            Return it
+        Public Overloads Function Add(key As String, value As Object) As UltraListViewItem
+            Return Insert(Count, key, value)
         End Function
-        Public Function Add(key As String) As UltraListViewItem
+        Public Overloads Function Add(key As String) As UltraListViewItem
             Return Add(key, key)
         End Function
-        Public Function Add(item As UltraListViewItem) As UltraListViewItem
-            Insert(list.Count, item)
-            Return item
-        End Function
-        Public Sub AddRange(items As UltraListViewItem())
-            For Each it In items
-                Add(it)
-            Next
-        End Sub
-        Public Sub Insert(index As Integer, item As UltraListViewItem)
-            item.Owner = owner
-            list.Insert(index, item)
-            item.Sync()
-            owner.BaseItems.Insert(index, item.lvi)
-        End Sub
-        Public Function Insert(index As Integer, key As String, value As Object) As UltraListViewItem
+        Public Overloads Function Insert(index As Integer, key As String, value As Object) As UltraListViewItem
             Dim it As New UltraListViewItem(value, Nothing, key)
             Insert(index, it)
             Return it
         End Function
-        Public Function IndexOf(item As UltraListViewItem) As Integer
-            Return list.IndexOf(item)
+        Public Overloads Function Contains(key As String) As Boolean
+            Return Exists(key)
         End Function
-        Public Function IndexOf(key As String) As Integer
-            Return list.FindIndex(Function(i) i.Key = key)
+        Public Function All() As UltraListViewItem()
+            Return Me.ToArray()
         End Function
-        Public Function Exists(key As String) As Boolean
-            Return IndexOf(key) >= 0
-        End Function
-        Public Function Contains(item As UltraListViewItem) As Boolean
-            Return list.Contains(item)
-        End Function
-        Public Function Contains(key As String) As Boolean
-            Return IndexOf(key) >= 0
-        End Function
-        Public Sub Remove(item As UltraListViewItem)
-            Dim i = list.IndexOf(item)
-            If i >= 0 Then RemoveAt(i)
+        Friend Sub Reorder(order As List(Of UltraListViewItem))
+            Items.Clear() : CType(Items, List(Of UltraListViewItem)).AddRange(order)
         End Sub
-        Public Sub RemoveAt(index As Integer)
-            Dim it = list(index)
-            list.RemoveAt(index)
+        Protected Overrides Sub InsertItem(index As Integer, item As UltraListViewItem)
+            item.Owner = owner
+            MyBase.InsertItem(index, item)
+            item.Sync()
+            owner.BaseItems.Insert(index, item.lvi)
+        End Sub
+        Protected Overrides Sub RemoveItem(index As Integer)
+            Dim it = Me(index)
+            MyBase.RemoveItem(index)
             owner.BaseItems.Remove(it.lvi)
             it.Owner = Nothing
         End Sub
-        Public Sub Clear()
-            For Each it In list
+        Protected Overrides Sub ClearItems()
+            For Each it In Items
                 it.Owner = Nothing
             Next
-            list.Clear()
+            MyBase.ClearItems()
             owner.BaseItems.Clear()
         End Sub
-        Public Function All() As UltraListViewItem()
-            Return list.ToArray()
-        End Function
-        Friend Sub Reorder(order As List(Of UltraListViewItem))
-            list.Clear() : list.AddRange(order)
-        End Sub
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return list.ToArray().GetEnumerator()
+        ''' <summary>Enumerates a copy, so that the items can be removed on the way.</summary>
+        Public Shadows Function GetEnumerator() As IEnumerator(Of UltraListViewItem)
+            Return CType(Me.ToArray(), IEnumerable(Of UltraListViewItem)).GetEnumerator()
         End Function
     End Class
 
@@ -481,67 +438,30 @@ Namespace Infragistics.Win.UltraWinListView
     End Class
 
     Public Class UltraListViewSubItemColumnsCollection
-        Implements IEnumerable
+        Inherits UltraWinToolbars.KeyedList(Of UltraListViewSubItemColumn)
         Private ReadOnly owner As UltraListView
-        Private ReadOnly list As New List(Of UltraListViewSubItemColumn)
         Friend Sub New(owner As UltraListView)
+            MyBase.New(Function(c) c.Key, Sub(c)
+                                             c.Owner = owner : owner.RebuildColumns()
+                                         End Sub)
             Me.owner = owner
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(index As Integer) As UltraListViewSubItemColumn
-            Get
-                Return list(index)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(key As String) As UltraListViewSubItemColumn
-            Get
-                Return list(IndexOf(key))
-            End Get
-        End Property
-        Public Function Add(key As String) As UltraListViewSubItemColumn
+        Public Overloads Function Add(key As String) As UltraListViewSubItemColumn
             Dim c As New UltraListViewSubItemColumn(key)
             Add(c)
             Return c
         End Function
-        Public Function Add(key As String, text As String) As UltraListViewSubItemColumn
+        Public Overloads Function Add(key As String, text As String) As UltraListViewSubItemColumn
             Dim c = Add(key)
             c.Text = text
             Return c
         End Function
-        Public Function Add(column As UltraListViewSubItemColumn) As UltraListViewSubItemColumn
-            column.Owner = owner
-            list.Add(column)
-            owner.RebuildColumns()
-            Return column
-        End Function
-        Public Sub AddRange(columns As UltraListViewSubItemColumn())
-            For Each c In columns
-                c.Owner = owner : list.Add(c)
-            Next
-            owner.RebuildColumns()
+        Protected Overrides Sub RemoveItem(index As Integer)
+            MyBase.RemoveItem(index) : owner.RebuildColumns()
         End Sub
-        Public Function IndexOf(key As String) As Integer
-            Return list.FindIndex(Function(c) c.Key = key)
-        End Function
-        Public Function IndexOf(column As UltraListViewSubItemColumn) As Integer
-            Return list.IndexOf(column)
-        End Function
-        Public Function Exists(key As String) As Boolean
-            Return IndexOf(key) >= 0
-        End Function
-        Public Sub Clear()
-            list.Clear() : owner.RebuildColumns()
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems() : owner.RebuildColumns()
         End Sub
-        Public Sub Remove(column As UltraListViewSubItemColumn)
-            list.Remove(column) : owner.RebuildColumns()
-        End Sub
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return list.GetEnumerator()
-        End Function
     End Class
 
     Public Class UltraListViewItemSettings

@@ -112,59 +112,28 @@ Namespace Infragistics.Win.UltraWinTabControl
     End Class
 
     Public Class UltraTabsCollection
-        Implements IEnumerable
+        Inherits UltraWinToolbars.KeyedList(Of UltraTab)
         Private ReadOnly owner As UltraTabControl
-        Private ReadOnly list As New List(Of UltraTab)
         Friend Sub New(owner As UltraTabControl)
+            MyBase.New(Function(t) t.Key, Sub(t)
+                                             t.Owner = owner : owner.ShowPages()
+                                         End Sub)
             Me.owner = owner
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(index As Integer) As UltraTab
-            Get
-                Return list(index)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(key As String) As UltraTab
-            Get
-                Return list.First(Function(t) t.Key = key)
-            End Get
-        End Property
-        Public Function Add(key As String, text As String) As UltraTab
+        Public Overloads Function Add(key As String, text As String) As UltraTab
             Dim t As New UltraTab(key) With {.Text = text, .TabPage = New UltraTabPageControl}
-            AddRange({t})
+            Add(t)
             Return t
         End Function
-        Public Function Add(key As String) As UltraTab
+        Public Overloads Function Add(key As String) As UltraTab
             Return Add(key, key)
         End Function
-        Public Sub AddRange(tabs As UltraTab())
-            For Each t In tabs
-                t.Owner = owner : list.Add(t)
-            Next
-            owner.ShowPages()
+        Protected Overrides Sub RemoveItem(index As Integer)
+            MyBase.RemoveItem(index) : owner.ShowPages()
         End Sub
-        Public Function IndexOf(tab As UltraTab) As Integer
-            Return list.IndexOf(tab)
-        End Function
-        Public Function IndexOf(key As String) As Integer
-            Return list.FindIndex(Function(t) t.Key = key)
-        End Function
-        Public Function Exists(key As String) As Boolean
-            Return IndexOf(key) >= 0
-        End Function
-        Public Sub Remove(tab As UltraTab)
-            list.Remove(tab) : owner.ShowPages()
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems() : owner.ShowPages()
         End Sub
-        Public Sub Clear()
-            list.Clear() : owner.ShowPages()
-        End Sub
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return list.GetEnumerator()
-        End Function
     End Class
 
     Public Class SelectedTabChangedEventArgs
@@ -443,56 +412,26 @@ Namespace Infragistics.Win.UltraWinStatusBar
     End Class
 
     Public Class UltraStatusPanelsCollection
-        Implements IEnumerable
+        Inherits UltraWinToolbars.KeyedList(Of UltraStatusPanel)
         Private ReadOnly owner As UltraStatusBar
-        Private ReadOnly list As New List(Of UltraStatusPanel)
         Friend Sub New(owner As UltraStatusBar)
+            MyBase.New(Function(p) p.Key, Sub(p)
+                                              owner.Items.Add(p.label) : owner.Items.Add(p.bar)
+                                              p.Sync()
+                                          End Sub)
             Me.owner = owner
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(index As Integer) As UltraStatusPanel
-            Get
-                Return list(index)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(key As String) As UltraStatusPanel
-            Get
-                Dim p = list.FirstOrDefault(Function(x) x.Key = key)
-                If p Is Nothing Then Throw New ArgumentException("No panel with key " & key)
-                Return p
-            End Get
-        End Property
-        Public Function Add(key As String) As UltraStatusPanel
+        Public Overloads Function Add(key As String) As UltraStatusPanel
             Return Add(key, PanelStyle.Text)
         End Function
-        Public Function Add(key As String, style As PanelStyle) As UltraStatusPanel
+        Public Overloads Function Add(key As String, style As PanelStyle) As UltraStatusPanel
             Dim p As New UltraStatusPanel(key) With {.Style = style}
-            AddRange({p})
+            Add(p)
             Return p
         End Function
-        Public Sub AddRange(panels As UltraStatusPanel())
-            For Each p In panels
-                list.Add(p)
-                owner.Items.Add(p.label) : owner.Items.Add(p.bar)
-                p.Sync()
-            Next
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems() : owner.Items.Clear()
         End Sub
-        Public Function Exists(key As String) As Boolean
-            Return list.Any(Function(p) p.Key = key)
-        End Function
-        Public Function IndexOf(key As String) As Integer
-            Return list.FindIndex(Function(p) p.Key = key)
-        End Function
-        Public Sub Clear()
-            list.Clear() : owner.Items.Clear()
-        End Sub
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return list.GetEnumerator()
-        End Function
     End Class
 
     ''' <summary>Status bar on StatusStrip with keyed panels.</summary>

@@ -1332,47 +1332,22 @@ Namespace Infragistics.Win.UltraWinToolbars
     End Class
 
     Public Class UltraToolbarsCollection
-        Implements IEnumerable
+        Inherits KeyedList(Of UltraToolbar)
         Private ReadOnly owner As UltraToolbarsManager
-        Private ReadOnly list As New List(Of UltraToolbar)
         Friend Sub New(owner As UltraToolbarsManager)
+            MyBase.New(Function(t) t.Key, Sub(t)
+                                             t.Owner = owner : owner.ToolsChanged()
+                                         End Sub)
             Me.owner = owner
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(index As Integer) As UltraToolbar
-            Get
-                Return list(index)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(key As String) As UltraToolbar
-            Get
-                Return list.First(Function(t) t.Key = key)
-            End Get
-        End Property
-        Public Function Exists(key As String) As Boolean
-            Return list.Any(Function(t) t.Key = key)
-        End Function
         Public Function AddToolbar(key As String) As UltraToolbar
             Dim t As New UltraToolbar(key)
-            AddRange({t})
+            Add(t)
             Return t
         End Function
-        Public Sub AddRange(toolbars As UltraToolbar())
-            For Each t In toolbars
-                t.Owner = owner : list.Add(t)
-            Next
-            owner.ToolsChanged()
+        Protected Overrides Sub RemoveItem(index As Integer)
+            MyBase.RemoveItem(index) : owner.ToolsChanged()
         End Sub
-        Public Sub Remove(toolbar As UltraToolbar)
-            list.Remove(toolbar) : owner.ToolsChanged()
-        End Sub
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return list.GetEnumerator()
-        End Function
     End Class
 
     ''' <summary>A group of a ribbon tab: its tools show as one section of the tab's menu.</summary>
