@@ -32,7 +32,8 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub TipOfDayShowsAtStartUntilTheUserUnticksIt()
-        ' A new user has the TipOfDay option on: the tip opened with the main window.
+        ' A new user has the TipOfDay option on: the tip opens with the main window, once that is shown and active.
+        Threading.SpinWait.SpinUntil(Function() App.Run(Function() Application.OpenForms.OfType(Of frmTipOfDay)().Any(Function(f) f.Visible)), 10000)
         Dim caption = App.Run(Function()
                                   Dim tip = Application.OpenForms.OfType(Of frmTipOfDay)().Single(Function(f) f.Visible)
                                   Assert.True(tip.chkShowTip.Checked)
