@@ -244,13 +244,10 @@ Public Class RTests
 
     ' --- jobs 6 and 7: R data sets ---
 
-    ''' <summary>Types lines into the command window; returns what R answered.</summary>
-    Private Shared Function Command(lines As String) As String
-        Return App.Run(Function()
-                           Dim n = App.Main.txtCommand.TextLength
-                           App.Main.txtCommand.WriteText(lines & vbLf)
-                           Return App.Main.txtCommand.Text.Substring(n)
-                       End Function)
+    ''' <summary>Enters a command in the command window; returns what R answered.</summary>
+    Private Shared Function Command(line As String) As String
+        Dim n = App.Run(Function() App.Main.txtCommand.TextLength)
+        Return Enter(line).Substring(n)
     End Function
 
     <Fact>
