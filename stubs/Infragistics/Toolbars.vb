@@ -1054,7 +1054,7 @@ Namespace Infragistics.Win.UltraWinToolbars
         Public Property PreferredDropDownColumns As Integer
         Public Property SelectedItem As GalleryToolItem
         Private Function ItemEntry(g As GalleryToolItemGroup, it As GalleryToolItem) As ToolStripItem
-            Dim mi As New ToolStripMenuItem(If(it.Title, it.Key)) With {.ToolTipText = it.ToolTipText, .Tag = Me}
+            Dim mi As New ToolStripMenuItem(If(it.Title, If(it.ToolTipText, it.Key))) With {.ToolTipText = it.ToolTipText, .Tag = Me}
             Dim img = it.Settings.Appearance.GetImage()
             If img IsNot Nothing Then mi.Image = img
             AddHandler mi.Click, Sub()
