@@ -236,7 +236,10 @@ Namespace C1.Win.C1Chart
     Public Class ChartDataArray
         Implements IEnumerable
         Private m_Data As Object() = {}
+        ''' <summary>Counts the changes of chart data (values and series); a chart shown redraws when it moves on.</summary>
+        Friend Shared Edits As Integer
         Public Sub CopyDataIn(data As Object)
+            Edits += 1
             If data Is Nothing Then
                 m_Data = {}
             ElseIf TypeOf data Is Array Then
@@ -267,6 +270,7 @@ Namespace C1.Win.C1Chart
             Set(v As Object)
                 If i >= m_Data.Length Then ReDim Preserve m_Data(i)
                 m_Data(i) = v
+                Edits += 1
             End Set
         End Property
         Public Sub Clear()
@@ -336,9 +340,11 @@ Namespace C1.Win.C1Chart
             Dim s As New ChartDataSeries
             s.LineStyle.Color = c : s.SymbolStyle.Color = c : s.FillStyle.Color1 = c
             s.Label = "Series" & Count
+            ChartDataArray.Edits += 1
             Add(s) : Return s
         End Function
         Public Overloads Sub RemoveAll()
+            ChartDataArray.Edits += 1
             Clear()
         End Sub
     End Class

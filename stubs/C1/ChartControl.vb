@@ -28,6 +28,16 @@ Namespace C1.Win.C1Chart
             ChartArea.AxisX.AutoLimits = Function() AutoScale().Take(2).ToArray
             ChartArea.AxisY.AutoLimits = Function() AutoScale().Skip(2).ToArray
             ChartArea.AxisY2.AutoLimits = Function() {ChartArea.AxisY.Min, ChartArea.AxisY.Max}
+            AddHandler Application.Idle, AddressOf RedrawIfEdited
+        End Sub
+        Private m_Drawn As Integer = -1
+        ''' <summary>Redraws once the chart's data has changed since it was last drawn, as the chart redraws on its own.</summary>
+        Private Sub RedrawIfEdited(sender As Object, e As EventArgs)
+            If m_Drawn <> ChartDataArray.Edits AndAlso IsHandleCreated Then Invalidate()
+        End Sub
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            RemoveHandler Application.Idle, AddressOf RedrawIfEdited
+            MyBase.Dispose(disposing)
         End Sub
         ''' <summary>The designer's saved settings: taken when they are in the form SaveChartToString writes.</summary>
         Public Property PropBag As String
@@ -44,6 +54,7 @@ Namespace C1.Win.C1Chart
         End Property
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            m_Drawn = ChartDataArray.Edits
             DrawChart(e.Graphics, ClientRectangle)
             If BorderStyle = BorderStyle.Fixed3D Then ControlPaint.DrawBorder3D(e.Graphics, ClientRectangle)
             If BorderStyle = BorderStyle.FixedSingle Then ControlPaint.DrawBorder(e.Graphics, ClientRectangle, Color.Black, ButtonBorderStyle.Solid)
