@@ -410,9 +410,20 @@ Partial Public Class frmMain
         End Select
         If dlg IsNot Nothing Then
             Using dlg
-                If dlg.ShowDialog(Me) = DialogResult.OK Then KeepDataMath(dlg)
+                If dlg.ShowDialog(Me) = DialogResult.OK Then KeepDataMath(dlg) : ShowOutputs(dlg)
             End Using
         End If
+    End Sub
+
+    ''' <summary>The report, grid and charts that a dialog wrote into (its ReportWindow, GridWindow, ChartWindow and ChartList) are shown.</summary>
+    Private Sub ShowOutputs(ByVal dlg As Form)
+        For Each name As String In {"ReportWindow", "GridWindow", "ChartWindow", "ChartList"}
+            Dim field As Reflection.FieldInfo = dlg.GetType().GetField(name)
+            Dim value As Object = If(field Is Nothing, Nothing, field.GetValue(dlg))
+            For Each output As Form In If(TypeOf value Is IEnumerable, CType(value, IEnumerable).Cast(Of Form), If(value Is Nothing, New Form() {}, {CType(value, Form)}))
+                output.Show()
+            Next
+        Next
     End Sub
 
     ''' <summary>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports Infragistics.Win.UltraWinToolbars
 
-''' <summary>Charts: the ribbon's chart gallery and the chart wizard on the active book, the chart window, a chart saved as an image.</summary>
+''' <summary>Charts: the ribbon's chart gallery and the chart wizard on the active book, the chart window, a chart saved as an image; a results grid.</summary>
 Public Class ChartTests
     Implements IDisposable
     ''' <summary>Closes, as after a StatsTests test, the books and charts that the test opened.</summary>
@@ -60,5 +60,14 @@ Public Class ChartTests
             Next
             Assert.True(colours.Count > 2)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsResultsGridIsShownWithTheTest()
+        StatsTests.NewBook({1, 1, 2, 2, 1, 2, 1, 1, 2, 2, 1, 2}, {1, 2, 2, 2, 1, 1, 1, 2, 2, 2, 1, 2})
+        StatsTests.Report(Of frmCountPearson)("tsbStatPearson", {0, 1}, Sub(d) d.cboGrid.SelectedIndex = 0, list:="")
+        Dim shown = App.Run(Function() App.Main.MdiChildren.OfType(Of frmGrid).Where(Function(g) g.Visible).Select(Function(g) String.Join(" ", Enumerable.Range(0, g.Grid.Rows.Count).Select(Function(r) g.Grid.GetDataDisplay(r, 2)))).ToList)
+        ' R: chisq.test(table(a, b), correct = FALSE)
+        Assert.Contains(shown, Function(g) g.Contains("3.0857 1 0.0790"))
     End Sub
 End Class
