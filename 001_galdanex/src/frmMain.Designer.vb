@@ -2315,6 +2315,10 @@ Partial Class frmMain
         Me.lvwProject.SubItemColumns.Add("clhType").Text = "Type"
         Me.lvwProject.SubItemColumns.Add("clhModified").DataType = GetType(Date)
         Me.lvwProject.SubItemColumns("clhModified").Text = "Modified"
+        Me.lvwProject.SubItemColumns("clhTitle").VisiblePositionInDetailsView = 1
+        Me.lvwProject.SubItemColumns("clhSize").VisiblePositionInDetailsView = 2
+        Me.lvwProject.SubItemColumns("clhType").VisiblePositionInDetailsView = 3
+        Me.lvwProject.SubItemColumns("clhModified").VisiblePositionInDetailsView = 4
         Me.pnlProject.Controls.Add(Me.lvwProject)
         Me.pnlProject.Controls.Add(Me.sptProject)
         Me.pnlProject.Controls.Add(Me.tvwProject)

@@ -139,8 +139,8 @@ Partial Public Class frmMain
                 End Using
             Case "tsbR.history.execute"
                 For Each item As ListViewItem In lvwCommandHistory.SelectedItems
+                    ' The line break enters the command, which writes it in the history.
                     txtCommand.WriteText(item.Text & vbCrLf)
-                    RAddCommand(item.Text)
                 Next
             Case "tsbR.script.run"
                 If TypeOf child Is frmScript AndAlso RStatconnInstalled() Then

@@ -102,11 +102,15 @@ Partial Public Class frmOptions
         ' Selecting the first entry gives cmdOptions_Click a culture to pass to the autocorrect
         ' dialog.
         Me.cboDictionaryCulture.SelectedIndex = 0
+        ' Where the current cultures are none of the listed ones (Mono's invariant culture),
+        ' the first language and its culture stay selected for ApplyOptions.
+        Me.cboInputCulture.SelectedIndex = 0
         ' The installed cultures are built only once and then reused.
         If Not CultureInfoActivated Then
             InitializeCultureInfo()
         End If
         Me.lstInstalledCulture.Items.AddRange(CultureInfos.ToArray)
+        Me.lstInstalledCulture.SelectedItem = Me.cboInputCulture.SelectedItem
 
         Me.lstEvent.DisplayMember = "Text"
         For i As Integer = 0 To OptionData.Events.Values.Count - 1 Step 1

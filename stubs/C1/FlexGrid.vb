@@ -532,6 +532,23 @@ Namespace C1.Win.C1FlexGrid
             RaiseEvent EnterCell(Me, EventArgs.Empty)
         End Sub
         Private m_Selecting As Boolean
+        ''' <summary>The grid view picks its first current cell when its window is made or bound; the grid's selection is set already.</summary>
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            m_Selecting = True
+            Try
+                MyBase.OnHandleCreated(e)
+            Finally
+                m_Selecting = False
+            End Try
+        End Sub
+        Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
+            m_Selecting = True
+            Try
+                MyBase.OnBindingContextChanged(e)
+            Finally
+                m_Selecting = False
+            End Try
+        End Sub
         Protected Overrides Sub OnSelectionChanged(e As EventArgs)
             MyBase.OnSelectionChanged(e)
             If m_Selecting OrElse CurrentCell Is Nothing Then Return

@@ -441,7 +441,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
         Private ReadOnly Property IsListBar As Boolean
             Get
                 Select Case _style
-                    Case UltraExplorerBarStyle.Listbar, UltraExplorerBarStyle.OutlookNavigationPane, UltraExplorerBarStyle.Toolbox, UltraExplorerBarStyle.VisualStudio2005Toolbox, UltraExplorerBarStyle.Outlook, UltraExplorerBarStyle.VisualStudio2005Outlook
+                    Case UltraExplorerBarStyle.Listbar, UltraExplorerBarStyle.OutlookNavigationPane, UltraExplorerBarStyle.Toolbox, UltraExplorerBarStyle.Outlook, UltraExplorerBarStyle.VisualStudio2005Outlook
                         Return True
                 End Select
                 Return False

@@ -1,6 +1,7 @@
+Imports System.Reflection
 Imports Infragistics.Win.UltraWinSpellChecker
 
-''' <summary>Main window at start: dock layout, auto-correct lists, resources read back as the program reads them.</summary>
+''' <summary>Main window: dock layout, auto-correct lists, resources, options and panes.</summary>
 Public Class MainWindowTests
     Private Shared Function Ancestor(Of T As Control)(c As Control) As T
         Do While c IsNot Nothing AndAlso Not TypeOf c Is T
@@ -79,6 +80,135 @@ Public Class MainWindowTests
                     For i = 0 To v.Length - 1
                         Assert.Equal(expected(i), v(i), 6)
                     Next
+                End Sub)
+    End Sub
+    ''' <summary>Runs a method of the main window that only the window itself calls.</summary>
+    Private Shared Sub Internal(name As String)
+        App.Run(Sub() GetType(frmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(App.Main, Nothing))
+    End Sub
+
+    ''' <summary>Opens the options from the ribbon and returns the dialog, left open (its modal loop runs).</summary>
+    Private Shared Function OpenOptions() As frmOptions
+        App.Main.BeginInvoke(New MethodInvoker(Sub() App.Click("tsbFileOptions")))
+        For i As Integer = 1 To 100
+            Dim d = App.Run(Function() Application.OpenForms.OfType(Of frmOptions)().FirstOrDefault(Function(f) f.Visible))
+            If d IsNot Nothing Then Return d
+            Threading.Thread.Sleep(100)
+        Next
+        Throw New TimeoutException("frmOptions")
+    End Function
+
+    <Fact>
+    Public Sub OptionsOkAppliesTheSettingKeptInTheRegistry()
+        Dim before As Boolean = App.Run(Function() OptionData.AutoAdvance)
+        Dim handle As IntPtr = App.Run(Function() App.Main.Handle)
+        Dim d = OpenOptions()
+        App.Run(Sub() d.chkAutoAdvance.Checked = Not before)
+        ' OK, closing the box that tells of a language changed (from Mono's invariant culture).
+        App.Main.BeginInvoke(New MethodInvoker(Sub() d.OK_Button.PerformClick()))
+        For i As Integer = 1 To 100
+            Threading.Thread.Sleep(100)
+            If Not App.Run(Function() d.Visible) Then Exit For
+            App.Run(Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList().ForEach(Sub(f) f.Close()))
+        Next
+        Assert.Equal(Not before, App.Run(Function() OptionData.AutoAdvance))
+        ' Stored at closing, read back at the next start.
+        Internal("SetOptions")
+        App.Run(Sub() OptionData.AutoAdvance = before)
+        Internal("GetOptions")
+        Assert.Equal(Not before, App.Run(Function() OptionData.AutoAdvance))
+        App.Run(Sub() OptionData.AutoAdvance = before)
+        ' The main window is the same and still runs its commands.
+        Assert.Equal(handle, App.Run(Function() App.Main.Handle))
+        Dim books As Integer = App.Run(Function() App.Main.MdiChildren.Length)
+        App.Run(Sub() App.Click("tsbFileNew"))
+        Assert.Equal(books + 1, App.Run(Function() App.Main.MdiChildren.Length))
+        App.Run(Sub() App.Main.ActiveMdiChild.Close())
+    End Sub
+
+    <Fact>
+    Public Sub AutoCorrectEntryAddedInTheOptionsIsKept()
+        Dim d = OpenOptions()
+        App.Run(Sub() d.exbOptionsTree.ActiveItem = d.exbOptionsTree.Groups(0).Items("Spelling"))
+        Assert.Equal("frmAutoCorrect", App.Dialog(Of frmAutoCorrect)(Sub() d.cmdOptions.PerformClick(),
+                                                                    Sub(a)
+                                                                        a.txtBadWord.Focus()
+                                                                        a.txtBadWord.Text = "qwhich"
+                                                                        a.txtGoodWord.Focus()
+                                                                        a.txtGoodWord.Text = "which"
+                                                                        a.cmdAdd.PerformClick()
+                                                                        a.OK_Button.PerformClick()
+                                                                    End Sub))
+        App.Run(Sub() d.Cancel_Button.PerformClick())
+        ' Saved at closing into the user's file, loaded again at start.
+        Internal("SaveAutoCorrections")
+        App.Run(Sub() App.Main.AutoCorrections(LanguageType.EnglishUS).Clear())
+        Internal("LoadAutoCorrections")
+        Assert.Equal("which", App.Run(Function() App.Main.AutoCorrections(LanguageType.EnglishUS)("qwhich")))
+    End Sub
+
+    <Fact>
+    Public Sub ProjectFormatListsTheColumnsAndSetsTheView()
+        Dim listed As Integer = 0
+        App.Dialog(Of frmProjectFormat)(Sub() App.Click("tsbProjectFormat"),
+                                        Sub(d)
+                                            listed = d.lstDetails.Items.Count
+                                            d.rdbViewIconList.Checked = True
+                                            d.OK_Button.PerformClick()
+                                        End Sub)
+        Assert.Equal(4, listed)
+        Assert.Equal(Infragistics.Win.UltraWinListView.UltraListViewStyle.List, App.Run(Function() App.Main.lvwProject.View))
+    End Sub
+
+    <Fact>
+    Public Sub NewItemCreatesTheChosenDocumentShownInThePropertyGrid()
+        App.Dialog(Of frmNewItem)(Sub() App.Click("tsbFileNewItem"),
+                                  Sub(d)
+                                      d.lvwItem.Items("DataReport").Activate()
+                                      d.OK_Button.PerformClick()
+                                  End Sub)
+        App.Run(Sub()
+                    Dim report = Assert.IsType(Of frmReport)(App.Main.ActiveMdiChild)
+                    Assert.Same(report.Report, App.Main.PropertyGrid.SelectedObject)
+                    report.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ZoomSetsTheActiveBooksZoomWhileTheWebPaneShows()
+        App.Run(Sub()
+                    App.Click("tsbFileNew")
+                    App.Main.dockManager.ControlPanes("BrowserWindow").Activate()
+                    Assert.True(App.Main.brwWebBrowser.IsHandleCreated)
+                End Sub)
+        Dim errors As Integer = App.Run(Function() App.Main.lvwErrorList.Items.Count)
+        App.Dialog(Of frmZoom)(Sub() App.Click("tsbViewZoom"),
+                               Sub(d)
+                                   d.optZoomFactor.CheckedIndex = 1
+                                   d.OK_Button.PerformClick()
+                               End Sub)
+        App.Run(Sub()
+                    Assert.Equal(1.5F, App.Main.ActiveData.Book.ActiveSheet.ZoomFactor)
+                    Assert.Equal(errors, App.Main.lvwErrorList.Items.Count)
+                    App.Main.ActiveMdiChild.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CommandHistoryRunsTheSelectedCommandAgainInR()
+        App.Run(Sub()
+                    With App.Main
+                        .dockManager.ControlPanes("CommandHistory").Activate()
+                        .txtCommand.WriteText("h <- 6 * 7" & vbCrLf)
+                        Dim count As Integer = .lvwCommandHistory.Items.Count
+                        Assert.Equal("h <- 6 * 7", .lvwCommandHistory.Items(count - 1).Text)
+                        VST.VSTRConnector.EvaluateNoReturn("h <- 0")
+                        .lvwCommandHistory.Items(count - 1).Selected = True
+                        App.Click("tsbR.history.execute")
+                        ' Run once, written once more in the history. (Rscript -e 'print(6 * 7)': 42)
+                        Assert.Equal(count + 1, .lvwCommandHistory.Items.Count)
+                        Assert.Equal(42.0, CDbl(VST.VSTRConnector.Evaluate("h")))
+                    End With
                 End Sub)
     End Sub
 End Class
