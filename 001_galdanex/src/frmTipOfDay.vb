@@ -14,6 +14,12 @@ Public Class frmTipOfDay
         Me.Close()
     End Sub
 
+    Private Sub frmTipOfDay_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Under Mono, with no browser engine, a web browser disposed stops the engine of all the others:
+        ' the main window's web pane then throws on every dialog shown. The tip's browser is not disposed.
+        grbTip.Controls.Remove(brwWebBrowser)
+    End Sub
+
     Private Sub frmTipOfDay_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim lsFile As String
         chkShowTip.Checked = (OptionData.TipOfDay <> 0)

@@ -87,22 +87,25 @@ Public Class MainWindowTests
         App.Run(Sub() GetType(frmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(App.Main, Nothing))
     End Sub
 
-    ''' <summary>Opens the options from the ribbon and returns the dialog, left open (its modal loop runs).</summary>
-    Private Shared Function OpenOptions() As frmOptions
-        App.Main.BeginInvoke(New MethodInvoker(Sub() App.Click("tsbFileOptions")))
+    ''' <summary>Clicks a ribbon tool and returns the modal dialog it shows, left open (its modal loop runs).</summary>
+    Private Shared Function Shown(Of T As Form)(key As String) As T
+        App.Main.BeginInvoke(New MethodInvoker(Sub() App.Click(key)))
         For i As Integer = 1 To 100
-            Dim d = App.Run(Function() Application.OpenForms.OfType(Of frmOptions)().FirstOrDefault(Function(f) f.Visible))
+            Dim d = App.Run(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso f.Modal))
             If d IsNot Nothing Then Return d
             Threading.Thread.Sleep(100)
         Next
-        Throw New TimeoutException("frmOptions")
+        Throw New TimeoutException(GetType(T).Name)
     End Function
 
     <Fact>
     Public Sub OptionsOkAppliesTheSettingKeptInTheRegistry()
         Dim before As Boolean = App.Run(Function() OptionData.AutoAdvance)
         Dim handle As IntPtr = App.Run(Function() App.Main.Handle)
-        Dim d = OpenOptions()
+        ' A tip of the day closed before (its web browser gone) leaves the dialogs opening.
+        Dim tip = Shown(Of frmTipOfDay)("tsbHelpTipOfDay")
+        App.Run(Sub() tip.OK_Button.PerformClick())
+        Dim d = Shown(Of frmOptions)("tsbFileOptions")
         App.Run(Sub() d.chkAutoAdvance.Checked = Not before)
         ' OK, closing the box that tells of a language changed (from Mono's invariant culture).
         App.Main.BeginInvoke(New MethodInvoker(Sub() d.OK_Button.PerformClick()))
@@ -128,7 +131,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub AutoCorrectEntryAddedInTheOptionsIsKept()
-        Dim d = OpenOptions()
+        Dim d = Shown(Of frmOptions)("tsbFileOptions")
         App.Run(Sub() d.exbOptionsTree.ActiveItem = d.exbOptionsTree.Groups(0).Items("Spelling"))
         Assert.Equal("frmAutoCorrect", App.Dialog(Of frmAutoCorrect)(Sub() d.cmdOptions.PerformClick(),
                                                                     Sub(a)
