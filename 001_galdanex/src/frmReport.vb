@@ -437,6 +437,8 @@ Partial Public Class frmReport
 
     Private Sub PrintPreviewDlg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles PrintPreviewDlg.FormClosing
         frmMain.Show()
+        ' Mono's preview leaves its preview controller on the document; printing goes to the printer again.
+        PrintDoc.PrintController = New StandardPrintController
     End Sub
 
     Private Sub PrintPreviewDlg_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintPreviewDlg.Load
@@ -463,6 +465,9 @@ Partial Public Class frmReport
         ' Print returns the index of the first character that didn't fit. For example, a
         ' 5000-character report whose first page holds 2200 characters returns 2200, which asks
         ' for another page.
+        ' On a printer Mono places text in points, not in the page's hundredths of an inch (and keeps the
+        ' graphics from page to page): every page is scaled to match.
+        If Not PrintDoc.PrintController.IsPreview Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         checkPrint = Report.Print(checkPrint, Report.TextLength, e)
         If checkPrint < Report.TextLength Then
             'on doit mettre a jour le previewdocument

@@ -95,7 +95,13 @@ Namespace C1.Win.C1Chart
             Dim m = e.MarginBounds
             Dim sz = If(ClientSize.Width > 0 AndAlso ClientSize.Height > 0, ClientSize, New Size(600, 400))
             Dim z = Math.Min(m.Width / sz.Width, m.Height / sz.Height)
-            DrawChart(e.Graphics, New Rectangle(m.Left, m.Top, CInt(sz.Width * z), CInt(sz.Height * z)))
+            Dim rc As New Rectangle(m.Left, m.Top, CInt(sz.Width * z), CInt(sz.Height * z))
+            If PrintDocument.PrintController.IsPreview Then
+                DrawChart(e.Graphics, rc)
+            Else
+                ' On a printer Mono places text in points but lines in hundredths of an inch: the chart goes as a picture.
+                Using img = GetImage(ImageFormat.Png, sz) : e.Graphics.DrawImage(img, rc) : End Using
+            End If
             e.HasMorePages = False
         End Sub
 

@@ -12,7 +12,8 @@ Namespace C1.Win.C1FlexGrid
     Public Enum VisualStyle : Custom : System : Office2007Blue : Office2007Silver : Office2007Black : Office2010Blue : Office2010Silver : Office2010Black : End Enum
     Public Enum FileFormatEnum : TextComma : TextTab : TextCustom : Excel : Binary : Xml : End Enum
     <Flags> Public Enum FileFlags : None = 0 : IncludeFixedCells = 1 : ExcludeEmptyRows = 2 : AsDisplayed = 4 : VisibleOnly = 8 : SelectedRowsOnly = 16 : SaveMergedRanges = 32 : NoFreezing = 64 : IncludeMergedRanges = 128 : OpenXml = 256 : End Enum
-    <Flags> Public Enum PrintGridFlags : None = 0 : ActualSize = 0 : FitToPageWidth = 1 : FitToPage = 2 : ShowPageSetupDialog = 4 : ShowPreviewDialog = 8 : ShowPrintDialog = 16 : ExtendLastCol = 32 : End Enum
+    ' VST.Print asks with 8 for the print dialog (the preview has its own name).
+    <Flags> Public Enum PrintGridFlags : None = 0 : ActualSize = 0 : FitToPageWidth = 1 : FitToPage = 2 : ShowPageSetupDialog = 4 : ShowPrintDialog = 8 : ShowPreviewDialog = 16 : ExtendLastCol = 32 : End Enum
     Public Enum TextAlignEnum : LeftTop : LeftCenter : LeftBottom : CenterTop : CenterCenter : CenterBottom : RightTop : RightCenter : RightBottom : GeneralTop : GeneralCenter : GeneralBottom : End Enum
 
     ''' <summary>Look of a cell range: setting a property applies it to every cell of the range.</summary>
@@ -755,6 +756,8 @@ Namespace C1.Win.C1FlexGrid
                 If (flags And PrintGridFlags.ShowPreviewDialog) <> 0 Then
                     PrintParameters.PrintPreviewDialog.Document = doc
                     PrintParameters.PrintPreviewDialog.ShowDialog()
+                    ' Mono's preview leaves its preview controller on the document; printing goes to the printer again.
+                    doc.PrintController = New StandardPrintController
                 Else
                     If (flags And PrintGridFlags.ShowPrintDialog) <> 0 Then
                         Using d As New PrintDialog With {.Document = doc, .UseEXDialog = True}

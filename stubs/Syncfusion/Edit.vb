@@ -233,9 +233,14 @@ Namespace Syncfusion.Windows.Forms.Edit
             Using dlg As New PrintPreviewDialog With {.Document = PrintDocument}
                 dlg.ShowDialog()
             End Using
+            ' Mono's preview leaves its preview controller on the document; printing goes to the printer again.
+            PrintDocument.PrintController = New StandardPrintController
         End Sub
 
         Private Sub PrintPage(sender As Object, e As PrintPageEventArgs)
+            ' On a printer Mono places text in points, not in hundredths of an inch (and keeps the graphics
+            ' from page to page): every page is scaled to match.
+            If Not PrintDocument.PrintController.IsPreview Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
             Dim lines = Me.Lines, y As Single = e.MarginBounds.Top, h = Font.GetHeight(e.Graphics)
             While m_PrintLine < lines.Length AndAlso y + h <= e.MarginBounds.Bottom
                 e.Graphics.DrawString(lines(m_PrintLine).Replace(vbTab, New String(" "c, TabSize)), Font, Brushes.Black, e.MarginBounds.Left, y)

@@ -142,6 +142,92 @@ Public Class OutputTests
         App.Run(Sub() r.Dispose())
     End Sub
 
+    ' --- job 24: a report's preview and print ---
+    <Fact>
+    Public Sub ReportPrintPreviewShowsPagesAndPrintWritesTheText()
+        Dim words = String.Join(" ", Enumerable.Range(1, 60).Select(Function(i) "w" & i))
+        Dim r = NewReport("Mean of weight 72.5" & vbLf & words & vbLf & String.Join(vbLf, Enumerable.Range(1, 80)))
+        App.Dialog(Of PrintPreviewDialog)(Sub() App.Click("tsbFilePrintPreview"),
+            Sub(dlg)
+                Dim preview As New Drawing.Printing.PreviewPrintController
+                dlg.Document.PrintController = preview
+                dlg.Document.Print()
+                Assert.Equal(2, preview.GetPreviewPageInfo().Length)
+            End Sub)
+        ' Lines cut at the paper's edge would lose words.
+        Assert.Contains(words, Printed("pdftotext", "Mean of weight 72.5").Replace(vbLf, " "))
+        App.Run(Sub() r.Dispose())
+    End Sub
+
+    ' --- job 23: the script, printed after its preview ---
+    <Fact>
+    Public Sub ScriptPrintedAfterItsPreviewWritesItsText()
+        Dim s = App.Run(Function()
+                            Dim f = CType(App.Main.Create(New frmScript, VST.DocumentClass.Script, True, ""), frmScript)
+                            f.Script.Text = "x <- c(1, 2, 3)" & vbCrLf & "summary(x)"
+                            f.Activate()
+                            Return f
+                        End Function)
+        App.Dialog(Of PrintPreviewDialog)(Sub() App.Click("tsbFilePrintPreview"), Sub(dlg) dlg.Document.PrintController = New Drawing.Printing.PreviewPrintController)
+        Assert.Contains("x <- c(1, 2, 3)" & vbLf & "summary(x)", Printed("pdftotext", "summary(x)"))
+        App.Run(Sub() s.Dispose())
+    End Sub
+
+    ' --- job 25: a grid (from its print dialog) and a chart print as pictures ---
+    <Fact>
+    Public Sub GridAndChartPrintAsPictures()
+        Dim g = App.Run(Function()
+                            Dim f = CType(App.Main.Create(New frmGrid, VST.DocumentClass.Grid, True, ""), frmGrid)
+                            f.Grid.Rows.Count = 3 : f.Grid.Cols.Count = 3 : f.Grid(1, 1) = "12.5"
+                            f.Activate()
+                            Return f
+                        End Function)
+        Assert.Contains(" image ", Printed("pdfimages", " image "))
+        Dim c = App.Run(Function()
+                            Dim f As New frmChart
+                            Dim series = f.Chart.ChartGroups.Group0.ChartData.SeriesList.AddNewSeries()
+                            series.X.CopyDataIn(New Double() {1, 2, 3}) : series.Y.CopyDataIn(New Double() {2, 5, 3})
+                            App.Main.Create(f, VST.DocumentClass.Chart, True, "")
+                            f.Activate()
+                            Return f
+                        End Function)
+        Assert.Contains(" image ", Printed("pdfimages", " image "))
+        App.Run(Sub()
+                    g.Dispose()
+                    c.Dispose()
+                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Clicks Print and accepts the print dialog: install.sh's default PDF printer writes the job to the user's ~/PDF.
+    ''' Returns what tool (pdftotext, or pdfimages' list) reads in the new PDF that holds mark.
+    ''' </summary>
+    Private Shared Function Printed(tool As String, mark As String) As String
+        Dim home As String = IO.File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(u) u(0) = Environment.UserName)(5)
+        Dim out As String = Directory.CreateDirectory(Path.Combine(home, "PDF")).FullName
+        Dim before = Directory.GetFiles(out)
+        Dim clicked = App.Main.BeginInvoke(New MethodInvoker(Sub() App.Click("tsbPrint")))
+        Dim dialog As Form = Nothing
+        For i As Integer = 1 To 150
+            Thread.Sleep(200)
+            dialog = App.Run(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Modal))
+            If dialog IsNot Nothing Then Exit For
+        Next
+        Thread.Sleep(500)
+        App.Run(Sub() dialog.AcceptButton.PerformClick())
+        App.Main.EndInvoke(clicked)
+        For i As Integer = 1 To 60
+            Thread.Sleep(500)
+            For Each pdf In Directory.GetFiles(out).Except(before)
+                Using p = Process.Start(New ProcessStartInfo(tool, If(tool = "pdfimages", "-list ", "") & """" & pdf & """" & If(tool = "pdfimages", "", " -")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    Dim text = p.StandardOutput.ReadToEnd()
+                    If text.Contains(mark) Then Return text
+                End Using
+            Next
+        Next
+        Return ""
+    End Function
+
     ''' <summary>The text shown by a PDF: the strings of the text operators in its compressed content streams.</summary>
     Private Shared Function PdfText(file As String) As String
         Dim latin = Text.Encoding.GetEncoding(28591)
