@@ -72,16 +72,16 @@ Namespace FarPoint.Win.Spread
                 Sub(s, e)
                     page += 1
                     Dim g = e.Graphics, m = e.MarginBounds, k = If(pi.PrintToPdf OrElse doc.PrintController.IsPreview, 1.0F, 0.72F)
-                    ' On a printer Mono places text in points whatever the page unit: there the page is drawn
-                    ' in points scaled to its hundredths of an inch, with fonts enlarged to match.
-                    If k < 1 Then g.PageUnit = GraphicsUnit.Point : g.ScaleTransform(k, k)
-                    Using f As New Font("Microsoft Sans Serif", 8.0F / k), bold As New Font("Microsoft Sans Serif", 10.0F / k, FontStyle.Bold)
+                    ' On a printer Mono places text in points whatever the page unit (and keeps the graphics from page
+                    ' to page): there each page is drawn in points scaled to its hundredths of an inch, heights converted.
+                    If k < 1 Then g.PageUnit = GraphicsUnit.Point : g.Transform = New Drawing2D.Matrix(k, 0, 0, k, 0, 0)
+                    Using f As New Font("Microsoft Sans Serif", 8.0F), bold As New Font("Microsoft Sans Serif", 10.0F, FontStyle.Bold)
                         Dim y As Single = m.Top
                         If page = 1 AndAlso sheet.TitleInfo.Visible AndAlso sheet.TitleInfo.Text <> "" Then
-                            g.DrawString(sheet.TitleInfo.Text, bold, Brushes.Black, m.Left, y) : y += bold.GetHeight(g) + 4
+                            g.DrawString(sheet.TitleInfo.Text, bold, Brushes.Black, m.Left, y) : y += bold.GetHeight(g) / k + 4
                         End If
-                        If pi.Header <> "" Then g.DrawString(pi.Header.Replace("/p", page.ToString), f, Brushes.Black, m.Left, m.Top - f.GetHeight(g) - 4)
-                        Dim lh = f.GetHeight(g) + 4
+                        If pi.Header <> "" Then g.DrawString(pi.Header.Replace("/p", page.ToString), f, Brushes.Black, m.Left, m.Top - f.GetHeight(g) / k - 4)
+                        Dim lh = f.GetHeight(g) / k + 4
                         Dim rh = If(pi.ShowRowHeader <> PrintHeader.Hide AndAlso pi.ShowRowHeader <> PrintHeader.None AndAlso sheet.RowHeader.Visible, 40.0F, 0.0F)
                         Dim widths = Enumerable.Range(0, nc).Select(Function(c) If(sheet.Columns(c).Visible, sheet.Columns(c).Width, 0.0F)).ToArray()
                         Dim drawRow = Sub(cells As Func(Of Integer, String), head As String, isHeader As Boolean)

@@ -224,15 +224,15 @@ Public Class BookTests
 
     <Fact>
     Public Sub PrintPreviewShowsPagesAndPrintWritesTheCells()
-        Dim book = NewBook()
-        ' The preview, titled with the sheet's name, has the sheet's page.
+        Dim book = NewBook(120)
+        ' The preview, titled with the sheet's name, has the sheet's pages.
         App.Dialog(Of PrintPreviewDialog)(Sub() Click("tsbFilePrintPreview"),
             Sub(dlg)
                 Dim preview As New Drawing.Printing.PreviewPrintController
                 Assert.Equal(Sheet().SheetName, dlg.Text)
                 dlg.Document.PrintController = preview
                 dlg.Document.Print()
-                Assert.Single(preview.GetPreviewPageInfo())
+                Assert.True(preview.GetPreviewPageInfo().Length > 1)
             End Sub)
         ' Printed from the print dialog on the default printer, install.sh's PDF printer, which writes to the user's ~/PDF.
         Dim home As String = IO.File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(u) u(0) = Environment.UserName)(5)
@@ -246,13 +246,24 @@ Public Class BookTests
         For i As Integer = 1 To 60
             Threading.Thread.Sleep(500)
             For Each pdf In Directory.GetFiles(out).Except(before)
-                Using p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Using p = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
                     text = p.StandardOutput.ReadToEnd()
                 End Using
+                If text.Contains(">120</word>") Then Exit For
             Next
-            If text.Contains("a" & vbLf & "b" & vbLf & "c") Then Exit For
+            If text.Contains(">120</word>") Then Exit For
         Next
-        Assert.Contains("a" & vbLf & "b" & vbLf & "c", text)
+        ' Each page, in points, has the column header A at 1.4 inch by 1 inch (its margins and the row headers' width)
+        ' in 8-point text, the same on every page; the last page holds the last case, as far left and as tall as the first's.
+        Dim box = Function(page As String, word As String) As Double()
+                      Dim q = page.Split(CChar(vbLf)).First(Function(l) l.EndsWith(">" & word & "</word>")).Split(""""c)
+                      Return {Math.Round(Val(q(1))), Math.Round(Val(q(3))), Math.Round(Val(q(7)) - Val(q(3)))}
+                  End Function
+        Dim pages = text.Split({"<page "}, StringSplitOptions.None).Skip(1).ToArray()
+        Assert.True(pages.Length > 1)
+        Assert.Equal({101.0, 72, 9}, box(pages(0), "A"))
+        Assert.All(pages, Sub(pg) Assert.Equal(box(pages(0), "A"), box(pg, "A")))
+        Assert.Equal({box(pages(0), "1")(0), box(pages(0), "1")(2)}, {box(pages.Last, "120")(0), box(pages.Last, "120")(2)})
         App.Run(Sub() book.SetChange(False))
         Click("tsbFileClose")
     End Sub
