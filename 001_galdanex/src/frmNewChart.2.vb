@@ -957,7 +957,7 @@ Partial Class frmNewChart
         resources.ApplyResources(Me.cmdScatterBubbleLines, "cmdScatterBubbleLines")
         Me.cmdScatterBubbleLines.FlatAppearance.BorderSize = 0
         Me.cmdScatterBubbleLines.Name = "cmdScatterBubbleLines"
-        Me.cmdScatterBubbleLines.Tag = "Scatter;ScatterBubbleLines"
+        Me.cmdScatterBubbleLines.Tag = "Scatter;XYPlotBubbleLines"
         Me.cmdScatterBubbleLines.UseVisualStyleBackColor = True
         Me.cmdScatterBubbleLines.VisualStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
         Me.cmdScatterBubbleLines.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
@@ -967,7 +967,7 @@ Partial Class frmNewChart
         resources.ApplyResources(Me.cmdScatterBubble, "cmdScatterBubble")
         Me.cmdScatterBubble.FlatAppearance.BorderSize = 0
         Me.cmdScatterBubble.Name = "cmdScatterBubble"
-        Me.cmdScatterBubble.Tag = "Scatter;ScatterBubble"
+        Me.cmdScatterBubble.Tag = "Scatter;XYPlotBubble"
         Me.cmdScatterBubble.UseVisualStyleBackColor = True
         Me.cmdScatterBubble.VisualStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
         Me.cmdScatterBubble.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
@@ -977,7 +977,7 @@ Partial Class frmNewChart
         resources.ApplyResources(Me.cmdScatterSmoothLinesSymbols, "cmdScatterSmoothLinesSymbols")
         Me.cmdScatterSmoothLinesSymbols.FlatAppearance.BorderSize = 0
         Me.cmdScatterSmoothLinesSymbols.Name = "cmdScatterSmoothLinesSymbols"
-        Me.cmdScatterSmoothLinesSymbols.Tag = "Scatter;ScatterSmoothLinesSymbols"
+        Me.cmdScatterSmoothLinesSymbols.Tag = "Scatter;XYPlotSmoothLinesSymbols"
         Me.cmdScatterSmoothLinesSymbols.UseVisualStyleBackColor = True
         Me.cmdScatterSmoothLinesSymbols.VisualStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
         Me.cmdScatterSmoothLinesSymbols.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
@@ -987,7 +987,7 @@ Partial Class frmNewChart
         resources.ApplyResources(Me.cmdScatterSmoothLines, "cmdScatterSmoothLines")
         Me.cmdScatterSmoothLines.FlatAppearance.BorderSize = 0
         Me.cmdScatterSmoothLines.Name = "cmdScatterSmoothLines"
-        Me.cmdScatterSmoothLines.Tag = "Scatter;ScatterSmoothLines"
+        Me.cmdScatterSmoothLines.Tag = "Scatter;XYPlotSmoothLines"
         Me.cmdScatterSmoothLines.UseVisualStyleBackColor = True
         Me.cmdScatterSmoothLines.VisualStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
         Me.cmdScatterSmoothLines.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
@@ -997,7 +997,7 @@ Partial Class frmNewChart
         resources.ApplyResources(Me.cmdScatterLines, "cmdScatterLines")
         Me.cmdScatterLines.FlatAppearance.BorderSize = 0
         Me.cmdScatterLines.Name = "cmdScatterLines"
-        Me.cmdScatterLines.Tag = "Scatter;ScatterLines"
+        Me.cmdScatterLines.Tag = "Scatter;XYPlotLines"
         Me.cmdScatterLines.UseVisualStyleBackColor = True
         Me.cmdScatterLines.VisualStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
         Me.cmdScatterLines.VisualStyleBaseStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
@@ -1007,7 +1007,7 @@ Partial Class frmNewChart
         resources.ApplyResources(Me.cmdScatterLinesSymbols, "cmdScatterLinesSymbols")
         Me.cmdScatterLinesSymbols.FlatAppearance.BorderSize = 0
         Me.cmdScatterLinesSymbols.Name = "cmdScatterLinesSymbols"
-        Me.cmdScatterLinesSymbols.Tag = "Scatter;ScatterLinesSymbols"
+        Me.cmdScatterLinesSymbols.Tag = "Scatter;XYPlotLinesSymbols"
         Me.ttpChart.SetToolTip(Me.cmdScatterLinesSymbols, resources.GetString("cmdScatterLinesSymbols.ToolTip"))
         Me.cmdScatterLinesSymbols.UseVisualStyleBackColor = True
         Me.cmdScatterLinesSymbols.VisualStyle = C1.Win.C1Input.VisualStyle.Office2010Silver
@@ -1018,7 +1018,7 @@ Partial Class frmNewChart
         resources.ApplyResources(Me.cmdScatterSymbols, "cmdScatterSymbols")
         Me.cmdScatterSymbols.FlatAppearance.BorderSize = 0
         Me.cmdScatterSymbols.Name = "cmdScatterSymbols"
-        Me.cmdScatterSymbols.Tag = "Scatter;ScatterSymbols"
+        Me.cmdScatterSymbols.Tag = "Scatter;XYPlotSymbols"
         Me.ttpChart.SetToolTip(Me.cmdScatterSymbols, resources.GetString("cmdScatterSymbols.ToolTip"))
         Me.cmdScatterSymbols.UseVisualStyleBackColor = True
         Me.cmdScatterSymbols.VisualStyle = C1.Win.C1Input.VisualStyle.Office2010Silver

@@ -44,6 +44,33 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub NewItemChartOpensAnEmptyChartWindow()
+        App.Dialog(Of frmNewItem)(Sub() App.Click("tsbFileNewItem"),
+                                  Sub(d)
+                                      d.lvwItem.Items("DataChart").Activate()
+                                      d.OK_Button.PerformClick()
+                                  End Sub)
+        Assert.True(App.Run(Function() TypeOf App.Main.ActiveMdiChild Is frmChart AndAlso App.Main.ActiveMdiChild.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub NewChartScatterBubbleFinishedWithoutVariablesOpensAnEmptyBubbleChart()
+        StatsTests.NewBook()
+        App.Dialog(Of frmChartWizard)(
+            Sub()
+                ' Posted: it runs in the New Chart dialog's loop, where the user picks the bubble chart.
+                App.Main.BeginInvoke(New MethodInvoker(Sub()
+                                                           Dim d = Application.OpenForms.OfType(Of frmNewChart).First
+                                                           d.cmdScatterBubble.Select()
+                                                           d.OK_Button.PerformClick()
+                                                       End Sub))
+                App.Click("tsbChartNew")
+            End Sub,
+            Sub(w) w.wizChart.FinishButton.PerformClick())
+        Assert.Equal(C1.Win.C1Chart.Chart2DTypeEnum.Bubble, App.Run(Function() CType(App.Main.ActiveMdiChild, frmChart).Chart.ChartGroups.Group0.ChartType))
+    End Sub
+
+    <Fact>
     Public Sub ChartSavedAsPngIsAnImageOfTheChart()
         Dim chart = GalleryChart("BarColumn")
         Dim file = Path.Combine(Path.GetTempPath(), "galdanex-chart-" & Guid.NewGuid().ToString("N") & ".png")
