@@ -138,9 +138,12 @@ Partial Public Class frmMain
                         lcmnSpellingCorrections = CType(tlbManager.Tools.Item("tsbSpellingCorrect"), PopupMenuTool)
                         lcmnSpellingSummary = CType(tlbManager.Tools.Item("tsbSpellingSummary"), PopupMenuTool)
 
-                        ' All language and correction entries are hidden first. Entries from an
-                        ' earlier, longer suggestion list must not stay visible.
+                        ' All language, suggestion and correction entries are hidden first. Entries
+                        ' from an earlier, longer suggestion list must not stay visible.
                         For Each lcmn In lcmnContextSpellingLanguage.Tools
+                            lcmn.SharedProps.Visible = False
+                        Next
+                        For Each lcmn In lcmnSpellingSuggestions.Tools
                             lcmn.SharedProps.Visible = False
                         Next
                         For Each lcmn In lcmnSpellingCorrections.Tools

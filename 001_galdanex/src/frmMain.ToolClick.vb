@@ -229,6 +229,15 @@ Partial Public Class frmMain
                     Using dlg As New frmAutoCorrect(report.spellingChecker.SpellOptions.LanguageParser, report.mCulture)
                         dlg.ShowDialog()
                     End Using
+                Case "tsbSpellingSuggestion1", "tsbSpellingSuggestion2", "tsbSpellingSuggestion3", "tsbSpellingSuggestion4", "tsbSpellingSuggestion5",
+                     "tsbSpellingCorrect1", "tsbSpellingCorrect2", "tsbSpellingCorrect3", "tsbSpellingCorrect4", "tsbSpellingCorrect5"
+                    ' The entry's caption is a suggestion for the clicked error: it replaces the word,
+                    ' and a Correct entry also puts it into the auto-correct list of the language.
+                    Dim err As Infragistics.Win.UltraWinSpellChecker.Error = report.lastClickedError
+                    If key.StartsWith("tsbSpellingCorrect") Then AutoCorrections(report.spellingChecker.SpellOptions.LanguageParser)(err.CheckedWord) = e.Tool.SharedProps.Caption
+                    report.Report.Select(err.StartIndex, err.EndIndex - err.StartIndex)
+                    report.Report.SelectedText = e.Tool.SharedProps.Caption
+                    report.lastClickedError = Nothing
                 Case Else
                     Return False
             End Select

@@ -142,6 +142,29 @@ Public Class OutputTests
         App.Run(Sub() r.Dispose())
     End Sub
 
+    <Fact>
+    Public Sub ReportContextMenuSuggestionReplacesTheMisspelledWord()
+        Dim r = NewReport("We recieve data")
+        Dim first = App.Run(Function()
+                                ' A right click on the word records the error; its context menu lists the suggestions.
+                                Dim pt = r.Report.GetPositionFromCharIndex(5)
+                                GetType(Control).GetMethod("OnMouseDown", Hidden).Invoke(r.Report, {New MouseEventArgs(MouseButtons.Right, 1, pt.X + 1, pt.Y + 1, 0)})
+                                Assert.Equal("recieve", r.lastClickedError.CheckedWord)
+                                Dim menu = r.Report.ContextMenuStrip
+                                menu.Show(r.Report, pt)
+                                Dim suggestions = menu.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Suggestion")
+                                suggestions.ShowDropDown()
+                                Dim shown = suggestions.DropDownItems.Cast(Of ToolStripItem).Where(Function(i) i.Available).ToList()
+                                Assert.Equal(Math.Min(5, r.lastClickedError.Suggestions.Count), shown.Count)
+                                menu.Close()
+                                Return shown(0)
+                            End Function)
+        Assert.Equal("receive", first.Text)
+        Assert.Empty(Answer(Sub() first.PerformClick()))
+        Assert.Equal("We receive data", App.Run(Function() r.Report.Text))
+        App.Run(Sub() r.Dispose())
+    End Sub
+
     ''' <summary>The text shown by a PDF: the strings of the text operators in its compressed content streams.</summary>
     Private Shared Function PdfText(file As String) As String
         Dim latin = Text.Encoding.GetEncoding(28591)
