@@ -13,3 +13,6 @@ apt-get install -y -qq mono-complete xvfb matchbox-window-manager libgdiplus cup
 lpstat -r | grep -q "is running" || cupsd
 lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
 lpadmin -d PDF
+# Without a sound card ALSA opens no device, and Mono's sound player then loops forever on each sound played:
+# there ALSA's default device is made the null one, which takes the sound and ends it.
+[ -e /dev/snd ] || [ -e /etc/asound.conf ] || echo 'pcm.!default { type null }' > /etc/asound.conf
