@@ -2360,6 +2360,10 @@ Partial Class frmMain
         Me.lvwProject.SubItemColumns("clhSize").VisiblePositionInDetailsView = 2
         Me.lvwProject.SubItemColumns("clhType").VisiblePositionInDetailsView = 3
         Me.lvwProject.SubItemColumns("clhModified").VisiblePositionInDetailsView = 4
+        ' The other columns that the project list fills (UpdateListView), hidden until the project format shows them.
+        For Each key In {"Index", "Width", "PageBreak", "Visible", "Locked", "Resizable", "AllowAutoSort", "RowCount", "ColumnCount", "Lines", "TextLength", "ChartType", "Series", "Points", "Author", "Subject", "Category", "Keyword", "Comment", "Location", "Created", "Changed", "Accessed"}
+            Me.lvwProject.SubItemColumns.Add("clh" & key, key).VisibleInDetailsView = Infragistics.Win.DefaultableBoolean.False
+        Next
         Me.pnlProject.Controls.Add(Me.lvwProject)
         Me.pnlProject.Controls.Add(Me.sptProject)
         Me.pnlProject.Controls.Add(Me.tvwProject)

@@ -197,4 +197,17 @@ Public Class MainWindowTests
                     App.Main.ActiveMdiChild.Close()
                 End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ProjectTreeSheetNodeListsItsColumns()
+        Using New StatsTests
+            StatsTests.NewBook({1, 2})
+            Dim errors As Integer = App.Run(Function() App.Main.lvwErrorList.Items.Count)
+            App.Run(Sub()
+                        CType(App.Main.tvwProject.Nodes("Book").Nodes.Cast(Of Object).Last(), Infragistics.Win.UltraWinTree.UltraTreeNode).Nodes(0).Selected = True
+                        Assert.Equal("x1", App.Main.lvwProject.Items(0).Value)
+                        Assert.Equal(errors, App.Main.lvwErrorList.Items.Count)
+                    End Sub)
+        End Using
+    End Sub
 End Class
