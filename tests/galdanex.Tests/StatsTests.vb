@@ -120,7 +120,7 @@ Public Class StatsTests
 
     <Fact>
     Public Sub PearsonChiSquare()
-        NewBook({1, 1, 2, 2, 1, 2, 1, 1, 2, 2, 1, 2}, {1, 2, 2, 2, 1, 1, 1, 2, 2, 2, 1, 2})
+        NewBook(A, B)
         ' R: chisq.test(table(a, b), correct = FALSE)
         HasNumbers(Report(Of frmCountPearson)("tsbStatPearson", {0, 1}, list:=""), 3.08571428571, 0.07898257926)
     End Sub
