@@ -526,56 +526,8 @@ Public Class frmBook
                 event_name = VST.CommonSound.InvalidCellValue
                 event_msg = XVST.mainres.GetString("error.validation.data").Replace("\x", colname)
             ElseIf Not Me.Book.ActiveSheet.ActiveColumn.Tag Is Nothing AndAlso TypeOf Me.Book.ActiveSheet.ActiveColumn.Tag Is VSTValidation Then
-                Dim text As String = Me.Book.ActiveSheet.Cells(e.Row, e.Column).Text
-                With CType(Me.Book.ActiveSheet.ActiveColumn.Tag, VSTValidation)
-                    event_msg = .Message
-                    ' Only an empty string counts as missing. Whitespace passes.
-                    If .Required AndAlso text = "" Then
-                        haserror = True
-                        event_name = VST.CommonSound.required
-                        If event_msg = "" Then event_msg = XVST.mainres.GetString("error.validation.required").Replace("\x", colname)
-                    ElseIf .Unique AndAlso VST.ColumnTextExist(Me.Book.ActiveSheet.Columns(e.Column), e.Row, text) Then
-                        haserror = True
-                        event_name = VST.CommonSound.duplicated
-                        If event_msg = "" Then event_msg = XVST.mainres.GetString("error.validation.unique").Replace("\x", colname)
-                    ' An empty cell skips the item list check.
-                    ElseIf .ItemList.Count > 0 AndAlso text <> "" AndAlso Not .ItemList.Contains(text) Then
-                        haserror = True
-                        event_name = VST.CommonSound.unlisted
-                        If event_msg = "" Then event_msg = XVST.mainres.GetString("error.validation.list").Replace("\x", colname)
-                    ElseIf TypeOf Me.Book.ActiveSheet.Columns(e.Column).CellType Is FarPoint.Win.Spread.CellType.ComboBoxCellType AndAlso CType(Me.Book.ActiveSheet.Columns(e.Column).CellType, FarPoint.Win.Spread.CellType.ComboBoxCellType).EditorValue = FarPoint.Win.Spread.CellType.EditorValue.Index AndAlso text <> "" Then 'Level
-                        Dim level As String() = CType(Me.Book.ActiveSheet.Columns(e.Column).CellType, FarPoint.Win.Spread.CellType.ComboBoxCellType).Items
-                        If .IndexedItems AndAlso IsNumeric(text) Then
-                            Dim indexerror As Integer
-                            If .ZeroBasedIndex Then indexerror = 1
-                            ' A typed number picks a level by position, 1-based by default and
-                            ' 0-based with ZeroBasedIndex. With items {"low","mid","high"}, "2"
-                            ' gives 2-1+0 = 1, so "mid", or 2-1+1 = 2, so "high" when 0-based.
-                            ' Out-of-range numbers stay as typed and go on to the MisplacedItem
-                            ' check. CInt rounds non-integers, and a number too large for Integer
-                            ' throws, which the Catch below logs.
-                            Dim range As Integer = CInt(text) - 1 + indexerror
-                            If range < level.Length AndAlso range >= 0 Then
-                                text = level(range)
-                                Me.Book.ActiveSheet.SetText(e.Row, e.Column, text)
-                            End If
-                        End If
-                        ' Disallow rejects an unknown level, and AutoAdd appends it to the
-                        ' column's combo items. Any other setting accepts it unchanged.
-                        If .MisplacedItem = VST.MisplacedItem.Disallow AndAlso Not level.Contains(text) Then
-                            haserror = True
-                            event_name = VST.CommonSound.badlevel
-                            If event_msg = "" Then event_msg = XVST.mainres.GetString("error.validation.level").Replace("\x", colname)
-                        ElseIf .MisplacedItem = VST.MisplacedItem.AutoAdd AndAlso Not level.Contains(text) Then
-                            Dim newlevel As New List(Of String)(level)
-                            newlevel.Add(text)
-                            CType(Me.Book.ActiveSheet.Columns(e.Column).CellType, FarPoint.Win.Spread.CellType.ComboBoxCellType).Items = newlevel.ToArray
-                            If VST.OptionData.Events(VST.CommonSound.autolevel).Selected Then
-                                VST.OptionData.Events(VST.CommonSound.autolevel).Sound.Play()
-                            End If
-                        End If
-                    End If
-                End With
+                event_msg = CheckCell(e.Row, e.Column, event_name)
+                haserror = event_msg <> ""
             End If
             If haserror Then
                 Me.m_ValidationError = True
@@ -588,6 +540,67 @@ Public Class frmBook
             VST.WriteLogMessages(ex, TraceEventType.[Error], "", True, VST.CommonSound.newerror, True)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Checks a cell of a column whose Tag is a VSTValidation against it, as the cell is checked when
+    ''' it is left: returns the message to tell, or "" when the value is valid, and sets event_name.
+    ''' </summary>
+    Public Function CheckCell(ByVal row As Integer, ByVal column As Integer, ByRef event_name As VST.CommonSound) As String
+        Dim haserror As Boolean = False
+        Dim event_msg As String
+        Dim colname As String = Me.Book.ActiveSheet.Columns(column).Label
+        Dim text As String = Me.Book.ActiveSheet.Cells(row, column).Text
+        With CType(Me.Book.ActiveSheet.Columns(column).Tag, VSTValidation)
+            event_msg = .Message
+            ' Only an empty string counts as missing. Whitespace passes.
+            If .Required AndAlso text = "" Then
+                haserror = True
+                event_name = VST.CommonSound.required
+                If event_msg = "" Then event_msg = XVST.mainres.GetString("error.validation.required").Replace("\x", colname)
+            ElseIf .Unique AndAlso VST.ColumnTextExist(Me.Book.ActiveSheet.Columns(column), row, text) Then
+                haserror = True
+                event_name = VST.CommonSound.duplicated
+                If event_msg = "" Then event_msg = XVST.mainres.GetString("error.validation.unique").Replace("\x", colname)
+            ' An empty cell skips the item list check.
+            ElseIf .ItemList.Count > 0 AndAlso text <> "" AndAlso Not .ItemList.Contains(text) Then
+                haserror = True
+                event_name = VST.CommonSound.unlisted
+                If event_msg = "" Then event_msg = XVST.mainres.GetString("error.validation.list").Replace("\x", colname)
+            ElseIf TypeOf Me.Book.ActiveSheet.Columns(column).CellType Is FarPoint.Win.Spread.CellType.ComboBoxCellType AndAlso CType(Me.Book.ActiveSheet.Columns(column).CellType, FarPoint.Win.Spread.CellType.ComboBoxCellType).EditorValue = FarPoint.Win.Spread.CellType.EditorValue.Index AndAlso text <> "" Then 'Level
+                Dim level As String() = CType(Me.Book.ActiveSheet.Columns(column).CellType, FarPoint.Win.Spread.CellType.ComboBoxCellType).Items
+                If .IndexedItems AndAlso IsNumeric(text) Then
+                    Dim indexerror As Integer
+                    If .ZeroBasedIndex Then indexerror = 1
+                    ' A typed number picks a level by position, 1-based by default and
+                    ' 0-based with ZeroBasedIndex. With items {"low","mid","high"}, "2"
+                    ' gives 2-1+0 = 1, so "mid", or 2-1+1 = 2, so "high" when 0-based.
+                    ' Out-of-range numbers stay as typed and go on to the MisplacedItem
+                    ' check. CInt rounds non-integers, and a number too large for Integer
+                    ' throws to the caller.
+                    Dim range As Integer = CInt(text) - 1 + indexerror
+                    If range < level.Length AndAlso range >= 0 Then
+                        text = level(range)
+                        Me.Book.ActiveSheet.SetText(row, column, text)
+                    End If
+                End If
+                ' Disallow rejects an unknown level, and AutoAdd appends it to the
+                ' column's combo items. Any other setting accepts it unchanged.
+                If .MisplacedItem = VST.MisplacedItem.Disallow AndAlso Not level.Contains(text) Then
+                    haserror = True
+                    event_name = VST.CommonSound.badlevel
+                    If event_msg = "" Then event_msg = XVST.mainres.GetString("error.validation.level").Replace("\x", colname)
+                ElseIf .MisplacedItem = VST.MisplacedItem.AutoAdd AndAlso Not level.Contains(text) Then
+                    Dim newlevel As New List(Of String)(level)
+                    newlevel.Add(text)
+                    CType(Me.Book.ActiveSheet.Columns(column).CellType, FarPoint.Win.Spread.CellType.ComboBoxCellType).Items = newlevel.ToArray
+                    If VST.OptionData.Events(VST.CommonSound.autolevel).Selected Then
+                        VST.OptionData.Events(VST.CommonSound.autolevel).Sound.Play()
+                    End If
+                End If
+            End If
+        End With
+        Return If(haserror, event_msg, "")
+    End Function
 
     Private Sub Book_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Book.MouseDown
         ' Ctrl alone with the left button starts a drag. Ctrl with other modifiers does not.

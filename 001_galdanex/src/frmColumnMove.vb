@@ -69,11 +69,12 @@ Public Class frmColumnMove
                 ' the dialog.
                 If numCols = 0 Then Me.DialogResult = System.Windows.Forms.DialogResult.Cancel : Exit Sub
 
-                ' In the example above with E as the target, this returns 2, and the block lands
-                ' before E: A C B D E.
+                ' In the example above with E as the target, this returns 2, and the block, which
+                ' ends at the last data column, lands before E: A C B D E.
                 firstColIndex = GetIndex()
-                If firstColIndex <= .ColumnCount - 1 Then
-                    .MoveColumn(.ColumnCount - numCols, firstColIndex, numCols, True)
+                Dim lastCol As Integer = .GetLastNonEmptyColumn(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
+                If firstColIndex <= lastCol Then
+                    .MoveColumn(lastCol - numCols + 1, firstColIndex, numCols, True)
                 End If
 
                 .SetActiveCell(0, firstColIndex, True)

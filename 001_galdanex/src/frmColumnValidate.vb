@@ -37,11 +37,31 @@ Public Class frmColumnValidate
                 .SuspendFormulaParsing()
                 Dim itm As UltraListViewItem
                 Dim oColumn As Column
+                ' The first rows (Row count) of each chosen column that holds a validation are
+                ' checked as a cell is checked when it is left; the first invalid cell becomes the
+                ' active one and is told, and with the check box every invalid cell is selected.
+                Dim book As frmBook = CType(m_Book.FindForm(), frmBook)
+                Dim message As String = "", sound As VST.CommonSound
                 For Each itm In lvwColumns.SelectedItems
                     ' Each item's Tag holds the Column object stored by Load.
                     oColumn = itm.Tag
+                    If Not TypeOf oColumn.Tag Is VSTValidation Then Continue For
+                    For row As Integer = 0 To CInt(txtRowCount.Value) - 1
+                        Dim event_name As VST.CommonSound
+                        Dim msg As String = book.CheckCell(row, oColumn.Index, event_name)
+                        If msg = "" Then Continue For
+                        If message = "" Then message = msg : sound = event_name : .SetActiveCell(row, oColumn.Index, True)
+                        If CheckBox1.Checked Then .AddSelection(row, oColumn.Index, 1, 1)
+                    Next
                 Next
                 .ResumeFormulaParsing()
+                If message <> "" Then
+                    m_Book.ShowActiveCell(VerticalPosition.Nearest, HorizontalPosition.Nearest)
+                    VST.OptionData.Events(sound).Sound.Play()
+                    MsgBox(message, MsgBoxStyle.Information, XVST.mainres.GetString("error.validation.caption"))
+                Else
+                    MsgBox(XVST.mainres.GetString("error.validation.none"), MsgBoxStyle.Information, XVST.mainres.GetString("error.validation.caption"))
+                End If
             End With
             DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
@@ -95,6 +115,7 @@ Public Class frmColumnValidate
         lvwColumns.PerformAction(UltraListViewAction.SelectFirstItem)
         ' This replaces the 32768 limit set in the designer.
         txtRowCount.MaxValue = Integer.MaxValue
+        txtRowCount.Value = m_Book.ActiveSheet.GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
 
         ' If the active column lies past the last data column, no item is added here and only the
         ' first item stays selected.

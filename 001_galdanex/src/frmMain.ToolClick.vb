@@ -364,10 +364,22 @@ Partial Public Class frmMain
                 dlg = New frmSheetCopy
             Case "tsbSheetFormat"
                 dlg = New frmSheetFormat(book, sheet)
-            Case "tsbSheetGroup"
-                dlg = New frmSheetGroup
-            Case "tsbSheetUngroup"
-                dlg = New frmSheetUngroup
+            Case "tsbSheetGroup", "tsbSheetUngroup"
+                ' The selected rows (columns) of the active sheet become a range group, or the group
+                ' they are in is taken away.
+                Using grp As Form = If(key = "tsbSheetGroup", CType(New frmSheetGroup, Form), New frmSheetUngroup)
+                    If grp.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+                    Dim isRow As Boolean = CBool(CallByName(grp, "IsRowGroup", CallType.Get))
+                    Dim sel As Model.CellRange = If(sheet.GetSelection(0), New Model.CellRange(sheet.ActiveRowIndex, sheet.ActiveColumnIndex, 1, 1))
+                    Dim index As Integer = If(isRow, sel.Row, sel.Column), count As Integer = If(isRow, sel.RowCount, sel.ColumnCount)
+                    If key = "tsbSheetGroup" Then
+                        sheet.AddRangeGroup(index, count, isRow)
+                    Else
+                        Dim rg As RangeGroupInfo = ActiveData.Cell2RangeInfo(index, isRow)
+                        If rg IsNot Nothing Then sheet.RemoveRangeGroup(rg.Start, rg.Count, isRow)
+                    End If
+                    ActiveData.SetChange()
+                End Using
             Case "tsbSheetMerge"
                 dlg = New frmSheetMerge
             Case "tsbSheetMove"

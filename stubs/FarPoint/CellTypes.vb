@@ -104,6 +104,11 @@ Namespace FarPoint.Win.Spread.CellType
             If Double.TryParse(t, NumberStyles.Any, CultureInfo.CurrentCulture, d) Then Return d / Scale
             Return If(text = "", Nothing, CObj(text))
         End Function
+        ''' <summary>A typed number outside MinimumValue..MaximumValue is not taken.</summary>
+        Friend Function InRange(text As String) As Boolean
+            Dim v = Parse(text)
+            Return Not TypeOf v Is Double OrElse (CDbl(v) >= MinimumValue AndAlso CDbl(v) <= MaximumValue)
+        End Function
     End Class
 
     Public Class CurrencyCellType

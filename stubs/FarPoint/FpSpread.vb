@@ -420,6 +420,7 @@ Namespace FarPoint.Win.Spread
                     Next
                     g.ResetClip()
                 End If
+                DrawRangeGroups(g, sh, rc, rows, cols)
                 Dim th = TitleHeight()
                 If rc.Left > 0 AndAlso rc.Top > th Then
                     g.FillRectangle(SystemColors.Control.ToBrush(), 0, th, rc.Left, rc.Top - th)
@@ -473,6 +474,35 @@ Namespace FarPoint.Win.Spread
 
         ' ---- hit testing and mouse ----
         Private Enum Area : None : Cell : ColHeader : RowHeader : Corner : Tabs : End Enum
+        ''' <summary>Range groups in the headers: a line along the group's rows (columns), ending in a box on
+        ''' the header just past the group, "-" while open and "+" when collapsed; one level deeper is 10 pixels in.</summary>
+        Private Sub DrawRangeGroups(g As Graphics, sh As SheetView, rc As Rectangle, rows As List(Of Tuple(Of Integer, Integer, Integer)), cols As List(Of Tuple(Of Integer, Integer, Integer)))
+            For Each isRow In {True, False}
+                If Not If(isRow, sh.RowHeader.Visible, sh.ColumnHeader.Visible) Then Continue For
+                Dim lines = If(isRow, rows, cols)
+                g.SetClip(If(isRow, New Rectangle(0, rc.Top, rc.Left, rc.Height), New Rectangle(rc.Left, TitleHeight(), rc.Width, rc.Top - TitleHeight())))
+                For Each grp In sh.RangeGroups(isRow)
+                    Dim off = 6 + 10 * (sh.RangeGroupLevel(grp, isRow) - 1), box = RangeGroupBox(sh, grp, isRow, lines)
+                    Dim first = lines.FirstOrDefault(Function(x) x.Item1 >= grp.Start AndAlso x.Item1 <= grp.End)
+                    If first IsNot Nothing Then
+                        Dim a = first.Item2, b = If(box.IsEmpty, If(isRow, rc.Bottom, rc.Right), If(isRow, box.Top, box.Left))
+                        If isRow Then g.DrawLines(Pens.Black, {New Point(off + 4, a + 2), New Point(off, a + 2), New Point(off, b)}) Else g.DrawLines(Pens.Black, {New Point(a + 2, TitleHeight() + off + 4), New Point(a + 2, TitleHeight() + off), New Point(b, TitleHeight() + off)})
+                    End If
+                    If box.IsEmpty Then Continue For
+                    g.FillRectangle(Brushes.White, box) : g.DrawRectangle(Pens.Black, box)
+                    g.DrawLine(Pens.Black, box.Left + 2, box.Top + 4, box.Right - 2, box.Top + 4)
+                    If grp.Collapsed Then g.DrawLine(Pens.Black, box.Left + 4, box.Top + 2, box.Left + 4, box.Bottom - 2)
+                Next
+                g.ResetClip()
+            Next
+        End Sub
+        ''' <summary>The box of a range group, on the visible header just past it; empty when that header is not shown.</summary>
+        Private Function RangeGroupBox(sh As SheetView, grp As RangeGroupInfo, isRow As Boolean, lines As List(Of Tuple(Of Integer, Integer, Integer))) As Rectangle
+            Dim off = 2 + 10 * (sh.RangeGroupLevel(grp, isRow) - 1)
+            Dim past = lines.FirstOrDefault(Function(x) x.Item1 = grp.End + 1)
+            If past Is Nothing Then Return Rectangle.Empty
+            Return If(isRow, New Rectangle(off, past.Item2 + (past.Item3 - 8) \ 2, 8, 8), New Rectangle(past.Item2 + 2, TitleHeight() + off, 8, 8))
+        End Function
         Private Function HitTest(pt As Point, ByRef row As Integer, ByRef col As Integer) As Area
             row = -1 : col = -1
             Dim sh = ActiveSheet
@@ -531,6 +561,12 @@ Namespace FarPoint.Win.Spread
                 Return
             End If
             If a = Area.None Then Return
+            If (a = Area.RowHeader OrElse a = Area.ColHeader) AndAlso e.Button = MouseButtons.Left Then
+                Dim isRow = (a = Area.RowHeader), rcData = DataRect()
+                For Each grp In sh.RangeGroups(isRow).ToArray()
+                    If Rectangle.Inflate(RangeGroupBox(sh, grp, isRow, If(isRow, VisibleRows(sh, rcData), VisibleCols(sh, rcData))), 2, 2).Contains(e.Location) Then sh.SetRangeGroupCollapsed(grp, isRow, Not grp.Collapsed) : Return
+                Next
+            End If
             If a = Area.ColHeader AndAlso e.Button = MouseButtons.Left Then
                 Dim edge = ColumnEdgeAt(e.X)
                 If edge >= 0 Then resizeCol = edge : resizeStartX = e.X : resizeStartW = sh.Columns(edge).Width : Return
@@ -806,6 +842,8 @@ Namespace FarPoint.Win.Spread
                 If wasCombo Then
                     Dim lst = TryCast(sh.Data.EffCellType(editRow, editCol), ListCellTypeBase)
                     If lst IsNot Nothing AndAlso combo.SelectedIndex >= 0 Then CommitValue(editRow, editCol, lst.ValueOfIndex(combo.SelectedIndex))
+                ElseIf TypeOf sh.Data.EffCellType(editRow, editCol) Is NumberCellType AndAlso Not CType(sh.Data.EffCellType(editRow, editCol), NumberCellType).InRange(editor.Text) Then
+                    RaiseEvent EditError(Me, New EditErrorEventArgs(sh, editRow, editCol, Spread.EditError.CellValidationError))
                 Else
                     UndoManager.Begin("Edit " & sh.Data.GetText(editRow, editCol))
                     sh.RecordUndo(editRow, editCol)

@@ -180,11 +180,36 @@ Namespace FarPoint.Win.Spread
             Move(fromRow, fromColumn, toRow, toColumn, rowCount, columnCount)
         End Sub
 
+        ' ---- range groups (outline) of rows and of columns; a group inside another is a level deeper ----
+        Friend ReadOnly RangeGroups As New Dictionary(Of Boolean, List(Of RangeGroupInfo)) From {{True, New List(Of RangeGroupInfo)}, {False, New List(Of RangeGroupInfo)}}
+        Public Sub AddRangeGroup(index As Integer, count As Integer, isRowGroup As Boolean)
+            If index < 0 OrElse count <= 0 Then Return
+            RangeGroups(isRowGroup).Add(New RangeGroupInfo With {.Start = index, .Count = count})
+            OnDataChanged()
+        End Sub
+        Public Sub RemoveRangeGroup(index As Integer, count As Integer, isRowGroup As Boolean)
+            Dim grp = RangeGroups(isRowGroup).FindLast(Function(x) x.Start = index AndAlso x.Count = count)
+            If grp Is Nothing Then Return
+            SetRangeGroupCollapsed(grp, isRowGroup, False)
+            RangeGroups(isRowGroup).Remove(grp) : OnDataChanged()
+        End Sub
+        ''' <summary>Collapsing hides the group's rows or columns; expanding shows them.</summary>
+        Friend Sub SetRangeGroupCollapsed(grp As RangeGroupInfo, isRowGroup As Boolean, collapsed As Boolean)
+            grp.Collapsed = collapsed
+            For i = grp.Start To grp.End
+                If isRowGroup Then Rows(i).Visible = Not collapsed Else Columns(i).Visible = Not collapsed
+            Next
+            OnDataChanged()
+        End Sub
+        Friend Function RangeGroupLevel(grp As RangeGroupInfo, isRowGroup As Boolean) As Integer
+            Dim list = RangeGroups(isRowGroup)
+            Return 1 + list.Where(Function(o) o.Start <= grp.Start AndAlso o.End >= grp.End AndAlso (o.Count > grp.Count OrElse list.IndexOf(o) < list.IndexOf(grp))).Count()
+        End Function
         Public Function GetRangeGroupLevels(isRowGroup As Boolean) As Integer
-            Return If(GroupInfos.Count > 0, 1, 0)
+            Return RangeGroups(isRowGroup).Select(Function(g) RangeGroupLevel(g, isRowGroup)).DefaultIfEmpty(0).Max()
         End Function
         Public Function GetRangeGroupInfo(level As Integer, isRowGroup As Boolean) As RangeGroupInfo()
-            Return GroupInfos.ToArray()
+            Return RangeGroups(isRowGroup).Where(Function(g) RangeGroupLevel(g, isRowGroup) = level).ToArray()
         End Function
 
         Public Function SaveTextFile(fileName As String, flags As TextFileFlags, headers As IncludeHeaders, rowDelimiter As String, columnDelimiter As String) As Boolean
@@ -504,7 +529,7 @@ Namespace FarPoint.Win.Spread.CellType
     Partial Public Class EditBaseCellType
         Public Property TextOrientation As FarPoint.Win.TextOrientation
         Public Property TextRotationAngle As Double
-        Public Property AutoCompleteCustomSource As AutoCompleteStringCollection
+        Public Property AutoCompleteCustomSource As New AutoCompleteStringCollection
         Public Property AutoCompleteSource As AutoCompleteSource = AutoCompleteSource.None
         Public Property AutoCompleteMode As AutoCompleteMode = AutoCompleteMode.None
         Public Property AutoFillAutoCompleteCustomSource As Boolean
@@ -521,7 +546,7 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property StringTrim As StringTrimming
     End Class
     Partial Public Class ComboBoxCellType
-        Public Property AutoCompleteCustomSource As AutoCompleteStringCollection
+        Public Property AutoCompleteCustomSource As New AutoCompleteStringCollection
         Public Property AutoCompleteSource As AutoCompleteSource = AutoCompleteSource.None
         Public Property AutoCompleteMode As AutoCompleteMode = AutoCompleteMode.None
         Public Property AutoFillAutoCompleteCustomSource As Boolean

@@ -703,6 +703,9 @@ Namespace FarPoint.Win.Spread
             For Each s In sheets : MyBase.Add(s) : Next
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As SheetView)
+            ' A sheet has one owner: adding it takes it from where it was (index counts it where it stood).
+            Dim old = If(item.Owner Is Nothing, -1, item.Owner.Sheets.IndexOf(item))
+            If old >= 0 Then item.Owner.Sheets.RemoveAt(old) : If item.Owner Is owner AndAlso old < index Then index -= 1
             MyBase.InsertItem(index, item) : item.Owner = owner : owner.SheetsChanged()
             RaiseEvent Changed(Me, New CollectionChangeEventArgs(CollectionChangeAction.Add, item))
         End Sub

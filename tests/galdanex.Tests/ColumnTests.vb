@@ -19,14 +19,14 @@ End Class
 Public Class ColumnTests
     Inherits ClosesItsBooks
     ''' <summary>A new book whose first sheet holds the columns given (label, values).</summary>
-    Private Shared Function NewBook(ParamArray columns() As Object) As SheetView
+    Friend Shared Function NewBook(ParamArray columns() As Object) As SheetView
         App.Run(Sub() App.Click("tsbFileNew"))
         Return App.Run(Function()
                            Dim sheet As SheetView = App.Main.ActiveData.Book.ActiveSheet
                            For c As Integer = 0 To columns.Length \ 2 - 1
                                sheet.Columns(c).Label = CStr(columns(2 * c))
-                               Dim values() As Double = CType(columns(2 * c + 1), Double())
-                               For r As Integer = 0 To values.Length - 1
+                               Dim values As IList = CType(columns(2 * c + 1), IList)
+                               For r As Integer = 0 To values.Count - 1
                                    sheet.Cells(r, c).Value = values(r)
                                Next
                            Next
