@@ -406,8 +406,8 @@ Partial Public Class frmColumnFormat
 
             If ColumnHasFormat(_column, VST.ColumnFormat.AutoCompleteCustomSource) Then
                 ' The stored value must be an AutoCompleteStringCollection. Anything else makes
-                ' CType throw, and the fill stops in the Catch.
-                txtAutoCompleteCustomSource.Lines = StringCollection2String(CType(ColumnGetFormat(_column, VST.ColumnFormat.AutoCompleteCustomSource), AutoCompleteStringCollection))
+                ' CType throw, and the fill stops in the Catch. An empty one clears the box.
+                txtAutoCompleteCustomSource.Lines = If(StringCollection2String(CType(ColumnGetFormat(_column, VST.ColumnFormat.AutoCompleteCustomSource), AutoCompleteStringCollection)), New String() {})
             Else
                 txtAutoCompleteCustomSource.Text = ""
             End If

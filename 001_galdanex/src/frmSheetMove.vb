@@ -23,8 +23,9 @@ Public Class frmSheetMove
 			If lvwSheets.Items.Count = 0 OrElse lvwSheets.SelectedItems(0).Tag Is Nothing Then
 				BookWindow.Book.Sheets.Add(m_Sheet)
 			Else
-				' The name is made free within the target book before insertion.
-				m_Sheet.SheetName = VST.SheetGetFreeName(BookWindow.Book.Sheets, m_Sheet.SheetName)
+				' The name is made free within the target book before insertion; within its own
+				' book the sheet keeps its name.
+				If Not BookWindow.Book.Sheets.Contains(m_Sheet) Then m_Sheet.SheetName = VST.SheetGetFreeName(BookWindow.Book.Sheets, m_Sheet.SheetName)
 				' Inserting at the index of the chosen sheet places this sheet before it.
 				BookWindow.Book.Sheets.Insert(BookWindow.Book.Sheets.IndexOf(lvwSheets.SelectedItems(0).Tag), m_Sheet)
 				BookWindow.Book.ActiveSheet = m_Sheet

@@ -809,6 +809,10 @@ Namespace FarPoint.Win.Spread
             End If
             Dim d = sh.Data.GetCell(r, c, False)
             editor.Font = If(sh.DefaultStyle.Font, Font)
+            ' An edit cell type's auto-complete list is offered while typing.
+            Dim eb = TryCast(ct, EditBaseCellType), listed = eb IsNot Nothing AndAlso eb.AutoCompleteSource = AutoCompleteSource.CustomSource
+            If listed Then editor.AutoCompleteSource = AutoCompleteSource.CustomSource : editor.AutoCompleteCustomSource = eb.AutoCompleteCustomSource
+            editor.AutoCompleteMode = If(listed, eb.AutoCompleteMode, AutoCompleteMode.None)
             editor.Text = If(text, If(d IsNot Nothing AndAlso Not String.IsNullOrEmpty(d.Formula), "=" & d.Formula, sh.Data.GetText(r, c)))
             editor.SetBounds(rc.X + 1, rc.Y + 2, rc.Width - 2, rc.Height - 3)
             editor.Visible = True : editor.Focus()
