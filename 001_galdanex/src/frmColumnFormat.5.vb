@@ -406,8 +406,9 @@ Partial Public Class frmColumnFormat
 
             If ColumnHasFormat(_column, VST.ColumnFormat.AutoCompleteCustomSource) Then
                 ' The stored value must be an AutoCompleteStringCollection. Anything else makes
-                ' CType throw, and the fill stops in the Catch.
-                txtAutoCompleteCustomSource.Lines = StringCollection2String(CType(ColumnGetFormat(_column, VST.ColumnFormat.AutoCompleteCustomSource), AutoCompleteStringCollection))
+                ' CType throw, and the fill stops in the Catch. An empty one gives Nothing, that
+                ' Mono's TextBox takes for no lines only as an empty array.
+                txtAutoCompleteCustomSource.Lines = If(StringCollection2String(CType(ColumnGetFormat(_column, VST.ColumnFormat.AutoCompleteCustomSource), AutoCompleteStringCollection)), New String() {})
             Else
                 txtAutoCompleteCustomSource.Text = ""
             End If

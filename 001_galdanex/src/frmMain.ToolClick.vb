@@ -427,10 +427,13 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    ''' <summary>The report, grid and charts that a dialog wrote into (its ReportWindow, GridWindow, ChartWindow and ChartList) are shown.</summary>
+    ''' <summary>
+    ''' The report, grid and charts that a dialog wrote into (its ReportWindow, GridWindow, ChartWindow and ChartList),
+    ''' the book it made (BookWindow) and an R dialog's report (its private m_Report) are shown.
+    ''' </summary>
     Private Sub ShowOutputs(ByVal dlg As Form)
-        For Each name As String In {"ReportWindow", "GridWindow", "ChartWindow", "ChartList"}
-            Dim field As Reflection.FieldInfo = dlg.GetType().GetField(name)
+        For Each name As String In {"ReportWindow", "GridWindow", "ChartWindow", "ChartList", "BookWindow", "m_Report"}
+            Dim field As Reflection.FieldInfo = dlg.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
             Dim value As Object = If(field Is Nothing, Nothing, field.GetValue(dlg))
             For Each output As Form In If(TypeOf value Is IEnumerable, CType(value, IEnumerable).Cast(Of Form), If(value Is Nothing, New Form() {}, {CType(value, Form)}))
                 output.Show()

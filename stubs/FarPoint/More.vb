@@ -504,7 +504,7 @@ Namespace FarPoint.Win.Spread.CellType
     Partial Public Class EditBaseCellType
         Public Property TextOrientation As FarPoint.Win.TextOrientation
         Public Property TextRotationAngle As Double
-        Public Property AutoCompleteCustomSource As AutoCompleteStringCollection
+        Public Property AutoCompleteCustomSource As New AutoCompleteStringCollection
         Public Property AutoCompleteSource As AutoCompleteSource = AutoCompleteSource.None
         Public Property AutoCompleteMode As AutoCompleteMode = AutoCompleteMode.None
         Public Property AutoFillAutoCompleteCustomSource As Boolean
@@ -521,7 +521,7 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property StringTrim As StringTrimming
     End Class
     Partial Public Class ComboBoxCellType
-        Public Property AutoCompleteCustomSource As AutoCompleteStringCollection
+        Public Property AutoCompleteCustomSource As New AutoCompleteStringCollection
         Public Property AutoCompleteSource As AutoCompleteSource = AutoCompleteSource.None
         Public Property AutoCompleteMode As AutoCompleteMode = AutoCompleteMode.None
         Public Property AutoFillAutoCompleteCustomSource As Boolean

@@ -1726,6 +1726,8 @@ Namespace Infragistics.Win.UltraWinToolbars
         Public Property InitialResizeAreaExtent As Integer
         Public Sub New()
             DockedPosition = DockedPosition.Top
+            ' Empty until its strips are shown (FitAreas), so that the pane's other controls keep their room meanwhile.
+            Size = Size.Empty
         End Sub
     End Class
 
