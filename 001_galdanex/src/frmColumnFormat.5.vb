@@ -406,7 +406,8 @@ Partial Public Class frmColumnFormat
 
             If ColumnHasFormat(_column, VST.ColumnFormat.AutoCompleteCustomSource) Then
                 ' The stored value must be an AutoCompleteStringCollection. Anything else makes
-                ' CType throw, and the fill stops in the Catch. An empty one clears the box.
+                ' CType throw, and the fill stops in the Catch. An empty one gives Nothing, that
+                ' Mono's TextBox takes for no lines only as an empty array.
                 txtAutoCompleteCustomSource.Lines = If(StringCollection2String(CType(ColumnGetFormat(_column, VST.ColumnFormat.AutoCompleteCustomSource), AutoCompleteStringCollection)), New String() {})
             Else
                 txtAutoCompleteCustomSource.Text = ""
