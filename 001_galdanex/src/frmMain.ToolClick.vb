@@ -441,7 +441,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The report, grid and charts that a dialog wrote into (its ReportWindow, GridWindow, ChartWindow and ChartList),
-    ''' the book it made (BookWindow) and an R dialog's report (its private m_Report) are shown.
+    ''' the book it made (BookWindow) and an R dialog's report (its private m_Report) are shown and come forward.
     ''' </summary>
     Private Sub ShowOutputs(ByVal dlg As Form)
         For Each name As String In {"ReportWindow", "GridWindow", "ChartWindow", "ChartList", "BookWindow", "m_Report"}
@@ -449,6 +449,7 @@ Partial Public Class frmMain
             Dim value As Object = If(field Is Nothing, Nothing, field.GetValue(dlg))
             For Each output As Form In If(TypeOf value Is IEnumerable, CType(value, IEnumerable).Cast(Of Form), If(value Is Nothing, New Form() {}, {CType(value, Form)}))
                 output.Show()
+                output.Activate()
             Next
         Next
     End Sub
