@@ -1671,7 +1671,7 @@ Partial Class frmMain
         ButtonTool122.SharedPropsInternal.Caption = "Two-Way Repeated (One Factor)..."
         ButtonTool123.SharedPropsInternal.Caption = "Two-Way Repeated (Two Factors)..."
         ButtonTool124.SharedPropsInternal.Caption = "Correlation..."
-        ButtonTool125.SharedPropsInternal.Caption = "Linear Regression..."
+        ButtonTool125.SharedPropsInternal.Caption = "Covariance..."
         ButtonTool126.SharedPropsInternal.Caption = "General Linear Model..."
         ButtonTool127.SharedPropsInternal.Caption = "Correspondence Analysis..."
         ButtonTool128.SharedPropsInternal.Caption = "Hierarchical Clustering..."

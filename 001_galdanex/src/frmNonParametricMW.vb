@@ -534,7 +534,7 @@ Public Class frmNonParametricMW
                     ' Two-sided p is twice the lower tail of -|z|: z = 1.96 gives 2*0.025 = 0.05.
                     pValue = zDistrib.CDF(-System.Math.Abs(zAlpha))
                     pValue = 2 * pValue
-                    reject = (pValue > alpha / 2 And pValue < 1 - alpha / 2)
+                    reject = (pValue > alpha)
                     titreReject &= " <> "
                     sDecision = mainres.GetString("test.mean.different")
                 Case HypothesisType.RightSided

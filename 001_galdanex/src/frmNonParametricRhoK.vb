@@ -313,7 +313,7 @@ Public Class frmNonParametricRhoK
                     ' The two-sided p-value is 2*Phi(-|z|); z = 1.96 gives about 0.05.
                     p_value = uni.CDF(-System.Math.Abs(z))
                     p_value = 2 * p_value
-                    rejection = Not (p_value > ci / 2 And p_value < 1 - ci / 2)
+                    rejection = Not (p_value > ci)
                 Case CenterSpace.NMath.Stats.HypothesisType.RightSided
                     ' The right-sided test uses the upper tail, so a large positive z gives a
                     ' small p-value.

@@ -275,7 +275,7 @@ Public Class frmNonParametricRhoS
                     ' 0 to 1.
                     pvalue = tDist.CDF(-Math.Abs(X))
                     pvalue *= 2
-                    Reject = (pvalue > Alpha_CI / 2 And pvalue < 1 - Alpha_CI / 2) = False
+                    Reject = (pvalue > Alpha_CI) = False
                 Case HypothesisType.Right
                     ' The lower tail at -X equals the upper tail at X by symmetry of the t
                     ' distribution.

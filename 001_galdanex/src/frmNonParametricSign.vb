@@ -296,7 +296,7 @@ Public Class frmNonParametricSign
                 p = binomialDistribution.CDF(CDbl(n - n_moins))
                 df.AddRow(r.Item(5), mainres.GetString("test.exact"))
                 Select Case CType(cboAlternativeHypothesis.SelectedItem.DataValue, NMathStats.HypothesisType)
-                    Case NMathStats.HypothesisType.Two : p = 2 * p : erreur = Not (p > alpha / 2 And p < (1 - alpha / 2))
+                    Case NMathStats.HypothesisType.Two : p = 2 * p : erreur = Not (p > alpha)
                     Case NMathStats.HypothesisType.Greater : erreur = Not (p > alpha)
                     Case NMathStats.HypothesisType.Less : erreur = Not (p > alpha)
                 End Select
@@ -308,7 +308,7 @@ Public Class frmNonParametricSign
                 ' zero.
                 vobs = -(Math.Max(n_moins, n_plus) - CDbl(IIf(chkContinuity.Checked, 0.5, 0)) - 0.5 * (n_plus + n_moins)) / Math.Sqrt((n_plus + n_moins) * 0.5 * 0.5)
                 Select Case CType(cboAlternativeHypothesis.SelectedItem.DataValue, NMathStats.HypothesisType)
-                    Case NMathStats.HypothesisType.Two : p = standardNormalDistribution.CDF(-Math.Abs(vobs)) : p = 2 * p : erreur = Not (p > alpha / 2 And p < (1 - alpha / 2))
+                    Case NMathStats.HypothesisType.Two : p = standardNormalDistribution.CDF(-Math.Abs(vobs)) : p = 2 * p : erreur = Not (p > alpha)
                     Case NMathStats.HypothesisType.Greater : p = standardNormalDistribution.CDF(-vobs) : erreur = Not (p > alpha)
                     Case NMathStats.HypothesisType.Less : p = standardNormalDistribution.CDF(vobs) : erreur = Not (p > alpha)
                 End Select

@@ -162,7 +162,7 @@ Public Class frmNonParametricWOne
                         ' so P is about 0.11.
                         P = nd.CDF(-Math.Abs(n))
                         P = 2.0 * P
-                        rejected = (P > alpha / 2) And (P < 1 - alpha / 2)
+                        rejected = P > alpha
                         h &= " <> "
                         testText = mainres.GetString("test.mean.different")
                 End Select

@@ -350,7 +350,7 @@ Public Class frmNonParametricWPair
                     ' Two-sided probability is 2*Phi(-|Z|); Z = 1.96 gives about 0.05.
                     MAX = Dist.CDF(-Math.Abs(TestValStatM0))
                     MAX = 2 * MAX
-                    Resultat = ((MAX > (seuil / 2)) And (MAX < 1 - (seuil / 2)))
+                    Resultat = (MAX > seuil)
                     Titre &= " <> "
                     Ecart = mainres.GetString("test.mean.different")
                 Case HypothesisType.Right
