@@ -902,10 +902,11 @@ Public Class frmBook
         End With
     End Function
 
-    Public Function RActiveData() As String
+    Public Function RActiveData(Optional ByVal shv As Spread.SheetView = Nothing) As String
+        If shv Is Nothing Then shv = Me.Book.ActiveSheet
         ' For an unsaved book the file part is empty, so the text before RMakeName starts with
         ' ".".
-        Return VST.RMakeName(Path.GetFileNameWithoutExtension(Me.XData.Summary.FileName) & "." & Me.Book.ActiveSheet.SheetName)
+        Return VST.RMakeName(Path.GetFileNameWithoutExtension(Me.XData.Summary.FileName) & "." & shv.SheetName)
     End Function
 
     Public Function ResolveContextualTab(ByVal shv As SheetView) As Boolean

@@ -92,7 +92,7 @@ Public Class frmR_Facto
             With My.Forms.frmMain.ActiveData
                 ' Load preselects the active sheet, so a selected item normally exists here.
                 m_DataFrame = .ActiveDataFrame(lvwSheets.SelectedItems(0).Tag)
-                dfname = .RActiveData
+                dfname = .RActiveData(lvwSheets.SelectedItems(0).Tag)
             End With
 
             'Activate R connection
@@ -102,7 +102,7 @@ Public Class frmR_Facto
             End If
 
             'Pass the dataframe to R
-            If Not VST.RScriptDataFrame(My.Forms.frmMain.ActiveData.Book.ActiveSheet, dfname, VST.VSTRConnector) Then
+            If Not VST.RScriptDataFrame(lvwSheets.SelectedItems(0).Tag, dfname, VST.VSTRConnector) Then
                 Return False
             End If
             For Each pkgisis As String In m_Packages

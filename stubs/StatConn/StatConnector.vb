@@ -13,14 +13,25 @@ Namespace STATCONNECTORSRVLib
         Private ReadOnly m_StdErr As New StringBuilder
 
         ' Reads requests "<kind> <line count>" + lines: E evaluates and returns the value, N evaluates,
-        ' G returns a symbol. Values are written as a header (N, L n, or type B/I/D/S with V n or M rows
-        ' cols) followed by one line per element, column by column.
+        ' G returns a symbol; Q ends R (so does the end of this process, whose id R is given). Values are
+        ' written as a header (N, L n, or type B/I/D/S with V n or M rows cols) followed by one line per
+        ' element, column by column. Plots go to R's X11 window on this program's display, where it has one.
         Private Const Driver As String = "local({
   sink(stdout(), type = 'message')
   options(pager = function(files, header, title, delete.file) { for (f in files) cat(readLines(f), sep = '\n'); if (delete.file) unlink(files) })
   tools::Rd2txt_options(underline_titles = FALSE)
-  con <- file('stdin'); open(con, blocking = TRUE)
+  if (nzchar(Sys.getenv('DISPLAY')) && capabilities('X11')) options(device = 'X11')
+  con <- file('stdin'); open(con, blocking = FALSE)
   tok <- commandArgs(TRUE)[1]
+  # n whole lines of stdin; while they are awaited R sleeps, which serves its plot windows (redraw, resize)
+  rd <- function(n) {
+    l <- character(0); w <- 0.001
+    while (length(l) < n) {
+      l <- c(l, readLines(con, n = n - length(l)))
+      if (length(l) < n) { if (.Platform$OS.type == 'unix' && !tools::pskill(as.integer(commandArgs(TRUE)[2]), 0L)) quit('no'); Sys.sleep(w); w <- min(2 * w, 0.05) }
+    }
+    l
+  }
   esc <- function(s) gsub('\r', '\\r', gsub('\n', '\\n', gsub('\\', '\\\\', s, fixed = TRUE), fixed = TRUE), fixed = TRUE)
   ser <- function(x) {
     if (is.null(x)) return('N')
@@ -36,10 +47,10 @@ Namespace STATCONNECTORSRVLib
     c(if (length(d) == 2) paste(t, 'M', d[1], d[2]) else paste(t, 'V', length(x)), as.vector(v))
   }
   repeat {
-    h <- readLines(con, n = 1)
-    if (length(h) == 0) break
+    h <- rd(1)
+    if (h == 'Q') break
     n <- as.integer(substring(h, 3))
-    txt <- paste(readLines(con, n = n), collapse = '\n')
+    txt <- paste(rd(n), collapse = '\n')
     res <- tryCatch(withCallingHandlers({
         if (substr(h, 1, 1) == 'G') v <- get(txt, envir = globalenv())
         else { v <- NULL; for (e in parse(text = txt, keep.source = FALSE)) v <- eval(e, globalenv()) }
@@ -84,7 +95,7 @@ Namespace STATCONNECTORSRVLib
             Dim script As String = Path.Combine(Path.GetTempPath(), "statconn-driver-" & Process.GetCurrentProcess().Id & ".R")
             File.WriteAllText(script, Driver.Replace(vbCrLf, vbLf))
             m_Token = "<<" & Guid.NewGuid().ToString("N") & ">>"
-            Dim psi As New ProcessStartInfo(exe, "--vanilla --slave --no-readline ""--file=" & script & """ --args " & m_Token) With {
+            Dim psi As New ProcessStartInfo(exe, "--vanilla --slave --no-readline ""--file=" & script & """ --args " & m_Token & " " & Process.GetCurrentProcess().Id) With {
                 .UseShellExecute = False, .CreateNoWindow = True, .RedirectStandardInput = True,
                 .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = New UTF8Encoding(False)}
             For Each v In {"LANG", "LC_ALL"}   ' R reads and writes UTF-8 on its pipes
@@ -110,6 +121,7 @@ Namespace STATCONNECTORSRVLib
         Public Sub Close()
             If m_R Is Nothing Then Return
             Try
+                m_In.WriteLine("Q")
                 m_In.Close()
                 If Not m_R.WaitForExit(5000) Then m_R.Kill()
             Catch

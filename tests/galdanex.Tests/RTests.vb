@@ -7,7 +7,7 @@ Public Class RTests
     Private Shared registered As Boolean
 
     ''' <summary>Registers R as its installer does (RSetup), once, in the registry this process reads.</summary>
-    Private Shared Sub SetupR()
+    Friend Shared Sub SetupR()
         If registered Then Return
         Dim output As String = ""
         Dim reg As String = Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH")
@@ -16,7 +16,7 @@ Public Class RTests
     End Sub
 
     ''' <summary>A new book whose columns are numbers, headed by their names.</summary>
-    Private Shared Sub NewSheet(names As String(), ParamArray columns As Object()())
+    Friend Shared Sub NewSheet(names As String(), ParamArray columns As Object()())
         SetupR()
         App.Run(Sub()
                     App.Click("tsbFileNew")
@@ -32,7 +32,7 @@ Public Class RTests
     End Sub
 
     ''' <summary>Runs the ribbon command's dialog, lets work set it, clicks OK; returns the text of the report written.</summary>
-    Private Shared Function RunDialog(Of T As Form)(key As String, Optional work As Action(Of T) = Nothing) As String
+    Friend Shared Function RunDialog(Of T As Form)(key As String, Optional work As Action(Of T) = Nothing) As String
         Dim before = App.Run(Function() App.Main.MdiChildren.OfType(Of frmReport).ToDictionary(Function(f) f, Function(f) f.Report.TextLength))
         Assert.Equal(GetType(T).Name, App.Dialog(Of T)(Sub() App.Click(key),
             Sub(dlg)
