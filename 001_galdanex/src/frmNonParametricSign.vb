@@ -165,7 +165,7 @@ Public Class frmNonParametricSign
         df.AddColumn(New System.Data.DataColumn("variable", GetType(String)))
         testtitle += mainres.GetString("test.head.11")
 
-        If chkContinuity.Checked Then
+        If chkContinuity.Checked AndAlso Not chkExact.Checked Then
             testtitle += vbCrLf & mainres.GetString("out.correction.continuity.yes") & vbCrLf
         Else
             testtitle += vbCrLf & mainres.GetString("out.correction.continuity.no") & vbCrLf
