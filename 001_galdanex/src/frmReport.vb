@@ -450,6 +450,12 @@ Partial Public Class frmReport
             .Top = frmMain.Top
             ' This uses the title of the active child window without the modified marker.
             .Text = m_ppdText & " - " & frmMain.ActiveMdiChild.Text.Replace("*", "")
+            ' Mono shows the tool bar Close button's caption from a height of 24.
+            For Each bar As Control In .Controls
+                For Each b In bar.Controls.OfType(Of Button)()
+                    b.Height = 24
+                Next
+            Next
         End With
     End Sub
 
