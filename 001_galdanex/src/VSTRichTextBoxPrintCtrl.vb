@@ -25,10 +25,29 @@ Namespace Global.VSTPrintRTF.VSTRichTextBoxPrintCtrl
         End Property
 
         ''' <summary>
+        ''' Mono's RichTextBox throws NullReferenceException from SelectionFont where the caret has no
+        ''' line under it (a click below the text after a selection); the font then reads as mixed (Nothing).
+        ''' </summary>
+        Public Shadows Property SelectionFont As Font
+            Get
+                Try
+                    Return MyBase.SelectionFont
+                Catch ex As NullReferenceException
+                    Return Nothing
+                End Try
+            End Get
+            Set(value As Font)
+                MyBase.SelectionFont = value
+            End Set
+        End Property
+
+        ''' <summary>
         ''' Mono's Find returns where the match starts but leaves the selection as it was; the match
-        ''' becomes the selection, as FindReport and FindReplaceReport expect.
+        ''' becomes the selection, as FindReport and FindReplaceReport expect. An empty text finds
+        ''' nothing (Mono's Find throws on it).
         ''' </summary>
         Public Shadows Function Find(ByVal str As String, ByVal start As Integer, ByVal options As RichTextBoxFinds) As Integer
+            If String.IsNullOrEmpty(str) Then Return -1
             Dim index As Integer = MyBase.Find(str, start, options)
             If index >= 0 Then Me.Select(index, str.Length)
             Return index

@@ -186,6 +186,8 @@ Partial Public Class frmMain
                 tlbManager.Tools("tsbEditFindNext").SharedProps.Visible = True
 
                 TabSheet(False)
+                ' A report's Go to is its go-to-line (frmGotoReport), not the sheet's.
+                tlbManager.Tools("tsbEditGoto").SharedProps.Enabled = True
                 eRecordType = MDIChild.Report
             ElseIf TypeOf (ActiveMdiChild) Is frmGrid Then
                 txtFormulaGrid.Tag = frmGrid

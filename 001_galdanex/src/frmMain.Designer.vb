@@ -1910,6 +1910,7 @@ Partial Class frmMain
         StateButtonTool165.SharedPropsInternal.Caption = "Show Selection Margin"
         ButtonTool233.SharedPropsInternal.Caption = "Replace..."
         StateButtonTool166.SharedPropsInternal.Caption = "Auto Check"
+        StateButtonTool166.Checked = True
         PopupMenuTool20.SharedPropsInternal.Caption = "Spelling"
         PopupMenuTool20.Tools.AddRange(New ToolBase() {ButtonTool234})
         StateButtonTool167.SharedPropsInternal.Caption = "Show Line Numbers"

@@ -1,7 +1,8 @@
 ' Stand-in for Infragistics.Win.UltraWinSpellChecker: checks the text of the controls it is given with WeCantSpell.Hunspell and
 ' the Hunspell dictionaries of the system (/usr/share/hunspell, chosen by LanguageParser; en_US when the language has none).
-' Manual checking walks the errors in a plain dialog (replace, ignore, add to the user dictionary); as-you-type mode marks
-' nothing on screen but GetErrorAtPoint reports the misspelled word under the mouse with its suggestions.
+' Manual checking walks the errors in a plain dialog (replace, ignore, add to the user dictionary); as-you-type mode
+' underlines the misspelled words of the text controls with a red wave; GetErrorAtPoint reports the misspelled word
+' under the mouse with its suggestions.
 ' Also Infragistics.Win.FormattedLinkLabel (formatted text editor on RichTextBox) and
 ' Infragistics.Win.SupportDialogs.RibbonCustomizationProvider (a component with nothing to show).
 Imports System.IO
@@ -102,7 +103,19 @@ Namespace Infragistics.Win.UltraWinSpellChecker
             container?.Add(Me)
         End Sub
         Public Property ContainingControl As ContainerControl
+        Private _mode As SpellCheckingMode
+        ''' <summary>As-you-type marks the misspelled words of the controls; Manual marks none.</summary>
         Public Property Mode As SpellCheckingMode
+            Get
+                Return _mode
+            End Get
+            Set(value As SpellCheckingMode)
+                _mode = value
+                For Each m In markers.Values
+                    m.Recheck(Nothing, EventArgs.Empty)
+                Next
+            End Set
+        End Property
         Public Property ShowDialogsModal As Boolean = True
         Public ReadOnly Property SpellOptions As New SpellOptions
         ''' <summary>A Hunspell .dic file (its .aff beside it) used instead of the system one for the language.</summary>
@@ -113,13 +126,16 @@ Namespace Infragistics.Win.UltraWinSpellChecker
         Public Event NoErrorsFound As EventHandler(Of NoErrorsFoundEventArgs)
         Public Event SpellCheckDialogClosed As EventHandler(Of SpellCheckDialogClosedEventArgs)
         Private ReadOnly controls As New List(Of Control)
+        Private ReadOnly markers As New Dictionary(Of Control, Marker)
         Private ReadOnly ignored As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
 
         Public Sub SetSpellCheckerSettings(control As Control, settings As SpellCheckerSettings)
             If settings IsNot Nothing AndAlso settings.CheckSpelling Then
                 If Not controls.Contains(control) Then controls.Add(control)
+                If TypeOf control Is TextBoxBase AndAlso Not markers.ContainsKey(control) Then markers(control) = New Marker(Me, CType(control, TextBoxBase))
             Else
                 controls.Remove(control)
+                If markers.ContainsKey(control) Then markers(control).Remove() : markers.Remove(control)
             End If
         End Sub
 
@@ -191,9 +207,9 @@ Namespace Infragistics.Win.UltraWinSpellChecker
             If SpellOptions.CheckHyphenatedText AndAlso word.Contains("-") Then Return word.Split("-"c).All(Function(p) p = "" OrElse list.Check(p))
             Return False
         End Function
-        ''' <summary>The misspelled words of a text, with suggestions.</summary>
-        Public Function GetErrors(text As String, Optional control As Control = Nothing) As List(Of [Error])
-            Dim res As New List(Of [Error])
+        ''' <summary>The words of a text that the dictionary does not accept (none without a dictionary).</summary>
+        Private Function Misspelled(text As String) As List(Of Match)
+            Dim res As New List(Of Match)
             Dim list = Words()
             If list Is Nothing OrElse String.IsNullOrEmpty(text) Then Return res
             Dim user = UserWords()
@@ -201,6 +217,15 @@ Namespace Infragistics.Win.UltraWinSpellChecker
                 If SpellOptions.AllowXml AndAlso m.Index > 0 AndAlso text(m.Index - 1) = "<"c Then Continue For
                 If Not SpellOptions.AllowWordsWithDigits AndAlso False Then Continue For
                 If IsAccepted(m.Value, list, user) Then Continue For
+                res.Add(m)
+            Next
+            Return res
+        End Function
+        ''' <summary>The misspelled words of a text, with suggestions.</summary>
+        Public Function GetErrors(text As String, Optional control As Control = Nothing) As List(Of [Error])
+            Dim res As New List(Of [Error])
+            Dim list = Words()
+            For Each m In Misspelled(text)
                 Dim e As New [Error] With {.CheckedWord = m.Value, .StartIndex = m.Index, .EndIndex = m.Index + m.Length, .Control = control}
                 Try
                     e.Suggestions.AddRange(list.Suggest(m.Value).Take(10))
@@ -311,6 +336,78 @@ Namespace Infragistics.Win.UltraWinSpellChecker
                 Return result
             End Using
         End Function
+
+        ''' <summary>
+        ''' The as-you-type marks of a text control: its misspelled words, found again at each change of its text and
+        ''' underlined with a red wave once the control has painted itself (a second window on the control's handle).
+        ''' </summary>
+        Private Class Marker
+            Inherits NativeWindow
+            Private Const WM_PAINT As Integer = &HF
+            Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+            Private ReadOnly checker As UltraSpellChecker
+            Private ReadOnly box As TextBoxBase
+            Private marks As New List(Of Tuple(Of Integer, String))
+
+            Public Sub New(checker As UltraSpellChecker, box As TextBoxBase)
+                Me.checker = checker
+                Me.box = box
+                AddHandler box.HandleCreated, AddressOf Attach
+                AddHandler box.HandleDestroyed, AddressOf Detach
+                AddHandler box.TextChanged, AddressOf Recheck
+                If box.IsHandleCreated Then Attach(box, EventArgs.Empty)
+                Recheck(box, EventArgs.Empty)
+            End Sub
+            Private Sub Attach(sender As Object, e As EventArgs)
+                AssignHandle(box.Handle)
+            End Sub
+            Private Sub Detach(sender As Object, e As EventArgs)
+                ReleaseHandle()
+            End Sub
+            Public Sub Remove()
+                RemoveHandler box.HandleCreated, AddressOf Attach
+                RemoveHandler box.HandleDestroyed, AddressOf Detach
+                RemoveHandler box.TextChanged, AddressOf Recheck
+                ReleaseHandle()
+                If box.IsHandleCreated Then box.Invalidate()
+            End Sub
+            ''' <summary>Finds the misspelled words again (none in Manual mode); the control repaints when they changed.</summary>
+            Public Sub Recheck(sender As Object, e As EventArgs)
+                Dim found As New List(Of Tuple(Of Integer, String))
+                If checker.Mode = SpellCheckingMode.AsYouType Then found.AddRange(checker.Misspelled(box.Text).Select(Function(m) Tuple.Create(m.Index, m.Value)))
+                If found.SequenceEqual(marks) Then Return
+                marks = found
+                If box.IsHandleCreated Then box.Invalidate()
+            End Sub
+            Protected Overrides Sub WndProc(ByRef m As Message)
+                ' Mono gives a message to each window of a handle in turn, the control's first; .NET gives it to the
+                ' window assigned last, which hands it on to the control.
+                If Not OnMono Then MyBase.WndProc(m)
+                If m.Msg = WM_PAINT AndAlso marks.Count > 0 Then Draw()
+            End Sub
+            ''' <summary>A red wave under each marked word that shows, at the foot of its line.</summary>
+            Private Sub Draw()
+                Dim length = box.TextLength
+                Using g = box.CreateGraphics(), pen As New Pen(Color.Red)
+                    For Each w In marks
+                        If w.Item1 + w.Item2.Length > length Then Continue For
+                        Dim start = box.GetPositionFromCharIndex(w.Item1)
+                        If start.Y < 0 OrElse start.Y > box.ClientSize.Height Then Continue For
+                        Dim after = If(w.Item1 + w.Item2.Length < length, box.GetPositionFromCharIndex(w.Item1 + w.Item2.Length), Point.Empty)
+                        Dim right = If(after.Y = start.Y AndAlso after.X > start.X, after.X, start.X + TextRenderer.MeasureText(g, w.Item2, box.Font, Size.Empty, TextFormatFlags.NoPadding).Width)
+                        Dim nextLine = box.GetFirstCharIndexFromLine(box.GetLineFromCharIndex(w.Item1) + 1)
+                        Dim height = If(nextLine > w.Item1, box.GetPositionFromCharIndex(nextLine).Y - start.Y, 0)
+                        If height <= 0 OrElse height > 3 * box.Font.Height Then height = box.Font.Height
+                        Dim wave As New List(Of Point)
+                        For x = start.X To Math.Max(right, start.X + 2) Step 2
+                            wave.Add(New Point(x, start.Y + height - If((x - start.X) Mod 4 = 0, 3, 1)))
+                        Next
+                        g.DrawLines(pen, wave.ToArray())
+                    Next
+                End Using
+            End Sub
+        End Class
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit

@@ -54,7 +54,7 @@ Public Class OutputTests
     End Function
 
     ''' <summary>A new report window holding text, the caret at its start.</summary>
-    Private Shared Function NewReport(text As String) As frmReport
+    Friend Shared Function NewReport(text As String) As frmReport
         Return App.Run(Function()
                            Dim r = CType(App.Main.Create(New frmReport, VST.DocumentClass.Report, True, ""), frmReport)
                            r.Report.Text = text
@@ -73,6 +73,7 @@ Public Class OutputTests
     <Fact>
     Public Sub ReportGotoLineMovesTheCaretToThatLine()
         Dim r = NewReport("first" & vbLf & "second" & vbLf & "third")
+        Assert.True(App.Run(Function() App.Main.tlbManager.Tools("tsbEditGoto").SharedProps.Enabled))
         App.Dialog(Of frmGotoReport)(Sub() App.Click("tsbEditGoto"),
                                      Sub(d)
                                          Assert.EndsWith("(1-3):", d.lblLineNumber.Text)
