@@ -2370,17 +2370,17 @@ Partial Class frmMain
         '
         'project pane: tree, splitter and list
         '
-        Me.tvwProject.Dock = DockStyle.Left
-        Me.tvwProject.Width = 150
+        Me.tvwProject.Dock = DockStyle.Fill
         Me.tvwProject.Name = "tvwProject"
         Me.tvwProject.Nodes.Add("Book", "Data Books")
         Me.tvwProject.Nodes.Add("Chart", "Charts")
         Me.tvwProject.Nodes.Add("Report", "Reports")
         Me.tvwProject.Nodes.Add("Script", "Scripts")
         Me.tvwProject.Nodes.Add("Misc", "Miscellaneous")
-        Me.sptProject.Dock = DockStyle.Left
+        Me.sptProject.Dock = DockStyle.Right
         Me.sptProject.Name = "sptProject"
-        Me.lvwProject.Dock = DockStyle.Fill
+        Me.lvwProject.Dock = DockStyle.Right
+        Me.lvwProject.Width = 125
         Me.lvwProject.Name = "lvwProject"
         Me.lvwProject.MainColumn.Key = "clhName"
         Me.lvwProject.MainColumn.Text = "Name"
@@ -2398,9 +2398,9 @@ Partial Class frmMain
         For Each key In {"Index", "Width", "PageBreak", "Visible", "Locked", "Resizable", "AllowAutoSort", "RowCount", "ColumnCount", "Lines", "TextLength", "ChartType", "Series", "Points", "Author", "Subject", "Category", "Keyword", "Comment", "Location", "Created", "Changed", "Accessed"}
             Me.lvwProject.SubItemColumns.Add("clh" & key, key).VisibleInDetailsView = Infragistics.Win.DefaultableBoolean.False
         Next
-        Me.pnlProject.Controls.Add(Me.lvwProject)
-        Me.pnlProject.Controls.Add(Me.sptProject)
         Me.pnlProject.Controls.Add(Me.tvwProject)
+        Me.pnlProject.Controls.Add(Me.sptProject)
+        Me.pnlProject.Controls.Add(Me.lvwProject)
         Me.pnlProject.Name = "pnlProject"
         Me.pnlProject.Text = "Project"
         '

@@ -30,11 +30,15 @@ Namespace C1.Win.C1Chart
             ChartArea.AxisY2.AutoLimits = Function() {ChartArea.AxisY.Min, ChartArea.AxisY.Max}
             AddHandler Application.Idle, AddressOf RedrawIfEdited
         End Sub
-        Private m_Drawn As Integer = -1
-        ''' <summary>Redraws once the chart's data has changed since it was last drawn, as the chart redraws on its own.</summary>
+        Private m_Drawn As Integer = -1, m_DrawnSettings As String
+        ''' <summary>Redraws once the chart's data or settings have changed since it was last drawn, as the chart redraws on its own.</summary>
         Private Sub RedrawIfEdited(sender As Object, e As EventArgs)
-            If m_Drawn <> ChartDataArray.Edits AndAlso IsHandleCreated Then Invalidate()
+            If IsHandleCreated AndAlso (m_Drawn <> ChartDataArray.Edits OrElse m_DrawnSettings <> Settings()) Then Invalidate()
         End Sub
+        ''' <summary>The settings as SaveChartToString writes them, without the data.</summary>
+        Private Function Settings() As String
+            Return Ser("C1Chart", Me, GetType(C1Chart), False).ToString
+        End Function
         Protected Overrides Sub Dispose(disposing As Boolean)
             RemoveHandler Application.Idle, AddressOf RedrawIfEdited
             MyBase.Dispose(disposing)
@@ -54,7 +58,7 @@ Namespace C1.Win.C1Chart
         End Property
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            m_Drawn = ChartDataArray.Edits
+            m_Drawn = ChartDataArray.Edits : m_DrawnSettings = Settings()
             DrawChart(e.Graphics, ClientRectangle)
             If BorderStyle = BorderStyle.Fixed3D Then ControlPaint.DrawBorder3D(e.Graphics, ClientRectangle)
             If BorderStyle = BorderStyle.FixedSingle Then ControlPaint.DrawBorder(e.Graphics, ClientRectangle, Color.Black, ButtonBorderStyle.Solid)
@@ -132,8 +136,8 @@ Namespace C1.Win.C1Chart
         End Sub
         Private Shared Function ModelProps(t As Type) As IEnumerable(Of PropertyInfo)
             Dim own = If(t Is GetType(C1Chart), t.GetProperties(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly), t.GetProperties(BindingFlags.Public Or BindingFlags.Instance))
-            ' Auto* flags go last so that setting Min or Max on load does not clear them.
-            Return own.Where(Function(p) p.CanRead AndAlso p.GetIndexParameters.Length = 0 AndAlso p.Name <> "PropBag" AndAlso p.Name <> "PrintDocument").OrderBy(Function(p) If(p.Name.StartsWith("Auto"), 1, 0))
+            ' Auto* flags go last so that setting Min or Max on load does not clear them; PointData, made anew (an edit) at each read, is left out.
+            Return own.Where(Function(p) p.CanRead AndAlso p.GetIndexParameters.Length = 0 AndAlso p.Name <> "PropBag" AndAlso p.Name <> "PrintDocument" AndAlso (p.CanWrite OrElse p.PropertyType IsNot GetType(ChartDataArray))).OrderBy(Function(p) If(p.Name.StartsWith("Auto"), 1, 0))
         End Function
         Private Shared Function IsModel(t As Type) As Boolean
             Return t.Namespace = GetType(C1Chart).Namespace AndAlso Not t.IsEnum
@@ -151,23 +155,23 @@ Namespace C1.Win.C1Chart
             If t Is GetType(Date) Then Return Date.FromBinary(Long.Parse(s.Substring(1)))
             Return TypeDescriptor.GetConverter(t).ConvertFromInvariantString(s)
         End Function
-        Private Shared Function Ser(name As String, o As Object, t As Type) As XElement
+        Private Shared Function Ser(name As String, o As Object, t As Type, Optional data As Boolean = True) As XElement
             Dim x As New XElement(name)
-            If TypeOf o Is ChartDataArray Then
+            If TypeOf o Is ChartDataArray AndAlso data Then
                 For Each v In CType(o, ChartDataArray)
                     x.Add(If(v Is Nothing, New XElement("N"), New XElement("V", New XAttribute("t", v.GetType.FullName), ToText(v))))
                 Next
                 Return x
             End If
             If TypeOf o Is IList Then
-                For Each it In CType(o, IList) : x.Add(Ser("Item", it, it.GetType)) : Next
+                For Each it In CType(o, IList) : x.Add(Ser("Item", it, it.GetType, data)) : Next
             End If
             For Each p In ModelProps(t)
                 If p.DeclaringType.Namespace <> GetType(C1Chart).Namespace AndAlso t IsNot GetType(C1Chart) Then Continue For
                 Dim v = p.GetValue(o)
                 If v Is Nothing Then Continue For
                 If IsModel(p.PropertyType) Then
-                    If p.CanWrite OrElse Not TypeOf v Is ChartDataArray Then x.Add(Ser(p.Name, v, p.PropertyType))
+                    If p.CanWrite OrElse Not TypeOf v Is ChartDataArray Then x.Add(Ser(p.Name, v, p.PropertyType, data))
                 ElseIf p.CanWrite AndAlso (p.PropertyType.IsValueType OrElse p.PropertyType Is GetType(String) OrElse p.PropertyType Is GetType(Font)) Then
                     x.Add(New XElement(p.Name, ToText(v)))
                 End If

@@ -472,7 +472,7 @@ Namespace Infragistics.Win.UltraWinEditors
         End Sub
     End Class
 
-    ''' <summary>A set of radio buttons, one per item, laid out from ItemOrigin downwards.</summary>
+    ''' <summary>A set of radio buttons, one per item, laid out from ItemOrigin downwards, in columns where the height is short.</summary>
     Public Class UltraOptionSet
         Inherits Panel
         Implements ISupportInitialize
@@ -524,18 +524,40 @@ Namespace Infragistics.Win.UltraWinEditors
             building = True
             SuspendLayout()
             Controls.Clear()
-            Dim y = _origin.Y + 2
             For i = 0 To Items.Count - 1
                 Dim idx = i
-                Dim rb As New RadioButton With {.Text = Items(i).DisplayText, .AutoSize = True, .Location = New Point(_origin.X + 2, y), .Checked = (i = _checked), .Tag = Items(i), .Enabled = Enabled}
+                Dim rb As New RadioButton With {.Text = Items(i).DisplayText, .AutoSize = True, .Checked = (i = _checked), .Tag = Items(i), .Enabled = Enabled}
                 AddHandler rb.CheckedChanged, Sub(s, e)
                                                   If Not building AndAlso rb.Checked Then CheckedIndex = idx
                                               End Sub
                 Controls.Add(rb)
-                y += rb.PreferredSize.Height + _spacingV
             Next
+            Arrange()
             ResumeLayout()
             building = False
+        End Sub
+        ''' <summary>Places the items downwards from ItemOrigin in as few columns as the height allows, the vertical
+        ''' spacing narrowed where it would push an item out.</summary>
+        Private Sub Arrange()
+            Dim n = Controls.Count
+            If n = 0 Then Return
+            Dim h = Controls(0).PreferredSize.Height, room = ClientSize.Height - _origin.Y - 2
+            Dim rows = n
+            Do While rows > 1 AndAlso rows * h > room
+                rows -= 1
+            Loop
+            rows = CInt(Math.Ceiling(n / Math.Ceiling(n / rows)))
+            Dim gap = If(rows > 1, Math.Max(0, Math.Min(_spacingV, (room - rows * h) \ (rows - 1))), 0)
+            Dim x = _origin.X + 2, w = 0
+            For i = 0 To n - 1
+                If i > 0 AndAlso i Mod rows = 0 Then x += w + _spacingH : w = 0
+                Controls(i).Bounds = New Rectangle(New Point(x, _origin.Y + 2 + (i Mod rows) * (h + gap)), Controls(i).PreferredSize)
+                w = Math.Max(w, Controls(i).Width)
+            Next
+        End Sub
+        Protected Overrides Sub OnResize(e As EventArgs)
+            MyBase.OnResize(e)
+            Arrange()
         End Sub
         Public Property CheckedIndex As Integer
             Get

@@ -563,11 +563,8 @@ Namespace Infragistics.Win.UltraWinExplorerBar
         End Sub
         Private Sub OnHeaderClick(g As UltraExplorerBarGroup)
             RaiseEvent GroupClick(Me, New GroupEventArgs(g))
-            If IsListBar Then
-                SelectedGroup = g
-            Else
-                g.Expanded = Not g.Expanded
-            End If
+            SelectedGroup = g
+            If Not IsListBar Then g.Expanded = Not g.Expanded
             ActiveGroup = g
         End Sub
 

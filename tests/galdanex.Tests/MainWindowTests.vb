@@ -14,6 +14,12 @@ Public Class MainWindowTests
     Public Sub DockedPanesLeaveTheMdiAreaMostOfTheWindow()
         App.Run(Sub()
                     With App.Main
+                        ' Jobs run before may have moved a bottom pane (the program docks the web pane at the top when
+                        ' R's connector is missing) or closed it: each goes back to the bottom.
+                        For Each key In {"ErrorList", "CommandWindow", "CommandHistory", "BrowserWindow"}
+                            .dockManager.ControlPanes(key).Dock(Infragistics.Win.UltraWinDock.DockedSide.Bottom)
+                            .dockManager.ControlPanes(key).Closed = False
+                        Next
                         Dim mdi = .Controls.OfType(Of MdiClient)().Single()
                         Assert.True(mdi.Height > .ClientSize.Height \ 2, "MDI area height " & mdi.Height)
                         Assert.True(mdi.Width > .ClientSize.Width \ 2, "MDI area width " & mdi.Width)
