@@ -31,9 +31,15 @@ Namespace C1.Win.C1Chart
             AddHandler Application.Idle, AddressOf RedrawIfEdited
         End Sub
         Private m_Drawn As Integer = -1, m_DrawnSettings As String
-        ''' <summary>Redraws once the chart's data or settings have changed since it was last drawn, as the chart redraws on its own.</summary>
+        Private ReadOnly m_Compared As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew
+        ''' <summary>Redraws once the chart's data or settings have changed since it was last drawn, as the chart redraws on its own.
+        ''' The settings, a few milliseconds to read, are compared four times a second at most.</summary>
         Private Sub RedrawIfEdited(sender As Object, e As EventArgs)
-            If IsHandleCreated AndAlso (m_Drawn <> ChartDataArray.Edits OrElse m_DrawnSettings <> Settings()) Then Invalidate()
+            If Not IsHandleCreated OrElse Not Visible Then Return
+            If m_Drawn <> ChartDataArray.Edits Then Invalidate() : Return
+            If m_Compared.ElapsedMilliseconds < 250 Then Return
+            m_Compared.Restart()
+            If m_DrawnSettings <> Settings() Then Invalidate()
         End Sub
         ''' <summary>The settings as SaveChartToString writes them, without the data.</summary>
         Private Function Settings() As String
