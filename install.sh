@@ -9,6 +9,8 @@ apt-get install -y -qq mono-complete xvfb matchbox-window-manager libgdiplus cup
   r-cran-nortest r-cran-car r-cran-multcomp r-cran-foreign r-cran-factominer r-cran-ggplot2 \
   r-cran-mvtnorm r-cran-vgam r-cran-ellipse r-cran-lattice r-cran-cluster r-cran-scatterplot3d \
   r-cran-leaps r-cran-e1071 > /dev/null
+# ODBC import: unixODBC (the driver manager that Mono maps odbc32.dll to), PostgreSQL's ODBC driver and PostgreSQL.
+apt-get install -y -qq unixodbc odbc-postgresql postgresql > /dev/null
 # The PDF printer, made the default, once CUPS runs (started here where no service manager started it).
 lpstat -r | grep -q "is running" || cupsd
 lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd

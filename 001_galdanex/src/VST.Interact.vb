@@ -42,12 +42,12 @@ Partial Public Module VST
     Public Const MAXBUFLEN As Short = 255S
     Public Const SQL_UNUSED As Integer = 0
 
-    Public Declare Function SQLAllocEnv Lib "odbc32.dll" (ByRef env As Integer) As Short
-    Public Declare Function SQLAllocConnect Lib "odbc32.dll" (ByVal env As Integer, ByRef lHdbc As Integer) As Short
-    Public Declare Function SQLDriverConnect Lib "odbc32.dll" (ByVal hDBC As Integer, ByVal hWnd As Integer, ByVal constr As String, ByVal constrlen As Short, ByVal buf As String, ByVal buflen As Short, ByRef outlen As Short, ByVal prompt As Short) As Short
-    Public Declare Function SQLFreeConnect Lib "odbc32.dll" (ByVal lHdbc As Integer) As Short
-    Public Declare Function SQLFreeEnv Lib "odbc32.dll" (ByVal env As Integer) As Short
-    Public Declare Function SQLDisconnect Lib "odbc32.dll" (ByVal lHdbc As Integer) As Short
+    Public Declare Function SQLAllocEnv Lib "odbc32.dll" (ByRef env As IntPtr) As Short
+    Public Declare Function SQLAllocConnect Lib "odbc32.dll" (ByVal env As IntPtr, ByRef lHdbc As IntPtr) As Short
+    Public Declare Function SQLDriverConnect Lib "odbc32.dll" (ByVal hDBC As IntPtr, ByVal hWnd As IntPtr, ByVal constr As String, ByVal constrlen As Short, ByVal buf As String, ByVal buflen As Short, ByRef outlen As Short, ByVal prompt As Short) As Short
+    Public Declare Function SQLFreeConnect Lib "odbc32.dll" (ByVal lHdbc As IntPtr) As Short
+    Public Declare Function SQLFreeEnv Lib "odbc32.dll" (ByVal env As IntPtr) As Short
+    Public Declare Function SQLDisconnect Lib "odbc32.dll" (ByVal lHdbc As IntPtr) As Short
     Public Declare Function SQLGetDiagRec Lib "odbc32.dll" (ByVal HandleType As Integer, ByVal Handle As Long, ByVal RecNumber As Integer, ByVal Sqlstate As String, ByVal NativeErrorPtr As Long, ByVal MessageText As String, ByVal BufferLength As Integer, ByVal TextLengthPtr As Integer) As Long
 
     Public Const SQL_HANDLE_ENV As Integer = 1

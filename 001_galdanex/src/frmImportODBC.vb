@@ -157,15 +157,15 @@ Public Class frmImportODBC
         Dim szConnStrIn As String = New String(" "c, 255)
         Dim szConnStr As String = ""
         Dim ret As Short
-        Dim Dbc As Integer
-        Dim Env As Integer
+        Dim Dbc As IntPtr
+        Dim Env As IntPtr
         Dim LenOut As Short
 
         Try
             If SQLAllocEnv(Env) = 0 Then
                 If SQLAllocConnect(Env, Dbc) = 0 Then
-                    ' The form handle is the parent window for any driver dialog.
-                    If SQLDriverConnect(Dbc, Me.Handle.ToInt32, szConnStr, Len(szConnStr), szConnStrIn, 255, LenOut, 2) = 0 Then
+                    ' No window handle: unixODBC reads one as its own prompt dialog. An empty string is completed from the DEFAULT data source.
+                    If SQLDriverConnect(Dbc, IntPtr.Zero, szConnStr, Len(szConnStr), szConnStrIn, 255, LenOut, 1) = 0 Then
                         m_cnstr = szConnStrIn
 
                         Dim testODBC As New OdbcConnection(m_cnstr)
@@ -207,7 +207,8 @@ Public Class frmImportODBC
 
             Dim dtSchema As New DataTable
             Dim dcTB_Name As DataColumn
-            dtSchema = dbODBCconnection.GetSchema(OdbcMetaDataCollectionNames.Tables)
+            ' Mono's System.Data has no ODBC schema data (GetSchema throws): the standard view lists the tables.
+            Call New OdbcDataAdapter("SELECT TABLE_NAME FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_SCHEMA = CURRENT_SCHEMA", dbODBCconnection).Fill(dtSchema)
 
             dcTB_Name = dtSchema.Columns("TABLE_NAME")
             For Each dr As DataRow In dtSchema.Rows

@@ -73,8 +73,8 @@ Partial Public Class frmMain
                     End If
                 End With
             Case "ODBC"
-                Dim _henv As Integer
-                Dim _hdbc As Integer
+                Dim _henv As IntPtr
+                Dim _hdbc As IntPtr
                 Dim _ret As Short
                 ' Output buffer for the completed connection string, sized to match the 255 passed
                 ' as its length.
@@ -87,7 +87,7 @@ Partial Public Class frmMain
                     If _ret = 0 Then
                         _ret = VST.SQLAllocConnect(_henv, _hdbc)
                         If _ret = 0 Then
-                            _ret = VST.SQLDriverConnect(_hdbc, Me.Handle.ToInt32, _cnstr, Len(_cnstr), _strconn, 255, _ret, 2)
+                            _ret = VST.SQLDriverConnect(_hdbc, IntPtr.Zero, _cnstr, Len(_cnstr), _strconn, 255, _ret, 1)
                             If _ret = 0 Then
                                 ' Only the completed connection string in _strconn is kept. The
                                 ' connection is dropped here, and Open later hands the string to
