@@ -774,7 +774,7 @@ Public Class frmBook
                     Book.ActiveSheet.PrintInfo = pi
                     Book.PrintSheet(Book.ActiveSheet)
                 Case ".txt"
-                    If Not Book.ActiveSheet.SaveTextFile(FileName, VST.OptionData.TextExportFileFlags, VST.OptionData.TextExportIncludeHeaders, VST.OptionData.TextExportCaseDelimiter, VST.OptionData.TextExportVariableDelimiter, "") Then
+                    If Not Book.ActiveSheet.SaveTextFile(FileName, VST.OptionData.TextExportFileFlags, VST.OptionData.TextExportIncludeHeaders, VST.OptionData.TextExportCaseDelimiter, VST.OptionData.TextExportVariableDelimiter.Replace("\t", vbTab), "") Then
                         Throw New System.Exception(XVST.mainres.GetString("error.file.saving") & FileName)
                     End If
                 Case ".csv"

@@ -124,8 +124,8 @@ Public Class frmImport
             mType.Mode = ieMode.SheetMinitab
         End Select
         ' Setting txtFileName.Text above raises txtFileName_ValueChanged. That handler replaces
-        ' m_iType only for .xls, .xlsx and .txt, so for any other extension the previous m_iType
-        ' is used here.
+        ' m_iType only for .xls, .xlsx, .txt, .csv and .tsv, so for any other extension the
+        ' previous m_iType is used here.
         If m_iType.Mode = ieMode.SheetExcel Then UpdateSheetNames()
         UpdateSheetView()
       End If
@@ -257,7 +257,7 @@ Public Class frmImport
       Case ".xls", ".xlsx"
         m_iType = New ieType(ieMode.SheetExcel, txtFileName.Text)
         tabOptions.SelectedTab = tbpExcel.Tab
-      Case ".txt"
+      Case ".txt", ".csv", ".tsv"
         m_iType = New ieType(ieMode.SheetText, txtFileName.Text)
         tabOptions.SelectedTab = tbpText.Tab
     End Select
@@ -275,7 +275,7 @@ Public Class frmImport
           If chkExcelColumnHeaders.Checked Then chkExcelColumnHeaders_CheckedChanged(Nothing, Nothing)
           If chkExcelRowHeaders.Checked Then chkExcelRowHeaders_CheckedChanged(Nothing, Nothing)
         Case ieMode.SheetText
-          ' This is the only place where the stored "\t" escape is turned into a real tab.
+          ' The stored "\t" escape is turned into a real tab here, as Save As and Open of a .txt file do.
           DataView.ActiveSheet.LoadTextFile(m_iType.FileName, FarPoint.Win.Spread.TextFileFlags.None, m_IncludeHeaders, m_CaseDelimiter, m_VariableDelimiter.Replace("\t", vbTab), "", m_encoding)
         Case ieMode.SheetSPSS
           If RStatconnInstalled() = False Then Return False

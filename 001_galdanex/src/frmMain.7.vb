@@ -350,7 +350,7 @@ Partial Public Class frmMain
                         lstBookReadText = New frmBook
                         ' .txt uses the configured variable delimiter as the column separator,
                         ' while .csv and .tsv fix it to a comma and a tab.
-                        lstBookReadText.Book.ActiveSheet.LoadTextFile(FileName, FarPoint.Win.Spread.TextFileFlags.None, VST.OptionData.TextImportIncludeHeaders, VST.OptionData.TextImportCaseDelimiter, VST.OptionData.TextExportVariableDelimiter, "", CType(VST.OptionData.TextImportEncoding, System.Text.Encoding))
+                        lstBookReadText.Book.ActiveSheet.LoadTextFile(FileName, FarPoint.Win.Spread.TextFileFlags.None, VST.OptionData.TextImportIncludeHeaders, VST.OptionData.TextImportCaseDelimiter, VST.OptionData.TextExportVariableDelimiter.Replace("\t", vbTab), "", CType(VST.OptionData.TextImportEncoding, System.Text.Encoding))
                         With lstBookReadText
                             .MdiParent = Me
                             .Text = System.IO.Path.GetFileName(FileName)

@@ -75,9 +75,10 @@ Namespace C1.Win.C1Chart
         Public Sub SaveImage(fileName As String, fmt As ImageFormat)
             SaveImage(fileName, fmt, ClientSize)
         End Sub
+        ''' <summary>Written through a managed file stream, whose paths MONO_IOMAP maps ("folder\name"), unlike GDI+'s own file call.</summary>
         Public Sub SaveImage(fileName As String, fmt As ImageFormat, sz As Size)
-            Using img = GetImage(fmt, sz)
-                img.Save(fileName, If(fmt.Equals(ImageFormat.Emf) OrElse fmt.Equals(ImageFormat.Wmf), ImageFormat.Png, fmt))
+            Using img = GetImage(fmt, sz), file As New IO.FileStream(fileName, IO.FileMode.Create)
+                img.Save(file, If(fmt.Equals(ImageFormat.Emf) OrElse fmt.Equals(ImageFormat.Wmf), ImageFormat.Png, fmt))
             End Using
         End Sub
         Public Sub SaveImage(stream As IO.Stream, fmt As ImageFormat)

@@ -263,6 +263,11 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class ListBoxCellType
         Inherits ListCellTypeBase
         Public Property SelectionMode As SelectionMode = SelectionMode.One
+        ''' <summary>A multiple choice, an array of item indexes, shows the texts of the chosen items.</summary>
+        Public Overrides Function Format(value As Object) As String
+            If TypeOf value Is Array Then Return String.Join(", ", CType(value, Array).Cast(Of Object).Select(Function(i) Items.ElementAtOrDefault(Convert.ToInt32(i))))
+            Return MyBase.Format(value)
+        End Function
     End Class
 
     Public Class EmptyCellType
