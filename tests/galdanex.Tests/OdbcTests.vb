@@ -47,6 +47,7 @@ Public Class OdbcTests
                     End Sub)
         Finally
             Postgres("pg_ctl", "-w -m fast -D " & dir & "/data stop")
+            Directory.Delete(dir, True)
         End Try
     End Sub
 
