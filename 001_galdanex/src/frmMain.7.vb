@@ -73,8 +73,8 @@ Partial Public Class frmMain
                     End If
                 End With
             Case "ODBC"
-                Dim _henv As Integer
-                Dim _hdbc As Integer
+                Dim _henv As IntPtr
+                Dim _hdbc As IntPtr
                 Dim _ret As Short
                 ' Output buffer for the completed connection string, sized to match the 255 passed
                 ' as its length.
@@ -87,7 +87,7 @@ Partial Public Class frmMain
                     If _ret = 0 Then
                         _ret = VST.SQLAllocConnect(_henv, _hdbc)
                         If _ret = 0 Then
-                            _ret = VST.SQLDriverConnect(_hdbc, Me.Handle.ToInt32, _cnstr, Len(_cnstr), _strconn, 255, _ret, 2)
+                            _ret = VST.SQLDriverConnect(_hdbc, IntPtr.Zero, _cnstr, Len(_cnstr), _strconn, 255, _ret, 1)
                             If _ret = 0 Then
                                 ' Only the completed connection string in _strconn is kept. The
                                 ' connection is dropped here, and Open later hands the string to
@@ -350,7 +350,7 @@ Partial Public Class frmMain
                         lstBookReadText = New frmBook
                         ' .txt uses the configured variable delimiter as the column separator,
                         ' while .csv and .tsv fix it to a comma and a tab.
-                        lstBookReadText.Book.ActiveSheet.LoadTextFile(FileName, FarPoint.Win.Spread.TextFileFlags.None, VST.OptionData.TextImportIncludeHeaders, VST.OptionData.TextImportCaseDelimiter, VST.OptionData.TextExportVariableDelimiter, "", CType(VST.OptionData.TextImportEncoding, System.Text.Encoding))
+                        lstBookReadText.Book.ActiveSheet.LoadTextFile(FileName, FarPoint.Win.Spread.TextFileFlags.None, VST.OptionData.TextImportIncludeHeaders, VST.OptionData.TextImportCaseDelimiter, VST.OptionData.TextExportVariableDelimiter.Replace("\t", vbTab), "", CType(VST.OptionData.TextImportEncoding, System.Text.Encoding))
                         With lstBookReadText
                             .MdiParent = Me
                             .Text = System.IO.Path.GetFileName(FileName)
