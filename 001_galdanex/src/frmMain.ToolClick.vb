@@ -372,7 +372,7 @@ Partial Public Class frmMain
                 dlg = New frmSheetMerge
             Case "tsbSheetMove"
                 dlg = New frmSheetMove(sheet)
-            Case "tsbSheetName"
+            Case "tsbSheetRename"
                 dlg = New frmSheetName(book)
             Case "tsbSheetSort"
                 dlg = New frmSheetSort
@@ -460,8 +460,8 @@ Partial Public Class frmMain
         Next
         If saved.Count > 0 Then ActiveData.SetChange(True)
         If item Is Nothing Then Exit Sub
-        If TypeOf item Is DataVector Then ActiveData.XData.Vectors(item.Key) = item Else ActiveData.XData.Matrices(item.Key) = item
-        ActiveData.SetChange(True)
+        ' Kept and shown as the book's own vectors and matrices are: in its list and in a pane of their own.
+        Dim grid As VSTGrid = If(TypeOf item Is DataVector, New VSTGrid(ActiveData, CType(item, DataVector)), New VSTGrid(ActiveData, CType(item, DataMatrix)))
     End Sub
 
     ''' <summary>

@@ -184,8 +184,9 @@ Namespace FarPoint.Win.Spread
             For Each kv In state
                 kv.Key.Item1.Data.SetCell(kv.Key.Item2, kv.Key.Item3, If(kv.Value Is Nothing, Nothing, kv.Value.Copy()))
             Next
-            For Each sh In state.Keys.Select(Function(k) k.Item1).Distinct()
-                sh.OnDataChanged()
+            ' Each sheet redraws and tells of the change once (its first cell), as an edit does.
+            For Each g In state.Keys.GroupBy(Function(k) k.Item1)
+                g.Key.OnDataChanged() : g.Key.RaiseCellChanged(g.First().Item2, g.First().Item3)
             Next
         End Sub
     End Class
@@ -242,7 +243,7 @@ Namespace FarPoint.Win.Spread
             For i = 1 To count
                 If undos.Count = 0 Then Return
                 Dim a = undos(undos.Count - 1) : undos.RemoveAt(undos.Count - 1)
-                a.Restore(a.Before) : redos.Add(a)
+                redos.Add(a) : a.Restore(a.Before)
             Next
         End Sub
         Public Sub Redo()
@@ -252,7 +253,7 @@ Namespace FarPoint.Win.Spread
             For i = 1 To count
                 If redos.Count = 0 Then Return
                 Dim a = redos(redos.Count - 1) : redos.RemoveAt(redos.Count - 1)
-                a.Restore(a.After) : undos.Add(a)
+                undos.Add(a) : a.Restore(a.After)
             Next
         End Sub
         Public Sub Clear()

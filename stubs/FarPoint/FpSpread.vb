@@ -468,7 +468,15 @@ Namespace FarPoint.Win.Spread
                     Dim v = st.GetValue(r, c)
                     If TypeOf v Is Double OrElse TypeOf v Is Integer OrElse TypeOf v Is Decimal OrElse TypeOf v Is Date Then fl = fl Or TextFormatFlags.Right
             End Select
-            TextRenderer.DrawText(g, t, f, Rectangle.Inflate(rect, -2, 0), fore, fl)
+            Dim box = Rectangle.Inflate(rect, -2, 0)
+            If TextRenderer.MeasureText(g, t, f, rect.Size, fl).Width > box.Width Then
+                ' Text wider than its cell starts at the left (its sign and leading digits stay) and ends in "…".
+                Dim ew = TextRenderer.MeasureText(g, "…", f, rect.Size, fl).Width
+                fl = fl And Not (TextFormatFlags.Right Or TextFormatFlags.HorizontalCenter)
+                TextRenderer.DrawText(g, "…", f, New Rectangle(box.Right - ew, box.Y, ew, box.Height), fore, fl)
+                box.Width -= ew
+            End If
+            TextRenderer.DrawText(g, t, f, box, fore, fl)
         End Sub
 
         ' ---- hit testing and mouse ----
@@ -552,12 +560,12 @@ Namespace FarPoint.Win.Spread
                     End If
                 Case Area.ColHeader
                     sh.Selections.Clear() : MoveActive(0, c, False)
-                    sh.AddSelection(-1, c, -1, 1) : anchor = New Point(c, -1)
+                    sh.SelectRange(-1, c, -1, 1) : anchor = New Point(c, -1)
                 Case Area.RowHeader
                     sh.Selections.Clear() : MoveActive(r, 0, False)
-                    sh.AddSelection(r, -1, 1, -1) : anchor = New Point(-1, r)
+                    sh.SelectRange(r, -1, 1, -1) : anchor = New Point(-1, r)
                 Case Area.Corner
-                    sh.Selections.Clear() : sh.AddSelection(-1, -1, -1, -1)
+                    sh.Selections.Clear() : sh.SelectRange(-1, -1, -1, -1)
             End Select
             Invalidate()
         End Sub
@@ -579,9 +587,9 @@ Namespace FarPoint.Win.Spread
                 Case Area.Cell
                     If r >= 0 AndAlso c >= 0 AndAlso (r <> anchor.Y OrElse c <> anchor.X) Then SelectBlock(sh, anchor.Y, anchor.X, r, c, False)
                 Case Area.ColHeader
-                    If c >= 0 Then sh.Selections.Clear() : sh.AddSelection(-1, Math.Min(c, anchor.X), -1, Math.Abs(c - anchor.X) + 1)
+                    If c >= 0 Then sh.Selections.Clear() : sh.SelectRange(-1, Math.Min(c, anchor.X), -1, Math.Abs(c - anchor.X) + 1)
                 Case Area.RowHeader
-                    If r >= 0 Then sh.Selections.Clear() : sh.AddSelection(Math.Min(r, anchor.Y), -1, Math.Abs(r - anchor.Y) + 1, -1)
+                    If r >= 0 Then sh.Selections.Clear() : sh.SelectRange(Math.Min(r, anchor.Y), -1, Math.Abs(r - anchor.Y) + 1, -1)
             End Select
         End Sub
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
@@ -617,7 +625,7 @@ Namespace FarPoint.Win.Spread
         End Sub
         Private Sub SelectBlock(sh As SheetView, r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer, Optional clear As Boolean = True)
             sh.Selections.Clear()
-            sh.AddSelection(Math.Min(r1, r2), Math.Min(c1, c2), Math.Abs(r2 - r1) + 1, Math.Abs(c2 - c1) + 1)
+            sh.SelectRange(Math.Min(r1, r2), Math.Min(c1, c2), Math.Abs(r2 - r1) + 1, Math.Abs(c2 - c1) + 1)
         End Sub
 
         ''' <summary>Moves the active cell, with LeaveCell and EnterCell.</summary>
@@ -726,7 +734,7 @@ Namespace FarPoint.Win.Spread
                             Case Keys.V : sh.ClipboardPaste() : e.Handled = True
                             Case Keys.Z : UndoManager.Undo() : e.Handled = True
                             Case Keys.Y : UndoManager.Redo() : e.Handled = True
-                            Case Keys.A : sh.Selections.Clear() : sh.AddSelection(-1, -1, -1, -1) : e.Handled = True
+                            Case Keys.A : sh.Selections.Clear() : sh.SelectRange(-1, -1, -1, -1) : e.Handled = True
                         End Select
                     End If
                     Return

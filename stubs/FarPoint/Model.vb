@@ -463,6 +463,11 @@ Namespace FarPoint.Win.Spread
         Public Property NoteStyle As NoteStyle
         Public Property CanFocus As Boolean = True
         Public Property Resizable As Boolean = True
+        ''' <summary>The cell's absolute reference: "$B$3" in A1 style, "R3C2" in R1C1 style.</summary>
+        Public Overloads Function ToString(style As Model.ReferenceStyle) As String
+            If style = Model.ReferenceStyle.R1C1 Then Return "R" & (Row + 1) & "C" & (Column + 1)
+            Return "$" & HeaderArea.Letters(Column) & "$" & (Row + 1)
+        End Function
     End Class
 
     ''' <summary>Cells of a store: Get(row, column [, row2, column2]).</summary>

@@ -291,8 +291,12 @@ Namespace FarPoint.Win.Spread
         End Function
         Public Sub AddSelection(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer)
             Selections.Add(New CellRange(row, column, rowCount, columnCount))
-            Owner?.RaiseSelectionChanged(Me, Selections(Selections.Count - 1))
             OnDataChanged()
+        End Sub
+        ''' <summary>A selection made by the user: unlike one added in code, it raises the spread's SelectionChanged.</summary>
+        Friend Sub SelectRange(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer)
+            AddSelection(row, column, rowCount, columnCount)
+            Owner?.RaiseSelectionChanged(Me, Selections(Selections.Count - 1))
         End Sub
         Public Sub RemoveSelection(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer)
             Selections.RemoveAll(Function(s) s.Row = row AndAlso s.Column = column AndAlso s.RowCount = rowCount AndAlso s.ColumnCount = columnCount)

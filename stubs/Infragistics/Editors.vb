@@ -302,6 +302,8 @@ Namespace Infragistics.Win.UltraWinEditors
         Public Shadows Property Value As Object
             Get
                 If Nullable AndAlso MyBase.Text.Trim() = "" Then Return Nothing
+                ' Typed text counts once read, as in the editor's own control (kept within the limits).
+                ValidateEditText()
                 Return Convert(MyBase.Value)
             End Get
             Set(value As Object)

@@ -539,19 +539,31 @@ Namespace Infragistics.Win.UltraWinToolbars
                              If a.RestoreOriginalValue AndAlso original IsNot Nothing Then r._text = original : r.SyncUI()
                              m.OnAfterToolExitEditMode(Me)
                          End Sub
+            Dim keyDown = Sub(s As Object, e As KeyEventArgs)
+                              beginEdit()
+                              ToolbarsManager?.OnToolKeyDown(New ToolKeyEventArgs(Me, e.KeyData))
+                              If e.KeyCode = Keys.Enter Then
+                                  commit() : e.Handled = True : e.SuppressKeyPress = True
+                              ElseIf e.KeyCode = Keys.Escape AndAlso original IsNot Nothing Then
+                                  ' Escape puts back the value the tool had when editing began.
+                                  syncing = True : host.Text = original : syncing = False
+                                  commit() : e.Handled = True : e.SuppressKeyPress = True
+                              End If
+                          End Sub
             AddHandler host.Enter, Sub() beginEdit()
             AddHandler host.Leave, Sub() commit()
-            AddHandler host.KeyDown, Sub(s, e)
-                                         beginEdit()
-                                         ToolbarsManager?.OnToolKeyDown(New ToolKeyEventArgs(Me, e.KeyData))
-                                         If e.KeyCode = Keys.Enter Then
-                                             commit() : e.Handled = True : e.SuppressKeyPress = True
-                                         ElseIf e.KeyCode = Keys.Escape AndAlso original IsNot Nothing Then
-                                             ' Escape puts back the value the tool had when editing began.
-                                             syncing = True : host.Text = original : syncing = False
-                                             commit() : e.Handled = True : e.SuppressKeyPress = True
-                                         End If
-                                     End Sub
+            AddHandler host.KeyDown, keyDown
+            ' In an open menu, Mono's drop-down takes Enter and Escape (and closes) before the box sees them, and a
+            ' combo box raises no key events: the menu hands those two keys of its selected box on here first.
+            Dim menu As ToolStrip = Nothing
+            Dim menuKey As PreviewKeyDownEventHandler = Sub(s, e)
+                                                            If host.Selected AndAlso (e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Escape) Then keyDown(s, New KeyEventArgs(e.KeyData))
+                                                        End Sub
+            AddHandler host.OwnerChanged, Sub()
+                                              If menu IsNot Nothing Then RemoveHandler menu.PreviewKeyDown, menuKey
+                                              menu = TryCast(host.Owner, ToolStripDropDown)
+                                              If menu IsNot Nothing Then AddHandler menu.PreviewKeyDown, menuKey
+                                          End Sub
             AddHandler host.KeyPress, Sub(s, e) ToolbarsManager?.OnToolKeyPress(New ToolKeyPressEventArgs(Me, e.KeyChar))
             Return commit
         End Function
@@ -610,6 +622,8 @@ Namespace Infragistics.Win.UltraWinToolbars
         Friend Overrides Function CreateItem(inMenu As Boolean) As ToolStripItem
             Dim cb As New ToolStripComboBox With {.Width = If(SharedProps.Width > 0, SharedProps.Width, 100)}
             cb.ComboBox.DropDownStyle = If(DropDownStyle = Infragistics.Win.DropDownStyle.DropDownList, ComboBoxStyle.DropDownList, ComboBoxStyle.DropDown)
+            ' Filled now too: Mono sizes the list before DropDown refills it.
+            cb.Items.AddRange(ListTexts().Cast(Of Object).ToArray())
             cb.Text = Text
             AddHandler cb.DropDown, Sub()
                                         Dim m = ToolbarsManager

@@ -1,0 +1,84 @@
+Imports System.Reflection
+Imports FarPoint.Win.Spread
+
+''' <summary>Sheets as the user works them: undo and redo, go to, the cell reference box, the sheet name box.</summary>
+Public Class SheetTests
+    ''' <summary>A new book with 1, 2, 3 in column A and "a", "b", "c" in column B.</summary>
+    Private Shared Function NewBook() As frmBook
+        App.Run(Sub() App.Click("tsbFileNew"))
+        Return App.Run(Function()
+                           For i As Integer = 0 To 2
+                               App.Main.ActiveData.Book.ActiveSheet.Cells(i, 0).Value = i + 1
+                               App.Main.ActiveData.Book.ActiveSheet.Cells(i, 1).Value = ChrW(97 + i)
+                           Next
+                           Return App.Main.ActiveData
+                       End Function)
+    End Function
+
+    Private Shared Sub Close(book As frmBook)
+        App.Run(Sub()
+                    book.SetChange(False)
+                    App.Click("tsbFileClose")
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RedoIsOfferedAfterAnUndoAndRedoesIt()
+        Dim book = NewBook()
+        App.Run(Sub()
+                    Dim sheet As SheetView = book.Book.ActiveSheet
+                    sheet.SetActiveCell(1, 0)
+                    App.Click("tsbEditCut")
+                    App.Click("tsbEditUndo")
+                    Assert.Equal("2", sheet.Cells(1, 0).Text)
+                    Assert.True(App.Main.tlbManager.Tools("tsbEditRedo").SharedProps.Enabled)
+                    App.Click("tsbEditRedo")
+                    Assert.Equal("", sheet.Cells(1, 0).Text)
+                    Assert.False(App.Main.tlbManager.Tools("tsbEditRedo").SharedProps.Enabled)
+                    Assert.True(App.Main.tlbManager.Tools("tsbEditUndo").SharedProps.Enabled)
+                End Sub)
+        Close(book)
+    End Sub
+
+    <Fact>
+    Public Sub GoToTakesTheTypedRow()
+        Dim book = NewBook()
+        App.Dialog(Of frmGoto)(Sub() App.Click("tsbEditGoto"),
+            Sub(dlg)
+                dlg.txtCaseNumber.Text = "3"
+                dlg.OK_Button.PerformClick()
+            End Sub)
+        App.Run(Sub() Assert.Equal(2, book.Book.ActiveSheet.ActiveRowIndex))
+        Close(book)
+    End Sub
+
+    <Fact>
+    Public Sub CellReferenceBoxNamesTheChosenCell()
+        Dim book = NewBook()
+        App.Run(Sub()
+                    book.Book.ActiveSheet.SetActiveCell(2, 1)
+                    book.UpdateCellRefLabel(book.Book.ActiveSheet)
+                    Assert.Equal("B3", App.Main.txtFormulaCellRef.Text)
+                End Sub)
+        Close(book)
+    End Sub
+
+    <Fact>
+    Public Sub SheetNameTypedInTheDataTabRenamesTheSheet()
+        Dim book = NewBook()
+        App.Run(Sub()
+                    book.SetChange(False)
+                    Dim data = App.Main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Text = "Data")
+                    data.ShowDropDown()
+                    Dim box = data.DropDownItems.OfType(Of ToolStripTextBox)().Single(Function(t) t.Text = "Sheet1")
+                    box.Select()
+                    box.Text = "Scores"
+                    ' Return as the open menu gets it, before the box.
+                    GetType(Control).GetMethod("OnPreviewKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box.Owner, {New PreviewKeyDownEventArgs(Keys.Enter)})
+                    data.HideDropDown()
+                    Assert.Equal("Scores", book.Book.ActiveSheet.SheetName)
+                    Assert.EndsWith("*", book.Text)
+                End Sub)
+        Close(book)
+    End Sub
+End Class
