@@ -15,6 +15,6 @@ Public Class StartTests
 
     <Fact>
     Public Sub RibbonCommandOpensItsDialogOnTheActiveBook()
-        Assert.Equal("frmSheetName", App.Dialog(Of frmSheetName)(Sub() App.Click("tsbSheetName")))
+        Assert.Equal("frmSheetName", App.Dialog(Of frmSheetName)(Sub() App.Click("tsbSheetRename")))
     End Sub
 End Class
