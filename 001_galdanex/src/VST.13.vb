@@ -280,7 +280,7 @@ Public Function SaveWindowPane(_key As String, Optional _FilterIndex As Integer 
                     If sh.SaveTextFile (sdlg.FileName,OptionData.TextExportFileFlags, _
                             OptionData.TextExportIncludeHeaders, _
                             OptionData.TextExportCaseDelimiter, _
-                            OptionData.TextExportVariableDelimiter, "") = False Then 
+                            OptionData.TextExportVariableDelimiter.Replace("\t", vbTab), "") = False Then 
                         Throw New Exception(mainres.GetString("error.file.saving") & sdlg.FileName)
                     End If 
                 Case ".xls"

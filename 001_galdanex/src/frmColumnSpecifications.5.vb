@@ -134,7 +134,7 @@ Partial Public Class frmColumnSpecifications
                 Case ".txt"
                     ' Only .txt uses the configured column delimiter. The .csv and .tsv branches
                     ' fix it to a comma or a tab. The row delimiter always comes from the options.
-                    If Not fpsVariables.ActiveSheet.SaveTextFile(FileName, OptionData.TextExportFileFlags, FarPoint.Win.Spread.Model.IncludeHeaders.ColumnHeadersCustomOnly, OptionData.TextExportCaseDelimiter, OptionData.TextExportVariableDelimiter) Then Throw New Exception(mainres.GetString("error.file.saving") & FileName)
+                    If Not fpsVariables.ActiveSheet.SaveTextFile(FileName, OptionData.TextExportFileFlags, FarPoint.Win.Spread.Model.IncludeHeaders.ColumnHeadersCustomOnly, OptionData.TextExportCaseDelimiter, OptionData.TextExportVariableDelimiter.Replace("\t", vbTab)) Then Throw New Exception(mainres.GetString("error.file.saving") & FileName)
                 Case ".csv"
                     If Not fpsVariables.ActiveSheet.SaveTextFile(FileName, OptionData.TextExportFileFlags, FarPoint.Win.Spread.Model.IncludeHeaders.ColumnHeadersCustomOnly, OptionData.TextExportCaseDelimiter, ",") Then Throw New Exception(mainres.GetString("error.file.saving") & FileName)
                 Case ".tsv"
