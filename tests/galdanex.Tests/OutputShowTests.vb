@@ -10,19 +10,13 @@ Public Class OutputShowTests
         cleanup.Dispose()
     End Sub
 
-    Private Shared Sub SetupR()
-        Dim output As String = ""
-        Dim reg As String = Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH")
-        Assert.Equal(0, Mono(Repo("stubs", "R", "bin", "RSetup.exe"), NewFolder(), If(String.IsNullOrEmpty(reg), "/etc/mono/registry", reg), output))
-    End Sub
-
     Private Shared Function Errors() As Integer
         Return App.Run(Function() App.Main.lvwErrorList.Items.Count)
     End Function
 
     <Fact>
     Public Sub OneSampleTTestShowsItsReport()
-        SetupR()
+        RTests.SetupR()
         StatsTests.NewBook({5.1, 4.9, 6.2, 5.8, 6.0, 5.5, 5.3, 6.1})
         App.Dialog(Of frmR_t_test_one)(Sub() App.Click("tsbR.t.test.one"),
                                        Sub(d)
@@ -39,7 +33,7 @@ Public Class OutputShowTests
 
     <Fact>
     Public Sub TwentyCommandsInTheCommandWindowLogNoError()
-        SetupR()
+        RTests.SetupR()
         Dim before = Errors()
         ' Past a dozen entries the history list, never shown yet, used to scroll out of its range.
         For i As Integer = 1 To 20
