@@ -5,7 +5,7 @@ Public Class BookTests
     Private Shared ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "books" & Process.GetCurrentProcess().Id)).FullName
 
     ''' <summary>A new book with the values 1..n in column 0 and "a","b",... in column 1.</summary>
-    Private Shared Function NewBook(Optional n As Integer = 3) As frmBook
+    Friend Shared Function NewBook(Optional n As Integer = 3) As frmBook
         Click("tsbFileNew")
         Return App.Run(Function()
                            Dim sh As SheetView = App.Main.ActiveData.Book.ActiveSheet

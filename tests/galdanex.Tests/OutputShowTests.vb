@@ -37,10 +37,7 @@ Public Class OutputShowTests
         Dim before = Errors()
         ' Past a dozen entries the history list, never shown yet, used to scroll out of its range.
         For i As Integer = 1 To 20
-            App.Run(Sub()
-                        App.Main.txtCommand.WriteText("1 + " & i)
-                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App.Main.txtCommand, {New KeyEventArgs(Keys.Enter)})
-                    End Sub)
+            RTests.Enter("1 + " & i)
         Next
         App.Run(Sub()
                     Assert.Contains("[1] 21", App.Main.txtCommand.Text)

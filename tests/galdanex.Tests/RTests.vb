@@ -167,7 +167,7 @@ Public Class RTests
     End Sub
 
     ''' <summary>Types the command in the command window and presses Enter; returns the window's text.</summary>
-    Private Shared Function Enter(command As String) As String
+    Friend Shared Function Enter(command As String) As String
         SetupR()
         Return App.Run(Function()
                            App.Main.txtCommand.WriteText(command)

@@ -3,18 +3,6 @@ Imports FarPoint.Win.Spread
 
 ''' <summary>Sheets as the user works them: undo and redo, go to, the cell reference box, the sheet name box.</summary>
 Public Class SheetTests
-    ''' <summary>A new book with 1, 2, 3 in column A and "a", "b", "c" in column B.</summary>
-    Private Shared Function NewBook() As frmBook
-        App.Run(Sub() App.Click("tsbFileNew"))
-        Return App.Run(Function()
-                           For i As Integer = 0 To 2
-                               App.Main.ActiveData.Book.ActiveSheet.Cells(i, 0).Value = i + 1
-                               App.Main.ActiveData.Book.ActiveSheet.Cells(i, 1).Value = ChrW(97 + i)
-                           Next
-                           Return App.Main.ActiveData
-                       End Function)
-    End Function
-
     Private Shared Sub Close(book As frmBook)
         App.Run(Sub()
                     book.SetChange(False)
@@ -24,7 +12,7 @@ Public Class SheetTests
 
     <Fact>
     Public Sub RedoIsOfferedAfterAnUndoAndRedoesIt()
-        Dim book = NewBook()
+        Dim book = BookTests.NewBook()
         App.Run(Sub()
                     Dim sheet As SheetView = book.Book.ActiveSheet
                     sheet.SetActiveCell(1, 0)
@@ -42,7 +30,7 @@ Public Class SheetTests
 
     <Fact>
     Public Sub GoToTakesTheTypedRow()
-        Dim book = NewBook()
+        Dim book = BookTests.NewBook()
         App.Dialog(Of frmGoto)(Sub() App.Click("tsbEditGoto"),
             Sub(dlg)
                 dlg.txtCaseNumber.Text = "3"
@@ -54,7 +42,7 @@ Public Class SheetTests
 
     <Fact>
     Public Sub CellReferenceBoxNamesTheChosenCell()
-        Dim book = NewBook()
+        Dim book = BookTests.NewBook()
         App.Run(Sub()
                     book.Book.ActiveSheet.SetActiveCell(2, 1)
                     book.UpdateCellRefLabel(book.Book.ActiveSheet)
@@ -65,7 +53,7 @@ Public Class SheetTests
 
     <Fact>
     Public Sub SheetNameTypedInTheDataTabRenamesTheSheet()
-        Dim book = NewBook()
+        Dim book = BookTests.NewBook()
         App.Run(Sub()
                     book.SetChange(False)
                     Dim data = App.Main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Text = "Data")
