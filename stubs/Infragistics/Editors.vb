@@ -53,6 +53,15 @@ Namespace Infragistics.Win.UltraWinEditors
             End Set
         End Property
         Public Shadows Property AutoCompleteMode As AutoCompleteMode
+        ''' <summary>An index outside the items leaves no item selected.</summary>
+        Public Overrides Property SelectedIndex As Integer
+            Get
+                Return MyBase.SelectedIndex
+            End Get
+            Set(value As Integer)
+                MyBase.SelectedIndex = If(value >= 0 AndAlso value < MyBase.Items.Count, value, -1)
+            End Set
+        End Property
         Public Shadows Property SelectedItem As ValueListItem
             Get
                 Return TryCast(MyBase.SelectedItem, ValueListItem)

@@ -31,12 +31,14 @@ Public Class SheetTests
     <Fact>
     Public Sub GoToTakesTheTypedRow()
         Dim book = BookTests.NewBook()
-        App.Dialog(Of frmGoto)(Sub() App.Click("tsbEditGoto"),
+        App.Run(Sub() book.Book.ActiveSheet.SetActiveCell(5, 4))
+        Assert.Equal("frmGoto", App.Dialog(Of frmGoto)(Sub() App.Click("tsbEditGoto"),
             Sub(dlg)
+                dlg.cboColumn.SelectedIndex = 0
                 dlg.txtCaseNumber.Text = "3"
                 dlg.OK_Button.PerformClick()
-            End Sub)
-        App.Run(Sub() Assert.Equal(2, book.Book.ActiveSheet.ActiveRowIndex))
+            End Sub))
+        App.Run(Sub() Assert.Equal({2, 0}, {book.Book.ActiveSheet.ActiveRowIndex, book.Book.ActiveSheet.ActiveColumnIndex}))
         Close(book)
     End Sub
 
