@@ -19,6 +19,10 @@ Public Class frmSheetMove
 				BookWindow = cboBook.SelectedItem.DataValue
 			End If
 
+			' With Copy ticked a separate copy of the sheet, under a name free in the target book, goes there
+			' and the sheet itself stays where it was.
+			If chkCopy.Checked Then m_Sheet = m_Sheet.Clone : m_Sheet.SheetName = VST.SheetGetFreeName(BookWindow.Book.Sheets, m_Sheet.SheetName)
+
 			' The end entry has no Tag, and a new book lists no sheets, so both cases append.
 			If lvwSheets.Items.Count = 0 OrElse lvwSheets.SelectedItems(0).Tag Is Nothing Then
 				BookWindow.Book.Sheets.Add(m_Sheet)

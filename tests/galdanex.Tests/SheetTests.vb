@@ -69,4 +69,29 @@ Public Class SheetTests
                 End Sub)
         Close(book)
     End Sub
+
+    <Fact>
+    Public Sub SheetMoveWithCopyIntoANewBookLeavesTheSheetAndShowsItsCellsInTheNewBook()
+        Dim book = BookTests.NewBook()
+        Dim sheet As SheetView = App.Run(Function() book.Book.ActiveSheet)
+        App.Dialog(Of frmSheetMove)(Sub() App.Click("tsbSheetMove"),
+                                    Sub(dlg)
+                                        dlg.chkCopy.Checked = True
+                                        dlg.cboBook.SelectedItem = dlg.cboBook.Items(dlg.cboBook.Items.Count - 1)
+                                        dlg.OK_Button.PerformClick()
+                                    End Sub)
+        Dim copy = App.Run(Function() App.Main.ActiveData)
+        App.Run(Sub()
+                    Assert.NotSame(book, copy)
+                    Assert.Same(sheet, book.Book.Sheets.Cast(Of SheetView).Single(Function(s) s.SheetName = "Sheet1"))
+                    Dim cells = Function(s As SheetView) String.Join(" ", From r In {0, 1, 2}, c In {0, 1} Select s.Cells(r, c).Text)
+                    Dim shown As SheetView = copy.Book.Sheets.Cast(Of SheetView).Single()
+                    Assert.Equal("1 a 2 b 3 c", cells(sheet))
+                    Assert.Equal("1 a 2 b 3 c", cells(shown))
+                    shown.Cells(0, 0).Value = 9
+                    Assert.Equal("1", sheet.Cells(0, 0).Text)
+                End Sub)
+        Close(copy)
+        Close(book)
+    End Sub
 End Class
