@@ -23,11 +23,12 @@ Public Class frmSheetMove
 			If lvwSheets.Items.Count = 0 OrElse lvwSheets.SelectedItems(0).Tag Is Nothing Then
 				BookWindow.Book.Sheets.Add(m_Sheet)
 			Else
-				' The name is made free within the target book before insertion; within its own
-				' book the sheet keeps its name.
-				If Not BookWindow.Book.Sheets.Contains(m_Sheet) Then m_Sheet.SheetName = VST.SheetGetFreeName(BookWindow.Book.Sheets, m_Sheet.SheetName)
+				' The name is made free within the target book before insertion and given after it (its old
+				' book may hold that name); within its own book the sheet keeps its name.
+				Dim freeName As String = If(BookWindow.Book.Sheets.Contains(m_Sheet), m_Sheet.SheetName, VST.SheetGetFreeName(BookWindow.Book.Sheets, m_Sheet.SheetName))
 				' Inserting at the index of the chosen sheet places this sheet before it.
 				BookWindow.Book.Sheets.Insert(BookWindow.Book.Sheets.IndexOf(lvwSheets.SelectedItems(0).Tag), m_Sheet)
+				m_Sheet.SheetName = freeName
 				BookWindow.Book.ActiveSheet = m_Sheet
 			End If
 

@@ -646,7 +646,11 @@ Namespace FarPoint.Win.Spread
             If a = Area.Tabs Then
                 If TabStrip.Editable Then
                     Dim n = Interaction.InputBox("Sheet name", "Rename", mSheets(r).SheetName)
-                    If n <> "" Then mSheets(r).SheetName = n : Invalidate()
+                    Try
+                        If n <> "" Then mSheets(r).SheetName = n : Invalidate()
+                    Catch ex As ArgumentException
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                    End Try
                 End If
                 Return
             End If

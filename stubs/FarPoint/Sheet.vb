@@ -76,6 +76,8 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(v As String)
                 If v = mName Then Return
+                ' A name that another sheet of the same book holds (in any case) is refused.
+                If Owner IsNot Nothing AndAlso Owner.Sheets.Contains(Me) AndAlso Owner.Sheets.Any(Function(s) s IsNot Me AndAlso String.Equals(s.SheetName, v, StringComparison.OrdinalIgnoreCase)) Then Throw New ArgumentException("The book already holds a sheet named """ & v & """.")
                 mName = v : RaiseEvent PropertyChanged(Me, New SheetViewPropertyChangeEventArgs("SheetName")) : OnDataChanged()
             End Set
         End Property

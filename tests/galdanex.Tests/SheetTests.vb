@@ -69,4 +69,26 @@ Public Class SheetTests
                 End Sub)
         Close(book)
     End Sub
+
+    <Fact>
+    Public Sub SheetRenameToANameOfAnotherSheetKeepsTheDialogOpenAndBothNames()
+        Dim book = BookTests.NewBook()
+        App.Run(Sub()
+                    book.Book.Sheets(0).SheetName = "Weights"
+                    book.Book.ActiveSheetIndex = 1
+                End Sub)
+        Dim open As Boolean, selected As String = Nothing
+        App.Dialog(Of frmSheetName)(Sub() App.Click("tsbSheetRename"),
+            Sub(dlg)
+                dlg.txtName.Text = "Weights"
+                dlg.OK_Button.PerformClick()
+                open = dlg.Visible
+                selected = dlg.txtName.SelectedText
+                dlg.Cancel_Button.PerformClick()
+            End Sub)
+        Assert.True(open)
+        Assert.Equal("Weights", selected)
+        App.Run(Sub() Assert.Equal({"Weights", "Sheet2"}, {book.Book.Sheets(0).SheetName, book.Book.Sheets(1).SheetName}))
+        Close(book)
+    End Sub
 End Class
