@@ -359,7 +359,7 @@ Namespace FarPoint.Win.Spread
                         If back.IsEmpty Then back = If(alt.BackColor.IsEmpty, If(sh.DefaultStyle.BackColor.IsEmpty, BackColor, sh.DefaultStyle.BackColor), alt.BackColor)
                         Using b As New SolidBrush(back) : g.FillRectangle(b, cell) : End Using
                         DrawCellText(g, sh.Data, rw.Item1, cl.Item1, cell, fnt, sh.DefaultStyle.ForeColor)
-                        If sh.IsSelected(rw.Item1, cl.Item1) Then g.FillRectangle(selBrush, cell)
+                        If sh.IsSelected(rw.Item1, cl.Item1) AndAlso (rw.Item1 <> sh.ActiveRowIndex OrElse cl.Item1 <> sh.ActiveColumnIndex) Then g.FillRectangle(selBrush, cell)
                         If sh.HorizontalGridLine.Type <> GridLineType.None Then g.DrawLine(gridPen, cell.Left, cell.Bottom - 1, cell.Right, cell.Bottom - 1)
                         If sh.VerticalGridLine.Type <> GridLineType.None Then g.DrawLine(gridPen, cell.Right - 1, cell.Top, cell.Right - 1, cell.Bottom)
                         If Not String.IsNullOrEmpty(sh.Data.GetCell(rw.Item1, cl.Item1, False)?.Note) Then
@@ -682,11 +682,12 @@ Namespace FarPoint.Win.Spread
             End If
             If clearSel Then
                 sh.Selections.Clear()
-                If sh.OperationMode <> OperationMode.Normal AndAlso sh.OperationMode <> OperationMode.ReadOnly Then
-                    sh.Selections.Add(New CellRange(r, -1, 1, -1))
-                    RaiseSelectionChanged(sh, sh.Selections(0))
-                Else
+                If sh.OperationMode = OperationMode.ReadOnly Then
                     RaiseSelectionChanged(sh, New CellRange(r, c, 1, 1))
+                Else
+                    ' the cell (in a row mode its row) moved to becomes the selection
+                    sh.Selections.Add(If(sh.OperationMode = OperationMode.Normal, New CellRange(r, c, 1, 1), New CellRange(r, -1, 1, -1)))
+                    RaiseSelectionChanged(sh, sh.Selections(0))
                 End If
             End If
             ShowCell(r, c)

@@ -58,6 +58,8 @@ Public Class SheetTests
         Dim book = BookTests.NewBook()
         App.Run(Sub()
                     book.SetChange(False)
+                    ' The user moves to a cell first, which leaves that cell as the selection the box reads.
+                    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(book.Book, {New KeyEventArgs(Keys.Down)})
                     Dim data = App.Main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Text = "Data")
                     data.ShowDropDown()
                     Dim box = data.DropDownItems.OfType(Of ToolStripTextBox)().Single(Function(t) t.Text = "Sheet1")
