@@ -17,16 +17,32 @@ Public Class OdbcTests
         Return App.Run(Function() String.Join(" ", App.Main.lvwErrorList.Items.Cast(Of ListViewItem).Last().SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)))
     End Function
 
-    <Fact>
-    Public Sub OdbcImportFillsANewBookFromAPostgreSqlTable()
+    ' unixODBC's installer call writes the user's odbc.ini (ODBCINI) and makes this process read it anew: else unixODBC
+    ' goes on for 20 seconds with what it read of it, the source of an earlier test.
+    Private Declare Ansi Function SQLWritePrivateProfileString Lib "libodbcinst.so.2" (section As String, key As String, value As String, file As String) As Boolean
+
+    ''' <summary>Runs test with DEFAULT, in the ODBCINI file dir/odbc.ini, set to a PostgreSQL cluster of the test's own in dir.</summary>
+    Private Shared Sub WithCluster(test As Action(Of String))
         ' The cluster lives in a folder of the postgres user and listens on a Unix socket there only.
         Dim dir As String = Run.NewFolder()
         Process.Start("chown", "postgres " & dir).WaitForExit()
         Assert.Equal(0, Postgres("initdb", "-A trust -U postgres -D " & dir & "/data"))
         Assert.Equal(0, Postgres("pg_ctl", "-w -D " & dir & "/data -l " & dir & "/log -o ""-k " & dir & " -c listen_addresses="" start"))
         Try
-            File.WriteAllText(dir & "/odbc.ini", "[DEFAULT]" & vbLf & "Driver=PostgreSQL Unicode" & vbLf & "Servername=" & dir & vbLf & "Database=postgres" & vbLf & "Username=postgres" & vbLf)
             Environment.SetEnvironmentVariable("ODBCINI", dir & "/odbc.ini")
+            For Each entry As String In {"Driver=PostgreSQL Unicode", "Servername=" & dir, "Database=postgres", "Username=postgres"}
+                Assert.True(SQLWritePrivateProfileString("DEFAULT", entry.Split("="c)(0), entry.Split("="c)(1), "odbc.ini"))
+            Next
+            test(dir)
+        Finally
+            Postgres("pg_ctl", "-w -m fast -D " & dir & "/data stop")
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OdbcImportFillsANewBookFromAPostgreSqlTable()
+        WithCluster(Sub(dir)
             Using cn As New OdbcConnection("DSN=DEFAULT"), cmd As New OdbcCommand("CREATE TABLE weights (id integer, kg double precision, name text); INSERT INTO weights VALUES (1, 72.5, 'Ann'), (2, 80.25, 'Bob'), (3, 65, 'Cy')", cn)
                 cn.Open()
                 cmd.ExecuteNonQuery()
@@ -45,10 +61,32 @@ Public Class OdbcTests
                         App.Main.ActiveData.SetChange(False)
                         App.Click("tsbFileClose")
                     End Sub)
-        Finally
-            Postgres("pg_ctl", "-w -m fast -D " & dir & "/data stop")
-            Directory.Delete(dir, True)
-        End Try
+        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AdministerStartsTheStandInOnTheUsersOdbcIniAndGaldanexGoesOn()
+        WithCluster(Sub(dir)
+            App.Dialog(Of frmImportODBC)(Sub() App.Click("tsbFileOpenODBC"),
+                Sub(d)
+                    d.tabFileOptions.SelectedTab = d.TabPage2 ' the SQL tab, that holds Administer...
+                    d.cmdAdminODBC.PerformClick()
+                End Sub)
+            ' The stand-in, found by its command line and the ODBCINI that it was started with.
+            Dim admin As String = Nothing
+            For i As Integer = 1 To 50
+                Try
+                    admin = Directory.GetDirectories("/proc").FirstOrDefault(Function(p) File.Exists(p & "/cmdline") AndAlso File.ReadAllText(p & "/cmdline").Contains("control.exe" & ChrW(0) & "Odbccp32.cpl") AndAlso
+                        File.ReadAllText(p & "/environ").Split(ChrW(0)).Contains("ODBCINI=" & dir & "/odbc.ini"))
+                Catch ex As IOException ' a process that ended while it was read
+                End Try
+                If admin IsNot Nothing Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.NotNull(admin)
+            Process.GetProcessById(CInt(Path.GetFileName(admin))).Kill()
+            Assert.Equal("frmImportODBC", App.Dialog(Of frmImportODBC)(Sub() App.Click("tsbFileOpenODBC")))
+        End Sub)
     End Sub
 
     <Fact>
