@@ -48,6 +48,7 @@ Partial Public Module VST
     Public Declare Function SQLFreeConnect Lib "odbc32.dll" (ByVal lHdbc As IntPtr) As Short
     Public Declare Function SQLFreeEnv Lib "odbc32.dll" (ByVal env As IntPtr) As Short
     Public Declare Function SQLDisconnect Lib "odbc32.dll" (ByVal lHdbc As IntPtr) As Short
+    Public Declare Function SQLWritePrivateProfileString Lib "odbccp32.dll" (ByVal section As String, ByVal entry As String, ByVal value As String, ByVal file As String) As Boolean
     Public Declare Function SQLGetDiagRec Lib "odbc32.dll" (ByVal HandleType As Integer, ByVal Handle As Long, ByVal RecNumber As Integer, ByVal Sqlstate As String, ByVal NativeErrorPtr As Long, ByVal MessageText As String, ByVal BufferLength As Integer, ByVal TextLengthPtr As Integer) As Long
 
     Public Const SQL_HANDLE_ENV As Integer = 1

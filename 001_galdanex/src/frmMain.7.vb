@@ -83,6 +83,10 @@ Partial Public Class frmMain
                 Dim frmop As Form
                 Dim _dumret As Short
                 Try
+                    ' unixODBC keeps what this process read of odbc.ini (20 seconds and more), also after the ODBC
+                    ' administrator of Administer... saved a change there; any write through unixODBC, here to a file of
+                    ' galdanex's own, makes it read odbc.ini anew.
+                    VST.SQLWritePrivateProfileString("galdanex", "ODBC", "read anew", System.IO.Path.Combine(System.IO.Path.GetTempPath(), "galdanex-odbc.ini"))
                     _ret = VST.SQLAllocEnv(_henv)
                     If _ret = 0 Then
                         _ret = VST.SQLAllocConnect(_henv, _hdbc)
