@@ -17,10 +17,6 @@ Public Class OdbcTests
         Return App.Run(Function() String.Join(" ", App.Main.lvwErrorList.Items.Cast(Of ListViewItem).Last().SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)))
     End Function
 
-    ' unixODBC's installer call writes the user's odbc.ini (ODBCINI) and makes this process read it anew: else unixODBC
-    ' goes on for 20 seconds with what it read of it, the source of an earlier test.
-    Private Declare Ansi Function SQLWritePrivateProfileString Lib "libodbcinst.so.2" (section As String, key As String, value As String, file As String) As Boolean
-
     ''' <summary>Runs test with DEFAULT, in the ODBCINI file dir/odbc.ini, set to a PostgreSQL cluster of the test's own in dir.</summary>
     Private Shared Sub WithCluster(test As Action(Of String))
         ' The cluster lives in a folder of the postgres user and listens on a Unix socket there only.
@@ -30,8 +26,10 @@ Public Class OdbcTests
         Assert.Equal(0, Postgres("pg_ctl", "-w -D " & dir & "/data -l " & dir & "/log -o ""-k " & dir & " -c listen_addresses="" start"))
         Try
             Environment.SetEnvironmentVariable("ODBCINI", dir & "/odbc.ini")
+            ' Written through unixODBC's installer call (the program's), which also makes this process read it anew: else
+            ' unixODBC goes on for a while with what it read of it, the source of an earlier test.
             For Each entry As String In {"Driver=PostgreSQL Unicode", "Servername=" & dir, "Database=postgres", "Username=postgres"}
-                Assert.True(SQLWritePrivateProfileString("DEFAULT", entry.Split("="c)(0), entry.Split("="c)(1), "odbc.ini"))
+                Assert.True(VST.SQLWritePrivateProfileString("DEFAULT", entry.Split("="c)(0), entry.Split("="c)(1), "odbc.ini"))
             Next
             test(dir)
         Finally
