@@ -118,6 +118,8 @@ Public Class VSTGrid
       With frmMain.dockManager.ControlPanes(m_Key)
         .Text = m_Text
         .Key = m_Key
+        CType(.Control, VSTGrid).m_Table = m_Table
+        CType(.Control, VSTGrid).m_Text = m_Text
         CType(.Control, VSTGrid).DataSource = m_Table
         ' Every '*' is stripped from the book caption so the tooltip shows the bare book name.
         .ToolTipCaption = "[" & m_Book.Text.Replace("*", "") & "] " & .Text
@@ -398,7 +400,7 @@ Public Class VSTRow
       .MergePolicy = m_owner.MergePolicy
       .PageBreak = m_owner.PageBreak
       .Resizable = m_owner.Resizable
-      .Tag = .Tag
+      .Tag = m_owner.Tag
       .VerticalAlignment = m_owner.VerticalAlignment
       .Visible = m_owner.Visible
     End With
