@@ -1093,7 +1093,7 @@ Friend Module ChartTools
     ''' <param name="cht">The chart</param>
     ''' <param name="SerieLabels">The list of serie label</param>
     ''' <returns>The float data</returns>
-    Public Function xGetChartData(ByRef cht As C1Chart, ByVal SerieLabels() As String, _
+    Public Function xGetChartData(ByRef cht As C1Chart, ByRef SerieLabels() As String, _
         Optional ByRef ValueLabels As ValueLabelsCollection = Nothing) As Single()()
 
         ' Reads only the Y values of group 0, series by series. At least one series must exist.
@@ -1295,7 +1295,7 @@ Friend Module ChartTools
                     .Header.Text = mainres.GetString("chart.title.mean.stddev")
             End Select
 
-            .Header.Text = Interval.ChartTitle
+            If Interval.ChartTitle <> "" Then .Header.Text = Interval.ChartTitle
 
             With .Header
                 .Visible = Interval.ShowChartTitle AndAlso .Text <> ""
