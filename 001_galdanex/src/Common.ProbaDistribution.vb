@@ -279,6 +279,7 @@ Partial Public Module VST
         Case ProbaDistribution.Poisson
           m_Labels.Add(XVST.mainres.GetString("dist..mean"))
           m_Params.Add(1)
+          m_Dist = New CenterSpace.NMath.Stats.PoissonDistribution()
           m_Text = XVST.mainres.GetString("dist.Poisson")
 
           ' Gan kieu du lieu
@@ -339,7 +340,7 @@ Partial Public Module VST
           m_Text = XVST.mainres.GetString("dist.Exponential")
 
           'Gan kieu du lieu
-          m_DataTypes.Add(GetType(Int32))
+          m_DataTypes.Add(GetType(Double))
 
           'Gan cac khoang dung
           m_Intervals.Add(New C1.Win.C1Input.ValueInterval(0, Double.PositiveInfinity, False, False))

@@ -93,4 +93,17 @@ Public Class MultivariateTests
         ' The book is changed: the next dialog's data holds the new column.
         Assert.Equal(3, App.Run(Function() App.Main.ActiveData.ActiveDataFrame.Cols))
     End Sub
+
+    <Fact>
+    Public Sub ExponentialProbabilitiesWithAFractionalRate()
+        StatsTests.NewBook({1, 2})
+        App.Dialog(Of frmProbability)(Sub() App.Click("tsbProbability.Exponential"), Sub(dlg)
+                                                                                       dlg.cboColumnOut.Text = "p"
+                                                                                       dlg.rdbResultType.CheckedIndex = 1
+                                                                                       dlg.txtParam0.Value = 0.5
+                                                                                       OutputTests.Answer(Sub() dlg.OK_Button.PerformClick())
+                                                                                   End Sub)
+        ' R: pexp(c(1, 2), 0.5)
+        StatsTests.HasNumbers(String.Join(" ", OutputColumn()), 0.3934693, 0.6321206)
+    End Sub
 End Class
