@@ -32,10 +32,10 @@ Public Class FindReplaceReport
         ' None, so the sum equals Or.
         If chkMatchCase.Checked Then option1 += &H4
         If chkWholeWord.Checked Then option1 += &H2
-        ' Starts one character inside the current selection so the same match is not found again;
-        ' e.g. start 10, length 5 searches from 14, and an empty selection searches from the
-        ' caret.
-        Dim index As Integer = m_Report.SelectionStart + Math.Max(m_Report.SelectionLength - 1, 0)
+        ' Starts one character inside the current selection, or just past a one-character one, so
+        ' the same match is not found again; e.g. start 10, length 5 searches from 14, and an empty
+        ' selection searches from the caret.
+        Dim index As Integer = m_Report.SelectionStart + Math.Max(m_Report.SelectionLength - 1, Math.Min(m_Report.SelectionLength, 1))
         ' Find selects the match on success and returns -1 when none remains before the end; the
         ' search does not wrap.
         If m_Report.Find(txtFind.Text, index, option1) < 0 Then
@@ -84,7 +84,7 @@ Public Class FindReplaceReport
         If chkMatchCase.Checked Then option1 += &H4
         If chkWholeWord.Checked Then option1 += &H2
         Dim index As Integer = m_Report.SelectionStart
-        Return m_Report.Find(txtFind.Text, index, option1) >= 0
+        Return m_Report.SelectionLength = txtFind.TextLength AndAlso CType(m_Report, RichTextBox).Find(txtFind.Text, index, index + m_Report.SelectionLength, option1) >= 0
     End Function
 
     Private Sub txtFind_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFind.TextChanged

@@ -80,4 +80,32 @@ Public Class ReportTests
             App.Run(Sub() aside.ForEach(Sub(f) f.Show()))
         End Try
     End Function
+
+    <Fact>
+    Public Sub FindAgainOfOneCharacterMovesToTheNextMatch()
+        Dim r = OutputTests.NewReport("a b a")
+        App.Dialog(Of FindReport)(Sub() App.Click("tsbEditFind"),
+                                  Sub(d)
+                                      d.txtFind.Text = "a"
+                                      Assert.Empty(OutputTests.Answer(Sub() d.OK_Button.PerformClick()))
+                                      Assert.Empty(OutputTests.Answer(Sub() d.OK_Button.PerformClick()))
+                                  End Sub)
+        Assert.Equal({4, 1}, App.Run(Function() {r.Report.SelectionStart, r.Report.SelectionLength}))
+        App.Run(Sub() r.Dispose())
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceAfterTheSearchTextWasChangedFirstSelectsTheMatch()
+        Dim r = OutputTests.NewReport("alpha beta")
+        App.Run(Sub() r.Report.Select(0, 5))
+        App.Dialog(Of FindReplaceReport)(Sub() App.Click("tsbEditReplace"),
+                                         Sub(d)
+                                             d.txtFind.Text = "beta"
+                                             d.txtReplace.Text = "gamma"
+                                             Assert.Empty(OutputTests.Answer(Sub() d.cmdReplace.PerformClick()))
+                                         End Sub)
+        Assert.Equal("alpha beta", App.Run(Function() r.Report.Text))
+        Assert.Equal({6, 4}, App.Run(Function() {r.Report.SelectionStart, r.Report.SelectionLength}))
+        App.Run(Sub() r.Dispose())
+    End Sub
 End Class
