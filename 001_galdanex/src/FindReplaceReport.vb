@@ -62,6 +62,7 @@ Public Class FindReplaceReport
             txtFind.Text = m_Report.SelectedText
         End If
         txtReplace.Text = mReplace
+        txtFind_TextChanged(txtFind, EventArgs.Empty)
     End Sub
 
     ''' <summary>

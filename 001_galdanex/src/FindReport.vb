@@ -22,9 +22,9 @@ Public Class FindReport
         option1 = RichTextBoxFinds.None
         If chkMatchCase.Checked Then option1 += &H4
         If chkWholeWord.Checked Then option1 += &H2
-        ' Starts one character inside the current selection to skip the match already shown; e.g.
-        ' start 10, length 5 searches from 14.
-        Dim index As Integer = m_Report.SelectionStart + Math.Max(m_Report.SelectionLength - 1, 0)
+        ' Starts one character inside the current selection (just past a one-character selection)
+        ' to skip the match already shown; e.g. start 10, length 5 searches from 14.
+        Dim index As Integer = m_Report.SelectionStart + Math.Max(m_Report.SelectionLength - 1, Math.Min(m_Report.SelectionLength, 1))
         If m_Report.Find(txtFind.Text, index, option1) < 0 Then
            MsgBox(mainres.GetString("find.end"), MsgBoxStyle.Information)
         End If
@@ -43,6 +43,7 @@ Public Class FindReport
         Else
             txtFind.Text = m_Report.SelectedText
         End If
+        OK_Button.Enabled = txtFind.TextLength > 0
     End Sub
 
     ''' <summary>

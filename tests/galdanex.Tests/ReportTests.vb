@@ -6,15 +6,16 @@ Public Class ReportTests
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
     <Fact>
-    Public Sub EmptyFindTellsNotFoundAndTheReportStays()
+    Public Sub EmptyFindIsDisabledAndTheReportStays()
         Dim r = OutputTests.NewReport("alpha beta")
         Dim boxes As List(Of String) = Nothing
         App.Dialog(Of FindReport)(Sub() App.Click("tsbEditFind"),
                                   Sub(d)
                                       d.txtFind.Text = ""
+                                      Assert.False(d.OK_Button.Enabled)
                                       boxes = OutputTests.Answer(Sub() d.OK_Button.PerformClick())
                                   End Sub)
-        Assert.Equal(XVST.mainres.GetString("find.end"), Assert.Single(boxes))
+        Assert.Empty(boxes)
         Assert.Equal("alpha beta", App.Run(Function() r.Report.Text))
         App.Run(Sub() r.Dispose())
     End Sub
