@@ -227,6 +227,7 @@ Public Class ScriptSetting
             Return m_UseTabStops
         End Get
         Set(ByVal value As Boolean)
+            m_UseTabStops = value
         End Set
     End Property
     Private m_ShowSelectionMargin As Boolean = True
@@ -334,7 +335,7 @@ Public Class ScriptSetting
             Return m_TabSize
         End Get
         Set(ByVal value As Integer)
-            m_TabSize = 2
+            m_TabSize = value
         End Set
     End Property
 
@@ -440,9 +441,14 @@ Public Class ScriptSetting
             ' values are not escaped; this works because they are only Booleans and integers.
             xnode.InnerXml = Me.ToXML
             Dim someElement As Xml.XmlElement = newobj.DocumentElement
-            ' The element is appended as a new child of the root, and any VSTScriptSetting element
-            ' already there stays in place. LoadFile reads only the first one in document order.
-            someElement.AppendChild(xnode)
+            ' The first VSTScriptSetting element in document order, which is the one LoadFile reads,
+            ' is replaced. When there is none, the element is appended as a new child of the root.
+            Dim oldList As Xml.XmlNodeList = newobj.GetElementsByTagName("VSTScriptSetting")
+            If oldList.Count > 0 Then
+                oldList(0).ParentNode.ReplaceChild(xnode, oldList(0))
+            Else
+                someElement.AppendChild(xnode)
+            End If
             ' The file is written in place under the same name it was loaded from.
             newobj.Save(FileName)
             Return True

@@ -63,4 +63,15 @@ Public Class RibbonTests
                     c.Dispose()
                 End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ScriptUseTabStopsToolTurnsTabStopsOn()
+        App.Run(Sub()
+                    Dim s = CType(App.Main.Create(New frmScript, VST.DocumentClass.Script, True, ""), frmScript)
+                    s.Activate()
+                    FormatTests.Toggle("tsbScriptUseTabStops")
+                    Assert.True(s.Script.UseTabStops)
+                    s.Dispose()
+                End Sub)
+    End Sub
 End Class
