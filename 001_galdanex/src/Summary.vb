@@ -215,7 +215,12 @@ Imports System.Xml
             NewNode.InnerXml = ToXML(False)
 
             xn = FileXML.DocumentElement
-            xn.AppendChild(NewNode)
+            Dim OldNodes As XmlNodeList = FileXML.GetElementsByTagName("VSTSummary")
+            If OldNodes.Count > 0 Then
+                OldNodes(0).ParentNode.ReplaceChild(NewNode, OldNodes(0))
+            Else
+                xn.AppendChild(NewNode)
+            End If
 
             FileXML.Save(FileName)
             Return True
