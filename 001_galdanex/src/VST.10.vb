@@ -280,6 +280,7 @@ Partial Public Module VST
             tb.Columns.Add("Description", GetType(String))
 
             ' load values
+            Using reader
             Do Until reader.Peek() < 0
                 vals = Split(reader.ReadLine, vbTab)
                 ' Only lines with exactly five tab-separated fields are read: source, type, id,
@@ -309,7 +310,8 @@ Partial Public Module VST
                     lread.Add(row)
                 End If
             Loop
-            reader.Close()
+            End Using
+            IO.File.Delete(loc)
             ' Reversed so the newest entries come first.
             lread.Reverse()
             For Each row In lread
@@ -324,6 +326,7 @@ Partial Public Module VST
             sv.DataSource = tb
             sv.SaveTextFile(loc1, FarPoint.Win.Spread.TextFileFlags.None, FarPoint.Win.Spread.Model.IncludeHeaders.ColumnHeadersCustomOnly, vbCrLf, vbTab, "")
             Result.LoadTextFile(loc1, FarPoint.Win.Spread.TextFileFlags.None, FarPoint.Win.Spread.Model.IncludeHeaders.ColumnHeadersCustomOnly, vbCrLf, vbTab, "")
+            IO.File.Delete(loc1)
             With Result
                 .Columns(1).CellType = New FarPoint.Win.Spread.CellType.DateTimeCellType()
                 CType(.Columns(1).CellType, FarPoint.Win.Spread.CellType.DateTimeCellType).DateTimeFormat = FarPoint.Win.Spread.CellType.DateTimeFormat.ShortDate
@@ -367,6 +370,7 @@ Partial Public Module VST
             tb.Columns.Add("Command", GetType(String))
 
             ' load values
+            Using reader
             Do Until reader.Peek() < 0
                 vals = Split(reader.ReadLine, vbTab)
                 If vals.Length = 5 Then
@@ -380,7 +384,8 @@ Partial Public Module VST
                     lread.Add(row)
                 End If
             Loop
-            reader.Close()
+            End Using
+            IO.File.Delete(loc)
             lread.Reverse()
             For Each row In lread
                 tb.Rows.Add(row)
@@ -392,6 +397,7 @@ Partial Public Module VST
             sv.DataSource = tb
             sv.SaveTextFile(loc1, FarPoint.Win.Spread.TextFileFlags.None, FarPoint.Win.Spread.Model.IncludeHeaders.ColumnHeadersCustomOnly, vbCrLf, vbTab, "")
             Result.LoadTextFile(loc1, FarPoint.Win.Spread.TextFileFlags.None, FarPoint.Win.Spread.Model.IncludeHeaders.ColumnHeadersCustomOnly, vbCrLf, vbTab, "")
+            IO.File.Delete(loc1)
             With Result
                 .Columns(0).CellType = New FarPoint.Win.Spread.CellType.DateTimeCellType()
                 CType(.Columns(0).CellType, FarPoint.Win.Spread.CellType.DateTimeCellType).DateTimeFormat = FarPoint.Win.Spread.CellType.DateTimeFormat.ShortDate
@@ -452,6 +458,7 @@ Partial Public Module VST
             ' The DateTime option adds the fifth tab field that the sheet readers require.
             .TraceOutputOptions = TraceOptions.DateTime
         End With
+        key.Close()
         Return True
     End Function
 
@@ -466,6 +473,7 @@ Partial Public Module VST
             .Location = CInt(key.GetValue("Location", Logging.LogFileLocation.LocalUserApplicationDirectory))
             .TraceOutputOptions = TraceOptions.DateTime
         End With
+        key.Close()
         Return True
     End Function
 
