@@ -357,7 +357,7 @@ Partial Public Module VST
             ' The ArrayList entry is dropped at the selected index before the box changes its
             ' selection.
             al.RemoveAt(.SelectedIndex)
-            .Items.Remove(.SelectedItem)
+            .Items.RemoveAt(idx)
             If SelectNextItem Then
                 'Select next item
                 If idx < .Items.Count Then
