@@ -181,6 +181,7 @@ Partial Public Module VST
                     m_Sheet.PrintInfo.Printer = _PrinterSettings.PrinterName
                     m_FpSpread.Sheets.Add(m_Sheet)
                     m_FpSpread.PrintSheet(m_Sheet)
+                    m_FpSpread.Dispose()
                 End If
             Next
             'check print  is cancel
@@ -211,6 +212,7 @@ Partial Public Module VST
                     m_FpSpread.Sheets.Add(m_Sheet)
 
                     m_FpSpread.PrintSheet(m_Sheet)
+                    m_FpSpread.Dispose()
                 End If
             Next
             'check print  is cancel
@@ -241,6 +243,7 @@ Partial Public Module VST
                     m_FpSpread.Sheets.Add(m_Sheet)
 
                     m_FpSpread.PrintSheet(m_Sheet)
+                    m_FpSpread.Dispose()
                 End If
             Next
             'check print  is cancel
@@ -274,6 +277,7 @@ Partial Public Module VST
                         m_Sheet.PrintInfo.Printer = _PrinterSettings.PrinterName
                         m_FpSpread.Sheets.Add(m_Sheet)
                         m_FpSpread.PrintSheet(m_Sheet)
+                        m_FpSpread.Dispose()
                     End If
                 Next
             Next
@@ -410,6 +414,14 @@ Partial Public Module VST
                         Case Else
                             If TypeOf CType(lvw.Tag, MdiChildForm).ActiveControl Is VSTGrid Then
                                 Dim grd As VSTGrid = CType(lvw.Tag, MdiChildForm).ActiveControl
+                                If _PrintDialog Then
+                                    If dlgPrint.ShowDialog <> DialogResult.OK Then
+                                        Return False
+                                    Else
+                                        _PrinterSettings = dlgPrint.PrinterSettings
+                                        _PrintDialog = False
+                                    End If
+                                End If
                                 m_Sheet.DataSource = grd.Math.Table
                                 m_Sheet.PrintInfo.ShowPrintDialog = False
                                 m_Sheet.PrintInfo.Printer = _PrinterSettings.PrinterName
