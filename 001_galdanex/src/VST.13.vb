@@ -408,7 +408,7 @@ Public Function SaveWindowPane(_key As String, Optional _FilterIndex As Integer 
             Do 
                 mk += mk
             Loop Until mk > nn
-            mj = mk-1
+            mj = mk
             Do
                 ' CInt rounds halves to even. With nn = 9, mk is 16 and the gaps run 8, 4, 2, 1;
                 ' the halving that yields 0 ends the sort.
@@ -452,7 +452,7 @@ Public Function SaveWindowPane(_key As String, Optional _FilterIndex As Integer 
             Do 
                 mk += mk
             Loop Until mk > mn
-            mj = mk-1
+            mj = mk
             Do 
                 mj = CInt(mj/2.0) 
                 If mj = 0 Then Exit Do 
@@ -575,7 +575,7 @@ Public Function SaveWindowPane(_key As String, Optional _FilterIndex As Integer 
                 i1 = i1 + i1 
             Loop Until i1 > nn 
 
-            i2 = i1 - 1
+            i2 = i1
             Do
                 i2 = CInt(i2/2.0)
                 If i2 = 0 Then Exit Do
@@ -651,7 +651,7 @@ Public Function SaveWindowPane(_key As String, Optional _FilterIndex As Integer 
             Do
                 mk = mk + mk
             Loop Until mk > mn
-            mj = mk - 1
+            mj = mk
             Do
                 mj = CInt(mj / 2.0)
                 If mj = 0 Then Exit Do

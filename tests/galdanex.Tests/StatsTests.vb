@@ -271,4 +271,12 @@ Public Class StatsTests
                                                                                       dlg.lvwData.SelectedItems.Add(dlg.lvwData.Items(0))
                                                                                   End Sub, "lvwData"), 3.32633674318, 0.004993627773)
     End Sub
+
+    <Fact>
+    Public Sub SortOfTwoCasesInDescendingOrder()
+        Dim m As Double()() = {New Double() {2, 1}, New Double() {10, 20}}
+        Assert.True(VST.SortMatrix(m, 0))
+        Assert.Equal({1.0, 2.0}, m(0))
+        Assert.Equal({20.0, 10.0}, m(1))
+    End Sub
 End Class
