@@ -103,6 +103,7 @@ F_100:  dSum = 0.0
 ' needed no rotation, and reaching 0 means a full sweep passed unchanged.
 F_110:  iRotMax = CInt(N * (N - 1) / 2)
         iRot = iRotMax
+        If iRotMax <= 0 Then GoTo F_300
 
         iColM1 = N - 1
 F_120:  For Col = 0 To iColM1 - 1
@@ -128,8 +129,8 @@ F_190:              If iRot <= 0 Then GoTo F_300
 
                 Else
 F_200:              v = Math.Abs(dDen)
-                    If dSum <= v Then
-                        dAlpha = u / dDen
+                    If u <= v Then
+                        dAlpha = u / v
                         dBeta = 1.0 / Math.Sqrt(1.0 + dAlpha ^ 2)
                         dMinPlu = dAlpha * dBeta
                     Else
@@ -181,7 +182,7 @@ F_300:  For Col = 0 To N - 1
 
 F_310:  For Col = 0 To N - 1
             For I = 0 To N - 1
-                EVectors.Item(I, Col) = EVectors.Item(I, Col) / EValues.Item(Col)
+                If EValues.Item(Col) <> 0.0 Then EVectors.Item(I, Col) = EVectors.Item(I, Col) / EValues.Item(Col)
             Next I
         Next Col
         Return True

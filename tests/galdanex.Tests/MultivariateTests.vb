@@ -106,4 +106,14 @@ Public Class MultivariateTests
         ' R: pexp(c(1, 2), 0.5)
         StatsTests.HasNumbers(String.Join(" ", OutputColumn()), 0.3934693, 0.6321206)
     End Sub
+
+    <Fact>
+    Public Sub JacobiOfTwoColumnsOfEqualLengthWithANegativeProduct()
+        Dim v As New CenterSpace.NMath.Core.DoubleMatrix(2, 2)
+        v(0, 0) = 1 : v(0, 1) = -0.5 : v(1, 0) = -0.5 : v(1, 1) = 1
+        Dim e As New CenterSpace.NMath.Core.DoubleVector(2)
+        Assert.True(Threading.Tasks.Task.Run(Sub() VST.Jacobi(v, e, 2)).Wait(10000))
+        ' R: eigen(matrix(c(1, -0.5, -0.5, 1), 2))$values
+        Assert.Equal({1.5, 0.5}, {Math.Round(e(0), 6), Math.Round(e(1), 6)})
+    End Sub
 End Class
