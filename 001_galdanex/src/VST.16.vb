@@ -281,8 +281,8 @@ Partial Public Module VST
                 ' After these lines neither bound nor the new value is Nothing, so Text can call
                 ' ToString right after construction. The property setters accept Nothing and keep
                 ' no such rule.
-                If vLower Is Nothing Then m_LowerValue = ""
-                If vUpper Is Nothing Then m_UpperValue = ""
+                If Not m_TwoValued AndAlso vLower Is Nothing Then m_LowerValue = ""
+                If Not m_TwoValued AndAlso vUpper Is Nothing Then m_UpperValue = ""
                 If vNew Is Nothing Then m_NewValue = ""
 
             End Sub
