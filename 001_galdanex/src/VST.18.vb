@@ -136,8 +136,8 @@ Partial Public Module VST
                     Case StatFunction.MinAbsIndex : Return AddressOf MinAbsIndex
                     Case StatFunction.MaxIndex : Return AddressOf MaxIndex
                     Case StatFunction.MaxAbsIndex : Return AddressOf MaxAbsIndex
-                    Case StatFunction.Median : Return AddressOf StatsFunctions.Median
-                    Case StatFunction.MinAbs : Return AddressOf StatsFunctions.MinAbsValue
+                    Case StatFunction.Median : Return Function(col As IDFColumn) StatsFunctions.Median(col.Clean)
+                    Case StatFunction.MinAbs : Return AddressOf StatsFunctions.NaNMinAbsValue
                     Case StatFunction.LCL95 : Return AddressOf LCL95
                     Case StatFunction.UCL95 : Return AddressOf UCL95
                 End Select

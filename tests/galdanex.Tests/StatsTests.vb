@@ -279,4 +279,10 @@ Public Class StatsTests
         Assert.Equal({1.0, 2.0}, m(0))
         Assert.Equal({20.0, 10.0}, m(1))
     End Sub
+
+    <Fact>
+    Public Sub SummaryTableMinAbsLeavesOutMissingValues()
+        Dim minAbs As New VST.CommonStat(VST.CommonStat.StatFunction.MinAbs)
+        Assert.Equal(0.5, minAbs.DoubleFunction.Invoke(New CenterSpace.NMath.Stats.DFNumericColumn("x", {1.0, Double.NaN, -0.5})))
+    End Sub
 End Class
