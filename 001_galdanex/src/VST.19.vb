@@ -265,7 +265,7 @@ Partial Public Module VST
         Public Sub Save(ByVal filename As String)
             If TypeOf m_Item Is frmReport Then
                 m_SaveRTF(filename)
-            ElseIf TypeOf m_Item Is frmGrid Then
+            ElseIf TypeOf m_Item Is frmGrid OrElse TypeOf m_Item Is DataMatrix OrElse TypeOf m_Item Is DataVector Then
                 m_SaveGrid(filename)
             End If
         End Sub
@@ -299,6 +299,7 @@ Partial Public Module VST
                             l = k + 1
                         End If
                     Next
+                    la = i + 1
                 End If
             Next
             Return True
@@ -493,6 +494,7 @@ Partial Public Module VST
                             l = k + 1
                         End If
                     Next
+                    la = i + 1
                 End If
             Next
         End Sub
