@@ -53,10 +53,10 @@ Partial Public Module VST
         If owat.IndexOfKey(TwoWayAnovaTable.ErrorRowKey) >= 0 Then owat.SetRowKey(owat.IndexOfKey(TwoWayAnovaTable.ErrorRowKey), XVST.mainres.GetString("test.owa.err"))
         ' Rows 3 and 4 hold interaction keys whose English ", Subject Interaction" part is swapped
         ' for localized text.
-        If owat.Rows >= 3 Then
+        If owat.Rows > 3 Then
             owat.SetRowKey(3, CType(owat.RowKeys, Object())(3).ToString.Replace(", Subject Interaction", XVST.mainres.GetString("test.owa.subinter")))
         End If
-        If owat.Rows >= 4 Then
+        If owat.Rows > 4 Then
             owat.SetRowKey(4, CType(owat.RowKeys, Object())(4).ToString.Replace(", Subject Interaction", XVST.mainres.GetString("test.owa.subinter")))
         End If
         Return owat
@@ -409,7 +409,7 @@ Partial Public Module VST
 
                             ' Strips the name characters already echoed to output before the
                             ' reference is appended.
-                            output = output.Replace(prevC, "")
+                            output = output.Substring(0, output.Length - prevC.Length)
                             If bAggregate Then
                                 output &= shv.GetColumnAutoText(ia.IndexOf(prevC.ToLower)) & "$1" & ":" & shv.GetColumnAutoText(ia.IndexOf(prevC.ToLower)) & "$" & shv.NonEmptyRowCount.ToString
                             Else

@@ -155,4 +155,9 @@ Public Class ColumnTests
                     Assert.Equal({"10", "30"}, Enumerable.Range(0, 2).Select(Function(r) sheet.Cells(r, 1).Text).OrderBy(Function(t) t))
                 End Sub)
     End Sub
+    <Fact>
+    Public Sub FormulaKeepsAFunctionNameThatHoldsTheColumnsLetters()
+        Dim sheet As SheetView = NewBook("x", New Double() {1, 2, 3})
+        Assert.Equal("exp(A1)", App.Run(Function() VST.ParseFormula(sheet, "exp(x)")))
+    End Sub
 End Class
