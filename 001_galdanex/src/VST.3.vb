@@ -253,8 +253,8 @@ Partial Public Module VST
             m = m.Replace("\Y", ip.MinValue.ToString)
         End If
         ' An included bound adds "=" after the comparison sign in the resource text.
-        m = m.Replace("\Z", IIf(ip.UseMinValue, "=", "").ToString)
-        m = m.Replace("\W", IIf(ip.UseMaxValue, "=", "").ToString)
+        m = m.Replace("\Z", IIf(ip.IncludeMin, "=", "").ToString)
+        m = m.Replace("\W", IIf(ip.IncludeMax, "=", "").ToString)
         If ip.MaxValue Is Nothing Then
             m = m.Replace("\T", "+∞")
         Else
@@ -278,7 +278,7 @@ Partial Public Module VST
             If nd.Parent.Tag Is frm Then Return True
         End If
 
-        Return True
+        Return False
 
     End Function
 
