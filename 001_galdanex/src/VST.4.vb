@@ -243,10 +243,10 @@ Partial Public Module VST
                         Item.SubItems("clhChanged").Value = CType(ufChild, frmChart).Text.Contains("*")
                         ' Chart type and series count come from the first chart group only, and
                         ' the point count from its first series. If that group has no series, the
-                        ' indexer throws and the Catch below handles it.
+                        ' point count shows 0.
                         Item.SubItems("clhChartType").Value = Chart.ChartGroups(0).ChartType.ToString
                         Item.SubItems("clhSeries").Value = Chart.ChartGroups(0).ChartData.SeriesList.Count
-                        Item.SubItems("clhPoints").Value = Chart.ChartGroups(0).ChartData.SeriesList(0).PointData.Length
+                        Item.SubItems("clhPoints").Value = If(Chart.ChartGroups(0).ChartData.SeriesList.Count > 0, Chart.ChartGroups(0).ChartData.SeriesList(0).PointData.Length, 0)
                         Item = Nothing
                     End If
                 Next
