@@ -118,7 +118,7 @@ Partial Public Module VST
 		Dim _newcol As New CenterSpace.NMath.Stats.DFStringColumn(_column.Label, Split(tmpval, vbCrLf))
 		' This drops the entry at _rowindex so that the cell being checked is not counted as a
 		' duplicate of itself.
-		_newcol.RemoveAt(_rowindex)
+		If _rowindex < _newcol.Count Then _newcol.RemoveAt(_rowindex)
 		Dim tmpcounts As System.Collections.IDictionary = CenterSpace.NMath.Stats.StatsFunctions.Counts(_newcol)
 		' Blank cells are removed from the counts so that they never make a value look duplicated.
 		tmpcounts.Remove("")
