@@ -240,7 +240,7 @@ Partial Public Module VST
 			End If
 			Return True
 		Catch ex As Exception
-			WriteLogMessages(ex, TraceEventType.Error)
+			WriteLogMessages(ex, TraceEventType.Error, _show:=False)
 			Return False
 		End Try
 	End Function
