@@ -217,6 +217,7 @@ Partial Public Module VST
 
         ' R treats a backslash as an escape, so the path is doubled and quoted to form an R string
         ' literal. The same rule applies to every temp path passed to source().
+        Dim datafile As String = tempfile
         tempfile = """" + tempfile.Replace("\", "\\") + """"
 
 
@@ -224,7 +225,11 @@ Partial Public Module VST
         ' TRUE/FALSE. The decimal mark follows the application culture, and empty cells are read
         ' as NA only if they equal RStringMissingValue.
         script = _xdt & " <- read.delim(" & tempfile & ", header = " & hasColHeader.ToString.ToUpper & ", sep = ""\t"", na.strings = """ & OptionData.RStringMissingValue & """, dec = """ & My.Application.Culture.NumberFormat.NumberDecimalSeparator & """)"
-        _rconn.EvaluateNoReturn(script)
+        Try
+            _rconn.EvaluateNoReturn(script)
+        Finally
+            IO.File.Delete(datafile)
+        End Try
 
         Return True
     End Function
