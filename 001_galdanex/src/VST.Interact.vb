@@ -263,6 +263,7 @@ Partial Public Module VST
                 sw.WriteLine(linecmd)
             Next
         End Using
+        Dim scriptPath As String = scriptFile
         scriptFile = """" + scriptFile.Replace("\", "\\") + """"
         Dim scriptline As String
         scriptline = "source(" + scriptFile + ", echo = " + VST.OptionData.REcho.ToString.ToUpper + ", max.deparse.length = " & VST.OptionData.RMaxDeparseLength & ", print.eval = TRUE, encoding = ""UTF-8"")"
@@ -273,6 +274,7 @@ Partial Public Module VST
             VSTRConnector.EvaluateNoReturn(scriptline)
         Catch ex As Exception
         End Try
+        IO.File.Delete(scriptPath)
 
         ' _out is late-bound and must expose Text. With no text, nothing is written and no command
         ' is added to history.

@@ -39,7 +39,7 @@ Partial Public Module VST
             If (_out IsNot Nothing) Then _out.BindToServerOutput(VSTRConnector)
             RActivated = True
         Catch ex As Runtime.InteropServices.COMException
-            WriteLogMessages(ex, TraceEventType.Error, VSTRConnector.GetErrorText, True, CommonSound.newerror)
+            WriteLogMessages(ex, TraceEventType.Error, If(VSTRConnector IsNot Nothing, VSTRConnector.GetErrorText, Nothing), True, CommonSound.newerror)
             RActivated = False
         Catch ex As Exception
             WriteLogMessages(ex, TraceEventType.Error, , True, CommonSound.newerror, True)
@@ -55,6 +55,7 @@ Partial Public Module VST
 
             Dim stemp As String = My.Computer.FileSystem.GetTempFileName
             _df.Save(stemp, True, True, vbTab)
+            Dim sfile As String = stemp
 
             ' Backslashes are doubled because the path goes inside an R string literal.
             stemp = """" & stemp.Replace("\", "\\") & """"
@@ -64,7 +65,11 @@ Partial Public Module VST
                                 ", na.strings = """ & OptionData.RStringMissingValue & """" & _
                                 ", dec = """ & My.Application.Culture.NumberFormat.NumberDecimalSeparator & """" & _
                                 ")"
-            VSTRConnector.EvaluateNoReturn(cmd)
+            Try
+                VSTRConnector.EvaluateNoReturn(cmd)
+            Finally
+                File.Delete(sfile)
+            End Try
 
 
             If (_lvw IsNot Nothing Or _lvw2 IsNot Nothing) Then
@@ -105,13 +110,18 @@ Partial Public Module VST
             Using stest As New IO.StreamWriter(stemp)
                 stest.WriteLine(_str)
             End Using
+            Dim sfile As String = stemp
 
             stemp = """" & stemp.Replace("\", "\\") & """"
             Dim cmd As String = "source(" & _
                                 stemp & _
                                 ", echo = " & _
                                 _echo.ToString.ToUpper & ")"
-            VSTRConnector.EvaluateNoReturn(cmd)
+            Try
+                VSTRConnector.EvaluateNoReturn(cmd)
+            Finally
+                File.Delete(sfile)
+            End Try
             Return True
 
         Catch ex As Runtime.InteropServices.COMException
@@ -166,6 +176,7 @@ Partial Public Module VST
                         ' Stops at the first failing line; the captured R output is appended
                         ' to the caller's log and later lines are not run.
                         If (lLog.Text IsNot Nothing) Then _LogDevice.Add(lLog.Text.Replace(vbCrLf, "").Replace(vbLf, vbCrLf))
+                        File.Delete(stemp)
                         Return False
                     End Try
                     File.Delete(stemp)
@@ -199,7 +210,12 @@ Partial Public Module VST
 
             If (_RowName) Then
                 VSTRConnector.EvaluateNoReturn(".xx <- row.names(" & _Dataset & ")")
-                _rownames.AddRange(CType(VSTRConnector.GetSymbol(".xx"), String()))
+                Dim _rn As Object = VSTRConnector.GetSymbol(".xx")
+                If (TypeOf _rn Is String) Then
+                    _rownames.Add(CStr(_rn))
+                Else
+                    _rownames.AddRange(CType(_rn, String()))
+                End If
             End If
 
             With _sheet
@@ -301,7 +317,7 @@ Partial Public Module VST
                 AndAlso My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\R-core\R32") Is Nothing) Then
                 ' False is returned whether or not the download page is opened, and a failure
                 ' is not cached, so the check and the prompt come back on the next call.
-                If (MsgBox(XVST.mainres.GetString("r.software.install"), MsgBoxStyle.Critical Or MsgBoxStyle.OkCancel Or MsgBoxStyle.Question) = MsgBoxResult.Cancel) Then Return False
+                If (MsgBox(XVST.mainres.GetString("r.software.install"), MsgBoxStyle.Critical Or MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel) Then Return False
                 Process.Start("http://cran.rstudio.com/bin/windows/base/release.htm")
                 Return False
             End If
@@ -318,7 +334,7 @@ Partial Public Module VST
     Private Function RConnector() As Boolean
         Try
             If (My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\statconn\DCOM") Is Nothing) Then
-                If (MsgBox(XVST.mainres.GetString("r.statconn.install"), MsgBoxStyle.Critical Or MsgBoxStyle.OkCancel Or MsgBoxStyle.Question) = MsgBoxResult.Cancel) Then Return False
+                If (MsgBox(XVST.mainres.GetString("r.statconn.install"), MsgBoxStyle.Critical Or MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel) Then Return False
                 With frmMain
                     .ShowPanes(.pnlWeb, True, True, Infragistics.Win.UltraWinDock.DockedSide.Top)
                     .brwWebBrowser.Navigate(.msSupportDir & "\Documentation\RDComServer.html")
@@ -349,10 +365,13 @@ Partial Public Module VST
                 If (_loaded) Then Return True
             End If
 
-            If (MsgBox(XVST.mainres.GetString("r.package.install").Replace("\x", _package), MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Cancel) Then Return False
+            If (MsgBox(XVST.mainres.GetString("r.package.install").Replace("\x", _package), MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical) = MsgBoxResult.Cancel) Then Return False
 
             _rconn.EvaluateNoReturn("install.packages(""" & _package & """, lib = .Library, dependencies = TRUE, repos = ""http://lib.stat.cmu.edu/R/CRAN"")")
-            Return True
+            _rconn.EvaluateNoReturn(".xx <- library(" & _package & ", logical.return = TRUE)")
+            Dim _ok As Boolean = CBool(_rconn.GetSymbol(".xx"))
+            _rconn.EvaluateNoReturn("remove(.xx)")
+            Return _ok
 
         Catch ex As Exception
             WriteLogMessages(ex, TraceEventType.Error, , True, CommonSound.newerror, True)

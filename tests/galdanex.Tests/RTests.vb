@@ -302,4 +302,14 @@ Public Class RTests
                     Assert.Equal(sheets + 1, book.Book.Sheets.Count)
                 End Sub)
     End Sub
+    <Fact>
+    Public Sub DataFrameOfOneRowFillsTheSheetWithItsRowName()
+        NewSheet({"x"}, Num(X))
+        Command("one <- data.frame(u = 4.5)")
+        App.Run(Sub()
+                    Dim sheet As SheetView = App.Main.ActiveData.Book.ActiveSheet
+                    Assert.True(VST.RDataFrame2Sheet("one", sheet, True))
+                    Assert.Equal({"4.5", "1"}, {sheet.Cells(0, 0).Text, sheet.RowHeader.Cells(0, 0).Text})
+                End Sub)
+    End Sub
 End Class
