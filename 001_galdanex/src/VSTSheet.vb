@@ -177,7 +177,7 @@ Public Class VSTSheet
         End Get
         Set(ByVal value As Boolean)
             Dim idx As Integer = 0
-            For idx = 0 To m_owner.ColumnHeader.RowCount - 1
+            For idx = 0 To m_owner.ColumnHeader.ColumnCount - 1
                 m_owner.ColumnHeader.Columns(idx).Resizable = value
             Next
 
@@ -288,19 +288,23 @@ Public Property RangeGroupButtonStyle() As RangeGroupButtonStyle
             ' of 3, the sheet is set back to 2 and 2 is returned.
             If m_AltRows.Count <> m_owner.AlternatingRows.Count Then
                 m_Exit = True
-                UpdateAlternatingRows(m_AltRows.Count)
+                Try
+                    UpdateAlternatingRows(m_AltRows.Count)
+                Finally
+                    m_Exit = False
+                End Try
             End If
-            ' This reset is not in a Finally block. If the rebuild throws, m_Exit stays True and
-            ' later reads return the sheet's count without syncing.
-            m_Exit = False
             Return m_AltRows.Count
         End Get
         Set(ByVal value As Integer)
             ' Raise the guard before rebuilding so reads during the rebuild take the short path in
             ' the getter.
             m_Exit = True
-            UpdateAlternatingRows(value)
-            m_Exit = False
+            Try
+                UpdateAlternatingRows(value)
+            Finally
+                m_Exit = False
+            End Try
         End Set
     End Property
     <ComponentModel.DefaultValue(False), ComponentModel.Description("Gets or sets whether the sheet corner can have a grid structure (table)."), _
