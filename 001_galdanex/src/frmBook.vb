@@ -531,7 +531,7 @@ Public Class frmBook
             End If
             If haserror Then
                 Me.m_ValidationError = True
-                VST.OptionData.Events(event_name).Sound.Play()
+                If VST.OptionData.Events(event_name).Selected Then VST.OptionData.Events(event_name).Sound.Play()
                 ' Retry (any answer but Cancel) keeps the cursor in the cell. Cancel lets it leave
                 ' with the value as entered.
                 If MsgBox(event_msg, MsgBoxStyle.RetryCancel, XVST.mainres.GetString("error.validation.caption")) <> MsgBoxResult.Cancel Then e.Cancel = True

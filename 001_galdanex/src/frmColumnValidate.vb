@@ -57,7 +57,7 @@ Public Class frmColumnValidate
                 .ResumeFormulaParsing()
                 If message <> "" Then
                     m_Book.ShowActiveCell(VerticalPosition.Nearest, HorizontalPosition.Nearest)
-                    VST.OptionData.Events(sound).Sound.Play()
+                    If VST.OptionData.Events(sound).Selected Then VST.OptionData.Events(sound).Sound.Play()
                     MsgBox(message, MsgBoxStyle.Information, XVST.mainres.GetString("error.validation.caption"))
                 Else
                     MsgBox(XVST.mainres.GetString("error.validation.none"), MsgBoxStyle.Information, XVST.mainres.GetString("error.validation.caption"))
