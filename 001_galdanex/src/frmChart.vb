@@ -239,6 +239,7 @@ Public Class frmChart
     ''' False; X = 1, 3, 4 gives True because 3 is not 2. One point gives False.
     ''' </summary>
     Private Function IsXYPlot() As Boolean
+        If Chart.ChartGroups.Group0.ChartData.SeriesList.Count = 0 Then Return False
         Dim cda As ChartDataArray = Chart.ChartGroups.Group0.ChartData.SeriesList(0).X
         For i As Integer = 1 To cda.Length - 1
             If Val(cda(i)) <> Val(cda(i - 1)) + 1 Then
