@@ -124,7 +124,7 @@ Partial Public Class frmChartWizard
                 l_ChartGroup.ChartType = C1.Win.C1Chart.Chart2DTypeEnum.XYPlot
                 l_ChartGroup.Stacked = False
                 For Each l_ChartDataSeries In chtChart.ChartGroups.Group0.ChartData.SeriesList
-                    l_ChartDataSeries.FitType = C1.Win.C1Chart.FitTypeEnum.Line
+                    l_ChartDataSeries.FitType = C1.Win.C1Chart.FitTypeEnum.Spline
                 Next
 
             Case "XYPlotBubble"

@@ -97,4 +97,14 @@ Public Class ChartTests
         ' R: chisq.test(table(a, b), correct = FALSE)
         Assert.Contains(shown, Function(g) g.Contains("3.0857 1 0.0790"))
     End Sub
+    <Fact>
+    Public Sub ColumnChartNamesItsSeriesWithTheWholeLabel()
+        Dim chart = GalleryChart("BarColumn", "dose group")
+        Assert.Equal("dose group", App.Run(Function() chart.Chart.ChartGroups.Group0.ChartData.SeriesList(0).Label))
+    End Sub
+    <Fact>
+    Public Sub SmoothLinesWithSymbolsChartDrawsASpline()
+        Dim chart = GalleryChart("XYPlotSmoothLinesSymbols")
+        Assert.Equal(C1.Win.C1Chart.FitTypeEnum.Spline, App.Run(Function() chart.Chart.ChartGroups.Group0.ChartData.SeriesList(0).FitType))
+    End Sub
 End Class
