@@ -733,7 +733,7 @@ Partial Public Class frmChartWizard
                             .PointLabels = m_point_labels
 
                             If Not chtChart.ChartGroups.Group0.ChartType = Chart2DTypeEnum.Pie Then
-                                .SerieLabels = New ArrayList(x_value.Label.Split())
+                                .SerieLabels = New ArrayList(New String() {x_value.Label})
                             End If
                             .XAxisTitle = x_value.Label
                             .YAxisTitle = x_factor_format
@@ -751,8 +751,11 @@ Partial Public Class frmChartWizard
                     Else
                         Dim group_value As IDFColumn = cboGroup.SelectedItem.DataValue
                         r_tmp_data = New ArrayList(group_value.GetFactor().Levels)
+                        Dim x_miss As Integer = -1, g_miss As Integer = -1
 
                         If chkExcludeMissingValue.Checked = True AndAlso m_point_labels.Contains(StatsSettings.StringMissingValue) Then
+                            x_miss = m_point_labels.IndexOf(StatsSettings.StringMissingValue)
+                            g_miss = r_tmp_data.IndexOf(StatsSettings.StringMissingValue)
                             m_point_labels.Remove(StatsSettings.StringMissingValue)
                             r_tmp_data.Remove(StatsSettings.StringMissingValue)
                         End If
@@ -770,29 +773,31 @@ Partial Public Class frmChartWizard
                         Dim data_count As Integer
 
                         For i = 0 To m_point_labels.Count - 1
+                            Dim xi As Integer = If(x_miss <> -1 AndAlso i >= x_miss, i + 1, i)
                             ' The denominator is the row count of this X level, so grouped
                             ' percentages add up within each X level. Example: 10 of 40 rows gives
                             ' 25.
-                            data_count = StatsFunctions.Count(x_value.SubColumn(subs1(i)))
+                            data_count = StatsFunctions.Count(x_value.SubColumn(subs1(xi)))
 
                             For ff = 0 To r_tmp_data.Count - 1
+                                Dim gi As Integer = If(g_miss <> -1 AndAlso ff >= g_miss, ff + 1, ff)
 
                                 If rdbYAxisFunction.Checked = True AndAlso Not cboFunction.SelectedItem Is Nothing AndAlso Not cboYAxis.SelectedItem Is Nothing Then
                                     ' Empty cells are skipped and keep 0, so the function is not
                                     ' run on an empty subset.
-                                    If subs(i, ff).Length <> 0 Then
+                                    If subs(xi, gi).Length <> 0 Then
                                         Dim ff1 As VST.CommonStat = cboFunction.SelectedItem.DataValue
                                         ' The value column is found again in m_DataFrame by its
                                         ' label, then restricted to this cell's rows.
-                                        m_dbl_data(ff)(i) = ff1.Compute(m_DataFrame.Item(m_DataFrame.IndexOfColumn(y_value.Label), subs(i, ff)))
+                                        m_dbl_data(ff)(i) = ff1.Compute(m_DataFrame.Item(m_DataFrame.IndexOfColumn(y_value.Label), subs(xi, gi)))
                                         x_factor_format = ff1.Text & mainres.GetString("title.of")
                                     End If
 
                                 ElseIf rdbYAxisPercent.Checked = True Then
-                                    m_dbl_data(ff)(i) = (CType(StatsFunctions.Count(m_DataFrame.Item(0, subs(i, ff))), Double) / CType(data_count, Double)) * 100
+                                    m_dbl_data(ff)(i) = (CType(StatsFunctions.Count(m_DataFrame.Item(0, subs(xi, gi))), Double) / CType(data_count, Double)) * 100
                                     x_factor_format = mainres.GetString("title.percent")
                                 Else
-                                    m_dbl_data(ff)(i) = StatsFunctions.Count(m_DataFrame.Item(0, subs(i, ff)))
+                                    m_dbl_data(ff)(i) = StatsFunctions.Count(m_DataFrame.Item(0, subs(xi, gi)))
                                     x_factor_format = mainres.GetString("title.count")
                                 End If
 

@@ -16,8 +16,9 @@ Public Class ChartTests
     ''' A new book (group x1, value x2), then the gallery item of this key clicked as the ribbon's gallery does, the
     ''' wizard given x1 on X and the mean of x2, and finished. Returns the new chart window.
     ''' </summary>
-    Private Shared Function GalleryChart(key As String) As frmChart
+    Private Shared Function GalleryChart(key As String, Optional label As String = "x1") As frmChart
         StatsTests.NewBook({1, 1, 2, 2, 2}, {4, 6, 3, 5, 10})
+        App.Run(Sub() App.Main.ActiveData.Book.ActiveSheet.Columns(0).Label = label)
         Dim charts = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).ToList)
         Assert.Equal("frmChartWizard", App.Dialog(Of frmChartWizard)(
             Sub()
