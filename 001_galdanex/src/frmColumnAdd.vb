@@ -77,7 +77,7 @@ Partial Public Class frmColumnAdd
 
         End Try
 
-        DialogResult = Windows.Forms.DialogResult.OK
+        If DialogResult <> Windows.Forms.DialogResult.Cancel Then DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
@@ -119,12 +119,12 @@ Partial Public Class frmColumnAdd
         ' List positions match column indexes. If the active column is just past the data, this
         ' selects the "end" entry.
         If m_Column.Index < lvwColumns.Items.Count Then
-            lvwColumns.SelectedItems.Add(lvwColumns.Items(m_Column.Index), True)
-            lvwColumns.ActiveItem = lvwColumns.SelectedItems(0)
             For i = 0 To m_Column.Index - 1
                 lvwColumns.PerformAction(UltraListViewAction.ActiveItemLast)
 
             Next i
+            lvwColumns.SelectedItems.Add(lvwColumns.Items(m_Column.Index), True)
+            lvwColumns.ActiveItem = lvwColumns.Items(m_Column.Index)
         End If
         ''
         With cboVariableType.Items

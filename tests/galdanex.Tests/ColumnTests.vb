@@ -160,4 +160,12 @@ Public Class ColumnTests
         Dim sheet As SheetView = NewBook("x", New Double() {1, 2, 3})
         Assert.Equal("exp(A1)", App.Run(Function() VST.ParseFormula(sheet, "exp(x)")))
     End Sub
+
+    <Fact>
+    Public Sub AddVariableInsertsAtTheActiveColumnWhenTheListIsLeftAsOpened()
+        Dim sheet As SheetView = NewBook("a", New Double() {1}, "b", New Double() {2}, "c", New Double() {3})
+        App.Run(Sub() sheet.SetActiveCell(0, 1))
+        App.Dialog(Of frmColumnAdd)(Sub() App.Click("tsbVariableAdd"), Sub(dlg) dlg.OK_Button.PerformClick())
+        App.Run(Sub() Assert.Equal({"1", "", "2", "3"}, Enumerable.Range(0, 4).Select(Function(c) sheet.Cells(0, c).Text)))
+    End Sub
 End Class
