@@ -29,6 +29,11 @@ Public Class frmColumnCopy
             If Me.cboColumn.SelectedItem IsNot Nothing AndAlso Me.cboColumn.SelectedItem.DataValue IsNot Nothing Then
                NewColIndex = DirectCast(Me.cboColumn.SelectedItem.DataValue, FarPoint.Win.Spread.Column).Index
             End If
+            ' Source column indices are taken from each selected item's column before any insertion,
+            ' so the list order does not matter.
+            For i = 0 To Me.lvwColumns.Items.Count - 1
+               If Me.lvwColumns.Items(i).IsSelected Then lvwIndex.Add(DirectCast(Me.lvwColumns.Items(i).Tag, FarPoint.Win.Spread.Column).Index)
+            Next
             If Me.chkOverwrite.Checked = False Then
                ' One empty column and one blank list item are inserted per selection, so list
                ' positions keep matching sheet column indices after the shift.
@@ -37,6 +42,9 @@ Public Class frmColumnCopy
                   Me.lvwColumns.Items.Insert(NewColIndex, New UltraListViewItem(""))
                   If NewColIndex >= aSheet.Columns.Count Then aSheet.Columns.Count += 1
                Next i
+               For j = 0 To lvwIndex.Count - 1
+                  If lvwIndex(j) >= NewColIndex Then lvwIndex(j) += Me.lvwColumns.SelectedItems.Count
+               Next
             End If
             Target = aSheet.Columns(NewColIndex)
             TextToDisplay = ""
@@ -44,11 +52,7 @@ Public Class frmColumnCopy
             If Me.cboColumn.SelectedItem Is Nothing Then
                TextToDisplay = Me.cboColumn.Text.Trim
             End If
-            ' List positions are used directly as source column indices, so list item i must stand
-            ' for sheet column i.
-            For i = 0 To Me.lvwColumns.Items.Count - 1
-               If Me.lvwColumns.Items(i).IsSelected Then lvwIndex.Add(i)
-            Next
+            ' Source column indices were collected above and shifted past any inserted columns.
             ' Makes room for all copies, e.g. target 5 with 3 selections needs at least 8 columns.
             aSheet.ColumnCount = Math.Max(aSheet.ColumnCount, lvwIndex.Count + Target.Index)
             For j = 0 To lvwIndex.Count - 1
@@ -90,7 +94,6 @@ Public Class frmColumnCopy
    End Sub
 
    Private Sub frmColumnCopy_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-      Dim i As Integer
       For Each Col As FarPoint.Win.Spread.Column In m_Book.ActiveSheet.Columns
          ' Only columns up to the last one with data are listed, starting at column 0.
          If Col.Index > m_Book.ActiveSheet.GetLastNonEmptyColumn(FarPoint.Win.Spread.NonEmptyItemFlag.Data) Then Exit For
@@ -111,9 +114,7 @@ Public Class frmColumnCopy
       If m_ActiveColIndex < Me.lvwColumns.Items.Count Then
          Me.lvwColumns.SelectedItems.Add(Me.lvwColumns.Items(m_ActiveColIndex))
          ' ...und für den Fokus braucht man noch den Cursor
-         For i = 0 To m_ActiveColIndex - 1
-            Me.lvwColumns.PerformAction(UltraListViewAction.ActiveItemUp)
-         Next
+         Me.lvwColumns.Items(m_ActiveColIndex).Activate()
       End If
    End Sub
 
