@@ -40,13 +40,13 @@ Public Class frmColumnCopyToMatrix
                 If _text = "" Then _text = "matrix_" + m_Matrices.Count.ToString
 
                 id = Now.Ticks.ToString
-                ' Incomplete rows are dropped only for a new matrix. An existing matrix is
-                ' refilled with every row.
+                ' Incomplete rows are dropped when the clean-rows option is checked.
                 If chkCleanRows.Checked Then _frm.CleanAndRemoveRows()
 
                 _m = New DataMatrix(id, _text, _frm.ToDoubleMatrix)
             Else
                 _m = cboMatrix.SelectedItem.DataValue
+                If chkCleanRows.Checked Then _frm.CleanAndRemoveRows()
                 ' An existing matrix keeps its identity and only has its table replaced.
                 _m.Table = _frm.ToDataTable
             End If

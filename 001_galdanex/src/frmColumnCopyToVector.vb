@@ -24,12 +24,12 @@ Public Class frmColumnCopyToVector
                 ' With 3 existing vectors, the default name is "vector_3".
                 If sdname = "" Then sdname = "vector_" & m_Vectors.Count.ToString
                 Dim skey As String = Date.Now.Ticks.ToString
-                ' Rows are cleaned only for a new vector; an existing vector gets the column as it
-                ' is.
+                ' Rows are cleaned when the clean-rows option is checked.
                 If chkCleanRows.Checked = True Then col = New CenterSpace.NMath.Stats.DFNumericColumn("xx", col).Clean()
                 vec = New VST.DataVector(skey, sdname, col.ToDoubleVector)
             Else
                 vec = DirectCast(cboVector.SelectedItem.DataValue, VST.DataVector)
+                If chkCleanRows.Checked = True Then col = New CenterSpace.NMath.Stats.DFNumericColumn("xx", col).Clean()
                 ' The existing vector keeps its key and name, and only its data is replaced.
                 vec.Table = col.ToDoubleVector.ToDataTable
             End If

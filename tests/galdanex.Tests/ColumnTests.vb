@@ -168,4 +168,22 @@ Public Class ColumnTests
         App.Dialog(Of frmColumnAdd)(Sub() App.Click("tsbVariableAdd"), Sub(dlg) dlg.OK_Button.PerformClick())
         App.Run(Sub() Assert.Equal({"1", "", "2", "3"}, Enumerable.Range(0, 4).Select(Function(c) sheet.Cells(0, c).Text)))
     End Sub
+
+    <Fact>
+    Public Sub ColumnCopiedIntoAnExistingMatrixDropsIncompleteRowsWhenAsked()
+        Dim sheet As SheetView = NewBook("x", New Double() {1, 2, 3})
+        App.Dialog(Of frmColumnCopyToMatrix)(Sub() App.Click("tsbVariableCopyToMatrix"),
+                                             Sub(dlg)
+                                                 dlg.cboMatrix.Text = "m"
+                                                 dlg.OK_Button.PerformClick()
+                                             End Sub)
+        App.Run(Sub() sheet.Cells(1, 0).Value = Nothing)
+        App.Dialog(Of frmColumnCopyToMatrix)(Sub() App.Click("tsbVariableCopyToMatrix"),
+                                             Sub(dlg)
+                                                 dlg.cboMatrix.SelectedIndex = 0
+                                                 dlg.chkCleanRows.Checked = True
+                                                 dlg.OK_Button.PerformClick()
+                                             End Sub)
+        App.Run(Sub() Assert.Equal(2, App.Main.ActiveData.XData.Matrices.Values.Single.Table.Rows.Count))
+    End Sub
 End Class
