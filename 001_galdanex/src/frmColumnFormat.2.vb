@@ -13,8 +13,12 @@ Partial Public Class frmColumnFormat
         ' The edits live only in m_Sheet until OK. Saving it to a temp file and opening that file
         ' into m_ActiveSheet copies the whole edited sheet back in one step; Cancel never does
         ' this, so its edits are dropped.
-        m_Sheet.Save(sFileName, False)
-        m_ActiveSheet.Open(sFileName)
+        Try
+            m_Sheet.Save(sFileName, False)
+            m_ActiveSheet.Open(sFileName)
+        Finally
+            If My.Computer.FileSystem.FileExists(sFileName) Then My.Computer.FileSystem.DeleteFile(sFileName)
+        End Try
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
