@@ -43,7 +43,6 @@ Partial Public Class frmColumnFormat
     Private Function InitializeEnums() As Boolean
         Dim _horalign As CellHorizontalAlignment
         Dim _veralign As CellVerticalAlignment
-        Dim _veralign1 As CellVerticalAlignment
         Dim _textori As FarPoint.Win.TextOrientation
         Dim _arrwkey As FarPoint.Win.SuperEdit.AcceptsArrowKeys
         Dim _automod As System.Windows.Forms.AutoCompleteMode
@@ -55,10 +54,6 @@ Partial Public Class frmColumnFormat
 
         For Each _veralign In [Enum].GetValues(GetType(CellVerticalAlignment))
             cboVerticalAlignment.Items.Add(_veralign, _veralign.ToString)
-        Next
-
-        For Each _veralign1 In [Enum].GetValues(GetType(CellVerticalAlignment))
-            cboVerticalAlignment.Items.Add(_veralign1, _veralign1.ToString)
         Next
 
         For Each _textori In [Enum].GetValues(GetType(FarPoint.Win.TextOrientation))
