@@ -31,7 +31,7 @@ Partial Class frmColumnSpecifications
         Dim DateTimeCellType6 As FarPoint.Win.Spread.CellType.DateTimeCellType = New FarPoint.Win.Spread.CellType.DateTimeCellType
         ComboBoxCellType10.ButtonAlign = FarPoint.Win.ButtonAlign.Left
         ComboBoxCellType10.EditorValue = FarPoint.Win.Spread.CellType.EditorValue.ItemData
-        ComboBoxCellType10.ItemData = New String() {"0", "1", "2", "3", "4", "6"}
+        ComboBoxCellType10.ItemData = New String() {"0", "1", "2", "3", "4", "5"}
         ComboBoxCellType10.Items = New String() {"None", "Character", "Word", "EllipsisCharacter", "EllipsisWord", "EllipsisPath"}
         Me.fpsVariables_Sheet1.Columns.Get(36).CellType = ComboBoxCellType10
         Me.fpsVariables_Sheet1.Columns.Get(36).Label = "StringTrim"
