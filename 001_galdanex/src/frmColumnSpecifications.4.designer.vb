@@ -300,7 +300,7 @@ Partial Class frmColumnSpecifications
         Me.fpsVariables_Sheet2.Columns.Get(35).Tag = "Static_"
         ComboBoxCellType17.ButtonAlign = FarPoint.Win.ButtonAlign.Right
         ComboBoxCellType17.EditorValue = FarPoint.Win.Spread.CellType.EditorValue.ItemData
-        ComboBoxCellType17.ItemData = New String() {"0", "1", "2", "3", "4", "6"}
+        ComboBoxCellType17.ItemData = New String() {"0", "1", "2", "3", "4", "5"}
         ComboBoxCellType17.Items = New String() {"None", "Character", "Word", "EllipsisCharacter", "EllipsisWord", "EllipsisPath"}
         Me.fpsVariables_Sheet2.Columns.Get(36).CellType = ComboBoxCellType17
         Me.fpsVariables_Sheet2.Columns.Get(36).Label = "Tailler Chaîne"
