@@ -38,8 +38,12 @@ Partial Public Class frmColumnSpecifications
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim File As String = My.Computer.FileSystem.GetTempFileName
-        m_Sheet.Save(File, False)
-        m_ActiveSheet.Open(File)
+        Try
+            m_Sheet.Save(File, False)
+            m_ActiveSheet.Open(File)
+        Finally
+            My.Computer.FileSystem.DeleteFile(File)
+        End Try
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
