@@ -79,7 +79,7 @@ Public Class frmColumnStack
                 ' column. The level column therefore lands one to its right, e.g. stack 5 and
                 ' level 6.
                 Dim levelColumn As Integer = 1 + vstSheet.GetLastNonEmptyColumn(NonEmptyItemFlag.Data)
-                If levelColumn + 1 = vstSheet.ColumnCount Then vstSheet.ColumnCount += 1
+                If levelColumn + 1 >= vstSheet.ColumnCount Then vstSheet.ColumnCount = levelColumn + 2
 
                 vstColLvl = vstSheet.Columns(levelColumn + 1)
                 vstColLvl.Label = cboLevel.Text
@@ -103,7 +103,7 @@ Public Class frmColumnStack
             ' target column.
             vstSheet.SetClipValue(-1, vstColStack.Index, -1, 1, Join(arrData.ToArray, vbCrLf))
             vstSheet.SetClipValue(-1, vstColLvl.Index, -1, 1, Join(arrStackData.ToArray, vbCrLf))
-            m_Book.Sheets.Add(vstSheet)
+            If IsNothing(cboSheet.SelectedItem) = True Then m_Book.Sheets.Add(vstSheet)
             m_Book.ActiveSheet = vstSheet
             DialogResult = Windows.Forms.DialogResult.OK
 
