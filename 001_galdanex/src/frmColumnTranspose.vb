@@ -61,17 +61,21 @@ Public Class frmColumnTranspose
 
                     .SetClipValue(-1, 1 + .GetLastNonEmptyColumn(NonEmptyItemFlag.Data), -1, _DataFrame.Cols + 1, _DataFrame.ToString(False, False, vbTab))
                     If Me.chkRowHeader.Checked Then
-                        .ColumnHeader.SetClipValue(0, 1 + i, 1, _DataFrame.Cols + 1, m_Book.ActiveSheet.RowHeader.GetClipValue(-1, 0, -1, 1).Replace(vbCrLf, ""))
+                        .ColumnHeader.SetClipValue(0, 1 + i, 1, _DataFrame.Cols + 1, m_Book.ActiveSheet.RowHeader.GetClipValue(-1, 0, -1, 1).Replace(vbCrLf, vbTab))
                     End If
                     If Me.chkColumnHeader.Checked Then
                         ' Runs after the data paste, so the row count follows the rows now filled.
-                        ' Tab-separated column headers are turned into lines so each header lands
-                        ' on its own row.
-                        .RowHeader.SetClipValue(0, 0, 1 + .GetLastNonEmptyRow(NonEmptyItemFlag.Data), 1, m_Book.ActiveSheet.ColumnHeader.GetClipValue(0, -1, 1, -1).Replace(vbTab, vbCrLf))
+                        ' The headers of the selected columns are joined into lines so each header
+                        ' lands on its own row.
+                        Dim _hdr As New System.Collections.Generic.List(Of String)
+                        For Each lvw As UltraListViewItem In Me.lvwColumns.SelectedItems()
+                            _hdr.Add(m_Book.ActiveSheet.ColumnHeader.GetClipValue(0, lvw.Index, 1, 1).TrimEnd(ControlChars.Cr, ControlChars.Lf))
+                        Next
+                        .RowHeader.SetClipValue(0, 0, 1 + .GetLastNonEmptyRow(NonEmptyItemFlag.Data), 1, String.Join(vbCrLf, _hdr.ToArray()))
                     End If
                 End With
 
-                m_Book.Sheets.Add(_sht)
+                If Me.cboSheet.SelectedItem Is Nothing Then m_Book.Sheets.Add(_sht)
                 m_Book.ActiveSheet = _sht
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             Catch ex As Exception

@@ -186,4 +186,21 @@ Public Class ColumnTests
                                              End Sub)
         App.Run(Sub() Assert.Equal(2, App.Main.ActiveData.XData.Matrices.Values.Single.Table.Rows.Count))
     End Sub
+
+    <Fact>
+    Public Sub TransposeNamesTheRowsAfterTheChosenColumns()
+        NewBook("a", New Double() {1, 2}, "b", New Double() {3, 4}, "c", New Double() {5, 6})
+        App.Dialog(Of frmColumnTranspose)(Sub() App.Click("tsbVariableTranspose"),
+                                          Sub(dlg)
+                                              dlg.lvwColumns.SelectedItems.Clear()
+                                              dlg.lvwColumns.SelectedItems.Add(dlg.lvwColumns.Items(2))
+                                              dlg.chkColumnHeader.Checked = True
+                                              dlg.cboSheet.Text = "t"
+                                              dlg.OK_Button.PerformClick()
+                                          End Sub)
+        App.Run(Sub()
+                    Dim sheet As SheetView = App.Main.ActiveData.Book.ActiveSheet
+                    Assert.Equal({"t", "c", "5", "6"}, {sheet.SheetName, sheet.RowHeader.Cells(0, 0).Text, sheet.Cells(0, 0).Text, sheet.Cells(0, 1).Text})
+                End Sub)
+    End Sub
 End Class
