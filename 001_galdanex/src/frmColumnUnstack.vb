@@ -71,7 +71,9 @@ Public Class frmColumnUnstack
                     shNewsheet.SetClipValue(-1, 1 + shNewsheet.GetLastNonEmptyColumn(NonEmptyItemFlag.Data), -1, 1, Join(newcols(ky).ToStringArray, vbNewLine))
                 Next
             Next
-            m_Book.Sheets.Add(shNewsheet)
+            If cboSheet.SelectedItem Is Nothing Then
+                m_Book.Sheets.Add(shNewsheet)
+            End If
             m_Book.ActiveSheet = shNewsheet
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
