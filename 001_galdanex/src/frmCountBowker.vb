@@ -289,7 +289,7 @@ Public Class frmCountBowker
                 Else
                     eval = Math.Sqrt(x2theo / dMatrix1(i1, i2) / CType(IIf(i1 < i2, i1 - 1, i2 - 1), Double))
                 End If
-                df.AddRow(XVST.mainres.GetString("test.stat.asso.cramer"), Format(eval, m_NumericFormat))
+                df.AddRow(XVST.mainres.GetString("test.stat.asso.cramer"), If(i1 < 2 OrElse i2 < 2, "****", Format(eval, m_NumericFormat)))
             End If
 
             If chkStatPhi.Checked Then

@@ -246,7 +246,7 @@ Public Class frmCountLikelihoodRatio
                     ' V = √(χ²/(N·(min(r,c) - 1))).
                     valeur = Math.Sqrt(khi2/A(nrow, ncol)/CDbl(IIf(nrow < ncol, nrow - 1, ncol - 1)))
                 End If
-                df.AddRow(mainres.GetString("test.stat.asso.cramer"), Format(valeur, m_NumericFormat))
+                df.AddRow(mainres.GetString("test.stat.asso.cramer"), If(nrow < 2 OrElse ncol < 2, "****", Format(valeur, m_NumericFormat)))
             End If
 
             If chkStatPhi.Checked Then

@@ -401,7 +401,7 @@ Public Class frmCountPearson
 
                 End If
 
-                dataFrame.AddRow(mainres.GetString("test.stat.asso.cramer"), Format(dblStatAsso, m_NumericFormat))
+                dataFrame.AddRow(mainres.GetString("test.stat.asso.cramer"), If(intRows < 2 OrElse intCols < 2, "****", Format(dblStatAsso, m_NumericFormat)))
 
             End If
 
