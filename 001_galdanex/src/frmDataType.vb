@@ -96,12 +96,13 @@ Public Class frmDataType
 
         ' Set the selected item
         If m_ActiveColIndex < lvwColumns.Items.Count Then
-            lvwColumns.SelectedItems.Add(lvwColumns.Items(m_ActiveColIndex))
-            lvwColumns.Items(m_ActiveColIndex).Activate()
-
             For j As Integer = 0 To m_ActiveColIndex - 1
                 lvwColumns.PerformAction(UltraListViewAction.SelectFirstItem)
             Next
+
+            lvwColumns.SelectedItems.Clear()
+            lvwColumns.SelectedItems.Add(lvwColumns.Items(m_ActiveColIndex))
+            lvwColumns.Items(m_ActiveColIndex).Activate()
         End If
 
         ' New type list

@@ -203,4 +203,14 @@ Public Class ColumnTests
                     Assert.Equal({"t", "c", "5", "6"}, {sheet.SheetName, sheet.RowHeader.Cells(0, 0).Text, sheet.Cells(0, 0).Text, sheet.Cells(0, 1).Text})
                 End Sub)
     End Sub
+
+    <Fact>
+    Public Sub DataTypeOpensWithTheActiveColumnChosen()
+        Dim sheet As SheetView = NewBook("a", New Double() {1}, "b", New Double() {2}, "c", New Double() {3})
+        App.Run(Sub() sheet.SetActiveCell(0, 2))
+        Dim chosen As String() = Nothing
+        App.Dialog(Of frmDataType)(Sub() App.Click("tsbVariableDataType"),
+                                   Sub(dlg) chosen = dlg.lvwColumns.SelectedItems.Cast(Of Infragistics.Win.UltraWinListView.UltraListViewItem).Select(Function(i) CStr(i.Value)).ToArray)
+        Assert.Equal({"c"}, chosen)
+    End Sub
 End Class
