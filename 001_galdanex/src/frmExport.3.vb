@@ -135,8 +135,11 @@ Partial Public Class frmExport
                     ' grid. The string is the column separator followed by the row separator vbCr.
                     strOldDel = CType(m_Item, frmGrid).Grid.ClipSeparators
                     If iFormat = FileFormatEnum.TextCustom Then CType(m_Item, frmGrid).Grid.ClipSeparators = strDel & vbCr
-                    CType(m_Item, frmGrid).Grid.SaveGrid(strFileName, iFormat, ffFlag)
-                    If iFormat = FileFormatEnum.TextCustom Then CType(m_Item, frmGrid).Grid.ClipSeparators = strOldDel
+                    Try
+                        CType(m_Item, frmGrid).Grid.SaveGrid(strFileName, iFormat, ffFlag)
+                    Finally
+                        If iFormat = FileFormatEnum.TextCustom Then CType(m_Item, frmGrid).Grid.ClipSeparators = strOldDel
+                    End Try
                 Case ieMode.GridXML
                     CType(m_Item, frmGrid).Grid.WriteXml(strFileName)
                 Case ieMode.SheetExcel, ieMode.SheetHTML, ieMode.SheetPDF, ieMode.SheetText, ieMode.SheetXML
@@ -195,7 +198,7 @@ Partial Public Class frmExport
                             If rdbObjectSelected.Checked Then
                                 ' With no selection the whole sheet is saved. Otherwise only the
                                 ' first selected range is saved, and further ranges are ignored.
-                                If Sheet.GetSelections()(0) Is Nothing Then
+                                If Sheet.GetSelections().Length = 0 OrElse Sheet.GetSelections()(0) Is Nothing Then
                                     Sheet.SaveHtml(strFileName)
                                 Else
                                     With Sheet.GetSelection(0)
@@ -335,7 +338,7 @@ Partial Public Class frmExport
                                 Next
                             End With
                             If rdbObjectSelected.Checked Then
-                                If Sheet.GetSelections()(0) Is Nothing Then
+                                If Sheet.GetSelections().Length = 0 OrElse Sheet.GetSelections()(0) Is Nothing Then
                                     Sheet.SaveTextFile(strFileName, TextFileFlag, includeHeader, vbCrLf, strDelimiter, "")
                                 Else
                                     With Sheet.GetSelection(0)

@@ -86,4 +86,12 @@ Public Class FileTests
                     Assert.Equal("2.5", sh.Cells(2, 0).Text)
                 End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TextExportOfTheSelectionWithNoneSelectedWritesTheSheet()
+        StatsTests.NewBook({1.5, 2.5})
+        App.Run(Sub() App.Main.ActiveData.Book.ActiveSheet.ClearSelection())
+        Dim file As String = Export(ieMode.SheetText, Path.Combine(Dir, "all.txt"), Sub(d) d.rdbObjectSelected.Checked = True)
+        Assert.Contains("2.5", IO.File.ReadAllText(file))
+    End Sub
 End Class
