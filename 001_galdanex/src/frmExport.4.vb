@@ -176,9 +176,8 @@ Partial Public Class frmExport
         Else
             ' Update the type text.
 
-            txtFileName.Text = Path.GetDirectoryName(txtFileName.Text.Trim) _
-             + "\" + Path.GetFileNameWithoutExtension(txtFileName.Text.Trim) _
-             + CType(cboType.SelectedItem, ieType).Extension
+            txtFileName.Text = Path.ChangeExtension(txtFileName.Text.Trim, _
+             CType(cboType.SelectedItem, ieType).Extension)
             ' Set the tab.
 
             m_Mode = CType(cboType.SelectedItem, ieType).Mode

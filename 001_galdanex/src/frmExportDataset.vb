@@ -129,7 +129,7 @@ Public Class frmExportDataset
 
     Private Sub cboType_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboType.SelectedIndexChanged
         If m_Loading Then Exit Sub
-        txtFileName.Text = Path.GetDirectoryName(txtFileName.Text.Trim) & "\" & Path.GetFileNameWithoutExtension(txtFileName.Text.Trim) & CType(cboType.SelectedItem, ieType).Extension
+        txtFileName.Text = Path.ChangeExtension(txtFileName.Text.Trim, CType(cboType.SelectedItem, ieType).Extension)
 
         m_iType = DirectCast(cboType.SelectedItem, ieType)
         Select Case m_iType.Mode
