@@ -62,6 +62,8 @@ Public Class frmGrid
                     p.Save(FileName)
                 Case ".txt" ' Save TXT, Ansii Text File
                     Grid.SaveGrid(FileName, C1.Win.C1FlexGrid.FileFormatEnum.TextTab, C1.Win.C1FlexGrid.FileFlags.IncludeFixedCells)
+                Case Else
+                    Return False
             End Select
             ' PDF is left out on purpose in effect: a PDF save does not rename the window, touch
             ' the recent-file list or clear the "*" marker, so the document still counts as

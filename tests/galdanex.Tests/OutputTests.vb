@@ -268,4 +268,14 @@ Public Class OutputTests
         Next
         Return shown.ToString()
     End Function
+
+    <Fact>
+    Public Sub GridSavedAsAnUnknownTypeIsNotTakenAsSaved()
+        Dim file As String = Path.Combine(Run.NewFolder(), "table.dat")
+        Dim g = App.Run(Function() CType(App.Main.Create(New frmGrid, VST.DocumentClass.Grid, True, ""), frmGrid))
+        Dim saved As Boolean = True
+        Answer(Sub() App.Run(Sub() saved = g.SaveDocument(True)), file)
+        App.Run(Sub() g.Dispose())
+        Assert.False(saved)
+    End Sub
 End Class
