@@ -33,7 +33,7 @@ Public Class frmImportDataset
 
         ' Reads the file again under the chosen name rather than reusing the preview, because the
         ' preview object is removed after every read.
-        ReadDataset(RMakeName(cboDataset.Text.Trim), True)
+        If Not ReadDataset(RMakeName(cboDataset.Text.Trim), True) Then Exit Sub
 
         Me.DialogResult = DialogResult.OK
         Me.Close()
@@ -221,7 +221,14 @@ Public Class frmImportDataset
     Private Sub txtVariableDelimiter_TextChanged(sender As Object, e As System.EventArgs) Handles txtVariableDelimiter.TextChanged, txtVariableDelimiter.GotFocus
         ' Typing in or entering the custom box selects the fifth option. That raises ValueChanged,
         ' which re-reads the file using this text as the separator.
-        rdbDelimiterVariable.CheckedIndex = 4
+        If rdbDelimiterVariable.CheckedIndex = 4 Then
+            If m_Loading Then Exit Sub
+            If m_Separator = txtVariableDelimiter.Text Then Exit Sub
+            m_Separator = txtVariableDelimiter.Text
+            ReadDataset()
+        Else
+            rdbDelimiterVariable.CheckedIndex = 4
+        End If
     End Sub
 
     Private Sub chkHeader_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkHeader.CheckedChanged, chkRow_Names.CheckedChanged, txtDec.Leave, txtNa_Strings.Leave, chkTrim_Values.CheckedChanged, chkTrim_Factor_Names.CheckedChanged, chkUse_Value_Labels.CheckedChanged, chkConvertName.CheckedChanged, txtkMax_Value_Labels.Leave, chkNot_As_Is.CheckedChanged, chkConvert_Underscore.CheckedChanged, chkConvert_Factors.CheckedChanged, chkConvert_Dates.CheckedChanged, chkLower_Case_Names.CheckedChanged, chkGuess_Broken_Dates.CheckedChanged, chkRead_Deleted.CheckedChanged
@@ -291,7 +298,7 @@ Public Class frmImportDataset
             End Select
 
             If Not RSource(mCommand, mLogDevice, mDataFrameDevice, _AddCommand) Then
-                Me.DialogResult = Windows.Forms.DialogResult.OK
+                Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 Me.Close()
                 Return False
             End If

@@ -312,4 +312,19 @@ Public Class RTests
                     Assert.Equal({"4.5", "1"}, {sheet.Cells(0, 0).Text, sheet.RowHeader.Cells(0, 0).Text})
                 End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ImportDatasetRereadsWhenTheOwnDelimiterIsChanged()
+        SetupR()
+        Dim file As String = Path.Combine(NewFolder(), "kinds.txt")
+        IO.File.WriteAllText(file, "height;kind" & vbLf & "4.5;a" & vbLf & "6;b" & vbLf)
+        Dim header As String = ""
+        App.Dialog(Of frmImportDataset)(Sub() OutputTests.Answer(Sub() App.Click("tsbR.dataset.import"), file),
+                                        Sub(d)
+                                            d.txtVariableDelimiter.Text = ","
+                                            d.txtVariableDelimiter.Text = ";"
+                                            header = d.DataView.ActiveSheet.ColumnHeader.Cells(0, 1).Text
+                                        End Sub)
+        Assert.Equal("kind", header)
+    End Sub
 End Class
