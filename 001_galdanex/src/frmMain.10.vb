@@ -210,6 +210,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lvwErrorList_DoubleClick(sender As Object, e As System.EventArgs) Handles lvwErrorList.DoubleClick
+        If lvwErrorList.SelectedItems.Count = 0 Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         ' The list index is reversed before it is passed on. With 10 entries, selected index 0
         ' maps to 9, and index 9 maps to 0. A selected item is required.
