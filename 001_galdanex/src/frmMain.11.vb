@@ -190,7 +190,7 @@ Partial Public Class frmMain
                 tlbManager.Tools("tsbEditGoto").SharedProps.Enabled = True
                 eRecordType = MDIChild.Report
             ElseIf TypeOf (ActiveMdiChild) Is frmGrid Then
-                txtFormulaGrid.Tag = frmGrid
+                txtFormulaGrid.Tag = DirectCast(ActiveMdiChild, frmGrid)
                 With DirectCast(ActiveMdiChild, frmGrid).Grid
                     txtFormulaGrid.Text = .CursorCell.DataDisplay
                     txtFormulaCellRef.Text = ""
@@ -316,7 +316,7 @@ Partial Public Class frmMain
 
         ' The registry options are removed before GetOptions runs, so options load from scratch.
         If My.Application.CommandLineArgs.Contains("/InitOption") Then
-            My.Computer.Registry.CurrentUser.DeleteSubKeyTree(VSTSubKey)
+            My.Computer.Registry.CurrentUser.DeleteSubKeyTree(VSTSubKey, False)
         End If
 
 

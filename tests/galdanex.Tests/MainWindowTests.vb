@@ -216,4 +216,36 @@ Public Class MainWindowTests
                     End Sub)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ViewButtonUncheckedClosesItsPaneAndStaysUnchecked()
+        App.Run(Sub()
+                    With App.Main
+                        Dim tool = CType(.tlbManager.Tools("tsbViewCommandHistory"), Infragistics.Win.UltraWinToolbars.StateButtonTool)
+                        .ShowPanes(.pnlCommandHistory, True)
+                        ' A click on the checked button unchecks it, then runs the tool's click.
+                        tool.Checked = False
+                        App.Click("tsbViewCommandHistory")
+                        Assert.False(tool.Checked)
+                        Assert.True(.dockManager.ControlPanes(.pnlCommandHistory).Closed)
+                        tool.Checked = True
+                        App.Click("tsbViewCommandHistory")
+                        Assert.False(.dockManager.ControlPanes(.pnlCommandHistory).Closed)
+                    End With
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FormulaBarEditGoesToTheActiveDataGrid()
+        Using New StatsTests
+            App.Run(Sub()
+                        Dim g = CType(App.Main.Create(New frmGrid, DocumentClass.Grid, True, ""), frmGrid)
+                        g.Grid.Rows.Count = 2
+                        g.Grid.Cols.Count = 2
+                        g.Grid.Select(1, 1)
+                        App.Main.txtFormulaGrid.Text = "42"
+                        Assert.Equal("42", g.Grid.GetDataDisplay(1, 1))
+                    End Sub)
+        End Using
+    End Sub
 End Class
