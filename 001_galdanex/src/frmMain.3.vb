@@ -114,6 +114,7 @@ Partial Public Class frmMain
             .SetValue("Location.Y", Me.Location.Y)
             .SetValue("Size.W", Me.Size.Width)
             .SetValue("Size.H", Me.Size.Height)
+            .Close()
         End With
 
         'Logging
@@ -126,6 +127,7 @@ Partial Public Class frmMain
             .SetValue("MaxFileSize", My.Application.Log.DefaultFileLogWriter.MaxFileSize / 1024)
             .SetValue("AutoFlush", My.Application.Log.DefaultFileLogWriter.AutoFlush)
             .SetValue("LogFileCreationSchedule", CInt(My.Application.Log.DefaultFileLogWriter.LogFileCreationSchedule))
+            .Close()
         End With
 
         With Registry.CurrentUser.CreateSubKey(VST.VSTSubKey & "\History")
@@ -135,6 +137,7 @@ Partial Public Class frmMain
             .SetValue("MaxFileSize", VST.VSTRLogCommand.DefaultFileLogWriter.MaxFileSize / 1024)
             .SetValue("AutoFlush", VST.VSTRLogCommand.DefaultFileLogWriter.AutoFlush)
             .SetValue("LogFileCreationSchedule", CInt(VST.VSTRLogCommand.DefaultFileLogWriter.LogFileCreationSchedule))
+            .Close()
         End With
 
         'General settings
@@ -210,6 +213,7 @@ Partial Public Class frmMain
             'R Integration
             .SetValue("REcho", VST.OptionData.REcho)
             .SetValue("RMaxDeparseLength", VST.OptionData.RMaxDeparseLength)
+            .Close()
         End With
 
         ' spelling and auto correct
@@ -228,6 +232,7 @@ Partial Public Class frmMain
             .SetValue("ConsiderationRange", VST.OptionData.SpellConsiderationRange)
             .SetValue("SplitWordThreshold", VST.OptionData.SpellSplitWordThreshold)
             .SetValue("SuggestionMethod", VST.OptionData.SpellSuggestionMethod)
+            .Close()
         End With
 
         ' sounds
@@ -255,6 +260,7 @@ Partial Public Class frmMain
             .SetValue("SoundUnlisted", VST.OptionData.Events(VST.CommonSound.unlisted).Selected)
             .SetValue("AudioInvalidCellValue", VST.OptionData.Events(VST.CommonSound.InvalidCellValue).Path)
             .SetValue("SoundInvalidCellValue", VST.OptionData.Events(VST.CommonSound.InvalidCellValue).Selected)
+            .Close()
         End With
 
         ' project
@@ -269,6 +275,7 @@ Partial Public Class frmMain
                 .SetValue(column.Key & "_Sorting", CInt(column.Sorting))
             Next
             .SetValue("ViewIcon", CInt(lvwProject.View))
+            .Close()
         End With
 
         Return (True)
@@ -280,13 +287,14 @@ Partial Public Class frmMain
         ' itself.
         Dim sTmpFile As String = My.Computer.FileSystem.GetTempFileName()
         Dim sTmp() As String
+        Dim logStream As System.IO.StreamReader = Nothing
 
         Me.Cursor = Cursors.WaitCursor
 
         Try
             ' Mono's FullLogFileName only names the log (.NET's opens, and so creates, it): no file yet is no history.
             If My.Computer.FileSystem.FileExists(VST.VSTRLogCommand.DefaultFileLogWriter.FullLogFileName) Then My.Computer.FileSystem.CopyFile(VST.VSTRLogCommand.DefaultFileLogWriter.FullLogFileName, sTmpFile, True)
-            Dim logStream As System.IO.StreamReader = System.IO.File.OpenText(sTmpFile)
+            logStream = System.IO.File.OpenText(sTmpFile)
             Dim item As ListViewItem
             Do While logStream.Peek() >= 0
                 ' FileLogWriter lines are tab-separated as source, event type, id, message, so
@@ -307,6 +315,9 @@ Partial Public Class frmMain
         Catch ex As Exception
             VST.WriteLogMessages(ex, TraceEventType.Error, "", True, VST.CommonSound.newerror, True)
             Return False
+        Finally
+            If logStream IsNot Nothing Then logStream.Close()
+            If My.Computer.FileSystem.FileExists(sTmpFile) Then My.Computer.FileSystem.DeleteFile(sTmpFile)
         End Try
     End Function
 
@@ -317,25 +328,25 @@ Partial Public Class frmMain
 
         Try
             'save layout of the main form
-            fsLayout = New IO.FileStream(m_UserPath & "\ToolbarLayout.dat", IO.FileMode.OpenOrCreate)
+            fsLayout = New IO.FileStream(m_UserPath & "\ToolbarLayout.dat", IO.FileMode.Create)
             fsLayout.Seek(0, IO.SeekOrigin.Begin)
             tlbManager.SaveAsBinary(fsLayout, True)
             fsLayout.Close()
 
             ' save layout of the project form
-            fsLayout = New IO.FileStream(m_UserPath & "\ProjectLayout.dat", IO.FileMode.OpenOrCreate)
+            fsLayout = New IO.FileStream(m_UserPath & "\ProjectLayout.dat", IO.FileMode.Create)
             fsLayout.Seek(0, IO.SeekOrigin.Begin)
             tlbProject.SaveAsBinary(fsLayout, True)
             fsLayout.Close()
 
             'save layout of MDI form
-            fsLayout = New IO.FileStream(m_UserPath & "\TabbedMdiLayout.dat", IO.FileMode.OpenOrCreate)
+            fsLayout = New IO.FileStream(m_UserPath & "\TabbedMdiLayout.dat", IO.FileMode.Create)
             fsLayout.Seek(0, IO.SeekOrigin.Begin)
             tabMDIManager.SaveAsBinary(fsLayout)
             fsLayout.Close()
 
             ' save layout of dock manager
-            fsLayout = New IO.FileStream(m_UserPath & "\DockLayout.dat", IO.FileMode.OpenOrCreate)
+            fsLayout = New IO.FileStream(m_UserPath & "\DockLayout.dat", IO.FileMode.Create)
             fsLayout.Seek(0, IO.SeekOrigin.Begin)
             dockManager.SaveAsBinary(fsLayout)
             fsLayout.Close()
@@ -371,7 +382,7 @@ Partial Public Class frmMain
                     ' load resource file here
                     xmlDoc = New Xml.XmlDocument
                     Try
-                        xmlDoc.LoadXml(XVST.mainres.GetString("auto.correct." & LangName.ToLower & ".xml"))
+                        xmlDoc.LoadXml(If(XVST.mainres.GetString("auto.correct." & LangName.ToLower & ".xml"), XVST.mainres.GetString("auto.correct.xml")))
                     Catch ex As MissingManifestResourceException
                         ' Falls back to the general list when the lookup of the language-specific
                         ' resource throws MissingManifestResourceException.
