@@ -25,12 +25,15 @@ Partial Public Class frmMain
         Dim VSTDefaultLocation As New Point(My.Computer.Screen.Bounds.Width * 0.05, My.Computer.Screen.Bounds.Height * 0.1)
         Dim VSTDefaultSize As New Size(My.Computer.Screen.Bounds.Width * 0.9, My.Computer.Screen.Bounds.Height * 0.8)
 
+        Dim K As RegistryKey = Nothing
+        Dim A As RegistryKey = Nothing
         Try
             'general
-            Dim K As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(VSTSubKey & "\General")
+            K = My.Computer.Registry.CurrentUser.CreateSubKey(VSTSubKey & "\General")
             Dim State As FormWindowState = CType(K.GetValue("WindowState", FormWindowState.Normal), FormWindowState)
             Dim tmpLocation As New Point(CType(K.GetValue("Location.X", VSTDefaultLocation.X), Integer), CType(K.GetValue("Location.Y", VSTDefaultLocation.Y), Integer))
             Dim tmpSize As New Size(CType(K.GetValue("Size.W", VSTDefaultSize.Width), Integer), CType(K.GetValue("Size.H", VSTDefaultSize.Height), Integer))
+            K.Close()
             K = Nothing
 
             ' Saved bounds are used only for a normal window. A maximized window gets the default
@@ -71,6 +74,7 @@ Partial Public Class frmMain
 
             OptionData.SpellSplitWordThreshold = CType(K.GetValue("SplitWordThreshold", 2), Integer)
             OptionData.SpellSuggestionMethod = CType(K.GetValue("SuggestionMethod", 0), Integer)
+            K.Close()
             K = Nothing
 
             ' Only methods 0 and 1 are accepted. Any other stored number falls back to 0.
@@ -163,6 +167,7 @@ Partial Public Class frmMain
             OptionData.REcho = CType(K.GetValue("REcho", True), Boolean)
             OptionData.RMaxDeparseLength = CType(K.GetValue("RMaxDeparseLength", 192), Integer)
 
+            K.Close()
             K = Nothing
 
             ' A value of only spaces also falls back to the resource label. The stored text itself
@@ -192,14 +197,16 @@ Partial Public Class frmMain
             OptionData.Events.Add(CommonSound.duplicated, New XEvent(K.GetValue("AudioDuplicated", "").ToString(), CommonSound.duplicated, CType(K.GetValue("SoundDuplicated", True), Boolean)))
             OptionData.Events.Add(CommonSound.unlisted, New XEvent(K.GetValue("AudioUnlisted", "").ToString(), CommonSound.unlisted, CType(K.GetValue("SoundUnlisted", True), Boolean)))
             OptionData.Events.Add(CommonSound.InvalidCellValue, New XEvent(K.GetValue("AudioInvalidCellValue", "").ToString(), CommonSound.InvalidCellValue, CType(K.GetValue("SoundInvalidCellValue", True), Boolean)))
+            K.Close()
             K = Nothing
 
             'AutoCorrection
             Dim L As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(VSTSubKey & "\AutoCorrection\" & CType(CurrentLanguage, String))
+            L.Close()
             L = Nothing
 
             'project manager
-            Dim A As RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(VSTSubKey & "\Project")
+            A = My.Computer.Registry.CurrentUser.CreateSubKey(VSTSubKey & "\Project")
             ' Each column's layout is stored under its key plus a suffix. The current column
             ' values serve as defaults, so missing entries leave the column unchanged.
             For Each lvscCol As UltraListViewSubItemColumn In lvwProject.SubItemColumns
@@ -209,6 +216,7 @@ Partial Public Class frmMain
                 lvscCol.Sorting = CType(A.GetValue(lvscCol.Key & "_Sorting", lvscCol.Sorting), Infragistics.Win.UltraWinListView.Sorting)
             Next
             lvwProject.View = CType(A.GetValue("ViewIcon", lvwProject.View), UltraListViewStyle)
+            A.Close()
             A = Nothing
 
             VSTApplication.IsLicensed = False
@@ -220,6 +228,9 @@ Partial Public Class frmMain
         Catch ex As Exception
             WriteLogMessages(ex, TraceEventType.Error, "", True, CommonSound.newerror, True)
             Return False
+        Finally
+            If K IsNot Nothing Then K.Close()
+            If A IsNot Nothing Then A.Close()
         End Try
     End Function
 
