@@ -22,11 +22,11 @@ Partial Public Class frmMain
         ' toolbar's check-changed handler. They are switched back on right after.
         tlbManager.EventManager.SetEnabled(Infragistics.Win.UltraWinToolbars.ToolbarEventIds.AfterToolCheckChanged, False)
         If _ctl Is Me.pnlCmdWindow Then
-            CType(tlbManager.Tools("tsbViewCommandWindow"), Infragistics.Win.UltraWinToolbars.StateButtonTool).Checked = True
+            CType(tlbManager.Tools("tsbViewCommandWindow"), Infragistics.Win.UltraWinToolbars.StateButtonTool).Checked = _Show
         ElseIf _ctl Is Me.pnlWeb Then
-            CType(tlbManager.Tools("tsbViewBrowserWindow"), Infragistics.Win.UltraWinToolbars.StateButtonTool).Checked = True
+            CType(tlbManager.Tools("tsbViewBrowserWindow"), Infragistics.Win.UltraWinToolbars.StateButtonTool).Checked = _Show
         ElseIf _ctl Is Me.pnlCommandHistory Then
-            CType(tlbManager.Tools("tsbViewCommandHistory"), Infragistics.Win.UltraWinToolbars.StateButtonTool).Checked = True
+            CType(tlbManager.Tools("tsbViewCommandHistory"), Infragistics.Win.UltraWinToolbars.StateButtonTool).Checked = _Show
         End If
         tlbManager.EventManager.SetEnabled(Infragistics.Win.UltraWinToolbars.ToolbarEventIds.AfterToolCheckChanged, True)
         ' Pending window messages are handled here so the pane change is processed before the list
