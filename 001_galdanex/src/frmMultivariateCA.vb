@@ -71,7 +71,7 @@ Public Class frmMultivariateCA
             ' before it are principal. E.g. 4 with six variables gives three principal and three
             ' supplementary columns. 0 or 1 leaves fewer than two principal columns and is
             ' rejected below.
-            jpColCnt = CInt(txtSuppColumn.Value) - 1
+            jpColCnt = Math.Min(CInt(txtSuppColumn.Value) - 1, df.Cols)
         End If
 
         If Not (txtSuppRow.Value Is Nothing) AndAlso Not IsDBNull(txtSuppRow.Value) Then
@@ -411,7 +411,7 @@ Public Class frmMultivariateCA
 
                             Sep &= vbCrLf & "Variable".PadLeft(Length) & " |"
                             For K = 0 To jpColCnt - 2
-                                Sep &= mainres.GetString("multivariate.out.109") & Format(K, "@@ ") & "|"
+                                Sep &= mainres.GetString("multivariate.out.109") & (K + 1).ToString.PadRight(2) & "|"
                             Next
                             Sep &= vbCrLf
                             Sep &= New String("—"c, Length) & "-*" & strCount & vbCrLf
@@ -576,7 +576,7 @@ Public Class frmMultivariateCA
 
                             dInertie += Distmm
                             If OptionData.InsertPageBreak Then
-                                If I2 = OptionData.MaxLineCount AndAlso I <> Bor(I1 + 1) Then
+                                If I2 = OptionData.MaxLineCount AndAlso I <> Bor(I1 + 1) - 1 Then
                                     Sep = Sep & ChrW(12) & vbCrLf
                                     Sep = Sep & StrLine & TitreBorder(I1) & StrLine.Replace(vbCrLf, "")
                                     I2 = 0
@@ -653,7 +653,7 @@ SuivantF:       Next
 
                             dInertie = dInertie + Distmm
                             If OptionData.InsertPageBreak Then
-                                If I2 = OptionData.MaxLineCount AndAlso I <> Bor(I1 + 1) Then
+                                If I2 = OptionData.MaxLineCount AndAlso I <> Bor(I1 + 1) - 1 Then
                                     Sep = Sep & ChrW(12) & vbCrLf
                                     Sep = Sep & StrLine & TitreBorder(I1) & StrLine
                                     I2 = 0
@@ -674,7 +674,7 @@ SuivantC:       Next
 
             'Sauvegarde les valeurs propres
             If chkSaveEigenValue.Checked Then
-                Vectors.Add(New KeyValuePair(Of String, DoubleVector)("EigenValue", jp.Resize(jp.Length - 1)))
+                Vectors.Add(New KeyValuePair(Of String, DoubleVector)("EigenValue", jp))
             End If
 
             'Sauvegarde les vecteurs propres
@@ -715,6 +715,10 @@ SuivantC:       Next
             ' text Sep held at that point.
             WriteLogMessages(ex, TraceEventType.Error, "", False, CommonSound.newerror, True)
             ShowErrorList = True
+        Finally
+            If sr IsNot Nothing Then sr.Close()
+            If sw IsNot Nothing Then sw.Close()
+            If File.Exists(temp) Then File.Delete(temp)
         End Try
 
         Return Sep

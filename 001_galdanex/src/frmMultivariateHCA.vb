@@ -478,6 +478,7 @@ Public Class frmMultivariateHCA
             Dim sr As StreamReader = New StreamReader(fileName)
             Report = sr.ReadToEnd()
             sr.Close()
+            File.Delete(fileName)
 
 
             ' Similarity is 100 * (1 - d / dmax): d 2 with dmax 8 gives 75.

@@ -116,4 +116,34 @@ Public Class MultivariateTests
         ' R: eigen(matrix(c(1, -0.5, -0.5, 1), 2))$values
         Assert.Equal({1.5, 0.5}, {Math.Round(e(0), 6), Math.Round(e(1), 6)})
     End Sub
+
+    Public Sub CorrespondenceAnalysisSavesEachEigenValue()
+        StatsTests.NewBook({10, 4, 7, 3}, {5, 8, 6, 9}, {3, 6, 2, 8})
+        App.Dialog(Of frmMultivariateCA)(Sub() App.Click("tsbStatCA"), Sub(dlg)
+                                                                           dlg.chkSaveEigenValue.Checked = True
+                                                                           dlg.OK_Button.PerformClick()
+                                                                       End Sub)
+        Dim saved = App.Run(Function() App.Main.ActiveData.XData.Vectors.Values.Single(Function(v) v.Text = "EigenValue").Table.Rows.Cast(Of System.Data.DataRow).Select(Function(r) r(0).ToString).ToArray)
+        ' R: s$d^2 of CorrespondenceAnalysis's table, one per axis (the trivial one left out)
+        Assert.Equal(2, saved.Length)
+        StatsTests.HasNumbers(String.Join(" ", saved), 0.1385388, 0.0058203)
+    End Sub
+
+    <Fact>
+    Public Sub CorrespondenceAnalysisSupplementaryPositionPastTheSelectedColumns()
+        StatsTests.NewBook({10, 4, 7, 3}, {5, 8, 6, 9}, {3, 6, 2, 8}, {1, 2, 3, 4})
+        ' Two of four variables chosen, the first supplementary column at 4: both are principal.
+        Dim reports = App.Run(Function() App.Main.MdiChildren.OfType(Of frmReport).ToArray)
+        App.Dialog(Of frmMultivariateCA)(Sub() App.Click("tsbStatCA"), Sub(dlg)
+                                                                           dlg.lvwVariables.SelectedItems.Clear()
+                                                                           dlg.lvwVariables.SelectedItems.Add(dlg.lvwVariables.Items(0))
+                                                                           dlg.lvwVariables.SelectedItems.Add(dlg.lvwVariables.Items(1))
+                                                                           dlg.txtSuppColumn.Value = 4
+                                                                           dlg.cboReport.SelectedIndex = dlg.cboReport.Items.Count - 2
+                                                                           dlg.OK_Button.PerformClick()
+                                                                       End Sub)
+        Dim text = App.Run(Function() App.Main.MdiChildren.OfType(Of frmReport).Except(reports).Single.Report.Text)
+        ' R: the same svd on cbind(c(10, 4, 7, 3), c(5, 8, 6, 9)): s$d^2
+        StatsTests.HasNumbers(text, 0.1116071)
+    End Sub
 End Class
