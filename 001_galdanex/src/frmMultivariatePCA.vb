@@ -239,8 +239,8 @@ Public Class frmMultivariatePCA
                     If OptionData.InsertPageBreak AndAlso count = OptionData.MaxLineCount Then
                         printData += vbCrLf
                         printData += "Variable".PadLeft(width) + " |"
-                        For j As Integer = 0 To num_factors - 1
-                            printData += mainres.GetString("multivariate.out.109") + Format(j, "@@ ") + "|"
+                        For j As Integer = 1 To num_factors
+                            printData += mainres.GetString("multivariate.out.109") + j.ToString.PadRight(2) + "|"
                         Next
                         printData += vbCrLf
                         printData += New String("—"c, width) + "-*" + stars + vbCrLf
@@ -344,6 +344,7 @@ Public Class frmMultivariatePCA
             Dim sr As New StreamReader(fileName)
             printData = sr.ReadToEnd
             sr.Close()
+            File.Delete(fileName)
             If chkSaveEigenValue.Checked Then
                 ' The key strings are how the caller tells the stored results apart.
                 Vectors.Add(New KeyValuePair(Of String, DoubleVector)("EigenValue", pca.Eigenvalues))
