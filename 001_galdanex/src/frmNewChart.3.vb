@@ -136,6 +136,7 @@ Partial Public Class frmNewChart
 
         ' The first click of a double-click has already focused the button, so the selection is
         ' recorded before the dialog closes.
+        DialogResult = System.Windows.Forms.DialogResult.OK
         Close()
 
     End Sub
