@@ -294,11 +294,11 @@ Public Class frmNonParametricKW
 
             T = 0.0
             For j = 0 To ng - 1
-                T += tabTies(j) * (tabTies(j) * tabTies(j) - 1)
+                T += CDbl(tabTies(j)) * (CDbl(tabTies(j)) * tabTies(j) - 1)
             Next j
             ' C = 1 - sum(t^3-t)/(N^3-N). With one run of 3 and N=5, that is 24/120 = 0.2, so C =
             ' 0.8 and H is divided by 0.8.
-            T /= tablen * tablen * tablen - tablen
+            T /= CDbl(tablen) * tablen * tablen - tablen
             T = 1 - T
             Hc = Hc / T
         End If

@@ -285,4 +285,11 @@ Public Class StatsTests
         Dim minAbs As New VST.CommonStat(VST.CommonStat.StatFunction.MinAbs)
         Assert.Equal(0.5, minAbs.DoubleFunction.Invoke(New CenterSpace.NMath.Stats.DFNumericColumn("x", {1.0, Double.NaN, -0.5})))
     End Sub
+
+    Public Sub KruskalWallisWithTiesOnManyValues()
+        ' 1320 values in four columns (a sheet has 500 rows), each value repeated 33 times in its column.
+        NewBook(Enumerable.Range(1, 4).Select(Function(j) Enumerable.Range(0, 330).Select(Function(i) CDbl(i Mod 10 + j)).ToArray).ToArray)
+        ' R: kruskal.test(lapply(1:4, function(j) rep(j:(j + 9), 33)))
+        HasNumbers(Report(Of frmNonParametricKW)("tsbStatKW", {0, 1, 2, 3}, Sub(dlg) dlg.chkTies.Checked = True, "lvwData"), 156.235425331)
+    End Sub
 End Class
