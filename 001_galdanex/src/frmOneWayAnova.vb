@@ -147,8 +147,11 @@ Public Class frmOneWayAnova
 
                         If VerifyChart = True Then
                             Dim selectedCol As IDFColumn = factor
+                            Dim responseCol As IDFColumn = response
                             If chkExcludeMissingValue.Checked Then
-                                selectedCol = factor.Clean()
+                                Dim cleanTbl As DataFrame = m_DataFrame.GetColumns(subsetCols).CleanAndRemoveRows
+                                selectedCol = cleanTbl(0)
+                                responseCol = cleanTbl(1)
                             End If
 
                             Dim lstLevel As ArrayList = New ArrayList(selectedCol.GetFactor.Levels)
@@ -159,7 +162,7 @@ Public Class frmOneWayAnova
                             ' out in order to the groups that have rows.
                             For Each sb As Subset In Subset.GetGroupings(selectedCol.GetFactor)
                                 If sb.Length <> 0 Then
-                                    Dim bb As IDFColumn = response.SubColumn(sb)
+                                    Dim bb As IDFColumn = responseCol.SubColumn(sb)
                                     bb.Label = lstLevel(i).ToString
                                     aa.Add(bb)
 
@@ -374,8 +377,8 @@ Public Class frmOneWayAnova
     End Sub
 
     Private Sub chkHistogram_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHistogram.CheckedChanged, chkHistogramCurve.CheckedChanged, chkBoxPlot.CheckedChanged
-        ' The chart options group follows only the box just toggled, not the state of all three.
-        VST.SetGroupBox(grpOption, CType(sender, CheckBox).Checked)
+        ' The chart options group is enabled while any of the three chart boxes is checked.
+        VST.SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
     End Sub
 
 #End Region

@@ -260,7 +260,7 @@ Public Class frmOneWayRanova
     End Sub
 
     Private Sub chkHistogram_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBoxPlot.CheckedChanged, chkHistogramCurve.CheckedChanged, chkHistogram.CheckedChanged
-        SetGroupBox(grpOption, DirectCast(sender, CheckBox).Checked)
+        SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
     End Sub
 
 End Class

@@ -250,9 +250,8 @@ Public Class frmTwoWayAnova
     End Sub
     Private Sub chkHistogram_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles chkHistogram.CheckedChanged, chkHistogramCurve.CheckedChanged, chkBoxPlot.CheckedChanged
-        ' The option group's enabled state follows whichever chart box changed last, not whether
-        ' any of them is checked.
-        VST.SetGroupBox(grpOption, DirectCast(sender, System.Windows.Forms.CheckBox).Checked)
+        ' The option group is enabled while any of the chart boxes is checked.
+        VST.SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
     End Sub
 
     Public Sub New(ByVal df As DataFrame)

@@ -100,4 +100,20 @@ Public Class ModelTests
         Assert.Equal(1.08020787, dfits(2), 6)
         Assert.Equal(-0.99514771, dfits(13), 6)
     End Sub
+
+    <Fact>
+    Public Sub OneWayAnovaBoxPlotLeavesOutTheRowOfAMissingFactor()
+        StatsTests.NewBook({10, 1, 2, 3, 4, 5, 6}, {Double.NaN, 1, 1, 1, 2, 2, 2})
+        Dim charts = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).ToList)
+        StatsTests.Report(Of frmOneWayAnova)("tsbStatOneWayAnova", {}, Sub(dlg)
+                                                                          FactorGroup(dlg.exbData)
+                                                                          dlg.cboFactor.SelectedIndex = 1
+                                                                          dlg.lvwResponse.SelectedItems.Add(dlg.lvwResponse.Items(0))
+                                                                          dlg.chkExcludeMissingValue.Checked = True
+                                                                          dlg.chkBoxPlot.Checked = True
+                                                                      End Sub, "lvwResponse")
+        ' The boxes' maxima: level 1 holds 1, 2, 3 and level 2 holds 4, 5, 6; the 10 beside the missing factor is in neither.
+        Dim maxima = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).Except(charts).Single.Chart.ChartGroups.Group0.ChartData.SeriesList(0).Y.Cast(Of Object).Select(Function(v) CDbl(v)).ToArray)
+        Assert.Equal({3.0, 6.0}, maxima)
+    End Sub
 End Class
