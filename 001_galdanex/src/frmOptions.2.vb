@@ -17,11 +17,12 @@ Partial Public Class frmOptions
         aryEventlogItems = New ArrayList
 
         Me.Cursor = Cursors.WaitCursor
+        Dim strm As IO.StreamReader = Nothing
         Try
             ' GetTempFileName has already created the empty temp file, so the copy must overwrite
             ' it. Reading the copy leaves the live log file alone while the log writer holds it.
             My.Computer.FileSystem.CopyFile(My.Application.Log.DefaultFileLogWriter.FullLogFileName, strTempLocation, True)
-            Dim strm As IO.StreamReader = IO.File.OpenText(strTempLocation)
+            strm = IO.File.OpenText(strTempLocation)
             Me.lvwLog.SubItemColumns(0).Format = System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern
             Me.lvwLog.SubItemColumns(1).Format = System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.LongTimePattern
             Do Until strm.Peek() < 0
@@ -91,6 +92,8 @@ Partial Public Class frmOptions
         Catch ex As Exception
             VST.WriteLogMessages(ex, TraceEventType.Error, "", True, VST.CommonSound.newerror, True)
         Finally
+            If strm IsNot Nothing Then strm.Close()
+            IO.File.Delete(strTempLocation)
             Me.Cursor = Cursors.Default
         End Try
 
