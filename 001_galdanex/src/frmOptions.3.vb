@@ -52,15 +52,17 @@ Partial Public Class frmOptions
             cboLogLocation.SelectedIndex = .Location
             txtLogLocation.Text = System.IO.Path.GetDirectoryName(.FullLogFileName)
             ' FileInfo reads the attributes once and caches them, so the size and the three times
-            ' below all come from one snapshot; if the log file does not exist yet, reading Length
-            ' throws.
+            ' below all come from one snapshot; the labels are filled only when the log file
+            ' exists.
             Dim LogInfo As New FileInfo(.FullLogFileName)
-            ' A 2,560-byte file shows as "2.5 KB (2,560 bytes)", with separators taken from the
-            ' current culture.
-            lblLogSize.Text = FormatNumber(LogInfo.Length / 1024, 1) & " KB (" & FormatNumber(LogInfo.Length, 0) & " bytes)"
-            lblLogAccessed.Text = LogInfo.LastAccessTime.ToLongDateString & ", " & LogInfo.LastAccessTime.ToLongTimeString
-            lblLogCreated.Text = LogInfo.CreationTime.ToLongDateString & ", " & LogInfo.CreationTime.ToLongTimeString
-            lblLogModified.Text = LogInfo.LastWriteTime.ToLongDateString & ", " & LogInfo.LastWriteTime.ToLongTimeString
+            If LogInfo.Exists Then
+                ' A 2,560-byte file shows as "2.5 KB (2,560 bytes)", with separators taken from the
+                ' current culture.
+                lblLogSize.Text = FormatNumber(LogInfo.Length / 1024, 1) & " KB (" & FormatNumber(LogInfo.Length, 0) & " bytes)"
+                lblLogAccessed.Text = LogInfo.LastAccessTime.ToLongDateString & ", " & LogInfo.LastAccessTime.ToLongTimeString
+                lblLogCreated.Text = LogInfo.CreationTime.ToLongDateString & ", " & LogInfo.CreationTime.ToLongTimeString
+                lblLogModified.Text = LogInfo.LastWriteTime.ToLongDateString & ", " & LogInfo.LastWriteTime.ToLongTimeString
+            End If
             ' Clearing the reference only drops the snapshot; the labels already hold their text.
             LogInfo = Nothing
             chkLogAutoFlush.Checked = .AutoFlush
