@@ -60,10 +60,12 @@ Partial Public Class frmOptions
             My.Application.ChangeUICulture(CType(cboInputCulture.SelectedItem, Globalization.CultureInfo).Name)
 
             ' Save application culture and UI culture to registry.
-            My.Computer.Registry.CurrentUser.CreateSubKey(VSTSubKey & "\Localization").SetValue("Language", My.Application.UICulture.Name)
-            ' The culture comes from lstInstalledCulture and the UI language from cboInputCulture,
-            ' so the two stored values can differ.
-            My.Computer.Registry.CurrentUser.CreateSubKey(VSTSubKey & "\Localization").SetValue("Culture", My.Application.Culture.Name)
+            Using localizationKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(VSTSubKey & "\Localization")
+                localizationKey.SetValue("Language", My.Application.UICulture.Name)
+                ' The culture comes from lstInstalledCulture and the UI language from cboInputCulture,
+                ' so the two stored values can differ.
+                localizationKey.SetValue("Culture", My.Application.Culture.Name)
+            End Using
 
             If frmMain.LanguageChanged Then
                 MsgBox(mainres.GetString("LanguageChanged"), MsgBoxStyle.Information)
