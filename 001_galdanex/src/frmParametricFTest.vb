@@ -168,7 +168,6 @@ Public Class frmParametricFTest
                               chkHistogramCurve.Checked, chkOrientation.Checked, chkExcludeMissingValue.Checked, ChartTools.AutoError.ci, 2, 95, Nothing)
                 End If
             ElseIf exbData.Groups("Data").Selected = True Then
-                mydf.RemoveColumn(4)
                 ttReport(mydf)
             End If
             mydf.RowKeyHeader = ""
@@ -398,7 +397,7 @@ Public Class frmParametricFTest
         txtSampleStdDeviation2.Enabled = e.Group.Key = "Data"
     End Sub
     Private Sub chkHistogram_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkHistogramCurve.CheckedChanged, chkHistogram.CheckedChanged, chkBoxPlot.CheckedChanged
-        SetGroupBox(grpOption, CType(sender, CheckBox).Checked)
+        SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
     End Sub
 #End Region
 

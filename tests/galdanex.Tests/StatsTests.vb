@@ -292,4 +292,20 @@ Public Class StatsTests
         ' R: kruskal.test(lapply(1:4, function(j) rep(j:(j + 9), 33)))
         HasNumbers(Report(Of frmNonParametricKW)("tsbStatKW", {0, 1, 2, 3}, Sub(dlg) dlg.chkTies.Checked = True, "lvwData"), 156.235425331)
     End Sub
+
+    <Fact>
+    Public Sub FTestFromTypedSizesAndDeviations()
+        NewBook(Xs)
+        ' The "Data" group: n 10 and 12, standard deviations 3 and 2. R: f <- (3 / 2)^2; 2 * min(pf(f, 9, 11), 1 - pf(f, 9, 11))
+        Dim text = Report(Of frmParametricFTest)("tsbStatFTest", {}, Sub(dlg)
+                                                                       dlg.exbData.SelectedGroup = dlg.exbData.Groups.Cast(Of Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup).First(Function(g) g.Key = "Data")
+                                                                       dlg.txtSampleSize1.Value = 10
+                                                                       dlg.txtStdDeviation1.Value = 3.0
+                                                                       dlg.txtSampleSize2.Value = 12
+                                                                       dlg.txtSampleStdDeviation2.Value = 2.0
+                                                                   End Sub, "lvwData")
+        HasNumbers(text, 2.25, 0.205578918791)
+        ' Each value under its own head, both degrees of freedom included, and no head beyond them.
+        Assert.Matches("(?m) DF1 +DF2 +\S+ confidence interval +F +p-value +Null hypothesis\r?$", text)
+    End Sub
 End Class
