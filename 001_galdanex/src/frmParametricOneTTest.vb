@@ -242,8 +242,8 @@ Public Class frmParametricOneTTest
         DirectCast(sender, C1NumericEdit).UpdateValueWithCurrentText()
     End Sub
     Private Sub chkHistogram_CheckedChanged(sender As Object, e As EventArgs) Handles chkHistogram.CheckedChanged, chkHistogramCurve.CheckedChanged, chkBoxPlot.CheckedChanged
-        ' The options group is enabled or disabled by whichever chart checkbox changed last.
-        SetGroupBox(grpOption, DirectCast(sender, CheckBox).Checked)
+        ' The options group is enabled while any chart checkbox is checked.
+        SetGroupBox(grpOption, chkHistogram.Checked OrElse chkHistogramCurve.Checked OrElse chkBoxPlot.Checked)
     End Sub
 
 #End Region
