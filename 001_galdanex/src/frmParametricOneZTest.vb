@@ -79,6 +79,7 @@ Public Class frmParametricOneZTest
 
                         ' The test takes a significance level, not a percentage: a confidence
                         ' level of 95 gives 1 - 95 / 100 = 0.05.
+                        Rows.Clear()
                         oneZContinuous = New OneSampleZTest(col, txtHypMean.Value, txtHypStdDeviation.Value, 1 - (txtCI.Value) / 100, cboHypothesisType.SelectedItem.DataValue)
                         Rows.Add(NaNCount(col).ToString)
                         Rows.Add(Format(oneZContinuous.Xbar, m_NumericFormat))
@@ -228,7 +229,7 @@ Public Class frmParametricOneZTest
     End Sub
 
     Private Sub chkHistogram_CheckedChanged(sender As Object, e As EventArgs) Handles chkHistogram.CheckedChanged, chkBoxPlot.CheckedChanged, chkHistogramCurve.CheckedChanged
-        SetGroupBox(grpOption, CType(sender, CheckBox).Checked)
+        SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
     End Sub
 
     Sub New(ByVal df As DataFrame, ByVal _columns As FarPoint.Win.Spread.Columns)
