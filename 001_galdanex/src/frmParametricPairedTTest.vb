@@ -455,7 +455,7 @@ Partial Public Class frmParametricPairedTTest
     End Sub
 
     Private Sub chkHistogram_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHistogram.CheckedChanged, chkBoxPlot.CheckedChanged, chkHistogramCurve.CheckedChanged
-        SetGroupBox(Me.grpOption, DirectCast(sender, CheckBox).Checked)
+        SetGroupBox(Me.grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
     End Sub
 
     Public Sub New(ByVal df As DataFrame, ByVal _columns As Columns)
