@@ -407,7 +407,7 @@ Public Class frmParametricTwoKSTest
     End Sub
 
     Private Sub chkHistogram_CheckedChanged(sender As Object, e As EventArgs) Handles chkHistogram.CheckedChanged, chkHistogramCurve.CheckedChanged, chkBoxPlot.CheckedChanged
-        SetGroupBox(grpOption, CType(sender, CheckBox).Checked)
+        SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
     End Sub
 
 
