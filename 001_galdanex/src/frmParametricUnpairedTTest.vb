@@ -231,7 +231,7 @@ Public Class frmParametricUnpairedTTest
 
                 ElseIf exbData.SelectedGroup.Key = "Data" Then
 
-                    dfReport.RemoveColumn(4)
+                    dfReport.RemoveColumn(If(chkVarEqual.Checked, 4, 3))
 
                     If chkVarEqual.Checked Then
                         ttReport(dfReport)
@@ -518,7 +518,7 @@ Public Class frmParametricUnpairedTTest
                 list_stat.Add(Format(paTT.S1, m_NumericFormat))
                 list_stat.Add(Format(paTT.S1 / Sqrt(paTT.N1), m_NumericFormat))
 
-                For i As Integer = 1 To 10
+                For i As Integer = 1 To 9
                     list_stat.Add("")
                 Next
 
@@ -530,7 +530,7 @@ Public Class frmParametricUnpairedTTest
                 list_stat.Add(Format(paTT.S2, m_NumericFormat))
                 list_stat.Add(Format(paTT.S2 / Sqrt(paTT.N2), m_NumericFormat))
 
-                For i As Integer = 1 To 10
+                For i As Integer = 1 To 9
                     list_stat.Add("")
                 Next
 
@@ -657,7 +657,7 @@ Public Class frmParametricUnpairedTTest
 
     Private Sub chkHistogram_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBoxPlot.CheckedChanged, chkHistogram.CheckedChanged, chkHistogramCurve.CheckedChanged
 
-        VST.SetGroupBox(grpOption, CType(sender, CheckBox).Checked)
+        VST.SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
 
 
     End Sub
