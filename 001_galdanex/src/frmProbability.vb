@@ -55,9 +55,10 @@ Public Class frmProbability
             Dim lst As New ArrayList
             For Each v As Object In CType(cboColumnIn.SelectedItem.DataValue, CenterSpace.NMath.Stats.IDFColumn)
                 Dim x As Double
-                ' A missing entry adds no output line, so the output holds one line per
-                ' non-missing entry.
+                ' A missing entry adds an empty output line, so the output holds one line per
+                ' input entry.
                 If v Is CenterSpace.NMath.Stats.StatsSettings.StringMissingValue Then
+                    lst.Add("")
                 Else
                     ' Indexes follow the option order: 0 density, 1 cumulative, 2 inverse
                     ' cumulative.

@@ -146,4 +146,25 @@ Public Class MultivariateTests
         ' R: the same svd on cbind(c(10, 4, 7, 3), c(5, 8, 6, 9)): s$d^2
         StatsTests.HasNumbers(text, 0.1116071)
     End Sub
+
+    Public Sub ProbabilitiesStayBesideTheirValuesPastAnEmptyCell()
+        ' Typed into a column of no set type (read as text), the second row left empty.
+        App.Run(Sub()
+                    App.Click("tsbFileNew")
+                    Dim shv = App.Main.ActiveData.Book.ActiveSheet
+                    shv.Columns(0).Label = "x1"
+                    shv.SetValue(0, 0, -1.5)
+                    shv.SetValue(2, 0, 0.5)
+                    shv.SetValue(3, 0, 1.96)
+                End Sub)
+        App.Dialog(Of frmProbability)(Sub() App.Click("tsbProbability.Normal"), Sub(dlg)
+                                                                                  dlg.cboColumnOut.Text = "p"
+                                                                                  dlg.rdbResultType.CheckedIndex = 1
+                                                                                  dlg.OK_Button.PerformClick()
+                                                                              End Sub)
+        ' R: pnorm(c(0.5, 1.96)), in the rows of 0.5 and 1.96
+        Dim cells = App.Run(Function() {2, 3}.Select(Function(i) App.Main.ActiveData.Book.ActiveSheet.GetText(i, 1)).ToArray)
+        StatsTests.HasNumbers(cells(0), 0.6914625)
+        StatsTests.HasNumbers(cells(1), 0.9750021)
+    End Sub
 End Class
