@@ -102,7 +102,7 @@ Public Class frmProjectFormat
         ' Suppresses txtColumnWidth_ValueChanged while the editor is loaded from a column, so
         ' showing a width is not stored as an edit.
         m_Exit = True
-        txtColumnWidth.Value = CType(lstDetails.SelectedItem, UltraListViewSubItemColumn).Width
+        txtColumnWidth.Value = m_Details(Column2Integer(CType(lstDetails.SelectedItem, UltraListViewSubItemColumn))).Width
         m_Exit = False
     End Sub
 
