@@ -177,7 +177,7 @@ Public Class frmR_ansari_test
             Return True
 
         Catch ex As Exception
-            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
             VST.WriteLogMessages(ex, TraceEventType.Error, "", True, VST.CommonSound.newerror, True)
             Return False
         Finally
