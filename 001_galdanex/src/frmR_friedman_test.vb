@@ -132,7 +132,7 @@ Public Class frmR_friedman_test
             Return True
 
         Catch ex As Exception
-            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Me.DialogResult = Windows.Forms.DialogResult.None
             VST.WriteLogMessages(ex, TraceEventType.Error, "", True, VST.CommonSound.newerror, True)
             Return False
         Finally
