@@ -112,6 +112,11 @@ Public Class frmR_glm_ex
             lvwIndependent.Focus()
             Return False
         End If
+        If cboLink.SelectedItem Is Nothing Then
+            MsgBox(mainres.GetString("stat.select"), MsgBoxStyle.Information)
+            cboLink.Focus()
+            Return False
+        End If
 
         If DirectCast(cboReport.SelectedItem, Output).Statut = OutputStatut.IsNothing Then
             WriteLogMessages(New Exception(mainres.GetString("REPORT.ERROR.IN") & Text & mainres.GetString("REPORT.ATTEMPT")), TraceEventType.Warning, "", True, CommonSound.newerror, True)
