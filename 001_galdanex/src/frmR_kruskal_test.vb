@@ -158,7 +158,7 @@ Public Class frmR_kruskal_test
             Return True
             ''
         Catch ex As Exception
-            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Me.DialogResult = Windows.Forms.DialogResult.None
             WriteLogMessages(ex, TraceEventType.Error, "", True, CommonSound.newerror, True)
             Return False
         Finally
