@@ -175,7 +175,7 @@ Public Class frmR_loess
             End If
             target = ""
             ' Empty or non-numeric text leaves enp.target out of the call.
-            If txtTarget.Text.Trim <> "" AndAlso IsNumeric(txtTarget.Text) Then target = txtTarget.Text
+            If txtTarget.Text.Trim <> "" AndAlso IsNumeric(txtTarget.Text) Then target = CDbl(txtTarget.Text).ToString("G", CultureInfo.CreateSpecificCulture("en-US"))
             na_action = "na.fail"
             ' With na.fail, R stops on any missing value in the model columns.
             If chkOmitNA.Checked Then na_action = "na.exclude"
