@@ -76,7 +76,12 @@ Public Class frmR_qplot
         Next
 
         If Me.lvwVariables.Items.Count > 0 Then
-            Me.lvwVariables.SelectedItems.Add(Me.lvwVariables.Items(0))
+            For Each l_item In Me.lvwVariables.Items
+                If l_item.Visible Then
+                    Me.lvwVariables.SelectedItems.Add(l_item)
+                    Exit For
+                End If
+            Next
         End If
 
         'initialise le combobox

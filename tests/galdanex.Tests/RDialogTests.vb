@@ -45,4 +45,16 @@ Public Class RDialogTests
         Assert.StartsWith("X11", device)
         Assert.False(pdf)
     End Sub
+
+    <Fact>
+    Public Sub QQPlotPreselectsTheFirstNumericColumn()
+        RTests.NewSheet({"name", "x"}, {"p", "q", "r", "s"}, {5.1, 4.9, 6.2, 5.8}.Cast(Of Object).ToArray)
+        Dim picked As String = Nothing
+        App.Dialog(Of frmR_qplot)(Sub() App.Click("tsbR.qplot.QQNorm"),
+                                  Sub(d)
+                                      picked = d.lvwVariables.SelectedItems.Cast(Of Infragistics.Win.UltraWinListView.UltraListViewItem).Where(Function(i) i.Visible).Select(Function(i) CStr(i.Value)).FirstOrDefault
+                                      d.Cancel_Button.PerformClick()
+                                  End Sub)
+        Assert.Equal("x", picked)
+    End Sub
 End Class
