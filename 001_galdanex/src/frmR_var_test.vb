@@ -130,10 +130,10 @@ Public Class frmR_var_test
                         ' Lower critical value of F at the tail probability (1 - conf.level)/2.
                         ' For conf.level 0.95 this is 0.5 - 0.475 = 0.025. The degrees of freedom
                         ' come from the test result.
-                        RScript.Add("qf(" + CStr(0.5 - CDbl(ConfIntervaleStr) / 2.0) + ",.res$parameter[1],.res$parameter[2])")
+                        RScript.Add("qf(" + (0.5 - Double.Parse(ConfIntervaleStr, Globalization.CultureInfo.InvariantCulture) / 2.0).ToString(Globalization.CultureInfo.InvariantCulture) + ",.res$parameter[1],.res$parameter[2])")
                         ' Upper critical value at (1 + conf.level)/2. For 0.95 this is 0.475 + 0.5
                         ' = 0.975.
-                        RScript.Add("qf(" + CStr(CDbl(ConfIntervaleStr) / 2.0 + 0.5) + ",.res$parameter[1],.res$parameter[2])")
+                        RScript.Add("qf(" + (Double.Parse(ConfIntervaleStr, Globalization.CultureInfo.InvariantCulture) / 2.0 + 0.5).ToString(Globalization.CultureInfo.InvariantCulture) + ",.res$parameter[1],.res$parameter[2])")
                     Next rightitem1
                 Next leftItem1
 
@@ -149,8 +149,8 @@ Public Class frmR_var_test
                         RScript.Add(".res <- var.test(" + DataframeName + "$" + ColNamesR(CInt(leftItem1.Key)) + ", " + DataframeName + "$" + ColNamesR(CInt(rightitem1.Key)) + ", alternative = '" + Alternative + "', ratio = " + hypRatioStr + ", conf.level = " + ConfIntervaleStr + ")")
                         RScript.Add(".res")
                         RScript.Add("## Find critical values for the F test:")
-                        RScript.Add("qf(" + CStr(0.5 - CDbl(ConfIntervaleStr) / 2.0) + ",.res$parameter[1],.res$parameter[2])")
-                        RScript.Add("qf(" + CStr(CDbl(ConfIntervaleStr) / 2.0 + 0.5) + ",.res$parameter[1],.res$parameter[2])")
+                        RScript.Add("qf(" + (0.5 - Double.Parse(ConfIntervaleStr, Globalization.CultureInfo.InvariantCulture) / 2.0).ToString(Globalization.CultureInfo.InvariantCulture) + ",.res$parameter[1],.res$parameter[2])")
+                        RScript.Add("qf(" + (Double.Parse(ConfIntervaleStr, Globalization.CultureInfo.InvariantCulture) / 2.0 + 0.5).ToString(Globalization.CultureInfo.InvariantCulture) + ",.res$parameter[1],.res$parameter[2])")
                     Next rightitem1
                 Next leftItem1
             End If
