@@ -1299,6 +1299,7 @@ Public Class frmRecode
                     Data.RecodeType = XDataCoding.CodingMethod.Num2CatBinning
                     txtNum2CatNumberOfBins.Value = Data.Num2CatNumberofBins
                     rdbNum2CatEqualOnCount.Checked = Data.BinningType = XDataCoding.BinningMethod.EqualOnCount
+                    rdbNum2CatEqualOnRange.Checked = Data.BinningType = XDataCoding.BinningMethod.EqualOnRange
                 ElseIf tabNum2Cat.SelectedTab Is tbpNum2CatUniqueValues Then
                     Data.RecodeType = XDataCoding.CodingMethod.Num2CatUniqueValues
                     FillNum2CatUniqueValues(Data.Data)
@@ -1566,8 +1567,30 @@ Public Class frmRecode
         Dim CD As CodeData
         Dim Value As XDataCoding.Old2NewValue
 
+        Dim LowerValue As Object = txtOld2NewOldValueLower.Text
+        Dim UpperValue As Object = txtOld2NewOldValueUpper.Text
+
+        If txtOld2NewOldValueUpper.Visible Then
+            ' An empty bound of a range means it is open on that side.
+            If LowerValue.ToString.Trim = "" Then LowerValue = Double.NegativeInfinity Else LowerValue = LowerValue.ToString.Trim
+            If UpperValue.ToString.Trim = "" Then UpperValue = Double.PositiveInfinity Else UpperValue = UpperValue.ToString.Trim
+            If Not IsNumeric(LowerValue) Then
+                MsgBox(mainres.GetString("value.numeric"), MsgBoxStyle.Exclamation)
+                txtOld2NewOldValueLower.Focus()
+                Exit Sub
+            ElseIf Not IsNumeric(UpperValue) Then
+                MsgBox(mainres.GetString("value.numeric"), MsgBoxStyle.Exclamation)
+                txtOld2NewOldValueUpper.Focus()
+                Exit Sub
+            ElseIf Val(LowerValue) > Val(UpperValue) Then
+                MsgBox(mainres.GetString("coding.singlevalue.lower.upper"), MsgBoxStyle.Exclamation)
+                txtOld2NewOldValueLower.Focus()
+                Exit Sub
+            End If
+        End If
+
         CD = CType(lvwColumns.SelectedItems(0).Tag, CodeData)
-        Value = New XDataCoding.Old2NewValue(txtOld2NewOldValueLower.Text, txtOld2NewOldValueUpper.Text, txtOld2NewNewValue.Text, CD.Column.CellType, txtOld2NewOldValueUpper.Visible)
+        Value = New XDataCoding.Old2NewValue(LowerValue, UpperValue, txtOld2NewNewValue.Text, CD.Column.CellType, txtOld2NewOldValueUpper.Visible)
         ListBoxChangeItem(Value, lstOld2New, CD.Old2NewValues, False)
 
         CD = Nothing
@@ -1658,6 +1681,8 @@ Public Class frmRecode
     Private Sub rdbNum2CatAutomatic_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdbNum2CatAutomatic.CheckedChanged, rdbNum2CatManual.CheckedChanged
 
         If lvwColumns.SelectedItems.Count = 0 Then Return
+
+        If Not ((sender Is rdbNum2CatManual AndAlso rdbNum2CatManual.Checked) OrElse (sender Is rdbNum2CatAutomatic AndAlso rdbNum2CatAutomatic.Checked)) Then Return
 
         ' The manual list controls are enabled only when Manual is the checked option.
         Dim Flag As Boolean = sender Is rdbNum2CatManual
