@@ -269,8 +269,7 @@ Public Class frmRegresionGLM
 
     Private Function CookDistance(ByVal reg As Stats.LinearRegression) As Core.DoubleVector
         ' Cook's distance per row: residual squared times h/(1-h)^2, divided by the error variance
-        ' and by the number of predictors plus one; that divisor stays the same when the intercept
-        ' is off.
+        ' and by the number of model parameters, which counts the intercept only when it is on.
         Dim CookDist As Core.DoubleVector = HatMatrix(reg).Diagonal
         ' A leverage of exactly 1 makes this divisor zero, so that row's distance is not finite.
         Dim CookDivs As Core.DoubleVector = Core.DoubleVector.Subtract(1.0, CookDist)
@@ -278,7 +277,7 @@ Public Class frmRegresionGLM
         CookDist = Core.DoubleVector.Divide(CookDist, CookDivs)
         CookDist = Core.DoubleVector.Multiply(Core.DoubleVector.Multiply(reg.Residuals, reg.Residuals), CookDist)
         CookDist = Core.DoubleVector.Divide(CookDist, reg.Variance)
-        CookDist = Core.DoubleVector.Divide(CookDist, (reg.NumberOfPredictors + 1))
+        CookDist = Core.DoubleVector.Divide(CookDist, reg.NumberOfParameters)
         Return CookDist
     End Function
     Private Function DFITS(ByVal reg As Stats.LinearRegression) As Core.DoubleVector

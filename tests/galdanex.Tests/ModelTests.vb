@@ -116,4 +116,43 @@ Public Class ModelTests
         Dim maxima = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).Except(charts).Single.Chart.ChartGroups.Group0.ChartData.SeriesList(0).Y.Cast(Of Object).Select(Function(v) CDbl(v)).ToArray)
         Assert.Equal({3.0, 6.0}, maxima)
     End Sub
+
+    ''' <summary>
+    ''' Runs a two-way dialog with a box plot on x1 by x2 and x3, the book led by a row whose factors are empty
+    ''' (missing values excluded, as by default); returns the box maxima, factor A's levels outer.
+    ''' </summary>
+    Private Shared Function BoxMaxima(Of T As Form)(key As String, a As String, b As String) As Double()
+        StatsTests.NewBook({9.9}.Concat(Y).ToArray, {Double.NaN}.Concat(FA).ToArray, {Double.NaN}.Concat(FB).ToArray)
+        Dim charts = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).ToList)
+        StatsTests.Report(Of T)(key, {0}, Sub(dlg)
+                                              CType(dlg.Controls.Find(a, True)(0), Object).SelectedIndex = 1
+                                              CType(dlg.Controls.Find(b, True)(0), Object).SelectedIndex = 2
+                                              CType(dlg.Controls.Find("chkBoxPlot", True)(0), CheckBox).Checked = True
+                                          End Sub, "lvwData")
+        Return App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).Single(Function(c) Not charts.Contains(c)).Chart.ChartGroups.Group0.ChartData.SeriesList(0).Y.Cast(Of Object).Select(Function(v) CDbl(v)).ToArray)
+    End Function
+
+    <Fact>
+    Public Sub TwoWayRepeatedBoxPlotLeavesOutTheRowWithoutFactors()
+        ' R: tapply(y, list(B, A), max), read by columns
+        Assert.Equal({6.2, 5.0, 6.6, 5.9, 7.5, 7.3}, BoxMaxima(Of frmTwoWayRanova)("tsbStatTwoWayRanova", "cboFactorRepeated", "cboFactorNonrepeated"))
+    End Sub
+
+    <Fact>
+    Public Sub TwoWayRepeatedOnBothBoxPlotLeavesOutTheRowWithoutFactors()
+        Assert.Equal({6.2, 5.0, 6.6, 5.9, 7.5, 7.3}, BoxMaxima(Of frmTwoWayRanovaTwo)("tsbStatTwoWayRanovaTwo", "cboFactorA", "cboFactorB"))
+    End Sub
+
+    Public Sub LinearRegressionWithoutInterceptSavesRsCooksDistance()
+        StatsTests.NewBook(Y, FA, FB)
+        StatsTests.Report(Of frmRegresionGLM)("tsbStatGLM", {1, 2}, Sub(dlg)
+                                                                       dlg.cboResponse.SelectedIndex = 0
+                                                                       dlg.chkIntercept.Checked = False
+                                                                       dlg.chkSaveCook.Checked = True
+                                                                   End Sub, "lvwPredictors")
+        ' R: cooks.distance(lm(y ~ 0 + a + b))[c(3, 14)]
+        Dim cook = App.Run(Function() App.Main.ActiveData.XData.Vectors.Values.Single(Function(v) v.Text = "cook").Table.Rows.Cast(Of Data.DataRow).Select(Function(r) CDbl(r(0))).ToArray)
+        Assert.Equal(0.06333241185, cook(2), 6)
+        Assert.Equal(0.10328458641, cook(13), 6)
+    End Sub
 End Class
