@@ -102,7 +102,8 @@ Partial Public Class frmReport
             If (System.IO.Path.GetExtension(FileName).ToLower = ".vsrz") Then XData.Summary.FileName = FileName
             'sauvegarde document
             Select Case System.IO.Path.GetExtension(FileName).ToLower
-                Case ".vsrz" : SaveXML(FileName)
+                Case ".vsrz"
+                    If Not SaveXML(FileName) Then Return False
                 Case ".rtf" : Report.SaveFile(FileName, RichTextBoxStreamType.RichText)
                 Case ".txt" : Report.SaveFile(FileName, RichTextBoxStreamType.PlainText)
             End Select
@@ -169,8 +170,9 @@ Partial Public Class frmReport
     ''' decoded, so a count of 0 gives an empty buffer.
     ''' </summary>
     Public Function ReadXML(ByVal FileName As String) As Boolean
+        Dim XTR As System.Xml.XmlTextReader = Nothing
         Try
-            Dim XTR As New System.Xml.XmlTextReader(FileName)
+            XTR = New System.Xml.XmlTextReader(FileName)
             ' No external resources (DTDs, entities) are fetched while the file is parsed.
             XTR.XmlResolver = Nothing
             While XTR.Read
@@ -195,6 +197,8 @@ Partial Public Class frmReport
         Catch content As Exception
             VST.WriteLogMessages(content, TraceEventType.Error, "", True, VST.CommonSound.newerror, True)
             Return False
+        Finally
+            If XTR IsNot Nothing Then XTR.Close()
         End Try
         Return True
     End Function

@@ -109,4 +109,14 @@ Public Class ReportTests
         Assert.Equal({6, 4}, App.Run(Function() {r.Report.SelectionStart, r.Report.SelectionLength}))
         App.Run(Sub() r.Dispose())
     End Sub
+
+    <Fact>
+    Public Sub ReportSaveIntoAMissingFolderFailsAndStaysUnsaved()
+        Dim r = OutputTests.NewReport("alpha beta")
+        Dim file As String = Path.Combine(NewFolder(), "gone", "r.vsrz")
+        Dim saved As Boolean = True
+        OutputTests.Answer(Sub() saved = CBool(GetType(frmReport).GetMethod("Save", Hidden).Invoke(r, {file})))
+        Assert.False(saved)
+        App.Run(Sub() r.Dispose())
+    End Sub
 End Class
