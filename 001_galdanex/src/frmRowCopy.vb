@@ -27,7 +27,15 @@ Public Class frmRowCopy
             _Sheet.CopyRange(_FROM1, -1, _TO, -1, _FROM2, -1, False)
         Else
             _Sheet.MoveRange(_FROM1, -1, _TO, -1, _FROM2, -1, False)
-            _Sheet.Rows.Remove(_FROM1, _FROM2)
+            Dim _Gap As Integer = Math.Min(_FROM2, Math.Abs(_TO - _FROM1))
+            If _Gap > 0 Then
+                If _TO > _FROM1 Then
+                    _Sheet.Rows.Remove(_FROM1, _Gap)
+                    _TO -= _Gap
+                Else
+                    _Sheet.Rows.Remove(_FROM1 + _FROM2 - _Gap, _Gap)
+                End If
+            End If
         End If
 
         _Sheet.SetActiveCell(_TO, 0, True)

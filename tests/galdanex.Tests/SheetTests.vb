@@ -120,4 +120,39 @@ Public Class SheetTests
         App.Run(Sub() Assert.Equal({"Weights", "Sheet2"}, {book.Book.Sheets(0).SheetName, book.Book.Sheets(1).SheetName}))
         Close(book)
     End Sub
+
+    <Fact>
+    Public Sub SheetTransposedOntoItselfTurnsItsColumnsIntoRowsInPlace()
+        Dim book = BookTests.NewBook()
+        Dim sheet As SheetView = App.Run(Function() book.Book.ActiveSheet)
+        App.Dialog(Of frmSheetTranspose)(Sub() App.Click("tsbSheetTranspose"),
+                                         Sub(dlg)
+                                             dlg.cboSheet.SelectedItem = dlg.cboSheet.Items(0)
+                                             dlg.OK_Button.PerformClick()
+                                         End Sub)
+        App.Run(Sub()
+                    Assert.Equal("1 2 3 a b c", String.Join(" ", From r In {0, 1}, c In {0, 1, 2} Select sheet.Cells(r, c).Text))
+                    Assert.Same(sheet, book.Book.Sheets(0))
+                End Sub)
+        Close(book)
+    End Sub
+
+    <Fact>
+    Public Sub CaseMoveOneRowDownKeepsTheBlockAndSelectsIt()
+        Dim book = BookTests.NewBook(5)
+        App.Dialog(Of frmRowCopy)(Sub() App.Click("tsbCaseMove"),
+                                  Sub(dlg)
+                                      dlg.txtRow.Value = 1
+                                      dlg.txtRow2.Value = 2
+                                      dlg.txtTo.Value = 1
+                                      dlg.OK_Button.PerformClick()
+                                  End Sub)
+        App.Run(Sub()
+                    Dim sheet As SheetView = book.Book.ActiveSheet
+                    ' Rows 1-2 land on rows 2-3 (over the 3), and the emptied row 1 goes.
+                    Assert.Equal({"1", "2", "4", "5"}, {0, 1, 2, 3}.Select(Function(r) sheet.Cells(r, 0).Text))
+                    Assert.Equal(0, sheet.ActiveRowIndex)
+                End Sub)
+        Close(book)
+    End Sub
 End Class
