@@ -185,7 +185,7 @@ Public Class frmScript
                 Script.Tag = XData
             End If
             Select Case System.IO.Path.GetExtension(FileName).ToLower
-                Case ".vssz" : SaveXML(FileName)
+                Case ".vssz" : If Not SaveXML(FileName) Then Return False
                 Case ".htm", ".html" : Script.SaveAsHTML(FileName)
                 Case ".rtf" : Script.SaveAsRTF(FileName)
                 Case Else : Script.SaveFile(FileName)
@@ -216,14 +216,14 @@ Public Class frmScript
             Dim XMLSummary = New Xml.XmlTextReader(XData.Summary.ToXML(True), Xml.XmlNodeType.Element, Nothing)
             Dim XMLSetting As New Xml.XmlTextReader(XData.Setting.ToXML(True), Xml.XmlNodeType.Element, Nothing)
 
-            Dim writer As New Xml.XmlTextWriter(FileName, System.Text.Encoding.UTF8)
+            Using writer As New Xml.XmlTextWriter(FileName, System.Text.Encoding.UTF8)
             writer.Formatting = Xml.Formatting.Indented
             writer.WriteStartDocument()
 
             Dim stream As New System.IO.MemoryStream()
-            ' The script is stored as ASCII bytes, and ReadXML passes those same bytes back to
+            ' The script is stored as UTF-8 bytes, and ReadXML passes those same bytes back to
             ' LoadStream without re-encoding.
-            Script.SaveStream(stream, System.Text.Encoding.ASCII)
+            Script.SaveStream(stream, System.Text.Encoding.UTF8)
             Dim data(0 To stream.Length - 1) As Byte
             data = stream.ToArray()
 
@@ -240,6 +240,7 @@ Public Class frmScript
 
             writer.WriteEndDocument()
             writer.Close()
+            End Using
             Return True
         Catch ex As Exception
             VST.WriteLogMessages(ex, TraceEventType.Error, "", True, VST.CommonSound.newerror, True)
@@ -249,7 +250,7 @@ Public Class frmScript
 
     Public Function ReadXML(ByVal FileName As String) As Boolean
         Try
-            Dim reader As Xml.XmlTextReader = New Xml.XmlTextReader(FileName)
+            Using reader As Xml.XmlTextReader = New Xml.XmlTextReader(FileName)
             ' A file containing a DTD throws here, which is logged and returns False.
             reader.DtdProcessing = Xml.DtdProcessing.Prohibit
             ' Only the first VSTScript element is loaded, and the method returns at once. A file
@@ -273,6 +274,7 @@ Public Class frmScript
                         Return True
                 End Select
             End While
+            End Using
         Catch ex As Exception
             VST.WriteLogMessages(ex, TraceEventType.Error, "", True, VST.CommonSound.newerror, True)
             Return False

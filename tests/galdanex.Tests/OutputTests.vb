@@ -278,4 +278,21 @@ Public Class OutputTests
         App.Run(Sub() g.Dispose())
         Assert.False(saved)
     End Sub
+
+    <Fact>
+    Public Sub ScriptSavedAsVsszKeepsAccentedLetters()
+        Dim file As String = Path.Combine(NewFolder(), "s.vssz")
+        Dim text = App.Run(Function()
+                               Dim f = CType(App.Main.Create(New frmScript, VST.DocumentClass.Script, True, ""), frmScript)
+                               f.Script.Text = "# moyenne des élèves" & vbCrLf & "mean(c(1, 2))"
+                               GetType(frmScript).GetMethod("Save", Hidden).Invoke(f, {file})
+                               f.Dispose()
+                               Dim g = CType(App.Main.Create(New frmScript, VST.DocumentClass.Script, True, ""), frmScript)
+                               g.ReadXML(file)
+                               Dim read = g.Script.Text
+                               g.Dispose()
+                               Return read
+                           End Function)
+        Assert.Equal("# moyenne des élèves" & vbCrLf & "mean(c(1, 2))", text)
+    End Sub
 End Class
