@@ -25,6 +25,7 @@ Public Class frmSheetFormat
         ' every setting. The caller keeps the same SheetView object.
         m_Sheet.Save(_XmlFile, False)
         m_ActiveSheet.Open(_XmlFile)
+        My.Computer.FileSystem.DeleteFile(_XmlFile)
         DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
@@ -110,7 +111,7 @@ Public Class frmSheetFormat
                                                                                                   , cboLockForeColor.Leave, cboLockBackColor.Leave _
                                                                                                   , cboSelectionForeColor.Leave, cboSelectionBackColor.Leave _
                                                                                                   , cboNullForeColor.Leave, cboNullBackColor.Leave _
-                                                                                                  , cboHorizontalGridLineColor.Leave, cboHorizontalGridLineHighlightColor.Leave _
+                                                                                                  , cboHorizontalGridLineColor.Leave, cboHorizontalGridLineHighlightColor.Leave, cboHorizontalGridLineShadowColor.Leave _
                                                                                                   , cboVerticalGridLineColor.Leave, cboVerticalGridLineHighlightColor.Leave, cboVerticalGridLineShadowColor.Leave
         If m_Exit Then Exit Sub
         Dim _colorPicker As Infragistics.Win.UltraWinEditors.UltraColorPicker = DirectCast(sender, Infragistics.Win.UltraWinEditors.UltraColorPicker)
@@ -182,7 +183,7 @@ Public Class frmSheetFormat
     ''' <summary>
     ''' Numeric values are committed on Leave. An empty editor leaves the sheet unchanged.
     ''' </summary>
-    Private Sub txtColumnHeaderRowCount_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtColumnFooterRowCount.Leave, txtColumnCount.Leave, txtColumnFooterRowCount.Leave, txtColumnHeaderAutoTextIndex.Leave, txtColumnHeaderRowCount.Leave, txtRowCount.Leave, txtFrozenColumnCount.Leave, txtFrozenRowCount.Leave, txtFrozenTrailingColumnCount.Leave, txtFrozenTrailingRowCount.Leave, txtMaximumChange.Leave, txtMaximumIterations.Leave, txtHorizontalGridLineWidth.Leave, txtVerticalGridLineWidth.Leave, txtRowHeaderAutoTextIndex.Leave, txtRowHeaderColumnCount.Leave, txtSheetCornerColumnCount.Leave, txtSheetCornerRowCount.Leave, txtStartingColumnNumber.Leave, txtAutoFilterIndex.Leave, txtStartingRowNumber.Leave
+    Private Sub txtColumnHeaderRowCount_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtColumnFooterRowCount.Leave, txtColumnCount.Leave, txtColumnFooterRowCount.Leave, txtColumnHeaderAutoTextIndex.Leave, txtColumnHeaderRowCount.Leave, txtRowCount.Leave, txtFrozenColumnCount.Leave, txtFrozenRowCount.Leave, txtFrozenTrailingColumnCount.Leave, txtFrozenTrailingRowCount.Leave, txtMaximumChange.Leave, txtMaximumIterations.Leave, txtHorizontalGridLineWidth.Leave, txtVerticalGridLineWidth.Leave, txtRowHeaderAutoTextIndex.Leave, txtRowHeaderColumnCount.Leave, txtSheetCornerColumnCount.Leave, txtSheetCornerRowCount.Leave, txtStartingColumnNumber.Leave, txtAutoFilterIndex.Leave, txtStartingRowNumber.Leave, txtAutoSortIndex.Leave
         Dim _nume As Infragistics.Win.UltraWinEditors.UltraNumericEditor = sender
         If m_Exit Then Exit Sub
         If _nume.Value Is Nothing Then Exit Sub
@@ -274,7 +275,8 @@ Public Class frmSheetFormat
         m_Exit = True
         ' Only the sender that matches one of the three editors updates a sheet font. The others
         ' fall through unchanged.
-        Dim _f As Drawing.Font = DirectCast(sender, Infragistics.Win.UltraWinEditors.UltraFontNameEditor).Font
+        Dim _editor As Infragistics.Win.UltraWinEditors.UltraFontNameEditor = DirectCast(sender, Infragistics.Win.UltraWinEditors.UltraFontNameEditor)
+        Dim _f As Drawing.Font = New Drawing.Font(_editor.Text, _editor.Font.Size, _editor.Font.Style)
         If sender Is cboNullFont Then m_Sheet.NullFont = _f
         If sender Is cboLockFont Then m_Sheet.LockFont = _f
         If sender Is cboSelectionFont Then m_Sheet.SelectionFont = _f
