@@ -77,7 +77,7 @@ Public Class frmSheetMerge
                     .SetClipValue(-1, 1 + t.GetLastNonEmptyColumn(NonEmptyItemFlag.Data), -1, 1 + t2.GetLastNonEmptyColumn(NonEmptyItemFlag.Data), t2.GetClipValue(-1, 0, -1, 1 + t2.GetLastNonEmptyColumn(NonEmptyItemFlag.Data)))
                     .SetActiveCell(0, 1 + t2.GetLastNonEmptyColumn(NonEmptyItemFlag.Data))
                 End With
-                m_Book.Sheets.Add(v)
+                If cboSheet.SelectedItem Is Nothing Then m_Book.Sheets.Add(v)
                 m_Book.ActiveSheet = v
                 m_Book.ShowActiveCell(VerticalPosition.Top, HorizontalPosition.Left)
                 DialogResult = System.Windows.Forms.DialogResult.OK

@@ -155,4 +155,22 @@ Public Class SheetTests
                 End Sub)
         Close(book)
     End Sub
+
+    <Fact>
+    Public Sub SheetMergeIntoAnExistingSheetKeepsTheBooksSheets()
+        Dim book = BookTests.NewBook()
+        Dim sheets = App.Run(Function() book.Book.Sheets.Cast(Of SheetView).ToArray())
+        App.Dialog(Of frmSheetMerge)(Sub() App.Click("tsbSheetMerge"),
+                                     Sub(dlg)
+                                         dlg.lvwSheet1.SelectedItems.Add(dlg.lvwSheet1.Items(0))
+                                         dlg.lvwSheet2.SelectedItems.Add(dlg.lvwSheet2.Items(0))
+                                         dlg.cboSheet.SelectedItem = dlg.cboSheet.Items(0)
+                                         dlg.OK_Button.PerformClick()
+                                     End Sub)
+        App.Run(Sub()
+                    Assert.Equal(sheets, book.Book.Sheets.Cast(Of SheetView).ToArray())
+                    Assert.Equal({"3", "3"}, {sheets(0).Cells(2, 0).Text, sheets(0).Cells(2, 2).Text})
+                End Sub)
+        Close(book)
+    End Sub
 End Class
