@@ -25,6 +25,7 @@ Public Class frmSheetMove
 
 			' The end entry has no Tag, and a new book lists no sheets, so both cases append.
 			If lvwSheets.Items.Count = 0 OrElse lvwSheets.SelectedItems(0).Tag Is Nothing Then
+				If Not BookWindow.Book.Sheets.Contains(m_Sheet) Then m_Sheet.SheetName = VST.SheetGetFreeName(BookWindow.Book.Sheets, m_Sheet.SheetName)
 				BookWindow.Book.Sheets.Add(m_Sheet)
 			Else
 				' The name is made free within the target book before insertion and given after it (its old

@@ -173,4 +173,24 @@ Public Class SheetTests
                 End Sub)
         Close(book)
     End Sub
+
+    <Fact>
+    Public Sub SheetMovedToTheEndOfAnotherBookGetsAFreeName()
+        Dim target = BookTests.NewBook()
+        Dim book = BookTests.NewBook()
+        App.Dialog(Of frmSheetMove)(Sub() App.Click("tsbSheetMove"),
+                                    Sub(dlg)
+                                        dlg.cboBook.SelectedItem = dlg.cboBook.Items.Cast(Of Infragistics.Win.ValueListItem).First(Function(i) i.DataValue Is target)
+                                        dlg.lvwSheets.SelectedItems.Add(dlg.lvwSheets.Items(dlg.lvwSheets.Items.Count - 1), True)
+                                        dlg.OK_Button.PerformClick()
+                                    End Sub)
+        App.Run(Sub()
+                    Dim names = target.Book.Sheets.Cast(Of SheetView).Select(Function(s) s.SheetName.ToLower).ToArray()
+                    Assert.Equal(names.Length, names.Distinct.Count)
+                End Sub)
+        App.Run(Sub() target.Activate())
+        Close(target)
+        App.Run(Sub() book.Activate())
+        Close(book)
+    End Sub
 End Class
