@@ -108,6 +108,10 @@ Public Class frmSheetSplit
             Me.DialogResult = DialogResult.Cancel
             WriteLogMessages(ex, Diagnostics.TraceEventType.Error, "", True, CommonSound.newerror, True)
         Finally
+            With frmMain
+                .stbMain.Panels(0).Visible = True
+                .stbMain.Panels("tsbStatusProgress").Visible = False
+            End With
             ' Runs on error too, so the dialog always closes.
             Me.Close()
         End Try
