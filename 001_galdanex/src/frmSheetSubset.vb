@@ -190,8 +190,8 @@ Public Class frmSheetSubset
             WriteLogMessages(ex, TraceEventType.Error, "", True, VST.CommonSound.newerror, True)
         Finally
             Cursor = Cursors.Default
-            ' Runs on every exit from the Try block, including the formula-error Exit Sub paths.
-            Close()
+            ' Closes only once a result is set, so the formula-error Exit Sub paths keep the dialog open.
+            If DialogResult <> Windows.Forms.DialogResult.None Then Close()
         End Try
 
 
@@ -244,7 +244,7 @@ Public Class frmSheetSubset
 
 
     Private Sub txtSubsetExpression_EditorButtonClick(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinEditors.EditorButtonEventArgs) Handles txtSubsetExpression.EditorButtonClick
-        Using frmForm = New frmFormula(My.Forms.frmMain.ActiveData.ActiveDataFrame(lvwSheets.SelectedItems(0).Tag), My.Forms.frmMain.ActiveData.Book.ActiveSheet.Columns, False)
+        Using frmForm = New frmFormula(My.Forms.frmMain.ActiveData.ActiveDataFrame(lvwSheets.SelectedItems(0).Tag), CType(lvwSheets.SelectedItems(0).Tag, SheetView).Columns, False)
             Cursor.Current = Cursors.WaitCursor
             With frmForm
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
