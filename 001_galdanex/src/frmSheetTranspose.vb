@@ -41,27 +41,37 @@ Public Class frmSheetTranspose
 
             srcSheet = CType(lvwSheets.SelectedItems(0).Tag, SheetView)
 
-            ' Sizes swap, so a 10 row by 3 column source gives 3 rows by 10 columns.
-            destSheet.RowCount = srcSheet.ColumnCount
-            destSheet.ColumnCount = srcSheet.RowCount
-            ' Clears the cell types on every destination column before the text is pasted in.
-            destSheet.Columns(0, destSheet.ColumnCount - 1).CellType = Nothing
+            Dim srcRowCount As Integer = srcSheet.RowCount
+            Dim srcColCount As Integer = srcSheet.ColumnCount
+            Dim colTexts(srcColCount - 1) As String
             Dim col As Column
             ' Each source column is read as newline-separated text, and turning the newlines into
             ' tabs lays it out as one destination row at the same index.
             For Each col In srcSheet.Columns
-                destSheet.SetClipValue(col.Index, -1, 1, -1, srcSheet.GetClipValue(-1, col.Index, -1, 1).Replace(vbNewLine, vbTab))
+                colTexts(col.Index) = srcSheet.GetClipValue(-1, col.Index, -1, 1).Replace(vbNewLine, vbTab)
+            Next
+            Dim rowHeaderText As String = srcSheet.RowHeader.GetClipValue(-1, 0, -1, 1)
+            Dim colHeaderText As String = srcSheet.ColumnHeader.GetClipValue(0, -1, 1, -1)
+            ' Sizes swap, so a 10 row by 3 column source gives 3 rows by 10 columns.
+            destSheet.RowCount = srcColCount
+            destSheet.ColumnCount = srcRowCount
+            ' Clears the cell types on every destination column before the text is pasted in.
+            destSheet.Columns(0, destSheet.ColumnCount - 1).CellType = Nothing
+            For i As Integer = 0 To srcColCount - 1
+                destSheet.SetClipValue(i, -1, 1, -1, colTexts(i))
             Next
             ' Row header labels become the column header row, and doubled tabs are collapsed to
             ' one.
-            destSheet.ColumnHeader.SetClipValue(0, 0, 1, -1, srcSheet.RowHeader.GetClipValue(-1, 0, -1, 1).Replace(vbNewLine, vbTab).Replace(vbTab + vbTab, vbTab))
+            destSheet.ColumnHeader.SetClipValue(0, 0, 1, -1, rowHeaderText.Replace(vbNewLine, vbTab).Replace(vbTab + vbTab, vbTab))
             ' Column header labels run across with tabs, so tabs become newlines to stack them
             ' down the row header.
-            destSheet.RowHeader.SetClipValue(0, 0, -1, 1, srcSheet.ColumnHeader.GetClipValue(0, -1, 1, -1).Replace(vbTab, vbNewLine))
+            destSheet.RowHeader.SetClipValue(0, 0, -1, 1, colHeaderText.Replace(vbTab, vbNewLine))
 
             srcSheet = Nothing
 
-            m_Book.Sheets.Add(destSheet)
+            If cboSheet.SelectedItem Is Nothing Then
+                m_Book.Sheets.Add(destSheet)
+            End If
             m_Book.ActiveSheet = destSheet
 
             Me.Cursor = Cursors.Default
