@@ -4,7 +4,9 @@ Partial Public Class frmShowSheet
 #Region "Procedures"
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click, lstSheetView.DoubleClick
-        CType(lstSheetView.SelectedItem, FarPoint.Win.Spread.SheetView).Visible = True
+        If lstSheetView.SelectedItem IsNot Nothing Then
+            CType(lstSheetView.SelectedItem, FarPoint.Win.Spread.SheetView).Visible = True
+        End If
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
 
