@@ -31,6 +31,7 @@ Public Class frmSummaryDesc
       Cancel_Button_Click(sender, e)
       Exit Sub
     End If
+    Dim keepOpen As Boolean = False
     Try
       Me.Cursor = Cursors.WaitCursor
       Dim maintitle As String = Me.Text & vbCrLf
@@ -77,6 +78,7 @@ Public Class frmSummaryDesc
               lvwGroup.SelectedItems.Add(item, True)
               lvwGroup.Focus()
               Me.Cursor = Cursors.Default
+              keepOpen = True
               Exit Sub
             Else
               lsF.Add(f)
@@ -140,11 +142,11 @@ Public Class frmSummaryDesc
       Me.Cursor = Cursors.Default
       Me.DialogResult = Windows.Forms.DialogResult.OK
     Catch ex As Exception
-      ' Any failure cancels the dialog. The Finally block closes the form on both paths.
+      ' Any failure cancels the dialog. The Finally block closes the form unless a grouping column must be reselected.
       Me.DialogResult = Windows.Forms.DialogResult.Cancel
       WriteLogMessages(ex, TraceEventType.Error, "", True, CommonSound.newerror, True)
     Finally
-      Me.Close()
+      If Not keepOpen Then Me.Close()
     End Try
   End Sub
 
@@ -241,7 +243,7 @@ Public Class frmSummaryDesc
   End Sub
 
   Private Sub chkHistogram_CheckedChanged(sender As Object, e As EventArgs) Handles chkBoxPlot.CheckedChanged, chkHistogram.CheckedChanged, chkHistogramCurve.CheckedChanged
-    SetGroupBox(grpOption, CType(sender, CheckBox).Checked)
+    SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
   End Sub
 
   Public Sub New(df As DataFrame, _columns As FarPoint.Win.Spread.Columns)

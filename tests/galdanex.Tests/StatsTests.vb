@@ -308,4 +308,17 @@ Public Class StatsTests
         ' Each value under its own head, both degrees of freedom included, and no head beyond them.
         Assert.Matches("(?m) DF1 +DF2 +\S+ confidence interval +F +p-value +Null hypothesis\r?$", text)
     End Sub
+
+    Public Sub SummaryByAGroupOfTooManyLevelsTellsItAndStaysOpen()
+        NewBook(Enumerable.Range(1, 33).Select(Function(i) CDbl(i)).ToArray)
+        Dim told As List(Of String) = Nothing, open As Boolean
+        App.Dialog(Of frmSummaryDesc)(Sub() App.Click("tsbStatSummaryDesc"),
+            Sub(dlg)
+                dlg.lvwGroup.SelectedItems.Add(dlg.lvwGroup.Items(0))
+                told = OutputTests.Answer(Sub() dlg.OK_Button.PerformClick())
+                open = dlg.Visible
+            End Sub)
+        Assert.Single(told)
+        Assert.True(open)
+    End Sub
 End Class
