@@ -229,7 +229,7 @@ Public Class frmSummaryFreq
         ' The entry is removed before keys and values are copied, so the point count and the
         ' labels both exclude it.
         If chkExcludeMissingValue.Checked = True Then
-            dic.Remove(StatsSettings.StringMissingValue)
+            dic.Remove(Item.MissingValue)
         End If
 
         val_item = New ArrayList(dic.Values)
