@@ -190,7 +190,7 @@ Public Class frmSummaryTable
                     ColCount = .Cols.Count
                     ' The grid is widened to the widest table plus 2, and never shrinks below its
                     ' current width.
-                    .Cols.Count = Math.Max(MaxColumns, ColCount + 2)
+                    .Cols.Count = Math.Max(MaxColumns, ColCount)
                     ' New tables go below the existing rows, starting at the old row count. Clip
                     ' then pastes the tab and newline text into the selected block.
                     .Rows.Count = rowIndex + RowCount
