@@ -95,11 +95,14 @@ Public Class frmTwoWayRanova
                         Dim X1 As IDFColumn = FactorRepeated
                         Dim X2 As IDFColumn = FactorB
                         ' Chart groups come from the full columns, not the subset cleaned for the
-                        ' analysis; only the factor columns are cleaned here, and only when
-                        ' missing values are excluded.
+                        ' analysis; rows with missing values are removed from the factor and data
+                        ' columns together here, and only when missing values are excluded.
+                        Dim XData As DFColumn = X
                         If chkExcludeMissingValue.Checked Then
-                            X1 = FactorRepeated.Clean()
-                            X2 = FactorB.Clean()
+                            Dim dfClean As DataFrame = m_DataFrame.GetColumns(selection).CleanAndRemoveRows
+                            X1 = dfClean.Item(0)
+                            X2 = dfClean.Item(1)
+                            XData = DirectCast(dfClean.Item(2), DFColumn)
                         End If
                         Dim plevels As ArrayList = New ArrayList(X1.GetFactor.Levels)
                         Dim blevels As ArrayList = New ArrayList(X2.GetFactor.Levels)
@@ -110,7 +113,7 @@ Public Class frmTwoWayRanova
                                 ' Empty factor-level combinations are skipped, so a chart gets one
                                 ' group per non-empty cell, labelled "level A; level B".
                                 If groupings(p, b).Length <> 0 Then
-                                    Dim col_gpe As IDFColumn = X.SubColumn(groupings(p, b))
+                                    Dim col_gpe As IDFColumn = XData.SubColumn(groupings(p, b))
                                     col_gpe.Label = plevels(p).ToString + "; " + blevels(b).ToString
                                     dfcol_gpe.Add(col_gpe)
                                 End If
@@ -230,7 +233,7 @@ Public Class frmTwoWayRanova
     End Sub
 
     Private Sub chkHistogram_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHistogramCurve.CheckedChanged, chkBoxPlot.CheckedChanged, chkHistogram.CheckedChanged
-        VST.SetGroupBox(grpOption, DirectCast(sender, CheckBox).Checked)
+        VST.SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
     End Sub
 
     Public Sub New(ByVal df As DataFrame)
