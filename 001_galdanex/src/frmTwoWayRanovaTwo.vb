@@ -123,12 +123,15 @@ Public Class frmTwoWayRanovaTwo
                     If ShowChart Then
                         Dim SelectedOrIntegralFactor1 As IDFColumn = f1
                         Dim SelectedOrIntegralFactor2 As IDFColumn = f2
+                        Dim SelectedOrIntegralData As IDFColumn = c
 
-                        ' When checked, the factor columns are cleaned before their levels and
-                        ' groupings are taken.
+                        ' When checked, the factor and data columns are cleaned together before
+                        ' their levels and groupings are taken.
                         If chkExcludeMissingValue.Checked Then
-                            SelectedOrIntegralFactor1 = f1.Clean()
-                            SelectedOrIntegralFactor2 = f2.Clean()
+                            Dim CleanDF As DataFrame = m_DataFrame.GetColumns(ss).CleanAndRemoveRows()
+                            SelectedOrIntegralFactor1 = CleanDF(0)
+                            SelectedOrIntegralFactor2 = CleanDF(1)
+                            SelectedOrIntegralData = CleanDF(2)
                         End If
                         'Data structure for the BoxPlot
                         Dim ColumnLevels As New ArrayList(SelectedOrIntegralFactor1.GetFactor().Levels)
@@ -149,7 +152,7 @@ Public Class frmTwoWayRanovaTwo
                                 ' Empty level combinations are skipped, so no empty box or
                                 ' histogram is drawn. Labels read "levelA; levelB".
                                 If iidx(i1, j1).Length <> 0 Then
-                                    SubCol = c.SubColumn(iidx(i1, j1))
+                                    SubCol = SelectedOrIntegralData.SubColumn(iidx(i1, j1))
                                     SubCol.Label = ColumnLevels(i1).ToString & "; " & VariableLevels(j1).ToString
                                     ColList.Add(SubCol)
                                 End If
@@ -276,8 +279,8 @@ Public Class frmTwoWayRanovaTwo
     Private Sub chkHistogram_CheckedChanged(sender As Object, e As EventArgs) Handles chkBoxPlot.CheckedChanged, _
                                                                                       chkHistogram.CheckedChanged, _
                                                                                       chkHistogramCurve.CheckedChanged
-        ' The option group is enabled or disabled to match the checkbox that raised the event.
-        SetGroupBox(grpOption, DirectCast(sender, CheckBox).Checked)
+        ' The option group is enabled while any chart type is checked.
+        SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
     End Sub
 
     Public Sub New(ByVal df As DataFrame)
