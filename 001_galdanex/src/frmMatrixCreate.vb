@@ -55,7 +55,7 @@ Public Class frmMatrixCreate
 
         InitializeComponent()
         m_Matrices = mt
-        cboMatrix.Text = XVst.MainRes.GetString("new.matrix") & m_Matrices.Count.ToString
+        cboMatrix.Text = XVst.MainRes.GetString("new.matrix") & (m_Matrices.Count + 1).ToString
         cboMatrix.Appearance.Image = My.Resources.VariableNumber2.ToBitmap
         m_Book = _book
     End Sub

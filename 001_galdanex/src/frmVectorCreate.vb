@@ -57,6 +57,8 @@ Partial Public Class frmVectorCreate
         Catch ex As Exception
             WriteLogMessages(ex, TraceEventType.Error, "", False, CommonSound.newerror, True)
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
     End Sub
@@ -89,7 +91,7 @@ Partial Public Class frmVectorCreate
         ' Add any initialization after the InitializeComponent() call.
         m_Vectors = vt
 
-        Me.cboVector.Text = XVST.mainres.GetString("new.vector") & m_Vectors.Count.ToString
+        Me.cboVector.Text = XVST.mainres.GetString("new.vector") & (m_Vectors.Count + 1).ToString
         Me.cboVector.Appearance.Image = My.Resources.VariableNumber2.ToBitmap
         m_Book = _book
     End Sub
