@@ -189,25 +189,30 @@ Public Class frmAutoCorrect
 
             m_Exit = True
 
-            m_AutoCorrect = New SortedDictionary(Of String, String)
-            Grid.Rows.RemoveRange(0, Grid.Rows.Count)
-
             ' The resource name is built from the lowercased enum name. The generic list is used
-            ' when that lookup throws MissingManifestResourceException.
+            ' when that lookup finds nothing or throws MissingManifestResourceException.
             Dim ci As String = [Enum].GetName(GetType(LanguageType), m_LanguageType)
-            Dim tmpFile As String = My.Computer.FileSystem.GetTempFileName
             Dim xmlDoc As New XmlDocument
             Try
-                xmlDoc.LoadXml(mainres.GetString("auto.correct." & ci.ToLower & ".xml"))
+                Dim xmlText As String = mainres.GetString("auto.correct." & ci.ToLower & ".xml")
+                If xmlText Is Nothing Then xmlText = mainres.GetString("auto.correct.xml")
+                xmlDoc.LoadXml(xmlText)
             Catch ex As System.Resources.MissingManifestResourceException
                 xmlDoc.LoadXml(mainres.GetString("auto.correct.xml"))
             End Try
 
-            ' Saved to a temp file so DataTable.ReadXml can load the rows.
-            xmlDoc.Save(tmpFile)
-
+            Dim tmpFile As String = My.Computer.FileSystem.GetTempFileName
             Dim dtt As New DataTable
-            dtt.ReadXml(tmpFile)
+            Try
+                ' Saved to a temp file so DataTable.ReadXml can load the rows.
+                xmlDoc.Save(tmpFile)
+                dtt.ReadXml(tmpFile)
+            Finally
+                My.Computer.FileSystem.DeleteFile(tmpFile)
+            End Try
+
+            m_AutoCorrect = New SortedDictionary(Of String, String)
+            Grid.Rows.RemoveRange(0, Grid.Rows.Count)
 
             For Each item As DataRow In dtt.Rows
 
@@ -227,6 +232,7 @@ Public Class frmAutoCorrect
             m_IsLoaded = False
             frmAutoCorrect_Activated(Nothing, Nothing)
         Catch ex As Exception
+            m_Exit = False
             WriteLogMessages(ex, TraceEventType.Error, "", True, CommonSound.newerror, True)
         End Try
     End Sub
