@@ -133,9 +133,10 @@ Public Class xfrmParametricOneKSTest
                     ' The significance level comes from the confidence level, e.g. 95 gives 1 - 95
                     ' / 100 = 0.05.
                     kstest = New OneSampleKSTest(Col, dist, 1 - CDbl(txtCI.Value) / 100)
+                    Ligne.Clear()
                     Ligne.Add(kstest.N.ToString)
                     Ligne.Add(Format(d(0, Col), m_NumericFormat))
-                    If d.Labels.Count = 2 Then Ligne.Add(Format(d(1, Col), m_NumericFormat))
+                    If d.Labels.Count > 1 Then Ligne.Add(Format(d(1, Col), m_NumericFormat))
                     Ligne.Add(Format(kstest.CriticalValue, m_NumericFormat))
                     Ligne.Add((1 - CDbl(txtCI.Value) / 100).ToString)
                     Ligne.Add(Format(kstest.Statistic, m_NumericFormat))
@@ -282,6 +283,8 @@ Public Class xfrmParametricOneKSTest
         Else
             lblParam1.Text = ""
             txtParam1.Visible = False
+            lblParam2.Text = ""
+            txtParam2.Visible = False
 
         End If
 
@@ -331,7 +334,7 @@ Public Class xfrmParametricOneKSTest
     Private Sub chkHistogram_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBoxPlot.CheckedChanged, _
                                                                                                                 chkHistogramCurve.CheckedChanged, _
                                                                                                                 chkHistogram.CheckedChanged
-        SetGroupBox(grpOption, CType(sender, CheckBox).Checked)
+        SetGroupBox(grpOption, chkBoxPlot.Checked OrElse chkHistogram.Checked OrElse chkHistogramCurve.Checked)
 
     End Sub
 

@@ -321,4 +321,15 @@ Public Class StatsTests
         Assert.Single(told)
         Assert.True(open)
     End Sub
+
+    <Fact>
+    Public Sub OneSampleKolmogorovSmirnovOnATriangularLawShowsBothBoundsInTheRow()
+        NewBook(Xs)
+        Dim text = Report(Of xfrmParametricOneKSTest)("tsbStatOneKSTest", {0}, Sub(dlg)
+                                                                                  dlg.cboDistribution.SelectedIndex = Array.IndexOf([Enum].GetValues(GetType(VST.CommonDist.ProbaDistribution)), VST.CommonDist.ProbaDistribution.Triangular)
+                                                                                  dlg.txtParam1.Value = 7
+                                                                              End Sub)
+        ' N, the lower bound, then the upper bound, as the header reads.
+        Assert.Matches("(?m)^\s*x1\s+8\s+0\.0+\s+7\.0+\s", text)
+    End Sub
 End Class
