@@ -9,7 +9,8 @@ Module Module1
             ' A missing key means R is not registered, which returns -1.
             If Not rkey Is Nothing Then
                 Console.WriteLine("Installing R packages ..." & vbCrLf)
-                Dim RInstallPath As String = CType(My.Computer.Registry.LocalMachine.OpenSubKey("Software\R-core\R").GetValue("InstallPath"), String)
+                Dim RInstallPath As String = CType(rkey.GetValue("InstallPath"), String)
+                rkey.Close()
                 Dim RScriptPath As String
                 ' Only the 32-bit i386 Rscript is used.
                 RScriptPath = RInstallPath & "\bin\i386\Rscript.exe"
