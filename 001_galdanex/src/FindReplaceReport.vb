@@ -28,10 +28,9 @@ Public Class FindReplaceReport
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim option1 As System.Windows.Forms.RichTextBoxFinds
         option1 = RichTextBoxFinds.None
-        ' &H4 is RichTextBoxFinds.MatchCase and &H2 is WholeWord; each is added at most once to
-        ' None, so the sum equals Or.
-        If chkMatchCase.Checked Then option1 += &H4
-        If chkWholeWord.Checked Then option1 += &H2
+        ' Each flag is added at most once to None, so the sum equals Or.
+        If chkMatchCase.Checked Then option1 += RichTextBoxFinds.MatchCase
+        If chkWholeWord.Checked Then option1 += RichTextBoxFinds.WholeWord
         ' Starts one character inside the current selection, or just past a one-character one, so
         ' the same match is not found again; e.g. start 10, length 5 searches from 14, and an empty
         ' selection searches from the caret.
@@ -71,8 +70,8 @@ Public Class FindReplaceReport
     Private Sub FindReplaceReport_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         mFind = txtFind.Text
         mReplace = txtReplace.Text
-        If chkMatchCase.Checked Then mOption += &H4
-        If chkWholeWord.Checked Then mOption += &H2
+        If chkMatchCase.Checked Then mOption += RichTextBoxFinds.MatchCase
+        If chkWholeWord.Checked Then mOption += RichTextBoxFinds.WholeWord
     End Sub
 
     ''' <summary>
@@ -82,8 +81,8 @@ Public Class FindReplaceReport
     Private Function Matched() As Boolean
         Dim option1 As System.Windows.Forms.RichTextBoxFinds
         option1 = RichTextBoxFinds.None
-        If chkMatchCase.Checked Then option1 += &H4
-        If chkWholeWord.Checked Then option1 += &H2
+        If chkMatchCase.Checked Then option1 += RichTextBoxFinds.MatchCase
+        If chkWholeWord.Checked Then option1 += RichTextBoxFinds.WholeWord
         Dim index As Integer = m_Report.SelectionStart
         Return m_Report.SelectionLength = txtFind.TextLength AndAlso CType(m_Report, RichTextBox).Find(txtFind.Text, index, index + m_Report.SelectionLength, option1) >= 0
     End Function
@@ -108,8 +107,8 @@ Public Class FindReplaceReport
         If m_Matched Then m_Report.SelectedText = txtReplace.Text
         Dim option1 As System.Windows.Forms.RichTextBoxFinds
         option1 = RichTextBoxFinds.None
-        If chkMatchCase.Checked Then option1 += &H4
-        If chkWholeWord.Checked Then option1 += &H2
+        If chkMatchCase.Checked Then option1 += RichTextBoxFinds.MatchCase
+        If chkWholeWord.Checked Then option1 += RichTextBoxFinds.WholeWord
         Dim index As Integer = m_Report.SelectionStart + Math.Max(m_Report.SelectionLength - 1, 0)
         If m_Report.Find(txtFind.Text, index, option1) < 0 Then
             MsgBox(mainres.GetString("find.end"), MsgBoxStyle.Information)
@@ -126,8 +125,8 @@ Public Class FindReplaceReport
         If m_Matched Then m_Report.SelectedText = txtReplace.Text
         Dim option1 As System.Windows.Forms.RichTextBoxFinds
         option1 = RichTextBoxFinds.None
-        If chkMatchCase.Checked Then option1 += &H4
-        If chkWholeWord.Checked Then option1 += &H2
+        If chkMatchCase.Checked Then option1 += RichTextBoxFinds.MatchCase
+        If chkWholeWord.Checked Then option1 += RichTextBoxFinds.WholeWord
         Dim index As Integer = m_Report.SelectionStart + Math.Max(m_Report.SelectionLength - 1, 0)
         Dim pos As Integer = -1
         Dim n As Integer = 0

@@ -20,8 +20,8 @@ Public Class FindReport
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim option1 As System.Windows.Forms.RichTextBoxFinds
         option1 = RichTextBoxFinds.None
-        If chkMatchCase.Checked Then option1 += &H4
-        If chkWholeWord.Checked Then option1 += &H2
+        If chkMatchCase.Checked Then option1 += RichTextBoxFinds.MatchCase
+        If chkWholeWord.Checked Then option1 += RichTextBoxFinds.WholeWord
         ' Starts one character inside the current selection (just past a one-character selection)
         ' to skip the match already shown; e.g. start 10, length 5 searches from 14.
         Dim index As Integer = m_Report.SelectionStart + Math.Max(m_Report.SelectionLength - 1, Math.Min(m_Report.SelectionLength, 1))
