@@ -162,8 +162,8 @@ Public Class frmImportODBC
         Dim LenOut As Short
 
         Try
-            If SQLAllocEnv(Env) = 0 Then
-                If SQLAllocConnect(Env, Dbc) = 0 Then
+            If SQLAllocEnv(Env) = SQL_SUCCESS Then
+                If SQLAllocConnect(Env, Dbc) = SQL_SUCCESS Then
                     ' No window handle: unixODBC reads one as its own prompt dialog. An empty string is completed from the DEFAULT data source.
                     If SQLDriverConnect(Dbc, IntPtr.Zero, szConnStr, Len(szConnStr), szConnStrIn, 255, LenOut, 1) = 0 Then
                         m_cnstr = szConnStrIn
@@ -176,7 +176,7 @@ Public Class frmImportODBC
                         UpdateTableList()
 
                         ' Handles are released in reverse order, each only if its allocation
-                        ' returned 0.
+                        ' returned SQL_SUCCESS.
                         ret = SQLDisconnect(Dbc)
                     End If
                     ret = SQLFreeConnect(Dbc)

@@ -88,11 +88,11 @@ Partial Public Class frmMain
                     ' galdanex's own, makes it read odbc.ini anew.
                     VST.SQLWritePrivateProfileString("galdanex", "ODBC", "read anew", System.IO.Path.Combine(System.IO.Path.GetTempPath(), "galdanex-odbc.ini"))
                     _ret = VST.SQLAllocEnv(_henv)
-                    If _ret = 0 Then
+                    If _ret = VST.SQL_SUCCESS Then
                         _ret = VST.SQLAllocConnect(_henv, _hdbc)
-                        If _ret = 0 Then
+                        If _ret = VST.SQL_SUCCESS Then
                             _ret = VST.SQLDriverConnect(_hdbc, IntPtr.Zero, _cnstr, Len(_cnstr), _strconn, 255, _ret, 1)
-                            If _ret = 0 Then
+                            If _ret = VST.SQL_SUCCESS Then
                                 ' Only the completed connection string in _strconn is kept. The
                                 ' connection is dropped here, and Open later hands the string to
                                 ' frmImportODBC.
