@@ -256,8 +256,7 @@ Namespace FarPoint.Win.Spread
 
         ' ---- values ----
         Private Function Cell(r As Integer, c As Integer) As Object
-            Dim v = sheet.Data.GetValue(r, c)
-            Return v
+            Return sheet.Data.GetValue(r, c)
         End Function
         Private Function Deref(v As Object) As Object
             Dim b = TryCast(v, Block)
