@@ -33,7 +33,7 @@ Public Class frmImportODBC
                 If txtSQL.Text.Trim = "" Then
                     ' The table name is put in double quotes so names with spaces or reserved
                     ' words still parse.
-                    da.SelectCommand.CommandText = "SELECT * FROM " + Chr(34) + CStr(lstTables.SelectedItem.ToString) + Chr(34)
+                    da.SelectCommand.CommandText = "SELECT * FROM " + Chr(34) + lstTables.SelectedItem.ToString + Chr(34)
                 Else
                     da.SelectCommand.CommandText = txtSQL.Text.Trim
                 End If
@@ -110,7 +110,7 @@ Public Class frmImportODBC
             ' disabled.
             If lstTables.SelectedItems.Count > 1 Then Exit Sub
 
-            txtSQL.Text = "SELECT * FROM " + Chr(34) + CStr(lstTables.SelectedItem.ToString) + Chr(34)
+            txtSQL.Text = "SELECT * FROM " + Chr(34) + lstTables.SelectedItem.ToString + Chr(34)
             UpdateDataView()
 
             ' Suppresses lstColumns_SelectedIndexChanged while the list is filled, so each
@@ -135,7 +135,7 @@ Public Class frmImportODBC
         nSelected = lstColumns.SelectedItems.Count
         ' Selecting every column gives SELECT * instead of a column list.
         If nSelected = lstColumns.Items.Count Then
-            txtSQL.Text = "SELECT * FROM " + Chr(34) + CStr(lstTables.SelectedItem.ToString) + Chr(34)
+            txtSQL.Text = "SELECT * FROM " + Chr(34) + lstTables.SelectedItem.ToString + Chr(34)
         ElseIf nSelected = 0 Then
             txtSQL.Text = ""
         Else
@@ -145,7 +145,7 @@ Public Class frmImportODBC
             For i As Integer = 1 To lstColumns.SelectedItems.Count - 1
                 txtSQL.Text = txtSQL.Text + ", " + Chr(34) + lstColumns.SelectedItems.Item(i).ToString + Chr(34) + " "
             Next
-            txtSQL.Text = txtSQL.Text + " FROM " + Chr(34) + CStr(lstTables.SelectedItem.ToString) + Chr(34)
+            txtSQL.Text = txtSQL.Text + " FROM " + Chr(34) + lstTables.SelectedItem.ToString + Chr(34)
         End If
         UpdateDataView()
     End Sub
