@@ -1527,24 +1527,7 @@ Public Class frmRecode
         Dim CD As CodeData
         Dim Value As XDataCoding.Old2NewValue
 
-        If TwoValued Then
-            ' An empty bound of a range means it is open on that side.
-            If LowerValue Is Nothing Then LowerValue = Double.NegativeInfinity
-            If UpperValue Is Nothing Then UpperValue = Double.PositiveInfinity
-            If Not IsNumeric(LowerValue) Then
-                MsgBox(mainres.GetString("value.numeric"), MsgBoxStyle.Exclamation)
-                txtOld2NewOldValueLower.Focus()
-                Exit Sub
-            ElseIf Not IsNumeric(UpperValue) Then
-                MsgBox(mainres.GetString("value.numeric"), MsgBoxStyle.Exclamation)
-                txtOld2NewOldValueUpper.Focus()
-                Exit Sub
-            ElseIf Val(LowerValue) > Val(UpperValue) Then
-                MsgBox(mainres.GetString("coding.singlevalue.lower.upper"), MsgBoxStyle.Exclamation)
-                txtOld2NewOldValueLower.Focus()
-                Exit Sub
-            End If
-        End If
+        If TwoValued AndAlso Not RangeBoundsValid(LowerValue, UpperValue) Then Exit Sub
 
         CD = CType(lvwColumns.SelectedItems(0).Tag, CodeData)
 
@@ -1558,6 +1541,28 @@ Public Class frmRecode
         txtOld2NewOldValueLower.Focus()
 
     End Sub
+    ''' <summary>
+    ''' Reads the bounds of a range rule: an empty bound means the range is open on that side. Tells
+    ''' the user and returns False when a bound isn't numeric or the lower is above the upper.
+    ''' </summary>
+    Private Function RangeBoundsValid(ByRef LowerValue As Object, ByRef UpperValue As Object) As Boolean
+        If LowerValue Is Nothing OrElse LowerValue.ToString.Trim = "" Then LowerValue = Double.NegativeInfinity Else LowerValue = LowerValue.ToString.Trim
+        If UpperValue Is Nothing OrElse UpperValue.ToString.Trim = "" Then UpperValue = Double.PositiveInfinity Else UpperValue = UpperValue.ToString.Trim
+        If Not IsNumeric(LowerValue) Then
+            MsgBox(mainres.GetString("value.numeric"), MsgBoxStyle.Exclamation)
+            txtOld2NewOldValueLower.Focus()
+            Return False
+        ElseIf Not IsNumeric(UpperValue) Then
+            MsgBox(mainres.GetString("value.numeric"), MsgBoxStyle.Exclamation)
+            txtOld2NewOldValueUpper.Focus()
+            Return False
+        ElseIf Val(LowerValue) > Val(UpperValue) Then
+            MsgBox(mainres.GetString("coding.singlevalue.lower.upper"), MsgBoxStyle.Exclamation)
+            txtOld2NewOldValueLower.Focus()
+            Return False
+        End If
+        Return True
+    End Function
     Private Sub cmdOld2NewChangeValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOld2NewChangeValue.Click
 
         If lvwColumns.SelectedItems.Count = 0 Then Return
@@ -1570,24 +1575,7 @@ Public Class frmRecode
         Dim LowerValue As Object = txtOld2NewOldValueLower.Text
         Dim UpperValue As Object = txtOld2NewOldValueUpper.Text
 
-        If txtOld2NewOldValueUpper.Visible Then
-            ' An empty bound of a range means it is open on that side.
-            If LowerValue.ToString.Trim = "" Then LowerValue = Double.NegativeInfinity Else LowerValue = LowerValue.ToString.Trim
-            If UpperValue.ToString.Trim = "" Then UpperValue = Double.PositiveInfinity Else UpperValue = UpperValue.ToString.Trim
-            If Not IsNumeric(LowerValue) Then
-                MsgBox(mainres.GetString("value.numeric"), MsgBoxStyle.Exclamation)
-                txtOld2NewOldValueLower.Focus()
-                Exit Sub
-            ElseIf Not IsNumeric(UpperValue) Then
-                MsgBox(mainres.GetString("value.numeric"), MsgBoxStyle.Exclamation)
-                txtOld2NewOldValueUpper.Focus()
-                Exit Sub
-            ElseIf Val(LowerValue) > Val(UpperValue) Then
-                MsgBox(mainres.GetString("coding.singlevalue.lower.upper"), MsgBoxStyle.Exclamation)
-                txtOld2NewOldValueLower.Focus()
-                Exit Sub
-            End If
-        End If
+        If txtOld2NewOldValueUpper.Visible AndAlso Not RangeBoundsValid(LowerValue, UpperValue) Then Exit Sub
 
         CD = CType(lvwColumns.SelectedItems(0).Tag, CodeData)
         Value = New XDataCoding.Old2NewValue(LowerValue, UpperValue, txtOld2NewNewValue.Text, CD.Column.CellType, txtOld2NewOldValueUpper.Visible)
