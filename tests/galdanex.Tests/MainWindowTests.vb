@@ -158,6 +158,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ValidationOptionsAreReadBackEachIntoItsOwnField()
+        Dim kept = App.Run(Function() OptionData)
+        Dim stored = {True, False, True, False, True, False}
+        Dim setAll = Sub(v As Boolean())
+                         OptionData.ValidationRequired = v(0) : OptionData.ValidationList = v(1) : OptionData.ValidationUnique = v(2)
+                         OptionData.ValidationAutoComplet = v(3) : OptionData.ValidationDisallow = v(4) : OptionData.ValidationAutoAdd = v(5)
+                     End Sub
+        App.Run(Sub() setAll(stored))
+        Internal("SetOptions")
+        App.Run(Sub() setAll(stored.Select(Function(b) Not b).ToArray()))
+        Internal("GetOptions")
+        Dim read = App.Run(Function() {OptionData.ValidationRequired, OptionData.ValidationList, OptionData.ValidationUnique,
+                                       OptionData.ValidationAutoComplet, OptionData.ValidationDisallow, OptionData.ValidationAutoAdd})
+        App.Run(Sub() OptionData = kept)
+        Internal("SetOptions")
+        Assert.Equal(stored, read)
+    End Sub
+
+    <Fact>
     Public Sub ProjectFormatListsTheColumnsAndSetsTheView()
         Dim listed As Integer = 0
         App.Dialog(Of frmProjectFormat)(Sub() App.Click("tsbProjectFormat"),
