@@ -175,7 +175,7 @@ Partial Public Class frmOptions
         rdbImportDelimiterCaseLF.Checked = (VST.OptionData.TextImportCaseDelimiter = ControlChars.Lf)
         ' Others is checked only when the delimiter is none of Cr, CrLf or Lf.
         rdbImportDelimiterCaseOthers.Checked = Not ((VST.OptionData.TextImportCaseDelimiter = ControlChars.Cr) OrElse (VST.OptionData.TextImportCaseDelimiter = ControlChars.CrLf) OrElse (VST.OptionData.TextImportCaseDelimiter = ControlChars.Lf))
-        rdbImportDelimiterCaseOthers.Text = VST.OptionData.TextImportCaseDelimiter
+        txtImportDelimiterCaseOthers.Text = IIf(rdbImportDelimiterCaseOthers.Checked, VST.OptionData.TextImportCaseDelimiter, "")
         ' Is compares references, so a button is checked only when the stored encoding is the very
         ' instance returned by that shared Encoding property; an equal encoding obtained another
         ' way leaves all six buttons unchecked.

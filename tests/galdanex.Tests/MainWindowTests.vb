@@ -177,6 +177,17 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub OptionsShowAnOtherImportCaseDelimiterInItsTextBox()
+        Dim kept = App.Run(Function() OptionData.TextImportCaseDelimiter)
+        App.Run(Sub() OptionData.TextImportCaseDelimiter = "|")
+        Dim d = Shown(Of frmOptions)("tsbFileOptions")
+        Dim seen = App.Run(Function() {d.rdbImportDelimiterCaseOthers.Checked.ToString(), d.txtImportDelimiterCaseOthers.Text, d.rdbImportDelimiterCaseOthers.Text})
+        App.Run(Sub() d.Cancel_Button.PerformClick())
+        App.Run(Sub() OptionData.TextImportCaseDelimiter = kept)
+        Assert.Equal({"True", "|", "Others"}, seen)
+    End Sub
+
+    <Fact>
     Public Sub ProjectFormatListsTheColumnsAndSetsTheView()
         Dim listed As Integer = 0
         App.Dialog(Of frmProjectFormat)(Sub() App.Click("tsbProjectFormat"),
