@@ -248,6 +248,34 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ProjectListRenamesAVectorAndAMatrixTwice()
+        Using New StatsTests
+            StatsTests.NewBook({1, 2})
+            App.Run(Sub()
+                        App.Main.ActiveData.XData.Vectors("kv") = New DataVector("kv", "v", New CenterSpace.NMath.Core.DoubleVector(1, 2))
+                        App.Main.ActiveData.XData.Matrices("km") = New DataMatrix("km", "m", New CenterSpace.NMath.Core.DoubleMatrix(2, 2))
+                        Dim book = CType(App.Main.tvwProject.Nodes("Book").Nodes.Cast(Of Object).Last(), Infragistics.Win.UltraWinTree.UltraTreeNode)
+                        Dim lvw As ListView = App.Main.lvwProject
+                        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                        For Each n In {"Vectors", "Matrices"}
+                            book.Nodes.Cast(Of Infragistics.Win.UltraWinTree.UltraTreeNode).First(Function(x) x.Text = n).Selected = True
+                            lvw.Items(0).Selected = True
+                            ' Renamed twice the way the list's label edit does it: the second edit is let in and lands.
+                            For Each name In {"a", "b"}
+                                Dim entering As New LabelEditEventArgs(0)
+                                GetType(ListView).GetMethod("OnBeforeLabelEdit", flags).Invoke(lvw, {entering})
+                                Assert.False(entering.CancelEdit)
+                                GetType(ListView).GetMethod("OnAfterLabelEdit", flags).Invoke(lvw, {New LabelEditEventArgs(0, name & n)})
+                            Next
+                            Assert.Equal("b" & n, App.Main.lvwProject.Items(0).Value)
+                        Next
+                        Assert.Equal("bVectors", App.Main.ActiveData.XData.Vectors("kv").Text)
+                        Assert.Equal("bMatrices", App.Main.ActiveData.XData.Matrices("km").Text)
+                    End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ViewButtonUncheckedClosesItsPaneAndStaysUnchecked()
         App.Run(Sub()
                     With App.Main
