@@ -65,9 +65,9 @@ Public Class frmColumnMove
                     End If
                 Next
 
-                ' Every selected column was the target. Finally still resumes layout and closes
-                ' the dialog.
-                If numCols = 0 Then Me.DialogResult = System.Windows.Forms.DialogResult.Cancel : Exit Sub
+                ' Every selected column was the target. Formula parsing resumes here; Finally
+                ' resumes layout and closes the dialog.
+                If numCols = 0 Then .ResumeFormulaParsing() : Me.DialogResult = System.Windows.Forms.DialogResult.Cancel : Exit Sub
 
                 ' In the example above with E as the target, this returns 2, and the block, which
                 ' ends at the last data column, lands before E: A C B D E.
