@@ -247,7 +247,7 @@ Public Class frmNonParametricRhoK
                     s += System.Math.Sign(sample1(i) - sample1(j)) * System.Math.Sign(sample2(i) - sample2(j))
                 Next
             Next
-            n1 = n * (n - 1) / 2
+            n1 = CDbl(n) * (n - 1) / 2
             n10 = n
             ' n10 = n(n-1)(2n+5) is built one factor at a time in Double, so the product is never
             ' formed in Integer arithmetic. For n = 10 it is 10*9*25 = 2250.
@@ -257,28 +257,33 @@ Public Class frmNonParametricRhoK
                 ties1 = VST.SortVectorGetTies(sample1)
                 n2 = 0
                 n20 = 0
-                ' Each entry t of the tie array adds t(t-1)/2 to n2 (after the halving below) and
-                ' t(t-1)(2t+5) to n20. A group of 3 adds 3 and 66.
+                ' Each entry t of the tie array adds t(t-1)/2 to n2 (after the halving below),
+                ' t(t-1)(2t+5) to n20 and t(t-1)(t-2) to v1. A group of 3 adds 3, 66 and 6.
                 For i = 0 To ties1.Length - 1
-                    n2 += ties1(i) * (ties1(i) - 1)
-                    n20 += ties1(i) * (ties1(i) - 1) * (2 * ties1(i) + 5)
+                    n2 += CDbl(ties1(i)) * (ties1(i) - 1)
+                    n20 += CDbl(ties1(i)) * (ties1(i) - 1) * (2 * ties1(i) + 5)
+                    v1 += CDbl(ties1(i)) * (ties1(i) - 1) * (ties1(i) - 2)
                 Next
                 n2 /= 2
                 ties2 = VST.SortVectorGetTies(sample2)
                 ni2 = 0
                 ni3 = 0
                 For k = 0 To ties2.Length - 1
-                    ni2 += ties2(k) * (ties2(k) - 1)
-                    ni3 += ties2(k) * (ties2(k) - 1) * (2 * ties2(k) + 5)
+                    ni2 += CDbl(ties2(k)) * (ties2(k) - 1)
+                    ni3 += CDbl(ties2(k)) * (ties2(k) - 1) * (2 * ties2(k) + 5)
+                    v2 += CDbl(ties2(k)) * (ties2(k) - 1) * (ties2(k) - 2)
                 Next
-                nj0 = n * (n - 1)
+                nj0 = CDbl(n) * (n - 1)
                 nj0 *= n - 2
                 ni2 /= 2
+                ' v2 = sum t(t-1)(t-2) times sum u(u-1)(u-2), v1 = sum t(t-1) times sum u(u-1).
+                v2 *= v1
+                v1 = 4 * n2 * ni2
                 ' Tie-corrected tau divides S by the geometric mean of the untied pair counts. If
                 ' every value of one sample is equal, that count is 0, and tau comes out as NaN or
                 ' infinity instead of raising an error.
                 tau = s / System.Math.Sqrt((n1 - n2) * (n1 - ni2))
-                sigma2 = (n10 - n20 - ni3) / 18 + v1 / (2 * n * (n - 1)) + v2 / (9 * nj0)
+                sigma2 = (n10 - n20 - ni3) / 18 + v1 / (2.0 * n * (n - 1)) + v2 / (9 * nj0)
             Else
                 tau = s / n1
                 ' Without tie correction, sigma2 is the variance of S under independence. For n =

@@ -22,6 +22,7 @@ Public Class StatsTests
                     App.Click("tsbFileNew")
                     Dim shv = App.Main.ActiveData.Book.ActiveSheet
                     For j = 0 To columns.Length - 1
+                        shv.RowCount = Math.Max(shv.RowCount, columns(j).Length)
                         shv.Columns(j).CellType = New CellType.NumberCellType
                         shv.Columns(j).Label = "x" & (j + 1)
                         For i = 0 To columns(j).Length - 1
@@ -163,6 +164,21 @@ Public Class StatsTests
         NewBook(Xs, Ys)
         ' R: cor.test(x, y, method = "kendall")
         HasNumbers(Report(Of frmNonParametricRhoK)("tsbStatRhoK", {0, 1}, list:=""), -0.2857142857)
+    End Sub
+
+    <Fact>
+    Public Sub KendallTauTiesInBothSamples()
+        NewBook({1, 1, 2, 3, 3, 3, 4, 5}, {2, 1, 1, 3, 4, 4, 5, 5})
+        ' As R's cor.test(x, y, method = "kendall", exact = FALSE) computes it: S = 20, the sd of S, z and p
+        HasNumbers(Report(Of frmNonParametricRhoK)("tsbStatRhoK", {0, 1}, Sub(dlg) dlg.chkTies.Checked = True, list:=""), 20, 7.622023228, 2.62397521, 0.008691011064)
+    End Sub
+
+    <Fact>
+    Public Sub KendallTauLargeTieGroup()
+        ' 1300 pairs: x holds 1100 zeros then 1100 to 1299, y = i \ 7.
+        NewBook(Enumerable.Range(0, 1300).Select(Function(i) CDbl(If(i < 1100, 0, i))).ToArray, Enumerable.Range(0, 1300).Select(Function(i) CDbl(i \ 7)).ToArray)
+        ' As R's cor.test(x, y, method = "kendall", exact = FALSE) computes it: S and z
+        HasNumbers(Report(Of frmNonParametricRhoK)("tsbStatRhoK", {0, 1}, Sub(dlg) dlg.chkTies.Checked = True, list:=""), 239302, 24.38566704)
     End Sub
 
     <Fact>
