@@ -392,9 +392,8 @@ Public Class frmNonParametricMW
             Next
 
             ' This holds the null variance of the rank sum, not a mean. With 3 and 4 values:
-            ' 3*4*8/12 = 8. The product is evaluated in Integer before the division, so it must
-            ' stay within Integer range.
-            meanRank = (count1 * count2 * (count1 + count2 + 1)) / 12
+            ' 3*4*8/12 = 8. The product is formed in Double, so large samples do not overflow.
+            meanRank = (CDbl(count1) * count2 * (count1 + count2 + 1)) / 12
             'compute the ties rank 
             If chkTies.Checked Then
 
@@ -428,9 +427,9 @@ Public Class frmNonParametricMW
                 ' Each group contributes t*(t^2-1). One pair tied among 7 values (3 and 4): 2*3 =
                 ' 6, then 6*12/(12*7*6) = 0.143, so the variance becomes 8 - 0.143 = 7.857.
                 For i = 0 To sum1 - 1
-                    var0 = var0 + tieRanks(i) * (tieRanks(i) * tieRanks(i) - 1)
+                    var0 = var0 + tieRanks(i) * (CDbl(tieRanks(i)) * tieRanks(i) - 1)
                 Next
-                var0 = (var0 * count1 * count2) / (12 * count * (count - 1))
+                var0 = (var0 * count1 * count2) / (12.0 * count * (count - 1))
                 meanRank -= var0
             End If
 
@@ -449,12 +448,12 @@ Public Class frmNonParametricMW
                         ' For a two-sided test the half unit is moved toward the expected rank
                         ' sum. If the rank sum equals its expectation, Sign is 0 and no correction
                         ' applies. CF stays 0 when the box is unchecked.
-                        CF = 0.5 * System.Math.Sign(RankSum(0) - ((count1 * (count1 + count2 + 1)) / 2))
+                        CF = 0.5 * System.Math.Sign(RankSum(0) - ((CDbl(count1) * (count1 + count2 + 1)) / 2))
                 End Select
             End If
 
             'compute the statistics z
-            z = (RankSum(0) - (count1 * (count1 + count2 + 1)) / 2 - CF) / sdRank
+            z = (RankSum(0) - (CDbl(count1) * (count1 + count2 + 1)) / 2 - CF) / sdRank
 
             'display summary statistics
             If chkSummaryStat.Checked Then
@@ -477,7 +476,7 @@ Public Class frmNonParametricMW
                 lsStr.Add(Format(RankSum(0), m_NumericFormat))
                 ' U = R - n(n+1)/2: a rank sum of 10 with 3 values gives 10 - 6 = 4. U1 + U2
                 ' always equals count1*count2.
-                lsStr.Add(Format(RankSum(0) - (count1 * (count1 + 1)) / 2, m_NumericFormat))
+                lsStr.Add(Format(RankSum(0) - (CDbl(count1) * (count1 + 1)) / 2, m_NumericFormat))
 
                 sortie.AddRow(item1.Label.Trim, lsStr.ToArray)
 
@@ -488,7 +487,7 @@ Public Class frmNonParametricMW
                 lsStr.Add(Format(StatsFunctions.NaNStandardDeviation(item2), m_NumericFormat))
                 lsStr.Add(Format(RankSum(1) / count2, m_NumericFormat))
                 lsStr.Add(Format(RankSum(1), m_NumericFormat))
-                lsStr.Add(Format(RankSum(1) - (count2 * (count2 + 1)) / 2, m_NumericFormat))
+                lsStr.Add(Format(RankSum(1) - (CDbl(count2) * (count2 + 1)) / 2, m_NumericFormat))
 
                 sortie.AddRow(item2.Label.Trim, lsStr.ToArray)
 
@@ -522,7 +521,7 @@ Public Class frmNonParametricMW
 
             sortie.AddRow(listAnalysis(2), New Object() {mainres.GetString("test.approx.normal")})
             ' Reports the smaller of U1 and U2.
-            sortie.AddRow(listAnalysis(3), New Object() {Format(Math.Min(RankSum(0) - count1 * (count1 + 1) / 2, RankSum(1) - count2 * (count2 + 1) / 2), m_NumericFormat)})
+            sortie.AddRow(listAnalysis(3), New Object() {Format(Math.Min(RankSum(0) - CDbl(count1) * (count1 + 1) / 2, RankSum(1) - CDbl(count2) * (count2 + 1) / 2), m_NumericFormat)})
             sortie.AddRow(listAnalysis(4), New Object() {Format(Math.Min(RankSum(0), RankSum(1)), m_NumericFormat)})
             sortie.AddRow(listAnalysis(5), New Object() {Format(z, m_NumericFormat)})
 

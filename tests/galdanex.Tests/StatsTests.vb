@@ -113,6 +113,14 @@ Public Class StatsTests
     End Sub
 
     <Fact>
+    Public Sub MannWhitneyLargeTiedSamples()
+        ' 1300 values each, 0/1 in both, so a tie group of 1517 zeros.
+        NewBook(Enumerable.Range(0, 1300).Select(Function(i) CDbl(i Mod 2)).ToArray, Enumerable.Range(0, 1300).Select(Function(i) If(i Mod 3 = 2, 1.0, 0.0)).ToArray)
+        ' As R's wilcox.test(x, y) computes it: W = 986050 (U of y: 703950), z with continuity and tie correction
+        HasNumbers(Report(Of frmNonParametricMW)("tsbStatMW", {0, 1}, Sub(dlg) dlg.chkTies.Checked = True, list:=""), 703950, 8.630864836)
+    End Sub
+
+    <Fact>
     Public Sub SpearmanRho()
         NewBook(Xs, Ys)
         ' R: cor.test(x, y, method = "spearman")
