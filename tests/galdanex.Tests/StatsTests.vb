@@ -310,6 +310,7 @@ Public Class StatsTests
         Assert.Equal(0.5, minAbs.DoubleFunction.Invoke(New CenterSpace.NMath.Stats.DFNumericColumn("x", {1.0, Double.NaN, -0.5})))
     End Sub
 
+    <Fact>
     Public Sub KruskalWallisWithTiesOnManyValues()
         ' 1320 values in four columns (a sheet has 500 rows), each value repeated 33 times in its column.
         NewBook(Enumerable.Range(1, 4).Select(Function(j) Enumerable.Range(0, 330).Select(Function(i) CDbl(i Mod 10 + j)).ToArray).ToArray)
