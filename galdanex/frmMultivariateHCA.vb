@@ -38,14 +38,8 @@ Public Class frmMultivariateHCA
             Return
         End If
 
-        Dim SaveResults As Boolean = chkSaveDistances.Checked OrElse _
-                                       chkSaveSimilarity.Checked OrElse _
-                                       chkSaveCopheneticDistances.Checked OrElse _
-                                       chkSaveLinkageMatrix.Checked OrElse _
-                                       chkSaveClusterMembership.Checked
-
-        ' An empty similarity level is rejected only when nothing is to be saved.
-        If rdbSimilarityLevel.Checked AndAlso IsDBNull(txtSimilarityLevel.Value) AndAlso Not SaveResults Then
+        ' An empty similarity level is rejected, since the tree is always cut at it.
+        If rdbSimilarityLevel.Checked AndAlso IsDBNull(txtSimilarityLevel.Value) Then
             tabOptions.SelectedTab = tbpStatistic
             MsgBox(txtSimilarityLevel.ErrorInfo.ErrorMessage, _
                         MsgBoxStyle.Information)
@@ -66,8 +60,8 @@ Public Class frmMultivariateHCA
                 col = CType(item.Tag, DFColumn)
 
                 If chkStandardize.Checked Then
-                    ' Standardised as (x - mean) / unbiased SD: 2, 4, 6 becomes -1, 0, 1.
-                    col = New DFNumericColumn("", (col.ToDoubleVector - StatsFunctions.NaNMean(col)) / StatsFunctions.StandardDeviation(col, BiasType.Unbiased))
+                    ' Standardised as (x - mean) / unbiased SD of the values present: 2, 4, 6 becomes -1, 0, 1.
+                    col = New DFNumericColumn("", (col.ToDoubleVector - StatsFunctions.NaNMean(col)) / StatsFunctions.NaNStandardDeviation(col, BiasType.Unbiased))
                 End If
 
                 df.AddColumn(col)
@@ -210,9 +204,9 @@ Public Class frmMultivariateHCA
                 m(i1 + nin + 1) = m(CInt(lnk(i1, 0)) + 1) + m(CInt(lnk(i1, 1)) + 1)
             Next
 
-            ' Labels come from the first column of the full frame. They are shifted right one slot
-            ' so that they are 1-based like the node numbers.
-            Dim ARBRE0() As String = m_DataFrame(0).ToStringArray
+            ' Labels are the row keys of the cleaned frame, so they follow the rows kept. They are
+            ' shifted right one slot so that they are 1-based like the node numbers.
+            Dim ARBRE0() As String = df.RowKeys.Select(Function(key) Convert.ToString(key)).ToArray
 
             ReDim Preserve ARBRE0(nin)
 

@@ -44,6 +44,39 @@ Public Class MultivariateTests
     End Sub
 
     <Fact>
+    Public Sub HierarchicalClusteringNamesTheCasesKeptAfterADroppedRow()
+        StatsTests.NewBook(X1, {2.4, Double.NaN, 2.9, 2.2, 3.0, 2.7}, X3)
+        App.Run(Sub()
+                    For i = 0 To 5
+                        App.Main.ActiveData.Book.ActiveSheet.Rows(i).Label = "case" & "ABCDEF"(i)
+                    Next
+                End Sub)
+        ' caseB has a missing value and is left out; the cases after it keep their own names, standardized or not.
+        For Each standardize In {False, True}
+            Dim text = StatsTests.Report(Of frmMultivariateHCA)("tsbStatHCA", {0, 1, 2}, Sub(dlg) dlg.chkStandardize.Checked = standardize)
+            Assert.DoesNotContain("caseB", text)
+            Assert.Contains("caseF", text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub HierarchicalClusteringRefusesAnEmptySimilarityLevelWhenSaving()
+        StatsTests.NewBook(X1, X2, X3)
+        Dim boxes As List(Of String) = Nothing
+        Dim open As Boolean
+        App.Dialog(Of frmMultivariateHCA)(Sub() App.Click("tsbStatHCA"), Sub(dlg)
+                                                                             dlg.rdbSimilarityLevel.Checked = True
+                                                                             dlg.txtSimilarityLevel.Value = DBNull.Value
+                                                                             dlg.chkSaveDistances.Checked = True
+                                                                             boxes = OutputTests.Answer(Sub() dlg.OK_Button.PerformClick())
+                                                                             open = dlg.Visible
+                                                                         End Sub)
+        ' A message, and the dialog stays open for a level.
+        Assert.Single(boxes)
+        Assert.True(open)
+    End Sub
+
+    <Fact>
     Public Sub CorrespondenceAnalysis()
         StatsTests.NewBook({10, 4, 7, 3}, {5, 8, 6, 9}, {3, 6, 2, 8})
         ' Every variable starts selected; the report goes to a new window.
