@@ -100,9 +100,15 @@ Public Class frmOneWayRanova
                     If _grahics Then
 
                         Dim c As IDFColumn = Factor
+                        Dim r As IDFColumn = _column
                         ' The exclude-missing option affects only the charts. The analysis above
-                        ' always works on CleanAndRemoveRows data.
-                        If chkExcludeMissingValue.Checked Then c = Factor.Clean
+                        ' always works on CleanAndRemoveRows data. Factor and response are cleaned
+                        ' together, so their rows stay aligned.
+                        If chkExcludeMissingValue.Checked Then
+                            Dim cleanTbl As DataFrame = m_DataFrame.GetColumns(New Subset(New Integer() {m_DataFrame.IndexOfColumn(Factor.Name), m_DataFrame.IndexOfColumn(_column.Name)})).CleanAndRemoveRows
+                            c = cleanTbl(0)
+                            r = cleanTbl(1)
+                        End If
 
                         Dim lst2 As New ArrayList(DirectCast(c.GetFactor.Levels, Array))
                         Dim i As Integer = 0
@@ -112,7 +118,7 @@ Public Class frmOneWayRanova
                         ' column is added.
                         For Each ss As Subset In Subset.GetGroupings(c.GetFactor)
                             If ss.Length <> 0 Then
-                                Dim column As IDFColumn = _column.SubColumn(ss)
+                                Dim column As IDFColumn = r.SubColumn(ss)
                                 column.Label = lst2(i).ToString
                                 mylist.Add(column)
                                 i += 1

@@ -118,11 +118,16 @@ Public Class frmTwoWayAnova
                         Dim oDFFact1, oDFFact2 As ArrayList
                         Dim oChartItem As List(Of IDFColumn)
                         Dim oSubsetArray(,) As Subset
+                        Dim oData As IDFColumn = dfCe
                         oFactorStruct1 = ceFactorA
                         oFactorStruct2 = ceFactorB
+                        ' Factors and data are cleaned together, so the groupings index the same
+                        ' rows of the data column.
                         If chkExcludeMissingValue.Checked Then
-                            oFactorStruct1 = ceFactorA.Clean
-                            oFactorStruct2 = ceFactorB.Clean
+                            Dim cleanTbl As DataFrame = m_DataFrame.GetColumns(oSubset).CleanAndRemoveRows()
+                            oFactorStruct1 = cleanTbl(0)
+                            oFactorStruct2 = cleanTbl(1)
+                            oData = cleanTbl(2)
                         End If
 
                         oDFFact1 = New ArrayList(oFactorStruct1.GetFactor.Levels)
@@ -138,7 +143,7 @@ Public Class frmTwoWayAnova
                                 ' Skipping level pairs with no rows keeps empty series out of the
                                 ' charts.
                                 If oSubsetArray(k, l).Length = 0 Then Continue For
-                                oFactorStruct12 = dfCe.SubColumn(oSubsetArray(k, l))
+                                oFactorStruct12 = oData.SubColumn(oSubsetArray(k, l))
                                 oFactorStruct12.Label = oDFFact1(k).ToString & "; " & oDFFact2(l).ToString
                                 oChartItem.Add(oFactorStruct12)
                             Next

@@ -117,6 +117,21 @@ Public Class ModelTests
         Assert.Equal({3.0, 6.0}, maxima)
     End Sub
 
+    <Fact>
+    Public Sub OneWayRepeatedAnovaBoxPlotLeavesOutTheRowOfAMissingFactor()
+        StatsTests.NewBook({10, 1, 2, 3, 4, 5, 6}, {Double.NaN, 1, 1, 1, 2, 2, 2})
+        Dim charts = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).ToList)
+        StatsTests.Report(Of frmOneWayRanova)("tsbStatOneWayRanova", {}, Sub(dlg)
+                                                                            FactorGroup(dlg.exbData)
+                                                                            dlg.cboFactor.SelectedIndex = 1
+                                                                            dlg.lvwResponse.SelectedItems.Add(dlg.lvwResponse.Items(0))
+                                                                            dlg.chkBoxPlot.Checked = True
+                                                                        End Sub, "lvwResponse")
+        ' Missing values excluded, as by default: level 1 holds 1, 2, 3 and level 2 holds 4, 5, 6.
+        Dim maxima = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).Except(charts).Single.Chart.ChartGroups.Group0.ChartData.SeriesList(0).Y.Cast(Of Object).Select(Function(v) CDbl(v)).ToArray)
+        Assert.Equal({3.0, 6.0}, maxima)
+    End Sub
+
     ''' <summary>
     ''' Runs a two-way dialog with a box plot on x1 by x2 and x3, the book led by a row whose factors are empty
     ''' (missing values excluded, as by default); returns the box maxima, factor A's levels outer.
@@ -136,6 +151,11 @@ Public Class ModelTests
     Public Sub TwoWayRepeatedBoxPlotLeavesOutTheRowWithoutFactors()
         ' R: tapply(y, list(B, A), max), read by columns
         Assert.Equal({6.2, 5.0, 6.6, 5.9, 7.5, 7.3}, BoxMaxima(Of frmTwoWayRanova)("tsbStatTwoWayRanova", "cboFactorRepeated", "cboFactorNonrepeated"))
+    End Sub
+
+    <Fact>
+    Public Sub TwoWayAnovaBoxPlotLeavesOutTheRowWithoutFactors()
+        Assert.Equal({6.2, 5.0, 6.6, 5.9, 7.5, 7.3}, BoxMaxima(Of frmTwoWayAnova)("tsbStatTwoWayAnova", "cboFactorA", "cboFactorB"))
     End Sub
 
     <Fact>
