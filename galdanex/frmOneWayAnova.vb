@@ -158,16 +158,16 @@ Public Class frmOneWayAnova
                             Dim i As Integer = 0
                             Dim aa As List(Of IDFColumn) = New List(Of IDFColumn)
 
-                            ' i advances only for non-empty groupings, so level labels are handed
-                            ' out in order to the groups that have rows.
+                            ' i advances for every grouping, as there is one grouping per level,
+                            ' in level order; only the groupings that have rows add a column.
                             For Each sb As Subset In Subset.GetGroupings(selectedCol.GetFactor)
                                 If sb.Length <> 0 Then
                                     Dim bb As IDFColumn = responseCol.SubColumn(sb)
                                     bb.Label = lstLevel(i).ToString
                                     aa.Add(bb)
-
-                                    i += 1
                                 End If
+
+                                i += 1
                             Next sb
 
                             ' Each response gets its own chart group, keyed by the response

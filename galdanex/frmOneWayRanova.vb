@@ -114,15 +114,15 @@ Public Class frmOneWayRanova
                         Dim i As Integer = 0
                         Dim mylist As New List(Of IDFColumn)
 
-                        ' Empty groupings add no column, and the label index advances only when a
-                        ' column is added.
+                        ' Empty groupings add no column. The label index advances for every
+                        ' grouping, since there is one grouping per level, in level order.
                         For Each ss As Subset In Subset.GetGroupings(c.GetFactor)
                             If ss.Length <> 0 Then
                                 Dim column As IDFColumn = r.SubColumn(ss)
                                 column.Label = lst2(i).ToString
                                 mylist.Add(column)
-                                i += 1
                             End If
+                            i += 1
                         Next
 
                         ' Dictionary.Add throws on a repeated key. Each list item's Tag is a
