@@ -163,6 +163,7 @@ Public Class ModelTests
         Assert.Equal({6.2, 5.0, 6.6, 5.9, 7.5, 7.3}, BoxMaxima(Of frmTwoWayRanovaTwo)("tsbStatTwoWayRanovaTwo", "cboFactorA", "cboFactorB"))
     End Sub
 
+    <Fact>
     Public Sub LinearRegressionWithoutInterceptSavesRsCooksDistance()
         StatsTests.NewBook(Y, FA, FB)
         StatsTests.Report(Of frmRegresionGLM)("tsbStatGLM", {1, 2}, Sub(dlg)

@@ -150,6 +150,7 @@ Public Class MultivariateTests
         Assert.Equal({1.5, 0.5}, {Math.Round(e(0), 6), Math.Round(e(1), 6)})
     End Sub
 
+    <Fact>
     Public Sub CorrespondenceAnalysisSavesEachEigenValue()
         StatsTests.NewBook({10, 4, 7, 3}, {5, 8, 6, 9}, {3, 6, 2, 8})
         App.Dialog(Of frmMultivariateCA)(Sub() App.Click("tsbStatCA"), Sub(dlg)
@@ -180,6 +181,7 @@ Public Class MultivariateTests
         StatsTests.HasNumbers(text, 0.1116071)
     End Sub
 
+    <Fact>
     Public Sub ProbabilitiesStayBesideTheirValuesPastAnEmptyCell()
         ' Typed into a column of no set type (read as text), the second row left empty.
         App.Run(Sub()

@@ -334,6 +334,7 @@ Public Class StatsTests
         Assert.Matches("(?m) DF1 +DF2 +\S+ confidence interval +F +p-value +Null hypothesis\r?$", text)
     End Sub
 
+    <Fact>
     Public Sub SummaryByAGroupOfTooManyLevelsTellsItAndStaysOpen()
         NewBook(Enumerable.Range(1, 33).Select(Function(i) CDbl(i)).ToArray)
         Dim told As List(Of String) = Nothing, open As Boolean
