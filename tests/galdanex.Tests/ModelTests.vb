@@ -101,35 +101,27 @@ Public Class ModelTests
         Assert.Equal(-0.99514771, dfits(13), 6)
     End Sub
 
-    <Fact>
-    Public Sub OneWayAnovaBoxPlotLeavesOutTheRowOfAMissingFactor()
+    ''' <summary>Box plot by factor on a book whose first row has a response of 10 beside a missing factor; returns the boxes' maxima.</summary>
+    Private Shared Function OneWayBoxMaxima(Of T As Form)(key As String) As Double()
         StatsTests.NewBook({10, 1, 2, 3, 4, 5, 6}, {Double.NaN, 1, 1, 1, 2, 2, 2})
         Dim charts = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).ToList)
-        StatsTests.Report(Of frmOneWayAnova)("tsbStatOneWayAnova", {}, Sub(dlg)
-                                                                          FactorGroup(dlg.exbData)
-                                                                          dlg.cboFactor.SelectedIndex = 1
-                                                                          dlg.lvwResponse.SelectedItems.Add(dlg.lvwResponse.Items(0))
-                                                                          dlg.chkExcludeMissingValue.Checked = True
-                                                                          dlg.chkBoxPlot.Checked = True
-                                                                      End Sub, "lvwResponse")
-        ' The boxes' maxima: level 1 holds 1, 2, 3 and level 2 holds 4, 5, 6; the 10 beside the missing factor is in neither.
-        Dim maxima = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).Except(charts).Single.Chart.ChartGroups.Group0.ChartData.SeriesList(0).Y.Cast(Of Object).Select(Function(v) CDbl(v)).ToArray)
-        Assert.Equal({3.0, 6.0}, maxima)
-    End Sub
+        StatsTests.Report(Of T)(key, {}, Sub(dlg)
+                                             Dim c = Function(name As String) CType(dlg.Controls.Find(name, True)(0), Object)
+                                             FactorGroup(c("exbData"))
+                                             c("cboFactor").SelectedIndex = 1
+                                             Dim lvw = CType(c("lvwResponse"), Infragistics.Win.UltraWinListView.UltraListView)
+                                             lvw.SelectedItems.Add(lvw.Items(0))
+                                             c("chkExcludeMissingValue").Checked = True
+                                             c("chkBoxPlot").Checked = True
+                                         End Sub, "lvwResponse")
+        Return App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).Except(charts).Single.Chart.ChartGroups.Group0.ChartData.SeriesList(0).Y.Cast(Of Object).Select(Function(v) CDbl(v)).ToArray)
+    End Function
 
     <Fact>
-    Public Sub OneWayRepeatedAnovaBoxPlotLeavesOutTheRowOfAMissingFactor()
-        StatsTests.NewBook({10, 1, 2, 3, 4, 5, 6}, {Double.NaN, 1, 1, 1, 2, 2, 2})
-        Dim charts = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).ToList)
-        StatsTests.Report(Of frmOneWayRanova)("tsbStatOneWayRanova", {}, Sub(dlg)
-                                                                            FactorGroup(dlg.exbData)
-                                                                            dlg.cboFactor.SelectedIndex = 1
-                                                                            dlg.lvwResponse.SelectedItems.Add(dlg.lvwResponse.Items(0))
-                                                                            dlg.chkBoxPlot.Checked = True
-                                                                        End Sub, "lvwResponse")
-        ' Missing values excluded, as by default: level 1 holds 1, 2, 3 and level 2 holds 4, 5, 6.
-        Dim maxima = App.Run(Function() App.Main.MdiChildren.OfType(Of frmChart).Except(charts).Single.Chart.ChartGroups.Group0.ChartData.SeriesList(0).Y.Cast(Of Object).Select(Function(v) CDbl(v)).ToArray)
-        Assert.Equal({3.0, 6.0}, maxima)
+    Public Sub OneWayBoxPlotsLeaveOutTheRowOfAMissingFactor()
+        ' Level 1 holds 1, 2, 3 and level 2 holds 4, 5, 6; the 10 beside the missing factor is in neither.
+        Assert.Equal({3.0, 6.0}, OneWayBoxMaxima(Of frmOneWayAnova)("tsbStatOneWayAnova"))
+        Assert.Equal({3.0, 6.0}, OneWayBoxMaxima(Of frmOneWayRanova)("tsbStatOneWayRanova"))
     End Sub
 
     ''' <summary>
