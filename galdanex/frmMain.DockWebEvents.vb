@@ -271,11 +271,11 @@ Partial Public Class frmMain
                         e.Cancel = True
                         Exit Sub
                     End If
-                    ' After a rename the item's Tag still wraps the DataVector in an ItemVector, and the
-                    ' same trimmed text is written to the book's XData.Vectors entry with the same key.
+                    ' The item's ItemVector wraps the renamed DataVector itself, so its Tag stays as
+                    ' it is; the same trimmed text is written to the book's XData.Vectors entry with
+                    ' the same key.
                     Dim newData As DataVector = CType(e.Item.Tag, ItemVector).DataVector
                     newData.Text = e.Editor.Value.ToString.Trim()
-                    e.Item.Tag = New ItemVector(newData, CType(e.Item.Tag, ItemVector).XData)
                     CType(Me.tvwProject.SelectedNodes(0).Parent.Tag, frmBook).XData.Vectors(newData.Key).Text = e.Editor.Value.ToString.Trim()
                     CType(Me.tvwProject.SelectedNodes(0).Parent.Tag, frmBook).SetChange(True)
 
@@ -291,12 +291,11 @@ Partial Public Class frmMain
                         e.Cancel = True
                         Exit Sub
                     End If
-                    ' After a rename the item's Tag still wraps the DataMatrix in an ItemMatrix, and the
-                    ' same trimmed text is written to the book's XData.Matrices entry with the same
-                    ' key.
+                    ' The item's ItemMatrix wraps the renamed DataMatrix itself, so its Tag stays as
+                    ' it is; the same trimmed text is written to the book's XData.Matrices entry with
+                    ' the same key.
                     Dim newData As DataMatrix = CType(e.Item.Tag, ItemMatrix).DataMatrix
                     newData.Text = e.Editor.Value.ToString.Trim()
-                    e.Item.Tag = New ItemMatrix(newData, CType(e.Item.Tag, ItemMatrix).XData)
                     CType(Me.tvwProject.SelectedNodes(0).Parent.Tag, frmBook).XData.Matrices(newData.Key).Text = e.Editor.Value.ToString.Trim()
                     CType(Me.tvwProject.SelectedNodes(0).Parent.Tag, frmBook).SetChange(True)
 
