@@ -31,6 +31,9 @@ Public Class frmColumnCopyToMatrix
             For Each it As Infragistics.Win.UltraWinListView.UltraListViewItem In lvwColumns.SelectedItems
                 _frm.AddColumn(CType(it.Tag, CenterSpace.NMath.Stats.DFColumn))
             Next
+            ' Incomplete rows are dropped when the clean-rows option is checked, for a new matrix
+            ' and an existing one alike.
+            If chkCleanRows.Checked Then _frm.CleanAndRemoveRows()
             Dim _m As DataMatrix
             Dim id As String
             Dim _text As String
@@ -40,13 +43,10 @@ Public Class frmColumnCopyToMatrix
                 If _text = "" Then _text = "matrix_" + m_Matrices.Count.ToString
 
                 id = Now.Ticks.ToString
-                ' Incomplete rows are dropped when the clean-rows option is checked.
-                If chkCleanRows.Checked Then _frm.CleanAndRemoveRows()
 
                 _m = New DataMatrix(id, _text, _frm.ToDoubleMatrix)
             Else
                 _m = cboMatrix.SelectedItem.DataValue
-                If chkCleanRows.Checked Then _frm.CleanAndRemoveRows()
                 ' An existing matrix keeps its identity and only has its table replaced.
                 _m.Table = _frm.ToDataTable
             End If

@@ -18,18 +18,18 @@ Public Class frmColumnCopyToVector
             Me.Cursor = Cursors.WaitCursor
             Dim col As CenterSpace.NMath.Stats.DFColumn = DirectCast(lvwColumns.SelectedItems(0).Tag, CenterSpace.NMath.Stats.DFColumn)
             Dim vec As VST.DataVector
+            ' Rows are cleaned when the clean-rows option is checked, for a new vector and an
+            ' existing one alike.
+            If chkCleanRows.Checked = True Then col = New CenterSpace.NMath.Stats.DFNumericColumn("xx", col).Clean()
             ' Text that matches no list item leaves SelectedItem empty, so a new vector is made.
             If cboVector.SelectedItem Is Nothing Then
                 Dim sdname As String = cboVector.Text.Trim
                 ' With 3 existing vectors, the default name is "vector_3".
                 If sdname = "" Then sdname = "vector_" & m_Vectors.Count.ToString
                 Dim skey As String = Date.Now.Ticks.ToString
-                ' Rows are cleaned when the clean-rows option is checked.
-                If chkCleanRows.Checked = True Then col = New CenterSpace.NMath.Stats.DFNumericColumn("xx", col).Clean()
                 vec = New VST.DataVector(skey, sdname, col.ToDoubleVector)
             Else
                 vec = DirectCast(cboVector.SelectedItem.DataValue, VST.DataVector)
-                If chkCleanRows.Checked = True Then col = New CenterSpace.NMath.Stats.DFNumericColumn("xx", col).Clean()
                 ' The existing vector keeps its key and name, and only its data is replaced.
                 vec.Table = col.ToDoubleVector.ToDataTable
             End If
